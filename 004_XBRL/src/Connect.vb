@@ -1,0 +1,83 @@
+Imports System.Data.SqlClient
+
+Public Class Connect
+
+    Shared Function GetTable(ByVal sql As String) As DataTable
+        '//
+        '// This method will be used for displaying the records on Grid
+        '//
+        If cnDraleTix.State <> ConnectionState.Open Then
+            cnDraleTix.Open()
+        End If
+        Dim da As New SqlDataAdapter(sql, cnDraleTix)
+        Dim dt As DataTable = New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    Shared Function Getsqlvalue(ByVal sql As String, Optional ByVal t As SqlTransaction = Nothing) As String
+
+        Dim fast As SqlDataReader
+        Dim cmd As New SqlCommand
+        '//
+        '// This function will only be used for integer and single value from the databases
+        '//
+        Dim varReturnValue As String
+
+
+        If cnDraleTix.State <> ConnectionState.Open Then
+            cnDraleTix.Open()
+        End If
+        If t Is Nothing Then 'if the stransaction is null means we are not using the t at this point
+            cmd = New SqlCommand(sql, cnDraleTix)
+        Else
+            cmd = New SqlCommand(sql, cnDraleTix, t)
+        End If
+
+        fast = cmd.ExecuteReader
+        varReturnValue = ""
+
+        If fast.Read() Then
+            varReturnValue = fast.Item(0).ToString
+        Else
+            varReturnValue = ""
+        End If
+
+        cmd.Dispose()
+        cmd = Nothing
+        fast.Close()
+        cnDraleTix.Close()
+
+
+        Return IIf(IsDBNull(varReturnValue), "", varReturnValue)
+    End Function
+
+
+    Shared Sub RunSql(ByVal sql As String)
+        '//
+        '// Generic method used for Insert,Update and Delete.
+        '//
+        Dim myDuplicateCmd As New SqlCommand
+
+        If cnDraleTix.State <> ConnectionState.Open Then
+
+            cnDraleTix = New SqlConnection(strSqlConnection)
+
+            cnDraleTix.Open()
+
+        End If
+
+        myDuplicateCmd = New SqlCommand(sql, cnDraleTix)
+        myDuplicateCmd.ExecuteNonQuery()
+        myDuplicateCmd.Dispose()
+        cnDraleTix.Close()
+    End Sub
+
+    Shared Sub OpenConnection()
+        If cnDraleTix.State <> ConnectionState.Open Then
+            cnDraleTix = New SqlConnection(strSqlConnection)
+            cnDraleTix.Open()
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class FrmDisclosuresAuditorsReport
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sprDisclosure As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDisclosure_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents lblAuditorsReport As System.Windows.Forms.Label
+    Friend WithEvents PanelAuditor As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents SprDetailsAuditor As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents SprDetailsAuditor_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents BtnDetailSave As System.Windows.Forms.Button
+    Friend WithEvents lblFY As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDefination As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtRule As System.Windows.Forms.TextBox
+    Friend WithEvents btnPreviewPrint As System.Windows.Forms.Button
+    Friend WithEvents grpFootNote As System.Windows.Forms.GroupBox
+    Friend WithEvents lblColumn As System.Windows.Forms.Label
+    Friend WithEvents lblRow As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents txtFootNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblFootNoteFY As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblElementName As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents InsertFootNoteForElementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDisclosureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lblFillFrom As System.Windows.Forms.Label
+    Friend WithEvents grpText As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents txtNotetext As System.Windows.Forms.TextBox
+    Friend WithEvents lblstatus As System.Windows.Forms.Label
+    Friend WithEvents PanelAuditorOpinion As System.Windows.Forms.Panel
+    Friend WithEvents lblFY1 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnCloseAuditorOpinion As System.Windows.Forms.Button
+    Friend WithEvents btnSaveAuditorOpinion As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents sprAuditorOpinion As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprAuditorOpinion_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnDeleteAuditorOpinion As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteDetailsRegardingAuditors As System.Windows.Forms.Button
+    Friend WithEvents btnValidateData As System.Windows.Forms.Button
+    Friend WithEvents btnValidateDataDetailsRegardingAuditors As System.Windows.Forms.Button
+    Friend WithEvents btnValidateDataAuditorOpinion As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+End Class

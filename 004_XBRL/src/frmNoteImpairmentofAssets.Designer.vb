@@ -1,0 +1,57 @@
+Partial Class frmNoteImpairmentofAssets
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sprImpairment As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprImpairment_sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents lblImpairment As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDefination As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtRule As System.Windows.Forms.TextBox
+    Friend WithEvents btnPreviewPrint As System.Windows.Forms.Button
+    Friend WithEvents grpFootNote As System.Windows.Forms.GroupBox
+    Friend WithEvents lblColumn As System.Windows.Forms.Label
+    Friend WithEvents lblRow As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents txtFootNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblFootNoteFY As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblElementName As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents InsertFootNoteForElementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDiscloToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblFillFrom As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents grpText As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents txtNotetext As System.Windows.Forms.TextBox
+    Friend WithEvents lblstatus As System.Windows.Forms.Label
+    Friend WithEvents grpDetailsOfImpairmentLosessandRevofLoss As System.Windows.Forms.GroupBox
+    Friend WithEvents sprImpairmentLossAndReversalOfImpairmentLoss As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprImpairmentLossAndReversalOfImpairmentLoss_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnPrewOfReversalOfImpaimentLoss As System.Windows.Forms.Button
+    Friend WithEvents lblFY As System.Windows.Forms.Label
+    Friend WithEvents btnclose As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnsubmit As System.Windows.Forms.Button
+    Friend WithEvents grpDetailsOfImpairmentOfAssetsInPrimarySegment As System.Windows.Forms.Panel
+    Friend WithEvents btnPreviewPrimarySegment As System.Windows.Forms.Button
+    Friend WithEvents lblFinYear As System.Windows.Forms.Label
+    Friend WithEvents LBFY As System.Windows.Forms.Label
+    Friend WithEvents btnClosePrimarySegment As System.Windows.Forms.Button
+    Friend WithEvents BtnPrimarySave As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents SprDetailsOfPrimarySeg As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents SprDetailsOfPrimarySeg_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents grpLosssRecogOrRevesed As System.Windows.Forms.GroupBox
+    Friend WithEvents sprImpairmentLossRecognisedOrReversed As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprImpairmentLossRecognisedOrReversed_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnPrewOfRecognisedOrReversed As System.Windows.Forms.Button
+    Friend WithEvents lblFincYear As System.Windows.Forms.Label
+    Friend WithEvents btnCloseRecgRecvd As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmNotesBorrowing
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grpText As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents txtNotetext As System.Windows.Forms.TextBox
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lblFillFrom As System.Windows.Forms.Label
+    Friend WithEvents btnPreviewPrint As System.Windows.Forms.Button
+    Friend WithEvents lblHeading As System.Windows.Forms.Label
+    Friend WithEvents txtDefination As System.Windows.Forms.TextBox
+    Friend WithEvents InsertFootNoteForElementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents sprBorrowing As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprBorrowing_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtRule As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblstatus As System.Windows.Forms.Label
+    Friend WithEvents grpDetailsofBorrowings As System.Windows.Forms.GroupBox
+    Friend WithEvents sprDetailsOfBorrowings As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDetailsOfBorrowings_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnPreviewDetailsOfBorrowings As System.Windows.Forms.Button
+    Friend WithEvents lblFY As System.Windows.Forms.Label
+    Friend WithEvents btnCloseDetailsOfBorrowings As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnSubmit As System.Windows.Forms.Button
+    Friend WithEvents grpDetailsofBondsOrDebentures As System.Windows.Forms.GroupBox
+    Friend WithEvents grpFootNote As System.Windows.Forms.GroupBox
+    Friend WithEvents lblColumn As System.Windows.Forms.Label
+    Friend WithEvents lblRow As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents txtFootNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblFootNoteFY As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lblElementName As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnPreviewPrintBondsOrDebentures As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnCloseBondsOrDebentures As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnSaveBondsOrDebentures As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ViewDiscloserToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sprDetailsofBondsOrDebentures As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDetailsofBondsOrDebentures_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBorrowingSummary As System.Windows.Forms.Button
+    Friend WithEvents sprBorrowingSummary As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprBorrowingSummary_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnDeleteSummary As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmNotesEmployeeShare
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lblColumn As System.Windows.Forms.Label
+    Friend WithEvents grpText As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents txtNotetext As System.Windows.Forms.TextBox
+    Friend WithEvents lblRow As System.Windows.Forms.Label
+    Friend WithEvents sprNotes As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents InsertFootNoteForElementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDisclosureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sprNotes_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents lblFillFrom As System.Windows.Forms.Label
+    Friend WithEvents grpFootNote As System.Windows.Forms.GroupBox
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents txtFootNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblFootNoteFY As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblElementName As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnPreviewPrint As System.Windows.Forms.Button
+    Friend WithEvents txtRule As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents txtDefination As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblHeading As System.Windows.Forms.Label
+    Friend WithEvents lblstatus As System.Windows.Forms.Label
+    Friend WithEvents grpTermsConditions As System.Windows.Forms.GroupBox
+    Friend WithEvents sprTermsConditions As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprTermsConditions_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnCloseTerms As System.Windows.Forms.Button
+    Friend WithEvents btnSaveTerms As System.Windows.Forms.Button
+    Friend WithEvents grpAverageWeight As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCloseAverage As System.Windows.Forms.Button
+    Friend WithEvents btnSaveAverage As System.Windows.Forms.Button
+    Friend WithEvents sprAverageWeight As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprAverageWeight_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents grpContractual As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCloseContractual As System.Windows.Forms.Button
+    Friend WithEvents btnSaveContractual As System.Windows.Forms.Button
+    Friend WithEvents sprContractual As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprContractual_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents PrintSheetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDeleteTerms As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteContractual As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteAverage As System.Windows.Forms.Button
+    Friend WithEvents btnValidateData As System.Windows.Forms.Button
+    Friend WithEvents btnValidateDataAverage As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,429 @@
+Partial Class frmNotesSubclasificationOne
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponentPart4()
+
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(21, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(21, 2).Formula = "R[-3]C+R[-2]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(21, 2).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(21, 2).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(21, 2).Tag = "ProvisionForProposedEquityDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(21, 2).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 0).Value = "                ProvisionForProposedPreferenceDividendAbstract"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 1).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Dim NumberCellType19 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType19.DecimalPlaces = 2
+        NumberCellType19.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 1).CellType = NumberCellType19
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 1).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 1).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 1).Tag = ""
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Dim NumberCellType20 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType20.DecimalPlaces = 2
+        NumberCellType20.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 2).CellType = NumberCellType20
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 2).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 2).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(22, 2).Tag = ""
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 0).Tag = "ProvisionForProposedPreferenceInterimDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 0).Value = "                         ProvisionForProposedPreferenceInterimDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType21 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType21.DecimalPlaces = 2
+        NumberCellType21.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 1).CellType = NumberCellType21
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 1).Tag = "ProvisionForProposedPreferenceInterimDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType22 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType22.DecimalPlaces = 2
+        NumberCellType22.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 2).CellType = NumberCellType22
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(23, 2).Tag = "ProvisionForProposedPreferenceInterimDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 0).Tag = "ProvisionForProposedPreferenceFinalDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 0).Value = "                         ProvisionForProposedPreferenceFinalDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType23 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType23.DecimalPlaces = 2
+        NumberCellType23.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 1).CellType = NumberCellType23
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 1).Tag = "ProvisionForProposedPreferenceFinalDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType24 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType24.DecimalPlaces = 2
+        NumberCellType24.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 2).CellType = NumberCellType24
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(24, 2).Tag = "ProvisionForProposedPreferenceFinalDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 0).Tag = "ProvisionForProposedPreferenceSpecialDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 0).Value = "                         ProvisionForProposedPreferenceSpecialDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType25 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType25.DecimalPlaces = 2
+        NumberCellType25.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 1).CellType = NumberCellType25
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 1).Tag = "ProvisionForProposedPreferenceSpecialDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType26 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType26.DecimalPlaces = 2
+        NumberCellType26.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 2).CellType = NumberCellType26
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(25, 2).Tag = "ProvisionForProposedPreferenceSpecialDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 0).Tag = "ProvisionForProposedPreferenceDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 0).Value = "               ProvisionForProposedPreferenceDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim NumberCellType27 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType27.DecimalPlaces = 2
+        NumberCellType27.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).CellType = NumberCellType27
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).Formula = "R[-3]C+R[-2]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).Tag = "ProvisionForProposedPreferenceDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 1).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim NumberCellType28 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType28.DecimalPlaces = 2
+        NumberCellType28.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).CellType = NumberCellType28
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).Formula = "R[-3]C+R[-2]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).Tag = "ProvisionForProposedPreferenceDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(26, 2).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 0).Tag = "ProvisionForProposedDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 0).Value = "           ProvisionForProposedDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim NumberCellType29 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType29.DecimalPlaces = 2
+        NumberCellType29.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).CellType = NumberCellType29
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).Formula = "R[-6]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).Tag = "ProvisionForProposedDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 1).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim NumberCellType30 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType30.DecimalPlaces = 2
+        NumberCellType30.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).CellType = NumberCellType30
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).Formula = "R[-6]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).Tag = "ProvisionForProposedDividend"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(27, 2).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 0).Tag = "ProvisionForStatutoryLiabilities"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 0).Value = "               ProvisionForStatutoryLiabilities"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType31 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType31.DecimalPlaces = 2
+        NumberCellType31.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 1).CellType = NumberCellType31
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 1).Tag = "ProvisionForStatutoryLiabilities"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType32 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType32.DecimalPlaces = 2
+        NumberCellType32.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 2).CellType = NumberCellType32
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(28, 2).Tag = "ProvisionForStatutoryLiabilities"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 0).Tag = "CSRExpenditureProvision"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 0).Value = "               CSRExpenditureProvision"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType33 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType33.DecimalPlaces = 2
+        NumberCellType33.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 1).CellType = NumberCellType33
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 1).Tag = "CSRExpenditureProvision"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType34 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType34.DecimalPlaces = 2
+        NumberCellType34.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 2).CellType = NumberCellType34
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(29, 2).Tag = "CSRExpenditureProvision"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 0).Tag = "ProvisionForAbandonmentCost"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 0).Value = "               ProvisionForAbandonmentCost"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType35 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType35.DecimalPlaces = 2
+        NumberCellType35.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 1).CellType = NumberCellType35
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 1).Tag = "ProvisionForAbandonmentCost"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType36 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType36.DecimalPlaces = 2
+        NumberCellType36.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 2).CellType = NumberCellType36
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(30, 2).Tag = "ProvisionForAbandonmentCost"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 0).Tag = "OtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 0).Value = "               OtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType37 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType37.DecimalPlaces = 2
+        NumberCellType37.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 1).CellType = NumberCellType37
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 1).Tag = "OtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType38 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType38.DecimalPlaces = 2
+        NumberCellType38.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 2).CellType = NumberCellType38
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(31, 2).Tag = "OtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 0).Tag = "Provisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 0).Value = "           Provisions *"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim NumberCellType39 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType39.DecimalPlaces = 2
+        NumberCellType39.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).CellType = NumberCellType39
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).Formula = "R[-24]C+R[-17]C+R[-5]C+R[-4]C+R[-3]C+R[-2]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).Tag = "Provisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 1).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim NumberCellType40 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType40.DecimalPlaces = 2
+        NumberCellType40.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).CellType = NumberCellType40
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).Formula = "R[-24]C+R[-17]C+R[-5]C+R[-4]C+R[-3]C+R[-2]C+R[-1]C"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).Tag = "Provisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(32, 2).Value = 0
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 0).Tag = "NatureOfOtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 0).Value = "          NatureOfOtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 1).BackColor = System.Drawing.Color.PeachPuff
+        Dim TextCellType19 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        TextCellType19.MaxLength = 0
+        TextCellType19.Multiline = True
+        TextCellType19.WordWrap = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 1).CellType = TextCellType19
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 1).ColumnSpan = 2
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 1).Tag = "NatureOfOtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType41 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType41.DecimalPlaces = 2
+        NumberCellType41.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 2).CellType = NumberCellType41
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(33, 2).Tag = "NatureOfOtherProvisions"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 0).TabStop = False
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 0).Tag = "ShareProvisionsJointVentures"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 0).Value = "          ShareProvisionsJointVentures"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 1).BackColor = System.Drawing.Color.White
+        Dim NumberCellType42 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType42.DecimalPlaces = 2
+        NumberCellType42.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 1).CellType = NumberCellType42
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 1).ColumnSpan = 2
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 1).Tag = "ShareProvisionsJointVentures"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 2).BackColor = System.Drawing.Color.White
+        Dim NumberCellType43 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellType43.DecimalPlaces = 2
+        NumberCellType43.MaximumValue = 999999999999.99R
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 2).CellType = NumberCellType43
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells.Get(34, 2).Tag = "ShareProvisionsJointVentures"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Cells.Get(0, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(188, Byte), Integer), CType(CType(252, Byte), Integer))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Cells.Get(0, 0).Value = "ClassificationBasedOnTimePeriod"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Cells.Get(0, 1).BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(188, Byte), Integer), CType(CType(252, Byte), Integer))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Cells.Get(0, 1).Value = "LongTermMember"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Cells.Get(0, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(188, Byte), Integer), CType(CType(252, Byte), Integer))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Cells.Get(0, 2).Value = "ShortTermMember"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ColumnHeader.Rows.Get(0).Height = 27.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Dim TextCellType20 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        TextCellType20.MaxLength = 2147483647
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).CellType = TextCellType20
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).ForeColor = System.Drawing.Color.Black
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).Label = "ClassificationBasedOnTimePeriod"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).Locked = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(0).Width = 388.0!
+        Dim TextCellType21 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(1).CellType = TextCellType21
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(1).Label = "LongTermMember"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(1).Width = 140.0!
+        Dim TextCellType22 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(2).CellType = TextCellType22
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(2).Label = "ShortTermMember"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Columns.Get(2).Width = 140.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.DefaultStyle.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.FrozenColumnCount = 1
+        CType(sprDisclosureBreakupofProvisionsFirst_Sheet1.RowHeader.Columns.Default, FarPoint.Win.Spread.Column).Resizable = True
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.RowHeader.DefaultStyle.Parent = "HeaderDefault"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(0).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(1).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(2).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(3).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(4).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(5).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(6).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(7).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(8).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(9).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(10).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(11).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(12).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(13).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(14).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(15).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(16).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(17).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(18).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(19).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(20).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(21).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(22).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(23).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(24).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(25).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(26).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(27).Height = 21.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(28).Height = 21.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(29).Height = 21.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(30).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(31).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(32).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(33).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.Rows.Get(34).Height = 25.0!
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.SheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.SheetCornerStyle.Parent = "CornerDefault"
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.VisualStyles = FarPoint.Win.VisualStyles.Off
+        sprDisclosureBreakupofProvisionsFirst_Sheet1.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
+        Me.sprDisclosureBreakupofProvisionsFirst.SetViewportLeftColumn(0, 0, 1)
+        Me.sprDisclosureBreakupofProvisionsFirst.SetViewportTopRow(0, 0, 13)
+        Me.sprDisclosureBreakupofProvisionsFirst.SetActiveViewport(0, 0, -1)
+        Me.btnPrintPreview.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPrintPreview.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPrintPreview.ForeColor = System.Drawing.Color.Black
+        Me.btnPrintPreview.Location = New System.Drawing.Point(93, 45)
+        Me.btnPrintPreview.Name = "btnPrintPreview"
+        Me.btnPrintPreview.Size = New System.Drawing.Size(100, 25)
+        Me.btnPrintPreview.TabIndex = 62
+        Me.btnPrintPreview.Text = "&Preview / Print"
+        Me.btnPrintPreview.UseVisualStyleBackColor = True
+        Me.lblFY1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFY1.Location = New System.Drawing.Point(120, 24)
+        Me.lblFY1.Name = "lblFY1"
+        Me.lblFY1.Size = New System.Drawing.Size(172, 18)
+        Me.lblFY1.TabIndex = 4
+        Me.lblFY1.Visible = False
+        Me.btnclose.BackColor = System.Drawing.Color.Transparent
+        Me.btnclose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnclose.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnclose.ForeColor = System.Drawing.Color.Black
+        Me.btnclose.Location = New System.Drawing.Point(278, 45)
+        Me.btnclose.Name = "btnclose"
+        Me.btnclose.Size = New System.Drawing.Size(75, 25)
+        Me.btnclose.TabIndex = 2
+        Me.btnclose.Text = "&Close"
+        Me.btnclose.UseVisualStyleBackColor = False
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(9, 21)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(99, 15)
+        Me.Label4.TabIndex = 3
+        Me.Label4.Text = "Financial Year"
+        Me.Label4.Visible = False
+        Me.btnsubmit.BackColor = System.Drawing.Color.Transparent
+        Me.btnsubmit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnsubmit.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnsubmit.ForeColor = System.Drawing.Color.Black
+        Me.btnsubmit.Location = New System.Drawing.Point(13, 45)
+        Me.btnsubmit.Name = "btnsubmit"
+        Me.btnsubmit.Size = New System.Drawing.Size(75, 25)
+        Me.btnsubmit.TabIndex = 1
+        Me.btnsubmit.Text = "&Save"
+        Me.btnsubmit.UseVisualStyleBackColor = False
+        Me.btnDeleteBreakUpofProvision.BackColor = System.Drawing.Color.Transparent
+        Me.btnDeleteBreakUpofProvision.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnDeleteBreakUpofProvision.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnDeleteBreakUpofProvision.ForeColor = System.Drawing.Color.Black
+        Me.btnDeleteBreakUpofProvision.Location = New System.Drawing.Point(198, 45)
+        Me.btnDeleteBreakUpofProvision.Name = "btnDeleteBreakUpofProvision"
+        Me.btnDeleteBreakUpofProvision.Size = New System.Drawing.Size(75, 25)
+        Me.btnDeleteBreakUpofProvision.TabIndex = 143
+        Me.btnDeleteBreakUpofProvision.Text = "&Delete"
+        Me.btnDeleteBreakUpofProvision.UseVisualStyleBackColor = False
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(207, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(252, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(1000, 700)
+        Me.Controls.Add(Me.grpDisclosureBreakupofProvisionsFirst)
+        Me.Controls.Add(Me.GrpClassificationInventories)
+        Me.Controls.Add(Me.GrpTradeReceivables)
+        Me.Controls.Add(Me.GprBankBalance)
+        Me.Controls.Add(Me.GrpForeignBankBalance)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmNotesSubclasificationOne"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "[200600] Notes - Subclassification and notes on liabilities and assets"
+        Me.GprBankBalance.ResumeLayout(False)
+        Me.GprBankBalance.PerformLayout()
+        CType(Me.sprBankBalance, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ContextMenuStrip2.ResumeLayout(False)
+        CType(Me.sprBankBalance_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpTradeReceivables.ResumeLayout(False)
+        Me.GrpTradeReceivables.PerformLayout()
+        CType(Me.SprTradeReceivables, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SprTradeReceivables_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpForeignBankBalance.ResumeLayout(False)
+        Me.GrpForeignBankBalance.PerformLayout()
+        CType(Me.SprForeignBanksBalance, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SprForeignBanksBalance_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpClassificationInventories.ResumeLayout(False)
+        Me.GrpClassificationInventories.PerformLayout()
+        CType(Me.SprClassificationInventories, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SprClassificationInventories_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpDisclosureBreakupofProvisionsFirst.ResumeLayout(False)
+        Me.grpDisclosureBreakupofProvisionsFirst.PerformLayout()
+        CType(Me.sprDisclosureBreakupofProvisionsFirst, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.sprDisclosureBreakupofProvisionsFirst_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class
