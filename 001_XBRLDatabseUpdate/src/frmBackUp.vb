@@ -55,10 +55,11 @@ Public Class frmBackUp
                 Me.Hide()
                 If Trim(Me.txtBNackUpPath.Text) = "" Then
                     Dim strBackUpFolder As String
-                    InputBox("Please give the Back up Folder Name." & vbCrLf & "Specify the folder / path on which GalreRen XBRL Database is present.", "GalreRen XBRL BackUp.", "")
+                    strBackUpFolder = InputBox("Please give the Back up Folder Name." & vbCrLf & "Specify the folder / path on which GalreRen XBRL Database is present.", "GalreRen XBRL BackUp.", "")
                     If Trim(strBackUpFolder) = "" Then
                         End
                     End If
+                    Me.txtBNackUpPath.Text = strBackUpFolder
                 End If
                 btnBackUp_Click(sender, e)
             End If
