@@ -6,7 +6,8 @@ cd "$(dirname "$0")"
 ROOT=$PWD
 RUN=$ROOT/run
 export MONO_IOMAP=all SQL_PORT=${SQL_PORT:-14330} LICENCE_PORT=${LICENCE_PORT:-18080}
-rm -rf "$RUN"; mkdir -p "$RUN/sql"
+SQL_PORT_001=${SQL_PORT_001:-14340}
+rm -rf "$RUN"; mkdir -p "$RUN/sql" "$RUN/sql001"
 
 PROJECTS=(
   stubs/SqlServer/SqlServer.csproj
@@ -30,18 +31,26 @@ trap cleanup EXIT
 export DISPLAY=:99
 Xvfb :99 -screen 0 1280x1024x24 >"$RUN/xvfb.log" 2>&1 &
 dotnet stubs/SqlServer/bin/Release/net10.0/SqlServer.dll --port "$SQL_PORT" --data "$RUN/sql" >"$RUN/sqlserver.log" 2>&1 &
+# 001's tests drop and restore their database: they get a server of their own
+dotnet stubs/SqlServer/bin/Release/net10.0/SqlServer.dll --port "$SQL_PORT_001" --data "$RUN/sql001" >"$RUN/sqlserver001.log" 2>&1 &
 dotnet stubs/LicenceServer/bin/Release/net10.0/LicenceServer.dll --port "$LICENCE_PORT" >"$RUN/licence.log" 2>&1 &
-sleep 3
+for port in "$SQL_PORT" "$SQL_PORT_001" "$LICENCE_PORT"; do
+  for i in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.2; done
+done
 
 NUNIT=$(ls ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe)
 passed=0; failed=0
-for dll in 001_XBRLDatabseUpdate/Tests/bin/Release/net48/XBRLDatabseUpdate.Tests.dll \
-           002_PrideTor/Tests/bin/Release/net48/PrideTor.Tests.dll \
-           003_BridaZoChromeHost/Tests/bin/Release/net48/BridaZo.Chrome.Host.Tests.dll \
-           004_XBRL/Tests/bin/Release/net48/XBRL.Tests.dll; do
+TESTS=(
+  001_XBRLDatabseUpdate/Tests/bin/Release/net48/XBRLDatabseUpdate.Tests.dll
+  002_PrideTor/Tests/bin/Release/net48/PrideTor.Tests.dll
+  003_BridaZoChromeHost/Tests/bin/Release/net48/BridaZo.Chrome.Host.Tests.dll
+  004_XBRL/Tests/bin/Release/net48/XBRL.Tests.dll
+)
+for dll in "${TESTS[@]}"; do
   echo "== test $dll"
-  out=$(cd "$(dirname "$dll")" && timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before 2>&1)
-  echo "$out" | grep -vE '^\s*$' | tail -n 60
+  port=$SQL_PORT; case $dll in 001_*) port=$SQL_PORT_001;; esac
+  out=$(cd "$(dirname "$dll")" && SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before 2>&1)
+  echo "$out" | sed -n '/Errors, Failures and Warnings/,/^Run Settings/p;/Test Count:/p'
   line=$(echo "$out" | grep -E 'Test Count: [0-9]+, Passed: [0-9]+, Failed: [0-9]+' | tail -1)
   if [ -z "$line" ]; then failed=$((failed+1)); continue; fi
   p=$(echo "$line" | sed -E 's/.*Passed: ([0-9]+).*/\1/'); f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
