@@ -6,7 +6,7 @@ Usage: sign.py ['{"action":"SignAuthToken","authToken":"hello","certThumbPrint":
 import json, os, struct, subprocess, sys
 
 here = os.path.dirname(os.path.abspath(__file__))
-exe = os.environ.get("HOST_EXE", os.path.join(here, "..", "src", "bin", "Debug", "net48", "BridaZo.Chrome.Host.exe"))
+exe = os.environ.get("HOST_EXE", os.path.join(here, "..", "src", "bin", "Release", "net48", "BridaZo.Chrome.Host.exe"))
 msg = sys.argv[1] if len(sys.argv) > 1 else '{"action":"GetSelCertFromToken","certThumbPrint":"","nonce":"1"}'
 data = json.dumps(json.loads(msg)).encode("utf-8")
 out = subprocess.run(["mono", exe], input=struct.pack("<I", len(data)) + data, stdout=subprocess.PIPE,
