@@ -1,6 +1,18 @@
 Imports System.Text.RegularExpressions
 Module ConvertToHTML
 
+    ''' <summary>
+    ''' RTF of a disclosure to the HTML the instance documents carry, or "" when it fails (the callers
+    ''' then fall back to RTFtoHTML). Without MS Word both paths convert through RtfPipe.
+    ''' </summary>
+    Public Function ConvertToHTMLFile(ByVal sRTF As String, ByVal blnIncludeBorder As Boolean, ByVal blnWithoutMSWord As Boolean) As String
+        Try
+            Return ConvertToHTMLFileUsingRTFPipe(sRTF, blnIncludeBorder)
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
 
     Public Function ConvertToHTMLFileUsingRTFPipe(ByVal sRTF As String, ByVal blnIncludeBorder As Boolean) As String
 

@@ -228,8 +228,8 @@ L1:     LogError("frmAbout - lblWebsite_Click")
 
     Private Sub btnActivationWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActivationWindow.Click
         ' The form is shown non-modally. BringToFront brings an already open instance forward.
-        frmRegistrationNew.DefInstance.Show()
-        frmRegistrationNew.DefInstance.BringToFront()
+        frmRegistration.DefInstance.Show()
+        frmRegistration.DefInstance.BringToFront()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -363,7 +363,7 @@ Partial Public Class frmShareCapital
     Private Sub sprShareCapital_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprShareCapital.CellClick
 
     End Sub
-    Private Sub sprShareCapital_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub sprShareCapital_KeyPress(sender As Object, e As KeyPressEventArgs) Handles sprShareCapital.KeyPress
     End Sub
 
 End Class

@@ -8,6 +8,7 @@ Imports System.Data.SqlClient
 Public Class LicenseTool
 
     Public ThisMachineSiteKey As String
+    Private strFormName As String = "LicenseTool"
 
     ''' <summary>
     ''' ServerMachineName must not be Nothing. Trim is called on it before any null check, and the

@@ -253,7 +253,7 @@ L1:
         Dim Cmd As New SqlCommand
         Dim strQry As String
         Dim rdrData As SqlDataReader
-        If optLANInstallation.Checked = True AndAlso UCase(Split(txtServername.Text, "\")(0)) = UCase(My.Computer.Name) Then
+        If optLANInstallation.Checked = True AndAlso IsThisPC(txtServername.Text) Then
             If Not IsCloudHosted Then
                 strConstring = txtConnectionString.Text
                 strConstring = strConstring + " Initial Catalog = master ; timeout=0 "
@@ -399,6 +399,15 @@ L1:
         LogError(Err.Description, "btnOk_Click")
         Resume L0
     End Sub
+
+    ''' <summary>
+    ''' The SQL server runs on this PC when the host part of its name (before "\" or ",") is this
+    ''' PC's name or one of the names for the local machine.
+    ''' </summary>
+    Private Function IsThisPC(ByVal strServer As String) As Boolean
+        Dim strHost As String = UCase(Trim(Split(Split(strServer, "\")(0), ",")(0)))
+        Return strHost = UCase(My.Computer.Name) Or strHost = "127.0.0.1" Or strHost = "LOCALHOST" Or strHost = "(LOCAL)" Or strHost = "."
+    End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()

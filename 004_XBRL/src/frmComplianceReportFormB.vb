@@ -1,5 +1,6 @@
 Public Class frmComplianceReportFormB
     Dim blnDataChange As Boolean
+    Dim strSheetName As String
 
     Public Sub New()
 

@@ -269,7 +269,7 @@ L1:     LogError(Err.Description, "frmCostProductActivityGroup_btnSaveDetails_Cl
     Private Sub sprDetailsProductORActivity_EnterCell(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EnterCellEventArgs) Handles sprDetailsProductORActivity.EnterCell
 
     End Sub
-    Private Sub sprProductActivityMain_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub sprProductActivityMain_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprProductActivityMain.CellDoubleClick
         If e.Column = 0 Then
             Exit Sub
         End If
@@ -308,7 +308,7 @@ L1:     LogError(Err.Description, "frmCostProductActivityGroup_btnSaveDetails_Cl
         End If
     End Sub
 
-    Private Sub sprProductActivityMain_Change(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ChangeEventArgs)
+    Private Sub sprProductActivityMain_Change(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ChangeEventArgs) Handles sprProductActivityMain.Change
         blnDataChange = True
     End Sub
 
@@ -316,7 +316,7 @@ L1:     LogError(Err.Description, "frmCostProductActivityGroup_btnSaveDetails_Cl
         blnDataChange = True
     End Sub
 
-    Private Sub sprProductActivityMain_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub sprProductActivityMain_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprProductActivityMain.EditChange
         blnDataChange = True
     End Sub
 

@@ -159,11 +159,11 @@ Partial Public Class frmGenerateInstanceDocument
                                         ' dimension. Other rows also carry the class axis with the
                                         ' row's MemberName.
                                         If strStartMember1 = "CompanyTotalTangibleAssetsMember" Then
-                                            CreateContextReferenceNew("D", Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strSubStartElement1, strSubStartMember1, "", "", "", "", "", "", False, "Tangible")
-                                            strContextRef = "D" & Right(strYearDetail, 4) & "-" & strContextID
+                                            CreateContextReferenceNew("D", Strings.Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strSubStartElement1, strSubStartMember1, "", "", "", "", "", "", False, "Tangible")
+                                            strContextRef = "D" & Strings.Right(strYearDetail, 4) & "-" & strContextID
                                         Else
-                                            CreateContextReferenceNew("D", Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strStartElement1, strMemberName, strSubStartElement1, strSubStartMember1, "", "", "", "", False, "Tangible")
-                                            strContextRef = "D" & Right(strYearDetail, 4) & "-" & strContextID
+                                            CreateContextReferenceNew("D", Strings.Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strStartElement1, strMemberName, strSubStartElement1, strSubStartMember1, "", "", "", "", False, "Tangible")
+                                            strContextRef = "D" & Strings.Right(strYearDetail, 4) & "-" & strContextID
                                         End If
 
                                     ElseIf DRALETIX.dtTaxonomy.Select("ElementName='" + strColumnName + "'")(0)("PeriodType") = "instant" Then
@@ -176,20 +176,20 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' "I2015-" plus the context ID. If those four
                                                 ' characters are not numeric, the subtraction throws
                                                 ' and the error handler ends the whole call.
-                                                CreateContextReferenceNew("I", Val(Right(strYearDetail, 4) - 1).ToString, strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strSubStartElement1, strSubStartMember1, "", "", "", "", "", "", False, "Tangible")
-                                                strContextRef = "I" & Val(Right(strYearDetail, 4) - 1).ToString & "-" & strContextID
+                                                CreateContextReferenceNew("I", Val(Strings.Right(strYearDetail, 4) - 1).ToString, strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strSubStartElement1, strSubStartMember1, "", "", "", "", "", "", False, "Tangible")
+                                                strContextRef = "I" & Val(Strings.Right(strYearDetail, 4) - 1).ToString & "-" & strContextID
                                             Else
-                                                CreateContextReferenceNew("I", Val(Right(strYearDetail, 4) - 1).ToString, strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strStartElement1, strMemberName, strSubStartElement1, strSubStartMember1, "", "", "", "", False, "Tangible")
-                                                strContextRef = "I" & Val(Right(strYearDetail, 4) - 1).ToString & "-" & strContextID
+                                                CreateContextReferenceNew("I", Val(Strings.Right(strYearDetail, 4) - 1).ToString, strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strStartElement1, strMemberName, strSubStartElement1, strSubStartMember1, "", "", "", "", False, "Tangible")
+                                                strContextRef = "I" & Val(Strings.Right(strYearDetail, 4) - 1).ToString & "-" & strContextID
                                             End If
 
                                         Else
                                             If strStartMember1 = "CompanyTotalTangibleAssetsMember" Then
-                                                CreateContextReferenceNew("I", Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strSubStartElement1, strSubStartMember1, "", "", "", "", "", "", False, "Tangible")
-                                                strContextRef = "I" & Right(strYearDetail, 4) & "-" & strContextID
+                                                CreateContextReferenceNew("I", Strings.Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strSubStartElement1, strSubStartMember1, "", "", "", "", "", "", False, "Tangible")
+                                                strContextRef = "I" & Strings.Right(strYearDetail, 4) & "-" & strContextID
                                             Else
-                                                CreateContextReferenceNew("I", Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strStartElement1, strMemberName, strSubStartElement1, strSubStartMember1, "", "", "", "", False, "Tangible")
-                                                strContextRef = "I" & Right(strYearDetail, 4) & "-" & strContextID
+                                                CreateContextReferenceNew("I", Strings.Right(strYearDetail, 4), strTableName, strContextID, textWriter, strTemp1, strStartPrefix1, strStartElement1, strMemberName, strSubStartElement1, strSubStartMember1, "", "", "", "", False, "Tangible")
+                                                strContextRef = "I" & Strings.Right(strYearDetail, 4) & "-" & strContextID
                                             End If
 
                                         End If

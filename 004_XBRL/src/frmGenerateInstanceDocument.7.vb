@@ -266,8 +266,8 @@ Partial Public Class frmGenerateInstanceDocument
                             lnTAG += 1
                             strContextRef = ""
                             If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                CreateContextReferenceCYPY("D", Right(strFY, 4), textWriter)
-                                strContextRef = "D" & Right(strFY, 4)
+                                CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
+                                strContextRef = "D" & Strings.Right(strFY, 4)
                             ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
                                 ' An opening or brought-forward balance is the previous year's
                                 ' closing instant, so the current-year fact uses the end of
@@ -278,16 +278,16 @@ Partial Public Class frmGenerateInstanceDocument
                                     If chkFirstYearOfFiling.Checked = True Then
                                         GoTo L16
                                     Else
-                                        CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                        CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                        strContextRef = "I" & Right(strPreviousYear, 4)
+                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                     End If
                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                    CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                    strContextRef = "I" & Right(strFY, 4)
+                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                    strContextRef = "I" & Strings.Right(strFY, 4)
                                 Else
-                                    CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                    strContextRef = "I" & Right(strFY, 4)
+                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                    strContextRef = "I" & Strings.Right(strFY, 4)
                                 End If
                             End If
 
@@ -343,23 +343,23 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' takes the end of strPreviousYear, and any other instant takes
                                 ' strFY.
                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                    CreateContextReferenceCYPY("D", Right(strFY, 4), textWriter)
-                                    strContextRef = "D" & Right(strFY, 4)
+                                    CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
+                                    strContextRef = "D" & Strings.Right(strFY, 4)
                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
                                     If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
                                         If chkFirstYearOfFiling.Checked = True Then
                                             GoTo L16
                                         Else
-                                            CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                            CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                            strContextRef = "I" & Right(strPreviousYear, 4)
+                                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                         End If
                                     ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                        CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                        strContextRef = "I" & Right(strFY, 4)
+                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                     Else
-                                        CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                        strContextRef = "I" & Right(strFY, 4)
+                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                     End If
                                 End If
 
@@ -542,23 +542,23 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' Tagging Element  CY 
                                 strContextRef = ""
                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                    CreateContextReferenceCYPY("D", Right(strFY, 4), textWriter)
-                                    strContextRef = "D" & Right(strFY, 4)
+                                    CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
+                                    strContextRef = "D" & Strings.Right(strFY, 4)
                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
                                     If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
                                         If chkFirstYearOfFiling.Checked = True Then
                                             GoTo L16
                                         Else
-                                            CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                            CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                            strContextRef = "I" & Right(strPreviousYear, 4)
+                                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                         End If
                                     ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                        CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                        strContextRef = "I" & Right(strFY, 4)
+                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                     Else
-                                        CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                        strContextRef = "I" & Right(strFY, 4)
+                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                     End If
                                 End If
 
@@ -697,12 +697,12 @@ Partial Public Class frmGenerateInstanceDocument
                                 lnTAG += 1
                                 strContextRef = ""
                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                    CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                    strContextRef = "D" & Right(strPreviousYear, 4)
+                                    CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
-                                    CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                    strContextRef = "I" & Right(strPreviousYear, 4)
+                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                 End If
 
 
@@ -743,9 +743,9 @@ Partial Public Class frmGenerateInstanceDocument
                                 lnTAG += 1
                                 strContextRef = ""
                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                    CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                    strContextRef = "D" & Right(strPreviousYear, 4)
-                                    strContextRef = "D" & Right(strPreviousYear, 4)
+                                    CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
                                     If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
                                         ' A previous-year opening or brought-forward balance is
@@ -753,12 +753,12 @@ Partial Public Class frmGenerateInstanceDocument
                                         ' relies on VB converting the four-character year text to
                                         ' a number, so a previous year ending in 2015 gives the
                                         ' context I2014.
-                                        CreateContextReferenceCYPY("I", CStr(Val(Right(strPreviousYear, 4) - 1)), textWriter)
-                                        strContextRef = "I" & CStr(Val(Right(strPreviousYear, 4) - 1))
+                                        CreateContextReferenceCYPY("I", CStr(Val(Strings.Right(strPreviousYear, 4) - 1)), textWriter)
+                                        strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                     Else
-                                        CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                        CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                        strContextRef = "I" & Right(strPreviousYear, 4)
+                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                     End If
                                 End If
 
@@ -867,9 +867,9 @@ Partial Public Class frmGenerateInstanceDocument
                                             lnTAG += 1
                                             strContextRef = ""
                                             If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                                CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                                strContextRef = "D" & Right(strPreviousYear, 4)
-                                                strContextRef = "D" & Right(strPreviousYear, 4)
+                                                CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                                strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                                strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                             ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
 
                                                 If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
@@ -880,17 +880,17 @@ Partial Public Class frmGenerateInstanceDocument
                                                         ' the end of the year before the previous one. For
                                                         ' example, it is I2014 when strPreviousYear ends in
                                                         ' 2015.
-                                                        CreateContextReferenceCYPY("I", CStr(Val(Right(strPreviousYear, 4) - 1)), textWriter)
+                                                        CreateContextReferenceCYPY("I", CStr(Val(Strings.Right(strPreviousYear, 4) - 1)), textWriter)
 
-                                                        strContextRef = "I" & CStr(Val(Right(strPreviousYear, 4) - 1))
+                                                        strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                     End If
                                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                                    CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
 
-                                                    strContextRef = "I" & Right(strFY, 4)
+                                                    strContextRef = "I" & Strings.Right(strFY, 4)
                                                 Else
-                                                    CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                                    strContextRef = "I" & Right(strFY, 4)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                    strContextRef = "I" & Strings.Right(strFY, 4)
                                                 End If
 
                                             End If
@@ -1005,18 +1005,18 @@ Partial Public Class frmGenerateInstanceDocument
                                 ElseIf blnMandatory = True And blnTagElement = True Then
                                     strContextRef = ""
                                     If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                        CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                        strContextRef = "D" & Right(strPreviousYear, 4)
-                                        strContextRef = "D" & Right(strPreviousYear, 4)
+                                        CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                        strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                        strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                     ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
                                         If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
-                                            CreateContextReferenceCYPY("I", CStr(Val(Right(strPreviousYear, 4) - 1)), textWriter)
+                                            CreateContextReferenceCYPY("I", CStr(Val(Strings.Right(strPreviousYear, 4) - 1)), textWriter)
 
-                                            strContextRef = "I" & CStr(Val(Right(strPreviousYear, 4) - 1))
+                                            strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                         Else
-                                            CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                            CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                            strContextRef = "I" & Right(strPreviousYear, 4)
+                                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                         End If
                                     End If
 
@@ -1027,22 +1027,22 @@ Partial Public Class frmGenerateInstanceDocument
                                             lnTAG += 1
                                             strContextRef = ""
                                             If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                                CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                                strContextRef = "D" & Right(strPreviousYear, 4)
-                                                strContextRef = "D" & Right(strPreviousYear, 4)
+                                                CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                                strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                                strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                             ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
 
                                                 If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
-                                                    CreateContextReferenceCYPY("I", CStr(Val(Right(strPreviousYear, 4) - 1)), textWriter)
+                                                    CreateContextReferenceCYPY("I", CStr(Val(Strings.Right(strPreviousYear, 4) - 1)), textWriter)
 
-                                                    strContextRef = "I" & CStr(Val(Right(strPreviousYear, 4) - 1))
+                                                    strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                                    CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
 
-                                                    strContextRef = "I" & Right(strFY, 4)
+                                                    strContextRef = "I" & Strings.Right(strFY, 4)
                                                 Else
-                                                    CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                                    strContextRef = "I" & Right(strFY, 4)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                    strContextRef = "I" & Strings.Right(strFY, 4)
                                                 End If
 
                                             End If
@@ -1176,13 +1176,13 @@ Partial Public Class frmGenerateInstanceDocument
                                                 lnTAG += 1
                                                 strContextRef = ""
                                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                                    CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                                    strContextRef = "D" & Right(strPreviousYear, 4)
-                                                    strContextRef = "D" & Right(strPreviousYear, 4)
+                                                    CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
-                                                    CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                    strContextRef = "I" & Right(strPreviousYear, 4)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 End If
 
                                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
@@ -1289,18 +1289,18 @@ Partial Public Class frmGenerateInstanceDocument
                                     ElseIf blnMandatory = True And blnTagElement = True Then
                                         strContextRef = ""
                                         If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                            CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                            strContextRef = "D" & Right(strPreviousYear, 4)
-                                            strContextRef = "D" & Right(strPreviousYear, 4)
+                                            CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                            strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                            strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                         ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
                                             If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
-                                                CreateContextReferenceCYPY("I", CStr(Val(Right(strPreviousYear, 4) - 1)), textWriter)
+                                                CreateContextReferenceCYPY("I", CStr(Val(Strings.Right(strPreviousYear, 4) - 1)), textWriter)
 
-                                                strContextRef = "I" & CStr(Val(Right(strPreviousYear, 4) - 1))
+                                                strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                             Else
-                                                CreateContextReferenceCYPY("I", Right(strPreviousYear, 4), textWriter)
+                                                CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                strContextRef = "I" & Right(strPreviousYear, 4)
+                                                strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                             End If
                                         End If
 
@@ -1310,22 +1310,22 @@ Partial Public Class frmGenerateInstanceDocument
                                                 lnTAG += 1
                                                 strContextRef = ""
                                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
-                                                    CreateContextReferenceCYPY("D", Right(strPreviousYear, 4), textWriter)
-                                                    strContextRef = "D" & Right(strPreviousYear, 4)
-                                                    strContextRef = "D" & Right(strPreviousYear, 4)
+                                                    CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
+                                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "instant" Then
 
                                                     If strElementName.EndsWith("-Opening") Or strElementName.EndsWith("-Brought Forward") Then
-                                                        CreateContextReferenceCYPY("I", CStr(Val(Right(strPreviousYear, 4) - 1)), textWriter)
+                                                        CreateContextReferenceCYPY("I", CStr(Val(Strings.Right(strPreviousYear, 4) - 1)), textWriter)
 
-                                                        strContextRef = "I" & CStr(Val(Right(strPreviousYear, 4) - 1))
+                                                        strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                     ElseIf (strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet")) Then
-                                                        CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
+                                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
 
-                                                        strContextRef = "I" & Right(strFY, 4)
+                                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                                     Else
-                                                        CreateContextReferenceCYPY("I", Right(strFY, 4), textWriter)
-                                                        strContextRef = "I" & Right(strFY, 4)
+                                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                        strContextRef = "I" & Strings.Right(strFY, 4)
 
                                                     End If
                                                 End If

@@ -25,7 +25,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
     Dim intServiceStartSrNo As Integer
 
-    Private Sub btnGenerateCostAudit_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGenerateCostAudit_Click(sender As System.Object, e As System.EventArgs) Handles btnGenerateCostAudit.Click
         ' Any statement that fails below is skipped and the next one runs, so a missing row, a
         ' failed query or a failed write does not stop the routine, and the completion message is
         ' still shown.

@@ -97,20 +97,20 @@ Partial Public Class frmGenerateInstanceDocumentCost
             ' The five blocks below are separate Ifs, not ElseIfs. Each block pairs one type with
             ' one year, so a call writes at most one context as long as the current and previous
             ' years differ.
-            If strType = "I" And strForYear = Right(DRALETIX.strPreviousYear, 4) Then
+            If strType = "I" And strForYear = Strings.Right(DRALETIX.strPreviousYear, 4) Then
 
                 ' dtContextReference holds every context id written so far. A context id must be
                 ' unique within an XBRL instance, so an id already present is skipped and the
                 ' caller's facts share the existing context. The id sits inside a quoted filter
                 ' literal, so a name containing a single quote breaks the Select expression.
-                If dtContextReference.Select("ContextReference='" + "I" + Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
+                If dtContextReference.Select("ContextReference='" + "I" + Strings.Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
                     Dim objRowRef As DataRow
                     ' The id is recorded before any XML is written. If a write below throws, the
                     ' id stays in the table and later calls will not try to write this context
                     ' again.
                     objRowRef = dtContextReference.NewRow()
                     objRowRef("CompanyID") = DRALETIX.intCompanyID
-                    objRowRef("ContextReference") = "I" + Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName
+                    objRowRef("ContextReference") = "I" + Strings.Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName
                     ' FY is always the current filing year, even for contexts dated in the
                     ' previous year.
                     objRowRef("FY") = DRALETIX.strFY
@@ -119,7 +119,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     textWriter.WriteStartElement("xbrli:context") ''Start of xbrli:context block
                     ' This must be the same string as the one searched for and recorded above;
                     ' otherwise the duplicate check and the written id no longer match.
-                    textWriter.WriteAttributeString("id", "I" + Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName)
+                    textWriter.WriteAttributeString("id", "I" + Strings.Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName)
                     textWriter.WriteStartElement("xbrli:entity") ''Start of xbrli:entity block
                     ' The entity identifier is taken from the corporate ID box on the company
                     ' index form at the moment of writing, whatever it holds then.
@@ -135,7 +135,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ' year from strPreviousYear. For example, "31/03/2024" with previous year 2023
                     ' gives 2023-03-31. CDate parses with the current culture, so the stored date
                     ' must be in the day-month order that culture expects.
-                    textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strPreviousYear, 4)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strPreviousYear, 4)).ToString("yyyy-MM-dd"))
                     textWriter.WriteEndElement() ''End Of xbrli:period block
 
                     ' Explicit members are written first, in axis order, and then the typed
@@ -290,19 +290,19 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
             ' The current-year instant has the same layout as the previous-year instant; only the
             ' year, taken from the end of strFY, differs.
-            If strType = "I" And strForYear = Right(DRALETIX.strFY, 4) Then
+            If strType = "I" And strForYear = Strings.Right(DRALETIX.strFY, 4) Then
                 ' The year is part of the key, so the same name gets at most one context per type
                 ' and year.
-                If dtContextReference.Select("ContextReference='" + "I" + Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
+                If dtContextReference.Select("ContextReference='" + "I" + Strings.Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
                     Dim objRowRef As DataRow
                     objRowRef = dtContextReference.NewRow()
                     objRowRef("CompanyID") = DRALETIX.intCompanyID
-                    objRowRef("ContextReference") = "I" + Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName
+                    objRowRef("ContextReference") = "I" + Strings.Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName
                     objRowRef("FY") = DRALETIX.strFY
                     dtContextReference.Rows.Add(objRowRef)
 
                     textWriter.WriteStartElement("xbrli:context") ''Start of xbrli:context block
-                    textWriter.WriteAttributeString("id", "I" + Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName)
+                    textWriter.WriteAttributeString("id", "I" + Strings.Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName)
                     textWriter.WriteStartElement("xbrli:entity") ''Start of xbrli:entity block
                     textWriter.WriteStartElement("xbrli:identifier", "")
                     textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -314,7 +314,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     textWriter.WriteStartElement("xbrli:period", "") ''Start of xbrli:period block
                     ' This uses the same day and month as the previous-year instant, with the last
                     ' four characters of strFY as the year.
-                    textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
                     textWriter.WriteEndElement() ''End Of xbrli:period block
 
                     textWriter.WriteStartElement("xbrli:scenario") ''Start of xbrli:scenario block
@@ -446,19 +446,19 @@ Partial Public Class frmGenerateInstanceDocumentCost
             End If
 
             ' Previous-year duration.
-            If strType = "D" And strForYear = Right(DRALETIX.strPreviousYear, 4) Then
+            If strType = "D" And strForYear = Strings.Right(DRALETIX.strPreviousYear, 4) Then
                 ' The "D" prefix keeps duration ids apart from instant ids that share the same
                 ' year and name.
-                If dtContextReference.Select("ContextReference='" + "D" + Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
+                If dtContextReference.Select("ContextReference='" + "D" + Strings.Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
                     Dim objRowRef As DataRow
                     objRowRef = dtContextReference.NewRow()
                     objRowRef("CompanyID") = DRALETIX.intCompanyID
-                    objRowRef("ContextReference") = "D" + Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName
+                    objRowRef("ContextReference") = "D" + Strings.Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName
                     objRowRef("FY") = DRALETIX.strFY
                     dtContextReference.Rows.Add(objRowRef)
 
                     textWriter.WriteStartElement("xbrli:context") ''Start of xbrli:context block
-                    textWriter.WriteAttributeString("id", "D" + Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName)
+                    textWriter.WriteAttributeString("id", "D" + Strings.Right(DRALETIX.strPreviousYear, 4) + "-" + strInstanceDurationName)
                     textWriter.WriteStartElement("xbrli:entity") ''Start of xbrli:entity block
                     textWriter.WriteStartElement("xbrli:identifier", "")
                     textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -602,17 +602,17 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
 
             ' Current-year duration.
-            If strType = "D" And strForYear = Right(DRALETIX.strFY, 4) Then
-                If dtContextReference.Select("ContextReference='" + "D" + Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
+            If strType = "D" And strForYear = Strings.Right(DRALETIX.strFY, 4) Then
+                If dtContextReference.Select("ContextReference='" + "D" + Strings.Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName + "'").Length = 0 Then
                     Dim objRowRef As DataRow
                     objRowRef = dtContextReference.NewRow()
                     objRowRef("CompanyID") = DRALETIX.intCompanyID
-                    objRowRef("ContextReference") = "D" + Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName
+                    objRowRef("ContextReference") = "D" + Strings.Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName
                     objRowRef("FY") = DRALETIX.strFY
                     dtContextReference.Rows.Add(objRowRef)
 
                     textWriter.WriteStartElement("xbrli:context") ''Start of xbrli:context block
-                    textWriter.WriteAttributeString("id", "D" + Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName)
+                    textWriter.WriteAttributeString("id", "D" + Strings.Right(DRALETIX.strFY, 4) + "-" + strInstanceDurationName)
                     textWriter.WriteStartElement("xbrli:entity") ''Start of xbrli:entity block
                     textWriter.WriteStartElement("xbrli:identifier", "")
                     textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -625,8 +625,8 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ' strFY holds the start year in its first four characters and the end year in
                     ' its last four. For example, start "01/04/2023", end "31/03/2024" and an FY
                     ' running from 2023 to 2024 give 2023-04-01 to 2024-03-31.
-                    textWriter.WriteElementString("xbrli:startDate", CDate(strCYStartDate.Substring(0, 6) + Left(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
-                    textWriter.WriteElementString("xbrli:endDate", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:startDate", CDate(strCYStartDate.Substring(0, 6) + Strings.Left(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:endDate", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
                     textWriter.WriteEndElement() ''End Of xbrli:period block
 
                     textWriter.WriteStartElement("xbrli:scenario") ''Start of xbrli:scenario block
@@ -755,19 +755,19 @@ Partial Public Class frmGenerateInstanceDocumentCost
             ' This is an instant in the year before the previous one; no duration is written for
             ' that year. Val returns a Double, but 2023 minus 1 prints as "2022" with no decimal
             ' part, so it compares equal to a four-digit strForYear.
-            If strType = "I" And strForYear = (Val(Right(DRALETIX.strPreviousYear, 4)) - 1).ToString Then
+            If strType = "I" And strForYear = (Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1).ToString Then
                 ' This id has to be rebuilt the same way in the filter, the row and the id
                 ' attribute, or the duplicate check will miss it.
-                If dtContextReference.Select("ContextReference='" + "I" + (Val(Right(DRALETIX.strPreviousYear, 4)) - 1).ToString + "-" + strInstanceDurationName + "'").Length = 0 Then
+                If dtContextReference.Select("ContextReference='" + "I" + (Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1).ToString + "-" + strInstanceDurationName + "'").Length = 0 Then
                     Dim objRowRef As DataRow
                     objRowRef = dtContextReference.NewRow()
                     objRowRef("CompanyID") = DRALETIX.intCompanyID
-                    objRowRef("ContextReference") = "I" + (Val(Right(DRALETIX.strPreviousYear, 4)) - 1).ToString + "-" + strInstanceDurationName
+                    objRowRef("ContextReference") = "I" + (Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1).ToString + "-" + strInstanceDurationName
                     objRowRef("FY") = DRALETIX.strFY
                     dtContextReference.Rows.Add(objRowRef)
 
                     textWriter.WriteStartElement("xbrli:context") ''Start of xbrli:context block
-                    textWriter.WriteAttributeString("id", "I" + (Val(Right(DRALETIX.strPreviousYear, 4)) - 1).ToString + "-" + strInstanceDurationName)
+                    textWriter.WriteAttributeString("id", "I" + (Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1).ToString + "-" + strInstanceDurationName)
                     textWriter.WriteStartElement("xbrli:entity") ''Start of xbrli:entity block
                     textWriter.WriteStartElement("xbrli:identifier", "")
                     textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -784,10 +784,10 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ' while a previous start of 01/01/2022 gives 2021-12-31. The test reads the
                     ' day and month from the end-date box on the form, but the date written in the
                     ' else branch reads them from strCYEndDate.
-                    If CDate((frmCompanyIndex.mskEndDate.Text.Substring(0, 6) + (Val(Right(DRALETIX.strPreviousYear, 4)) - 1).ToString)).ToString("yyyy-MM-dd") > CDate(frmCompanyIndex.mskStartDatePY.Text) Then
+                    If CDate((frmCompanyIndex.mskEndDate.Text.Substring(0, 6) + (Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1).ToString)).ToString("yyyy-MM-dd") > CDate(frmCompanyIndex.mskStartDatePY.Text) Then
                         textWriter.WriteElementString("xbrli:instant", CDate(strPYStartDate).AddDays(-1).ToString("yyyy-MM-dd"))
                     Else
-                        textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + (Val(Right(DRALETIX.strPreviousYear, 4)) - 1).ToString).ToString("yyyy-MM-dd"))
+                        textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + (Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1).ToString).ToString("yyyy-MM-dd"))
                     End If
                     textWriter.WriteEndElement() ''End Of xbrli:period block
 

@@ -14,21 +14,21 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Dim drContextReference As DataRow
 
 
-        If strType = "I" And strForYear = Right(DRALETIX.strPreviousYear, 4) Then
+        If strType = "I" And strForYear = Strings.Right(DRALETIX.strPreviousYear, 4) Then
             ' The row is added before the XML is written, so the id is recorded even if writing
             ' fails afterwards. The table must have CompanyID, ContextReference and FY columns, or
             ' the row assignments throw.
-            If dtContextReference.Select("ContextReference='I" + Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
+            If dtContextReference.Select("ContextReference='I" + Strings.Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
                 drContextReference = dtContextReference.NewRow()
                 drContextReference("CompanyID") = DRALETIX.intCompanyID
-                drContextReference("ContextReference") = "I" + Right(DRALETIX.strPreviousYear, 4)
+                drContextReference("ContextReference") = "I" + Strings.Right(DRALETIX.strPreviousYear, 4)
                 drContextReference("FY") = DRALETIX.strFY
                 dtContextReference.Rows.Add(drContextReference)
 
                 textWriter.WriteStartElement("xbrli:context")
                 ' The id is the type letter plus a four-digit year, for example "I2023". Facts
                 ' elsewhere in the document must use exactly this string to point at this context.
-                textWriter.WriteAttributeString("id", "I" + Right(DRALETIX.strPreviousYear, 4))
+                textWriter.WriteAttributeString("id", "I" + Strings.Right(DRALETIX.strPreviousYear, 4))
                 textWriter.WriteStartElement("xbrli:entity")
                 textWriter.WriteStartElement("xbrli:identifier", "")
                 textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -41,23 +41,23 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 ' strPreviousYear ends in "2023", CDate receives "31/03/2023". CDate parses with
                 ' the current culture, and Substring throws if the string is shorter than six
                 ' characters.
-                textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strPreviousYear, 4)).ToString("yyyy-MM-dd"))
+                textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strPreviousYear, 4)).ToString("yyyy-MM-dd"))
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
 
             End If
         End If
 
-        If strType = "I" And strForYear = Right(DRALETIX.strFY, 4) Then
-            If dtContextReference.Select("ContextReference='I" + Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
+        If strType = "I" And strForYear = Strings.Right(DRALETIX.strFY, 4) Then
+            If dtContextReference.Select("ContextReference='I" + Strings.Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
                 drContextReference = dtContextReference.NewRow()
                 drContextReference("CompanyID") = DRALETIX.intCompanyID
-                drContextReference("ContextReference") = "I" + Right(DRALETIX.strFY, 4)
+                drContextReference("ContextReference") = "I" + Strings.Right(DRALETIX.strFY, 4)
                 drContextReference("FY") = DRALETIX.strFY
                 dtContextReference.Rows.Add(drContextReference)
 
                 textWriter.WriteStartElement("xbrli:context")
-                textWriter.WriteAttributeString("id", "I" + Right(DRALETIX.strFY, 4))
+                textWriter.WriteAttributeString("id", "I" + Strings.Right(DRALETIX.strFY, 4))
                 textWriter.WriteStartElement("xbrli:entity")
                 textWriter.WriteStartElement("xbrli:identifier", "")
                 textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -65,22 +65,22 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
                 textWriter.WriteStartElement("xbrli:period", "")
-                textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+                textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
             End If
         End If
 
-        If strType = "D" And strForYear = Right(DRALETIX.strPreviousYear, 4) Then
-            If dtContextReference.Select("ContextReference='D" + Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
+        If strType = "D" And strForYear = Strings.Right(DRALETIX.strPreviousYear, 4) Then
+            If dtContextReference.Select("ContextReference='D" + Strings.Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
                 drContextReference = dtContextReference.NewRow()
                 drContextReference("CompanyID") = DRALETIX.intCompanyID
-                drContextReference("ContextReference") = "D" + Right(DRALETIX.strPreviousYear, 4)
+                drContextReference("ContextReference") = "D" + Strings.Right(DRALETIX.strPreviousYear, 4)
                 drContextReference("FY") = DRALETIX.strFY
                 dtContextReference.Rows.Add(drContextReference)
 
                 textWriter.WriteStartElement("xbrli:context")
-                textWriter.WriteAttributeString("id", "D" + Right(DRALETIX.strPreviousYear, 4))
+                textWriter.WriteAttributeString("id", "D" + Strings.Right(DRALETIX.strPreviousYear, 4))
                 textWriter.WriteStartElement("xbrli:entity")
                 textWriter.WriteStartElement("xbrli:identifier", "")
                 textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -98,16 +98,16 @@ Partial Public Class frmGenerateInstanceDocumentCost
             End If
         End If
 
-        If strType = "D" And strForYear = Right(DRALETIX.strFY, 4) Then
-            If dtContextReference.Select("ContextReference='D" + Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
+        If strType = "D" And strForYear = Strings.Right(DRALETIX.strFY, 4) Then
+            If dtContextReference.Select("ContextReference='D" + Strings.Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
                 drContextReference = dtContextReference.NewRow()
                 drContextReference("CompanyID") = DRALETIX.intCompanyID
-                drContextReference("ContextReference") = "D" + Right(DRALETIX.strFY, 4)
+                drContextReference("ContextReference") = "D" + Strings.Right(DRALETIX.strFY, 4)
                 drContextReference("FY") = DRALETIX.strFY
                 dtContextReference.Rows.Add(drContextReference)
 
                 textWriter.WriteStartElement("xbrli:context")
-                textWriter.WriteAttributeString("id", "D" + Right(DRALETIX.strFY, 4))
+                textWriter.WriteAttributeString("id", "D" + Strings.Right(DRALETIX.strFY, 4))
                 textWriter.WriteStartElement("xbrli:entity")
                 textWriter.WriteStartElement("xbrli:identifier", "")
                 textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -118,8 +118,8 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 ' The start year is the first four characters of strFY and the end year is the
                 ' last four. If strFY is "2023-2024" and strCYStartDate begins "01/04/", the
                 ' period runs from 2023-04-01 to 2024-03-31 when strCYEndDate begins "31/03/".
-                textWriter.WriteElementString("xbrli:startDate", CDate(strCYStartDate.Substring(0, 6) + Left(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
-                textWriter.WriteElementString("xbrli:endDate", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+                textWriter.WriteElementString("xbrli:startDate", CDate(strCYStartDate.Substring(0, 6) + Strings.Left(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+                textWriter.WriteElementString("xbrli:endDate", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
             End If
@@ -128,16 +128,16 @@ Partial Public Class frmGenerateInstanceDocumentCost
         ' This targets the year before the previous year. If strPreviousYear ends in "2023", Val
         ' gives 2023 and the id becomes "I2022". A non-numeric ending makes Val return 0, so the
         ' year becomes "-1".
-        If strType = "I" And strForYear = CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1) Then
-            If dtContextReference.Select("ContextReference='I" + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1) + "'").Length = 0 Then
+        If strType = "I" And strForYear = CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1) Then
+            If dtContextReference.Select("ContextReference='I" + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1) + "'").Length = 0 Then
                 drContextReference = dtContextReference.NewRow()
                 drContextReference("CompanyID") = DRALETIX.intCompanyID
-                drContextReference("ContextReference") = "I" + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1)
+                drContextReference("ContextReference") = "I" + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)
                 drContextReference("FY") = DRALETIX.strFY
                 dtContextReference.Rows.Add(drContextReference)
 
                 textWriter.WriteStartElement("xbrli:context")
-                textWriter.WriteAttributeString("id", "I" + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1))
+                textWriter.WriteAttributeString("id", "I" + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1))
                 textWriter.WriteStartElement("xbrli:entity")
                 textWriter.WriteStartElement("xbrli:identifier", "")
                 textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -145,10 +145,10 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
                 textWriter.WriteStartElement("xbrli:period", "")
-                If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strPYStartDate) Then
+                If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strPYStartDate) Then
                     textWriter.WriteElementString("xbrli:instant", CDate(CDate(strPYStartDate).AddDays(-1)).ToString("yyyy-MM-dd"))
                 Else
-                    textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
                 End If
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
@@ -164,9 +164,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
     ''' </summary>
     Private Sub CreateContextReferencePYInstance(ByRef textWriter As XmlTextWriter)
 
-        If dtContextReference.Select("ContextReference='I" + Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
+        If dtContextReference.Select("ContextReference='I" + Strings.Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
             textWriter.WriteStartElement("xbrli:context")
-            textWriter.WriteAttributeString("id", "I" + Right(DRALETIX.strPreviousYear, 4))
+            textWriter.WriteAttributeString("id", "I" + Strings.Right(DRALETIX.strPreviousYear, 4))
             textWriter.WriteStartElement("xbrli:entity")
             textWriter.WriteStartElement("xbrli:identifier", "")
             textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -174,7 +174,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
             textWriter.WriteStartElement("xbrli:period", "")
-            textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strPreviousYear, 4)).ToString("yyyy-MM-dd"))
+            textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strPreviousYear, 4)).ToString("yyyy-MM-dd"))
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
 
@@ -187,9 +187,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
     ''' </summary>
     Private Sub CreateContextReferenceCYInstance(ByRef textWriter As XmlTextWriter, ByVal strCYEndDate As String)
 
-        If dtContextReference.Select("ContextReference='I" + Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
+        If dtContextReference.Select("ContextReference='I" + Strings.Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
             textWriter.WriteStartElement("xbrli:context")
-            textWriter.WriteAttributeString("id", "I" + Right(DRALETIX.strFY, 4))
+            textWriter.WriteAttributeString("id", "I" + Strings.Right(DRALETIX.strFY, 4))
             textWriter.WriteStartElement("xbrli:entity")
             textWriter.WriteStartElement("xbrli:identifier", "")
             textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -197,7 +197,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
             textWriter.WriteStartElement("xbrli:period", "")
-            textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+            textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
         End If
@@ -210,9 +210,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
     ''' </summary>
     Private Sub CreateContextReferencePYDuration(ByRef textWriter As XmlTextWriter)
 
-        If dtContextReference.Select("ContextReference='D" + Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
+        If dtContextReference.Select("ContextReference='D" + Strings.Right(DRALETIX.strPreviousYear, 4) + "'").Length = 0 Then
             textWriter.WriteStartElement("xbrli:context")
-            textWriter.WriteAttributeString("id", "D" + Right(DRALETIX.strPreviousYear, 4))
+            textWriter.WriteAttributeString("id", "D" + Strings.Right(DRALETIX.strPreviousYear, 4))
             textWriter.WriteStartElement("xbrli:entity")
             textWriter.WriteStartElement("xbrli:identifier", "")
             textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -233,9 +233,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
     ''' </summary>
     Private Sub CreateContextReferenceCYDuration(ByRef textWriter As XmlTextWriter)
 
-        If dtContextReference.Select("ContextReference='D" + Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
+        If dtContextReference.Select("ContextReference='D" + Strings.Right(DRALETIX.strFY, 4) + "'").Length = 0 Then
             textWriter.WriteStartElement("xbrli:context")
-            textWriter.WriteAttributeString("id", "D" + Right(DRALETIX.strFY, 4))
+            textWriter.WriteAttributeString("id", "D" + Strings.Right(DRALETIX.strFY, 4))
             textWriter.WriteStartElement("xbrli:entity")
             textWriter.WriteStartElement("xbrli:identifier", "")
             textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -243,8 +243,8 @@ Partial Public Class frmGenerateInstanceDocumentCost
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
             textWriter.WriteStartElement("xbrli:period", "")
-            textWriter.WriteElementString("xbrli:startDate", CDate(strCYStartDate.Substring(0, 6) + Left(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
-            textWriter.WriteElementString("xbrli:endDate", CDate(strCYEndDate.Substring(0, 6) + Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+            textWriter.WriteElementString("xbrli:startDate", CDate(strCYStartDate.Substring(0, 6) + Strings.Left(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
+            textWriter.WriteElementString("xbrli:endDate", CDate(strCYEndDate.Substring(0, 6) + Strings.Right(DRALETIX.strFY, 4)).ToString("yyyy-MM-dd"))
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
         End If
@@ -258,9 +258,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
     ''' </summary>
     Private Sub CreateContextReferencePYofPYInstance(ByRef textWriter As XmlTextWriter)
 
-        If dtContextReference.Select("ContextReference='I" + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1) + "'").Length = 0 Then
+        If dtContextReference.Select("ContextReference='I" + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1) + "'").Length = 0 Then
             textWriter.WriteStartElement("xbrli:context")
-            textWriter.WriteAttributeString("id", "I" + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1))
+            textWriter.WriteAttributeString("id", "I" + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1))
             textWriter.WriteStartElement("xbrli:entity")
             textWriter.WriteStartElement("xbrli:identifier", "")
             textWriter.WriteAttributeString("scheme", "http://www.mca.gov.in/CIN")
@@ -268,10 +268,10 @@ Partial Public Class frmGenerateInstanceDocumentCost
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
             textWriter.WriteStartElement("xbrli:period", "")
-            If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strCYStartDate) Then
+            If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strCYStartDate) Then
                 textWriter.WriteElementString("xbrli:instant", CDate(CDate(strPYStartDate).AddDays(-1)).ToString("yyyy-MM-dd"))
             Else
-                textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
+                textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
             End If
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()

@@ -14,9 +14,9 @@ Partial Public Class frmImportFromExcellXBRLCOST
     ''' intHeaderCol the label column, intRowHeader the header row, and intColumnIndex to intLastCol
     ''' the value columns. An intLastRow of 0 means the used range decides.
     ''' </summary>
-    Sub ImportCYDetailsOfTableXBRLCOST(ByVal strTableName As String, ByVal intRowIndex As Short, ByVal intColumnIndex As Short, _
+    Function ImportCYDetailsOfTableXBRLCOST(ByVal strTableName As String, ByVal intRowIndex As Short, ByVal intColumnIndex As Short, _
                                        ByVal intRowHeader As Integer, ByVal intLastCol As Integer, Optional ByVal intLastRow As Integer = 0, _
-                                       Optional ByVal intHeaderCol As Integer = 1)
+                                       Optional ByVal intHeaderCol As Integer = 1) As Boolean
 
         ' The delete runs outside any transaction with the later Update. A failure after it has
         ' run leaves this company, year and report type with no stored rows, and blnUploadStatus
@@ -218,12 +218,12 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' This is set only when Update completes. Any error skips it.
         blnUploadStatus = True
 ExitHandler:
-        Exit Sub
+        Return blnUploadStatus
 ErrorHandler:
         MessageBox.Show("row " & lastRow & " col " & lastCol)
         LogError(Err.Description, "frmImportFromExcell _ " & "ImportPYDetailsOfShareCapital")
         Resume ExitHandler
-    End Sub
+    End Function
     ''' <summary>
     ''' This works like the current-year import, except that YearDetail is strPreviousYear while FY
     ''' stays strFY. Previous-year figures are therefore kept under the current filing year.

@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmImportFromExcellXBRLCOST
     Inherits System.Windows.Forms.Form
 
-    Private Sub ImportScheduleXBRLCOST(ByVal strTableName As String, ByVal intIndex As Int16)
+    Private Function ImportScheduleXBRLCOST(ByVal strTableName As String, ByVal intIndex As Int16) As Boolean
         ' Any error jumps to L1, which logs it and returns with blnUploadStatus unchanged. Rows
         ' already deleted stay deleted.
         On Error GoTo L1
@@ -152,17 +152,17 @@ Partial Public Class frmImportFromExcellXBRLCOST
         blnUploadStatus = True
 
 L0:
-        Exit Sub
+        Return blnUploadStatus
 L1:
         LogError(Err.Description, "frmImportFromExcel _ btnSave_Click")
         Resume L0
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Each sheet column from intColumnIndex to intLastCol becomes one table row. The sheet rows
     ''' from intRowIndex onward supply that row's fields.
     ''' </summary>
-    Public Sub ImportCYDetailsOfTableRowFieldNameXBRLCOST(ByVal strTableName As String, ByVal intRowIndex As Int16, ByVal intColumnIndex As Int16, ByVal intRowHeader As Integer, ByVal intLastCol As Integer, Optional ByVal intLastRow As Integer = 0)
+    Public Function ImportCYDetailsOfTableRowFieldNameXBRLCOST(ByVal strTableName As String, ByVal intRowIndex As Int16, ByVal intColumnIndex As Int16, ByVal intRowHeader As Integer, ByVal intLastCol As Integer, Optional ByVal intLastRow As Integer = 0) As Boolean
         On Error GoTo L1
         Dim daTable As SqlDataAdapter
         Dim ds As New DataSet
@@ -277,9 +277,9 @@ L1:
         daTable.Update(tb)
         blnUploadStatus = True
 L0:
-        Exit Sub
+        Return blnUploadStatus
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
         Resume L0
-    End Sub
+    End Function
 End Class

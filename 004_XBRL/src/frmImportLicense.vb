@@ -143,6 +143,13 @@ ErrHandler:
 
     End Sub
 
+    ''' <summary>
+    ''' Called before the licence file is read. Nothing in the project says what key it set, and
+    ''' nothing after it reads one, so it does no work.
+    ''' </summary>
+    Private Sub SetHKey()
+    End Sub
+
     Private Sub btnImportLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportLicense.Click
         ImportLicFile()
         Me.Close()

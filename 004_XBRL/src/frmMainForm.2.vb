@@ -182,7 +182,7 @@ L0:
 
 
         If DRALETIX.LicenseType = DRALETIX.License_Type.DEMO_ACTIVE Then
-            frmRegistrationNew.DefInstance.ShowDialog()
+            frmRegistration.DefInstance.ShowDialog()
         End If
 
         If Not String.IsNullOrEmpty(DRALETIX.LicenseTPCRN) Then

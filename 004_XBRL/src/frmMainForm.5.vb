@@ -76,11 +76,11 @@ Partial Public Class frmMainForm
             frmUpdateMassage.DefInstance.ShowDialog()
         End If
         If Not String.IsNullOrEmpty(PopupMsg) Then
-            frmPopupMsg.DefInstance.txtMessage.Text = PopupMsg
+            frmUpdateMassage.DefInstance.txtMessage.Text = PopupMsg
             If Not String.IsNullOrEmpty(PopupLink) Then
-                frmPopupMsg.DefInstance.WebBrowser1.Navigate(PopupLink)
+                frmUpdateMassage.DefInstance.WebBrowser1.Navigate(PopupLink)
             End If
-            frmPopupMsg.DefInstance.ShowDialog()
+            frmUpdateMassage.DefInstance.ShowDialog()
         End If
         ' The client address form appears only when a licence user id is set and the licence year
         ' is exactly "2025-2026". Because this uses And, both conditions are always evaluated.
@@ -173,8 +173,8 @@ Partial Public Class frmMainForm
         Next
     End Sub
     Private Sub ImportCompanyFromBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportCompanyFromBackup.Click
-        frmImportCompany.Show()
-        frmImportCompany.BringToFront()
+        frmImportDataFromBackup.Show()
+        frmImportDataFromBackup.BringToFront()
     End Sub
 
     ''' <summary>
@@ -305,5 +305,65 @@ Partial Public Class frmMainForm
 
         Catch
         End Try
+    End Sub
+
+    Private Sub DownloadLatesTemplateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadLatesTemplateToolStripMenuItem.Click
+        On Error Resume Next
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE https://products.example/Temp/XBRL%20FY%202014-2015%20-%20Financial%20Statement.xls", AppWinStyle.MaximizedFocus)
+    End Sub
+
+    Private Sub MCAXBRLEFilingManualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MCAXBRLEFilingManualToolStripMenuItem.Click
+        On Error Resume Next
+        Dim StrPdfPath As String = Application.StartupPath & "\MCA-XBRL e-Filing Manual.pdf"
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & StrPdfPath, AppWinStyle.MaximizedFocus)
+    End Sub
+
+    Private Sub StepsForEFilingXBRLInstanceDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StepsForEFilingXBRLInstanceDocumentToolStripMenuItem.Click
+        On Error Resume Next
+        Dim StrPdfPath As String = Application.StartupPath & "\Steps For e-Filing XBRL Instance Document.pdf"
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & StrPdfPath, AppWinStyle.MaximizedFocus)
+    End Sub
+
+    Private Sub UploadXBRLEFormsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadXBRLEFormsToolStripMenuItem.Click
+        Try
+            System.Diagnostics.Process.Start("https://www.mca.gov.in/")
+        Catch
+        End Try
+    End Sub
+
+    Private Sub RunToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RunToolStripMenuItem.Click
+        ' Runs the XBRL validation utility that Update XBRL Utility downloads.
+        On Error Resume Next
+        Shell(System.Windows.Forms.Application.StartupPath + "\XBRLTool.exe")
+    End Sub
+
+    Private Sub FindScheduleNameForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindScheduleNameForElementToolStripMenuItem.Click
+        On Error GoTo ErrLabel
+        Dim strElementName As String = Trim(InputBox("Element Name", "Find Schedule Name from Element"))
+        If strElementName = "" Then Exit Sub
+        Dim strSchedules As String = ""
+        Dim cmd As New SqlCommand("Select ScheduleLabel From [ElementNameWithSchedule2016] Where ElementName = @ElementName", DRALETIX.cnDraleTix)
+        cmd.Parameters.AddWithValue("@ElementName", strElementName)
+        Dim rdr As SqlDataReader = cmd.ExecuteReader
+        While rdr.Read
+            strSchedules = strSchedules & rdr("ScheduleLabel").ToString & vbCrLf
+        End While
+        rdr.Close()
+        If strSchedules = "" Then strSchedules = "No schedule found for " & strElementName
+        MsgBox(strSchedules, MsgBoxStyle.Information)
+        Exit Sub
+ErrLabel:
+        Call Errors.LogError(Err.Description, "FindScheduleNameForElementToolStripMenuItem_Click")
+    End Sub
+
+    ''' <summary>
+    ''' Next and Previous step through the open schedule and note windows in their MDI order.
+    ''' </summary>
+    Private Sub picNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles picNext.Click, picPrevious.Click
+        Dim frms() As Form = Me.MdiChildren
+        If frms.Length = 0 Then Exit Sub
+        Dim i As Integer = Array.IndexOf(frms, Me.ActiveMdiChild)
+        i = (i + If(sender Is picNext, 1, frms.Length - 1)) Mod frms.Length
+        frms(i).Activate()
     End Sub
 End Class

@@ -7,6 +7,8 @@ Imports FarPoint.Win.Spread.Model
 Partial Public Class frmNoteLeases
     Inherits System.Windows.Forms.Form
 
+    Dim cmdCompany As SqlCommand
+
     Private Sub ViewDisclosureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewDisclosureToolStripMenuItem.Click
         ' LightCyan cells hold RTF disclosures: column 1 for the current year and column 2 for the
         ' previous year. Any other cell opens nothing.

@@ -289,7 +289,7 @@ Err_Renamed:
             Me.sprLoansAndAdvances_Sheet1.RowCount = Me.sprLoansAndAdvances_Sheet1.RowCount + 1
         End If
     End Sub
-    Private Sub SprDisclosurePreproducingPropertiesThird_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs)
+    Private Sub SprDisclosurePreproducingPropertiesThird_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles SprDisclosurePreproducingPropertiesThird.Advance
         If e.AdvanceNext Then
             Me.SprDisclosurePreproducingPropertiesThird_Sheet1.RowCount = Me.SprDisclosurePreproducingPropertiesThird_Sheet1.RowCount + 1
         End If

@@ -402,7 +402,7 @@ Err_Handler:
         LogError(Err.Description, "frmShareCapital _ LoadClassOfShareCapital")
         Resume Exit_Err
     End Sub
-    Private Sub sprShareDetails_Advance(ByVal sender As Object, ByVal e As AdvanceEventArgs)
+    Private Sub sprShareDetails_Advance(ByVal sender As Object, ByVal e As AdvanceEventArgs) Handles sprShareDetails.Advance
         If e.AdvanceNext Then
             sprShareDetails_Sheet1.RowCount = sprShareDetails_Sheet1.RowCount + 1
         End If

@@ -110,7 +110,7 @@ ErrHand:
         End If
     End Sub
 
-    Private Sub sprShareDetails_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub sprShareDetails_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles sprShareDetails.KeyDown
         Dim lngRow As Integer
         Dim lngcol As Integer
         lngRow = sprShareDetails_Sheet1.ActiveRowIndex

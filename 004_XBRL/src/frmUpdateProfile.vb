@@ -104,7 +104,7 @@ Public Class frmUpdateProfile
         Dim sPassword As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JalviDex\GalreRen Forms", "TPW", "")
         ' From here on, errors go to L1 instead of being skipped.
         On Error GoTo L1
-        txtTPCRN.Text = TPCRN
+        txtTPCRN.Text = LicenseTPCRN
         txtPassword.Text = sPassword
         ' The profile is fetched automatically only when a password was stored. The handler's own
         ' Resume Next keeps its errors from reaching L1.

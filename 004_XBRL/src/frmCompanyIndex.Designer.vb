@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form1
+Partial Class frmCompanyIndex
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class Form1
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCompanyIndex))
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Panel3 = New System.Windows.Forms.Panel()
@@ -93,6 +93,16 @@ Partial Class Form1
         Me.txtNoOfEmployee = New System.Windows.Forms.TextBox()
         Me.Label49 = New System.Windows.Forms.Label()
         Me.btnMaintainBooksDetails = New System.Windows.Forms.Button()
+        Me.pnlMain = New System.Windows.Forms.Panel()
+        Me.lblUserID = New System.Windows.Forms.Label()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.grpSignatories = New System.Windows.Forms.GroupBox()
+        Me.chkDirector = New System.Windows.Forms.CheckBox()
+        Me.chkCS = New System.Windows.Forms.CheckBox()
+        Me.chkCFO = New System.Windows.Forms.CheckBox()
+        Me.chkManager = New System.Windows.Forms.CheckBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.mskDateOfSigningBalanceSheet = New System.Windows.Forms.MaskedTextBox()
         Me.cboMaintainBookOnline = New System.Windows.Forms.ComboBox()
         Me.Label19 = New System.Windows.Forms.Label()
         Me.Label50 = New System.Windows.Forms.Label()
@@ -127,6 +137,8 @@ Partial Class Form1
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label34 = New System.Windows.Forms.Label()
+        Me.pnlMain.SuspendLayout()
+        Me.grpSignatories.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.Panel3.SuspendLayout()
@@ -159,6 +171,7 @@ Partial Class Form1
         '
         Me.Panel3.BackColor = System.Drawing.Color.White
         Me.Panel3.Controls.Add(Me.grpFinancialStatment)
+        Me.Panel3.Controls.Add(Me.grpSignatories)
         Me.Panel3.Controls.Add(Me.rdoSignatoryDtls)
         Me.Panel3.Controls.Add(Me.rdoPrincipalDtls)
         Me.Panel3.Controls.Add(Me.rdoDirectorDtls)
@@ -226,6 +239,7 @@ Partial Class Form1
         Me.lstCompanyList.Sorting = System.Windows.Forms.SortOrder.Ascending
         Me.lstCompanyList.TabIndex = 25
         Me.lstCompanyList.UseCompatibleStateImageBehavior = False
+        Me.lstCompanyList.View = System.Windows.Forms.View.List
         '
         'GroupBox1
         '
@@ -1298,16 +1312,127 @@ Partial Class Form1
         Me.Label34.TabIndex = 15
         Me.Label34.Text = "Period Covered"
         '
-        'Form1
+        'grpSignatories
+        '
+        Me.grpSignatories.BackColor = System.Drawing.Color.Transparent
+        Me.grpSignatories.Controls.Add(Me.chkDirector)
+        Me.grpSignatories.Controls.Add(Me.chkCS)
+        Me.grpSignatories.Controls.Add(Me.chkCFO)
+        Me.grpSignatories.Controls.Add(Me.chkManager)
+        Me.grpSignatories.Controls.Add(Me.Label3)
+        Me.grpSignatories.Controls.Add(Me.mskDateOfSigningBalanceSheet)
+        Me.grpSignatories.Location = New System.Drawing.Point(2, 27)
+        Me.grpSignatories.Name = "grpSignatories"
+        Me.grpSignatories.Size = New System.Drawing.Size(812, 290)
+        Me.grpSignatories.TabIndex = 21
+        Me.grpSignatories.TabStop = False
+        Me.grpSignatories.Text = "Signatories of Financial Statement"
+        Me.grpSignatories.Visible = False
+        '
+        'chkDirector
+        '
+        Me.chkDirector.AutoSize = True
+        Me.chkDirector.Checked = True
+        Me.chkDirector.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkDirector.Location = New System.Drawing.Point(20, 30)
+        Me.chkDirector.Name = "chkDirector"
+        Me.chkDirector.Size = New System.Drawing.Size(70, 17)
+        Me.chkDirector.TabIndex = 0
+        Me.chkDirector.Text = "Director"
+        Me.chkDirector.UseVisualStyleBackColor = True
+        '
+        'chkCS
+        '
+        Me.chkCS.AutoSize = True
+        Me.chkCS.Location = New System.Drawing.Point(20, 55)
+        Me.chkCS.Name = "chkCS"
+        Me.chkCS.Size = New System.Drawing.Size(130, 17)
+        Me.chkCS.TabIndex = 1
+        Me.chkCS.Text = "Company Secretary"
+        Me.chkCS.UseVisualStyleBackColor = True
+        '
+        'chkCFO
+        '
+        Me.chkCFO.AutoSize = True
+        Me.chkCFO.Location = New System.Drawing.Point(20, 80)
+        Me.chkCFO.Name = "chkCFO"
+        Me.chkCFO.Size = New System.Drawing.Size(50, 17)
+        Me.chkCFO.TabIndex = 2
+        Me.chkCFO.Text = "CFO"
+        Me.chkCFO.UseVisualStyleBackColor = True
+        '
+        'chkManager
+        '
+        Me.chkManager.AutoSize = True
+        Me.chkManager.Location = New System.Drawing.Point(20, 105)
+        Me.chkManager.Name = "chkManager"
+        Me.chkManager.Size = New System.Drawing.Size(70, 17)
+        Me.chkManager.TabIndex = 3
+        Me.chkManager.Text = "Manager"
+        Me.chkManager.UseVisualStyleBackColor = True
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(20, 140)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(180, 13)
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "Date of Signing of Balance Sheet"
+        '
+        'mskDateOfSigningBalanceSheet
+        '
+        Me.mskDateOfSigningBalanceSheet.Location = New System.Drawing.Point(220, 137)
+        Me.mskDateOfSigningBalanceSheet.Mask = "##/##/####"
+        Me.mskDateOfSigningBalanceSheet.Name = "mskDateOfSigningBalanceSheet"
+        Me.mskDateOfSigningBalanceSheet.Size = New System.Drawing.Size(80, 20)
+        Me.mskDateOfSigningBalanceSheet.TabIndex = 5
+        '
+        'lblUserID
+        '
+        Me.lblUserID.AutoSize = True
+        Me.lblUserID.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblUserID.ForeColor = System.Drawing.Color.Maroon
+        Me.lblUserID.Location = New System.Drawing.Point(15, 600)
+        Me.lblUserID.Name = "lblUserID"
+        Me.lblUserID.Size = New System.Drawing.Size(50, 13)
+        Me.lblUserID.TabIndex = 3
+        Me.lblUserID.Text = "User ID:"
+        '
+        'Button1
+        '
+        Me.Button1.BackgroundImage = CType(resources.GetObject("Button1.BackgroundImage"), System.Drawing.Image)
+        Me.Button1.Location = New System.Drawing.Point(1190, 600)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(23, 21)
+        Me.Button1.TabIndex = 4
+        Me.Button1.UseVisualStyleBackColor = True
+        Me.Button1.Visible = False
+        '
+        'pnlMain
+        '
+        Me.pnlMain.Controls.Add(Me.lblUserID)
+        Me.pnlMain.Controls.Add(Me.Button1)
+        Me.pnlMain.Location = New System.Drawing.Point(0, 0)
+        Me.pnlMain.Name = "pnlMain"
+        Me.pnlMain.Size = New System.Drawing.Size(1218, 625)
+        Me.pnlMain.TabIndex = 0
+        '
+        'frmCompanyIndex
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1218, 625)
-        Me.Controls.Add(Me.Panel3)
-        Me.Controls.Add(Me.Panel2)
-        Me.Controls.Add(Me.Panel1)
-        Me.Name = "Form1"
-        Me.Text = "Form1"
+        Me.pnlMain.Controls.Add(Me.Panel3)
+        Me.pnlMain.Controls.Add(Me.Panel2)
+        Me.pnlMain.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.pnlMain)
+        Me.Name = "frmCompanyIndex"
+        Me.Text = "Company Index"
+        Me.grpSignatories.ResumeLayout(False)
+        Me.grpSignatories.PerformLayout()
+        Me.pnlMain.ResumeLayout(False)
+        Me.pnlMain.PerformLayout()
         Me.Panel1.ResumeLayout(False)
         Me.Panel2.ResumeLayout(False)
         Me.Panel3.ResumeLayout(False)
@@ -1428,5 +1553,15 @@ Partial Class Form1
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents lblUserID As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents grpSignatories As System.Windows.Forms.GroupBox
+    Friend WithEvents chkDirector As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCFO As System.Windows.Forms.CheckBox
+    Friend WithEvents chkManager As System.Windows.Forms.CheckBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents mskDateOfSigningBalanceSheet As System.Windows.Forms.MaskedTextBox
 
 End Class

@@ -1,0 +1,186 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports NPOI.HSSF.UserModel
+Imports XBRL
+Imports XBRL.My
+
+' Issue 6: the new-template Excel import through frmImportFromExcellNew, and ConvertToHTML's
+' WebBrowser round trip. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class ExcelImportTests
+    Const DBName As String = "ExcelImportTests"
+
+    <OneTimeSetUp>
+    Public Sub FreshDatabase()
+        TestSupport.OpenFreshDatabase(DBName,
+            "CREATE TABLE [BalanceSheetFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))")
+        DRALETIX.intCompanyID = 1
+        DRALETIX.strFY = "2025-2026"
+        DRALETIX.intNatureOfReport = 0
+        ' The label and taxonomy tables the import looks labels up in; nothing in the program fills
+        ' them yet, so they get the rows of the one label used here.
+        DRALETIX.dtLabelDefination = New DataTable
+        DRALETIX.dtLabelDefination.Columns.Add("ElementName")
+        DRALETIX.dtLabelDefination.Columns.Add("StandardLabel")
+        DRALETIX.dtLabelDefination.Rows.Add("TradePayables", "Trade payables")
+        DRALETIX.dtTaxonomy = New DataTable
+        DRALETIX.dtTaxonomy.Columns.Add("ElementName")
+        DRALETIX.dtTaxonomy.Columns.Add("DataType")
+        DRALETIX.dtTaxonomy.Rows.Add("TradePayables", "xbrli:monetaryItemType")
+    End Sub
+
+    ' A workbook in the template's shape: 46 sheets, the version in E1 of BalanceSheet, labels in
+    ' column A from row 3, current year in C and previous year in D (where the export writes them).
+    Private Function MakeTemplate(version As String) As String
+        Dim wb As New HSSFWorkbook
+        For i = 1 To 46
+            wb.CreateSheet(If(i = 7, "BalanceSheet", "Sheet" & i))
+        Next
+        Dim bs = wb.GetSheet("BalanceSheet")
+        bs.CreateRow(0).CreateCell(4).SetCellValue(version)
+        Dim r = bs.CreateRow(2)
+        r.CreateCell(0).SetCellValue("Trade payables")
+        r.CreateCell(2).SetCellValue(1250.75)
+        r.CreateCell(3).SetCellValue(980)
+        r = bs.CreateRow(3)
+        r.CreateCell(0).SetCellValue("Other current liabilities")
+        r.CreateCell(2).SetCellValue(75)
+        Dim file = Path.Combine(Path.GetTempPath(), "h10-template-" & Guid.NewGuid().ToString("N") & ".xls")
+        Using fs As New FileStream(file, FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Return file
+    End Function
+
+    ' Opens the import form as the menu does, ticks only the Balance Sheet row (Select All on and
+    ' off, then its box), and presses Import; answer is the button a question gets.
+    Private Function Import(file As String, Optional answer As String = "") As List(Of String)
+        Dim frm = MyProject.Forms.frmImportFromExcellNew
+        frm.Show()
+        frm.BringToFront()
+        frm.txtPath.Text = file
+        frm.chkSelectAll.Checked = True
+        frm.chkSelectAll.Checked = False
+        frm.sprSchedule_Sheet1.Cells(1, 0).Value = True
+        Return TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportExcel), answer)
+    End Function
+
+    Private Function StoredRows() As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT ElementName, CYAmount, PYAmount FROM [BalanceSheetFY12] WHERE CompanyID = @C AND FY = @FY AND ReportType = 0 ORDER BY ID", DRALETIX.cnDraleTix)
+            da.SelectCommand.Parameters.AddWithValue("@C", 1)
+            da.SelectCommand.Parameters.AddWithValue("@FY", "2025-2026")
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    <Test>
+    Public Sub ImportedBalanceSheetLandsInTheDatabase()
+        Dim seen = Import(MakeTemplate("Version 16.0.0"))
+        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
+        Dim rows = StoredRows()
+        Assert.That(rows.Rows.Count, Iz.EqualTo(2))
+        Assert.That(rows.Rows(0).ItemArray, Iz.EqualTo({"TradePayables", "1250.75", "980"}))
+        Assert.That(rows.Rows(1)("ElementName"), Iz.EqualTo("Othercurrentliabilities"))
+        Assert.That(rows.Rows(1)("CYAmount"), Iz.EqualTo("75"))
+        Assert.That(MyProject.Forms.frmImportFromExcellNew.sprSchedule_Sheet1.Cells(1, 2).Text, Iz.EqualTo("successfully"))
+    End Sub
+
+    <Test>
+    Public Sub OlderTemplateDeclinedImportsNothing()
+        TestSupport.Exec("DELETE FROM [BalanceSheetFY12]")
+        TestSupport.Exec("INSERT INTO [BalanceSheetFY12] (CompanyID, FY, ReportType, ElementName, CYAmount) VALUES (@p0, @p1, @p2, @p3, @p4)", 1, "2025-2026", 0, "Kept", "1")
+        Dim seen = Import(MakeTemplate("Version 15.0.0"), "No")
+        Assert.That(seen.Count, Iz.EqualTo(1))
+        Assert.That(seen(0), Does.Contain("not latest"))
+        Assert.That(StoredRows().Rows(0).ItemArray, Iz.EqualTo({"Kept", "1", DBNull.Value}))
+        Assert.That(StoredRows().Rows.Count, Iz.EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub WebBrowserRoundTripReturnsTheLoadedHtml()
+        Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "Temp"))
+        DRALETIX.lnDisclosure = 1
+        Dim convert = GetType(LicenseTool).Assembly.GetType("XBRL.ConvertToHTML").GetMethod("ConvertToHTML2", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim html = CStr(convert.Invoke(Nothing, {"{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Going concern.\par}"}))
+        Assert.That(html, Does.Contain("Going concern."))
+        Assert.That(html, Iz.EqualTo(File.ReadAllText(Path.Combine(Windows.Forms.Application.StartupPath, "Temp", "TPDisclosureTemp1.htm"))))
+        Assert.That(DRALETIX.lnDisclosure, Iz.EqualTo(2))
+    End Sub
+End Class
+
+' Shared by the issue 6 and 11 fixtures: a fresh database on the SQL Server stand-in, opened the way
+' frmMainForm_Load opens its connection, and an answerer for the modal windows a click opens.
+Friend Module TestSupport
+    ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQL_PORT"), "14330")
+
+    Function ConnStr(db As String) As String
+        Return "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & db & ";User Id=sa;Password=sa;Pooling=false"
+    End Function
+
+    ' Drops and creates db, runs the given CREATE statements in it, and sets the program's settings
+    ' and shared connection to it as frmMainForm_Load does from the settings file.
+    Sub OpenFreshDatabase(db As String, ParamArray creates() As String)
+        Using cn As New SqlConnection(ConnStr("master"))
+            cn.Open()
+            Dim cmd As New SqlCommand("DROP DATABASE [" & db & "]", cn)
+            Try
+                cmd.ExecuteNonQuery()
+            Catch ex As SqlException
+            End Try
+            cmd.CommandText = "CREATE DATABASE [" & db & "]"
+            cmd.ExecuteNonQuery()
+        End Using
+        If DRALETIX.dsApplicationSetting.Tables.Count = 0 Then DRALETIX.CreateApplicationSetting()
+        DRALETIX.dsApplicationSetting.Tables(0).Rows.Clear()
+        DRALETIX.dsApplicationSetting.Tables(0).Rows.Add("SQLConnectionString", ConnStr(db))
+        DRALETIX.strRegConnectionString = ConnStr(db)
+        DRALETIX.strSqlConnection = DRALETIX.strRegConnectionString
+        DRALETIX.cnDraleTix = New SqlConnection(DRALETIX.strSqlConnection)
+        DRALETIX.cnDraleTix.Open()
+        For Each stmt In creates
+            Exec(stmt)
+        Next
+    End Sub
+
+    ' Runs sql on the program's connection with values as @p0, @p1, ...
+    Function Exec(sql As String, ParamArray values() As Object) As Object
+        Using cmd As New SqlCommand(sql, DRALETIX.cnDraleTix)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ' Raises a button's Click as a mouse click does (its form may sit in an MDI parent not shown).
+    Sub Click(b As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    ' Runs action while a timer answers each modal window it opens: a message box's text is noted
+    ' and its button named answer pressed (closed if none); any other window's type is noted and it
+    ' is closed (a file dialog so cancels).
+    Function AnswerDialogs(action As Action, Optional answer As String = "") As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+                                   If Not f.Visible OrElse Not f.Modal Then Continue For
+                                   Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                   seen.Add(If(text Is Nothing, f.GetType().Name, CStr(text.GetValue(f))))
+                                   Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+                                   If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return seen
+    End Function
+End Module

@@ -1,0 +1,157 @@
+Imports FarPoint.Win.Spread
+Imports System.Data.SqlClient
+
+''' <summary>
+''' [201600] Notes - Related party: one grid row per entity.
+''' Each grid is saved to its own table under the company, FY, report type and year detail,
+''' and each column header's Tag names the table column it is saved to:
+''' sprRelatedParty to [NotesDetailsOfRelatedPartyFY12].
+''' </summary>
+Public Class frmNoteRelatedParties
+    Dim blnDataChange As Boolean
+
+    Public Sub New()
+        InitializeComponent()
+        MdiParent = frmMainForm
+    End Sub
+
+    Private Sub frmNoteRelatedParties_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        On Error GoTo L1
+        frmMainForm.pnlMain.Visible = True
+        lblFormName.Width = frmMainForm.Width
+        lblFillFrom.Width = frmMainForm.Width
+        lblstatus.Width = frmMainForm.Width
+        lblstatus.Location = New Point(0, lblstatus.Location.Y)
+
+        Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
+        sprRelatedParty_Sheet1.GrayAreaBackColor = Me.BackColor
+
+        If intNatureOfReport = 0 Then
+            lblFormName.Text = lblFormName.Text & " ( Standalone )"
+        ElseIf intNatureOfReport = 1 Then
+            lblFormName.Text = lblFormName.Text & " ( Consolidated )"
+        End If
+
+        ' Moving from no selection to index 0 raises SelectedIndexChanged, which loads the grid.
+        cboFY.Items.Clear()
+        cboFY.Items.Add(strFY)
+        cboFY.Items.Add(strPreviousYear)
+        cboFY.SelectedIndex = 0
+
+        ' When another user holds the form, saving and deleting are disabled.
+        If GetFormStatus(Me.Name) Then
+            btnSave.Enabled = False
+            btnDelete.Enabled = False
+            lblstatus.Visible = True
+            lblstatus.ForeColor = Color.Red
+            lblstatus.Text = "This form is already open in " & UserCompName
+        Else
+            setFormStatus(Me.Name, Me)
+            lblstatus.Visible = False
+        End If
+        blnDataChange = False
+L0:     Exit Sub
+L1:     Errors.LogError(Err.Description, "frmNoteRelatedParties_Load")
+        Resume L0
+    End Sub
+
+    ''' <summary>
+    ''' The form's grids and, in the same order, the tables they are saved to.
+    ''' </summary>
+    Private ReadOnly Property Grids As SheetView()
+        Get
+            Return New SheetView() {sprRelatedParty_Sheet1}
+        End Get
+    End Property
+    Private ReadOnly Tables() As String = {"NotesDetailsOfRelatedPartyFY12"}
+
+    Private Sub LoadDetails()
+        lblFillFrom.Visible = LoadScheduleGrids(cboFY.Text, Grids, Tables)
+    End Sub
+
+    Private Sub cboFY_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboFY.SelectedIndexChanged
+        LoadDetails()
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
+        On Error GoTo L1
+        Dim blnAllSaved As Boolean = SaveScheduleGrids(cboFY.Text, Grids, Tables)
+        blnDataChange = False
+        If blnAllSaved Then
+            MsgBox("Saved Successfully")
+        Else
+            MsgBox("Data Not Saved")
+        End If
+L0:     Exit Sub
+L1:     Errors.LogError(Err.Description, "frmNoteRelatedParties - btnSave_Click")
+        Resume L0
+    End Sub
+
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
+        If DeleteScheduleTables(cboFY.Text, lblFormName.Text, Grids, Tables) Then lblFillFrom.Visible = False
+    End Sub
+
+    Private Sub btnPreviewPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPreviewPrint.Click
+        PrintSpreadSheet(sprRelatedParty, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
+    End Sub
+
+    Private Sub btnValidateData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnValidateData.Click
+        If sprRelatedParty_Sheet1.NonEmptyRowCount = 0 Then
+            MsgBox("Please Enter data and then Validate")
+            Exit Sub
+        End If
+        If blnValidateData = True Then
+            ' The cell the previous listing pointed at gets its white back colour again.
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.White
+        End If
+        frmValidation.Close()
+        ValidateBSDetailTable(sprRelatedParty_Sheet1, cboFY.Text)
+        frmValidation.Show()
+        frmValidation.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' The grid the context menu was opened on; the first grid when no grid has the focus.
+    ''' </summary>
+    Private Function ActiveGrid() As FpSpread
+        If TypeOf Me.ActiveControl Is FpSpread Then Return CType(Me.ActiveControl, FpSpread)
+        Return sprRelatedParty
+    End Function
+
+    Private Sub ViewDisclosureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewDisclosureToolStripMenuItem.Click
+        ShowCellDisclosure(ActiveGrid().ActiveSheet, Me.Text, cboFY.Text)
+    End Sub
+
+    Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteRowToolStripMenuItem.Click
+        If TypeOf Me.ActiveControl Is FpSpread Then
+            ActiveGrid().ActiveSheet.ActiveRow.Remove()
+            blnDataChange = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Moving forward past the last cell appends a row, so more rows can be entered.
+    ''' </summary>
+    Private Sub Grid_Advance(ByVal sender As Object, ByVal e As AdvanceEventArgs) Handles sprRelatedParty.Advance
+        If e.AdvanceNext Then
+            CType(sender, FpSpread).ActiveSheet.RowCount = CType(sender, FpSpread).ActiveSheet.RowCount + 1
+        End If
+    End Sub
+
+    Private Sub Grid_CellDoubleClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles sprRelatedParty.CellDoubleClick
+        LoadExcelData(CType(sender, FpSpread).ActiveSheet, e.Row, e.Column)
+    End Sub
+
+    Private Sub Grid_EditChange(ByVal sender As Object, ByVal e As EditorNotifyEventArgs) Handles sprRelatedParty.EditChange
+        blnDataChange = True
+    End Sub
+
+    Private Sub frmNoteRelatedParties_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If blnDataChange Then
+            If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                btnSave_Click(sender, e)
+            End If
+        End If
+        deleteFormStatus(Me.Name)
+    End Sub
+End Class
