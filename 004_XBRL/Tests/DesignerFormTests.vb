@@ -30,6 +30,8 @@ Public Class DesignerFormTests
         For Each t In {"NotesLeases", "NotesNonCurrentInvestmentFY12", "NotesImpairmentAssets", "NotesTangibleAssetsFY12", "[Cost - GeneralInfo]"}
             Exec(DBName, "CREATE TABLE " & If(t.StartsWith("["), t, "[" & t & "]") & " (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), ReportType bit, FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))")
         Next
+        Exec(DBName, "CREATE TABLE [ElementTagging] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, ElementName nvarchar(max), TAGName nvarchar(max), ContextRefence nvarchar(max), TableName nvarchar(max))")
+        Exec(DBName, "CREATE TABLE [ContextReference] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ContextReference nvarchar(max))")
         DRALETIX.strRegConnectionString = "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & DBName & ";User Id=sa;Password=sa;Pooling=false"
         DRALETIX.cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
         DRALETIX.cnDraleTix.Open()
@@ -39,7 +41,7 @@ Public Class DesignerFormTests
         DRALETIX.intNatureOfReport = 0
         ' The label, mandatory and taxonomy tables the forms look elements up in, empty.
         For Each dt In {DRALETIX.dtLabelDefination, DRALETIX.dtLabelDefinationCost, DRALETIX.dtMandatory, DRALETIX.dtMandatoryCost, DRALETIX.dtTaxonomyCost}
-            For Each c In {"ElementName", "StandardLabel", "DataType"}
+            For Each c In {"ElementName", "StandardLabel", "DataType", "Prefix", "PeriodType", "Abstract"}
                 If Not dt.Columns.Contains(c) Then dt.Columns.Add(c)
             Next
         Next
@@ -124,13 +126,58 @@ Public Class DesignerFormTests
         g.Close()
     End Sub
 
+    ' Presses Space on a grid's button cell, as a user opening its detail grid does.
+    Private Shared Sub PressButtonCell(spread As FpSpread, row As Integer, col As Integer)
+        spread.ActiveSheet.SetActiveCell(row, col)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {New KeyEventArgs(Keys.Space)})
+    End Sub
+
     <Test>
-    Public Sub CostGeneratorReadsTheCompanysGeneralInformation()
-        Exec(DBName, "INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (7, '2024-2025', 'LevelOfRoundingUsedInCostStatements', 'Lakhs', 0)")
+    Public Sub ChangesInReservesRowComesBack()
+        Dim f As New frmNotesReservesAndSurplus
+        Dim cols = ""
+        For c = 0 To f.sprStatemetofChangesInReserves_Sheet1.ColumnCount - 1
+            If CStr(f.sprStatemetofChangesInReserves_Sheet1.ColumnHeader.Columns(c).Tag) <> "" Then cols &= ", [" & CStr(f.sprStatemetofChangesInReserves_Sheet1.ColumnHeader.Columns(c).Tag) & "] nvarchar(max)"
+        Next
+        Exec(DBName, "CREATE TABLE [Notes ResurveAndSurplus - ChangesInReserveFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), YearDetail nvarchar(50), ReportType bit, MemberName nvarchar(max)" & cols & ")")
+        Open(f)
+        PressButtonCell(f.sprReservesAndSurplus, 2, 1)
+        f.sprStatemetofChangesInReserves_Sheet1.Cells(1, 2).Value = 500
+        Assert.That(Save(f.btnsubmit), Iz.EqualTo(1))
+        f.Close()
+        Dim g As New frmNotesReservesAndSurplus
+        Open(g)
+        PressButtonCell(g.sprReservesAndSurplus, 2, 1)
+        Assert.That(g.sprStatemetofChangesInReserves_Sheet1.Cells(1, 2).Text, Does.StartWith("500"))
+        g.Close()
+    End Sub
+
+    <Test>
+    Public Sub CostGeneratorRefusesDemoAndWritesTheCompanysFacts()
+        Exec(DBName, "INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (7, '2024-2025', 'NameOfCompany', 'Demo Co', 0)")
+        Dim el = DRALETIX.dtTaxonomyCost.NewRow()
+        el("ElementName") = "NameOfCompany" : el("DataType") = "xbrli:stringItemType" : el("Prefix") = "in-cost-com" : el("PeriodType") = "duration" : el("Abstract") = "false"
+        DRALETIX.dtTaxonomyCost.Rows.Add(el)
         Dim f As New frmGenerateInstanceDocumentCost
         Open(f)
-        Assert.That(f.dtGeneralInfoCost.Select("ElementName='LevelOfRoundingUsedInCostStatements'")(0)("CYAmount"), Iz.EqualTo("Lakhs"))
-        Assert.That(f.dsElementTaging, Iz.Not.Null)
+        DRALETIX.LicenseType = License_Type.DEMO_ACTIVE
+        Assert.That(Save(f.btnGenerateCostAudit), Iz.EqualTo(1), "the demo message only, no file dialog")
+        ' Behind the licence check: the tagging tables as the generate button loads them, then the schedule.
+        For Each t In {"ElementTagging", "ContextReference"}
+            Dim ds = If(t = "ElementTagging", f.dsElementTaging, f.dsContextReference)
+            Call New SqlDataAdapter("Select * From " & t, DRALETIX.cnDraleTix).Fill(ds, t)
+        Next
+        f.dtElementTaging = f.dsElementTaging.Tables("ElementTagging")
+        f.dtContextReference = f.dsContextReference.Tables("ContextReference")
+        For Each n In {"strCYStartDate", "strCYEndDate"}
+            GetType(frmGenerateInstanceDocumentCost).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, "01/04/2024")
+        Next
+        Dim sw As New IO.StringWriter
+        Dim w As New Xml.XmlTextWriter(sw)
+        w.WriteStartElement("xbrli:xbrl")
+        GetType(frmGenerateInstanceDocumentCost).GetMethod("WriteSchedule", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {"Cost - GeneralInfo", w, 0L, "3"})
+        w.WriteEndElement()
+        StringAssert.Contains(">Demo Co</in-cost-com:NameOfCompany>", sw.ToString())
         f.Close()
     End Sub
 End Class

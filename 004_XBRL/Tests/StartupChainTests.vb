@@ -96,6 +96,11 @@ Public Class StartupChainTests
         l.Close()
     End Sub
 
+    <OneTimeTearDown>
+    Public Sub CloseProgram()
+        MyProject.Forms.frmMainForm.Close()
+    End Sub
+
     ' The licence server refuses, so a second check still leaves DEMO and the title says so.
     <Test, Order(3)>
     Public Sub DemoStaysDemo()

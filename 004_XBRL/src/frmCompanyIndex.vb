@@ -23,8 +23,8 @@ Public Class frmCompanyIndex
         cboSearchBy.SelectedIndex = 0
         lblDataImporting.Visible = False
         blnFormLoading = False
-        Call LoadTaxonomy()
         Call LoadCompanyList("")
+        Call LoadTaxonomy()
         Exit Sub
 ErrLabel:
         Call LogError(Err.Description, "frmCompanyIndex_Load")
