@@ -49,7 +49,7 @@ TESTS=(
 for dll in "${TESTS[@]}"; do
   echo "== test $dll"
   port=$SQL_PORT; case $dll in 001_*) port=$SQL_PORT_001;; esac
-  out=$(cd "$(dirname "$dll")" && SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before 2>&1)
+  out=$(cd "$(dirname "$dll")" && SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before --timeout=300000 2>&1)
   echo "$out" | sed -n '/Errors, Failures and Warnings/,/^Run Settings/p;/Test Count:/p'
   line=$(echo "$out" | grep -E 'Test Count: [0-9]+, Passed: [0-9]+, Failed: [0-9]+' | tail -1)
   if [ -z "$line" ]; then failed=$((failed+1)); continue; fi

@@ -2,39 +2,22 @@ Imports System.Data.SqlClient
 Imports FarPoint.Win.Spread
 Imports XBRL
 
-' Issue 10: forms whose designer body was lost. Each opens with its grid, and a value entered and
-' saved comes back when the form is opened again. Needs the SQL Server stand-in on
-' 127.0.0.1:SQL_PORT; run under Xvfb.
+' Issue 10: forms whose designer body was lost. Each opens with its grids, and a value entered and
+' saved comes back when the form is opened again; the cost generator refuses DEMO and, behind that
+' check, writes the company's facts. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under
+' Xvfb. Every step that may open a modal window runs under TestSupport.AnswerDialogs.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class DesignerFormTests
-    Const DBName As String = "DesignerFormTests"
-    Private ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQL_PORT"), "14330")
-
-    Private Sub Exec(db As String, sql As String)
-        Using cn As New SqlConnection("Data Source=127.0.0.1," & Port & ";Initial Catalog=" & db & ";User Id=sa;Password=sa;Pooling=false")
-            cn.Open()
-            Using cmd As New SqlCommand(sql, cn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        Try
-            Exec("master", "DROP DATABASE [" & DBName & "]")
-        Catch ex As SqlException
-        End Try
-        Exec("master", "CREATE DATABASE [" & DBName & "]")
-        Exec(DBName, "CREATE TABLE [ManageXBRLForms] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID nvarchar(50), FY nvarchar(50), FormName nvarchar(200), ComputerName nvarchar(200), FormDescription nvarchar(max))")
-        For Each t In {"NotesLeases", "NotesNonCurrentInvestmentFY12", "NotesImpairmentAssets", "NotesTangibleAssetsFY12", "[Cost - GeneralInfo]"}
-            Exec(DBName, "CREATE TABLE " & If(t.StartsWith("["), t, "[" & t & "]") & " (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), ReportType bit, FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))")
+        Dim creates As New List(Of String) From {
+            "CREATE TABLE [ManageXBRLForms] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID nvarchar(50), FY nvarchar(50), FormName nvarchar(200), ComputerName nvarchar(200), FormDescription nvarchar(max))",
+            "CREATE TABLE [ElementTagging] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, ElementName nvarchar(max), TAGName nvarchar(max), ContextRefence nvarchar(max), TableName nvarchar(max))",
+            "CREATE TABLE [ContextReference] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ContextReference nvarchar(max))"}
+        For Each t In {"NotesLeases", "NotesNonCurrentInvestmentFY12", "NotesImpairmentAssets", "NotesTangibleAssetsFY12", "ReservsAndSurplus", "NotesEmployeeBenefits", "Cost - GeneralInfo"}
+            creates.Add("CREATE TABLE [" & t & "] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), ReportType bit, FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))")
         Next
-        Exec(DBName, "CREATE TABLE [ElementTagging] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, ElementName nvarchar(max), TAGName nvarchar(max), ContextRefence nvarchar(max), TableName nvarchar(max))")
-        Exec(DBName, "CREATE TABLE [ContextReference] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ContextReference nvarchar(max))")
-        DRALETIX.strRegConnectionString = "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & DBName & ";User Id=sa;Password=sa;Pooling=false"
-        DRALETIX.cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
-        DRALETIX.cnDraleTix.Open()
+        TestSupport.OpenFreshDatabase("DesignerFormTests", creates.ToArray())
         DRALETIX.intCompanyID = 7
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
@@ -47,50 +30,48 @@ Public Class DesignerFormTests
         Next
     End Sub
 
-    Private Shared Sub Open(f As Form)
-        GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+    ' The table a detail grid saves to, with one text column per tag (row tags or column tags).
+    Private Shared Sub MakeTable(table As String, tags As IEnumerable(Of Object))
+        Dim cols = String.Join("", tags.Select(Function(t) CStr(t)).Where(Function(t) t <> "").Distinct().Select(Function(t) ", [" & t & "] nvarchar(max)"))
+        TestSupport.Exec("CREATE TABLE [" & table & "] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), YearDetail nvarchar(50), ReportType bit, MemberName nvarchar(max)" & cols & ")")
     End Sub
 
-    ' Clicks save while a timer closes the message box it shows; returns how many it closed.
-    Private Shared Function Save(b As Button) As Integer
-        Dim n = 0
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal Then n += 1 : f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-        Finally
-            t.Stop()
-        End Try
-        Return n
-    End Function
+    ' Raises Load as showing the form does (its MDI parent is not shown here); no message may open.
+    Private Shared Sub Open(f As Form)
+        Dim seen = TestSupport.AnswerDialogs(Sub() GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty}))
+        Assert.That(seen, Iz.Empty, "messages on opening " & f.Name)
+    End Sub
 
-    ' Opens a form, sets cell (row, col) through setValue, saves, closes; opens a new one and
-    ' returns it for the caller to read the cell back.
+    Private Shared Sub Save(b As Button)
+        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(b)), Iz.EqualTo({"Saved Successfully"}))
+    End Sub
+
+    ' Presses Space on a grid's button cell, as a user opening its detail grid does.
+    Private Shared Sub PressButtonCell(spread As FpSpread, row As Integer, col As Integer)
+        spread.ActiveSheet.SetActiveCell(row, col)
+        Dim seen = TestSupport.AnswerDialogs(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {New KeyEventArgs(Keys.Space)}))
+        Assert.That(seen, Iz.Empty, "messages opening the detail grid")
+    End Sub
+
+    ' Opens a form, sets a cell through setValue, saves, closes; opens a new one and returns it.
     Private Shared Function SaveAndReopen(Of T As Form)(make As Func(Of T), sheet As Func(Of T, SheetView), saveButton As Func(Of T, Button),
-                                                       setValue As Action(Of SheetView)) As T
+                                                       setValue As Action(Of SheetView), Optional detail As Action(Of T) = Nothing) As T
         Dim f = make()
         Open(f)
+        If detail IsNot Nothing Then detail(f)
         setValue(sheet(f))
-        Assert.That(Save(saveButton(f)), Iz.EqualTo(1))
+        Save(saveButton(f))
         f.Close()
         Dim g = make()
         Open(g)
+        If detail IsNot Nothing Then detail(g)
         Return g
     End Function
 
     <Test>
     Public Sub ReconciliationOfIndirectTaxes2019MemberColumnComesBack()
         Dim f As New frmCostReconciliationOfIndirectTaxes2019
-        Dim cols = ""
-        For r = 0 To f.sprTypeOfIndirectTaxesOfCompany_Sheet1.RowCount - 1
-            If CStr(f.sprTypeOfIndirectTaxesOfCompany_Sheet1.Rows(r).Tag) <> "" Then cols &= ", [" & CStr(f.sprTypeOfIndirectTaxesOfCompany_Sheet1.Rows(r).Tag) & "] nvarchar(max)"
-        Next
-        Exec(DBName, "CREATE TABLE [Cost - ReconciliationOfIndirectTaxesDetails2019] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), YearDetail nvarchar(50), ReportType bit, MemberName nvarchar(max)" & cols & ")")
+        MakeTable("Cost - ReconciliationOfIndirectTaxesDetails2019", Enumerable.Range(0, f.sprTypeOfIndirectTaxesOfCompany_Sheet1.RowCount).Select(Function(r) f.sprTypeOfIndirectTaxesOfCompany_Sheet1.Rows(r).Tag))
         f.Close()
         Dim g = SaveAndReopen(Function() New frmCostReconciliationOfIndirectTaxes2019, Function(x) x.sprTypeOfIndirectTaxesOfCompany_Sheet1, Function(x) x.btnSave,
                               Sub(s) s.Cells(1, 1).Value = 1250)
@@ -126,47 +107,43 @@ Public Class DesignerFormTests
         g.Close()
     End Sub
 
-    ' Presses Space on a grid's button cell, as a user opening its detail grid does.
-    Private Shared Sub PressButtonCell(spread As FpSpread, row As Integer, col As Integer)
-        spread.ActiveSheet.SetActiveCell(row, col)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {New KeyEventArgs(Keys.Space)})
-    End Sub
-
     <Test>
     Public Sub ChangesInReservesRowComesBack()
         Dim f As New frmNotesReservesAndSurplus
-        Dim cols = ""
-        For c = 0 To f.sprStatemetofChangesInReserves_Sheet1.ColumnCount - 1
-            If CStr(f.sprStatemetofChangesInReserves_Sheet1.ColumnHeader.Columns(c).Tag) <> "" Then cols &= ", [" & CStr(f.sprStatemetofChangesInReserves_Sheet1.ColumnHeader.Columns(c).Tag) & "] nvarchar(max)"
-        Next
-        Exec(DBName, "CREATE TABLE [Notes ResurveAndSurplus - ChangesInReserveFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), YearDetail nvarchar(50), ReportType bit, MemberName nvarchar(max)" & cols & ")")
-        Open(f)
-        PressButtonCell(f.sprReservesAndSurplus, 2, 1)
-        f.sprStatemetofChangesInReserves_Sheet1.Cells(1, 2).Value = 500
-        Assert.That(Save(f.btnsubmit), Iz.EqualTo(1))
+        MakeTable("Notes ResurveAndSurplus - ChangesInReserveFY12", Enumerable.Range(0, f.sprStatemetofChangesInReserves_Sheet1.ColumnCount).Select(Function(c) f.sprStatemetofChangesInReserves_Sheet1.ColumnHeader.Columns(c).Tag))
         f.Close()
-        Dim g As New frmNotesReservesAndSurplus
-        Open(g)
-        PressButtonCell(g.sprReservesAndSurplus, 2, 1)
+        Dim g = SaveAndReopen(Function() New frmNotesReservesAndSurplus, Function(x) x.sprStatemetofChangesInReserves_Sheet1, Function(x) x.btnsubmit,
+                              Sub(s) s.Cells(1, 2).Value = 500, Sub(x) PressButtonCell(x.sprReservesAndSurplus, 2, 1))
         Assert.That(g.sprStatemetofChangesInReserves_Sheet1.Cells(1, 2).Text, Does.StartWith("500"))
         g.Close()
     End Sub
 
     <Test>
+    Public Sub DefinedBenefitPlanAmountComesBack()
+        Dim f As New frmNoteEmployeeBenefits
+        MakeTable("NotesOfDefinedBenefitPlansFY12", Enumerable.Range(0, f.sprEmployeeBenefits_Sheet1.RowCount).Select(Function(r) f.sprEmployeeBenefits_Sheet1.Rows(r).Tag))
+        f.Close()
+        Dim g = SaveAndReopen(Function() New frmNoteEmployeeBenefits, Function(x) x.sprEmployeeBenefits_Sheet1, Function(x) x.btnsubmit,
+                              Sub(s) s.Cells(101, 1).Value = 42, Sub(x) PressButtonCell(x.sprNotes, 2, 1))
+        Assert.That(g.sprEmployeeBenefits_Sheet1.Cells(101, 1).Text, Does.StartWith("42"))
+        g.Close()
+    End Sub
+
+    <Test>
     Public Sub CostGeneratorRefusesDemoAndWritesTheCompanysFacts()
-        Exec(DBName, "INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (7, '2024-2025', 'NameOfCompany', 'Demo Co', 0)")
+        TestSupport.Exec("INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (7, '2024-2025', 'NameOfCompany', 'Demo Co', 0)")
         Dim el = DRALETIX.dtTaxonomyCost.NewRow()
         el("ElementName") = "NameOfCompany" : el("DataType") = "xbrli:stringItemType" : el("Prefix") = "in-cost-com" : el("PeriodType") = "duration" : el("Abstract") = "false"
         DRALETIX.dtTaxonomyCost.Rows.Add(el)
         Dim f As New frmGenerateInstanceDocumentCost
         Open(f)
         DRALETIX.LicenseType = License_Type.DEMO_ACTIVE
-        Assert.That(Save(f.btnGenerateCostAudit), Iz.EqualTo(1), "the demo message only, no file dialog")
+        Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnGenerateCostAudit))
+        Assert.That(seen.Count, Iz.EqualTo(1), "the demo message only, no file dialog")
+        StringAssert.StartsWith("This is Demo Version", seen(0))
         ' Behind the licence check: the tagging tables as the generate button loads them, then the schedule.
-        For Each t In {"ElementTagging", "ContextReference"}
-            Dim ds = If(t = "ElementTagging", f.dsElementTaging, f.dsContextReference)
-            Call New SqlDataAdapter("Select * From " & t, DRALETIX.cnDraleTix).Fill(ds, t)
-        Next
+        Call New SqlDataAdapter("Select * From ElementTagging", DRALETIX.cnDraleTix).Fill(f.dsElementTaging, "ElementTagging")
+        Call New SqlDataAdapter("Select * From ContextReference", DRALETIX.cnDraleTix).Fill(f.dsContextReference, "ContextReference")
         f.dtElementTaging = f.dsElementTaging.Tables("ElementTagging")
         f.dtContextReference = f.dsContextReference.Tables("ContextReference")
         For Each n In {"strCYStartDate", "strCYEndDate"}

@@ -2079,7 +2079,10 @@ CREATE TABLE [dbo].[Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [MinimumFinanceLeasePaymentsPayable] nvarchar(max) NULL,
+    [MinimumFinanceLeasePaymentsPayableAtPresentValue] nvarchar(max) NULL,
+    [FutureFinanceChargeOnFinanceLease] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2101,7 +2104,10 @@ CREATE TABLE [dbo].[Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [GrossInvestmentInFinanceLease] nvarchar(max) NULL,
+    [UnearnedFinanceIncomeOnFinanceLease] nvarchar(max) NULL,
+    [MinimumFinanceLeasePaymentsReceivableAtPresentValue] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2123,7 +2129,8 @@ CREATE TABLE [dbo].[Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivab
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [MinimumOperatingLeasePaymentsReceivable] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2145,7 +2152,8 @@ CREATE TABLE [dbo].[Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [MinimumOperatingLeasePaymentsPayable] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[Notes - Segments - DetailsOFRevenueFromCustomersBasedOnCustomerLocationFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -3191,7 +3199,14 @@ CREATE TABLE [dbo].[NotesDetailsNonCurrentInvestmentInPartnershipFY12] (
     [NameOfProductOrActivityGroup] nvarchar(max) NULL,
     [NameOfService] nvarchar(max) NULL,
     [MemberName] nvarchar(max) NULL,
-    [RelatedID] nvarchar(max) NULL
+    [RelatedID] nvarchar(max) NULL,
+    [DetailsOfNoncurrentInvestmentMadeInPartnershipFirmsExplanatoryTextBlock] nvarchar(max) NULL,
+    [NameOfPartnershipFirmWhereNoncurrentInvestmentIsMade] nvarchar(max) NULL,
+    [NamesOfAllPartnersInPartnershipFirm] nvarchar(max) NULL,
+    [TotalCapitalOfPartnershipFirm] nvarchar(max) NULL,
+    [DateToWhichCapitalOfPartnershipFirmRelates] nvarchar(max) NULL,
+    [DetailsOfShareOfEachPartnerInCapitalOfPartnershipFirm] nvarchar(max) NULL,
+    [DetailsOfShareOfEachPartnerInProfitsOfPartnershipFirm] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesDetailsOfRelatedParty] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -3837,7 +3852,90 @@ CREATE TABLE [dbo].[NotesOfDefinedBenefitPlansFY12] (
     [MemberName2] nvarchar(max) NULL,
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
-    [ParentMember] nvarchar(max) NULL
+    [ParentMember] nvarchar(max) NULL,
+    [DescriptionOfAccountingPolicyForDefinedBenefitPlans] nvarchar(max) NULL,
+    [DescriptionOfTypeOfPlan] nvarchar(max) NULL,
+    [DefinedBenefitObligationAtPresentValue-Opening] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughCurrentServiceCostDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughInterestCostDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [AmalgamationsDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [DecreaseIncreaseThroughActuarialGainsLossesDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [ContributionsByPlanParticipantsDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [DecreaseThroughBenefitsPaidDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughPastServiceCostDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [DecreaseIncreaseThroughCurtailmentsDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [DecreaseIncreaseThroughSettlementsDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughNetExchangeDifferencesDefinedBenefitObligationAtPresentV] nvarchar(max) NULL,
+    [ChangesInDefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [DefinedBenefitObligationAtPresentValue-Closing] nvarchar(max) NULL,
+    [DefinedBenefitObligationArisingFromWhollyUnfundedPlans] nvarchar(max) NULL,
+    [DefinedBenefitObligationArisingFromWhollyOrPartlyFundedPlans] nvarchar(max) NULL,
+    [PlanAssetsAtFairValue-Opening] nvarchar(max) NULL,
+    [ChangesInPlanAssetsAtFairValue] nvarchar(max) NULL,
+    [PlanAssetsAtFairValue-Closing] nvarchar(max) NULL,
+    [ReimbursementRightsAtFairValue-Opening] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughActuarialGainsLossesReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [AmalgamationsReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughExpectedReturnReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [DecreaseThroughBenefitsPaidReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughContributionsByPlanParticipantsReimbursementRightsAtFairVal] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughContributionsByEmployerReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [IncreaseDecreaseThroughNetExchangeDifferencesReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [DecreaseIncreaseThroughSettlementsReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [ChangesInReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [ReimbursementRightsAtFairValue-Closing] nvarchar(max) NULL,
+    [RecognisedLiabilitiesDefinedBenefitPlan] nvarchar(max) NULL,
+    [RecognisedAssetsDefinedBenefitPlan] nvarchar(max) NULL,
+    [LiabilityAssetOfDefinedBenefitPlans] nvarchar(max) NULL,
+    [DefinedBenefitObligationAtPresentValue] nvarchar(max) NULL,
+    [PlanAssetsAtFairValue] nvarchar(max) NULL,
+    [ReimbursementRightsAtFairValue] nvarchar(max) NULL,
+    [UnrecognisedPastServiceCostNegativePastServiceCost] nvarchar(max) NULL,
+    [UnrecognisedAssetsOfDefinedBenefitPlans] nvarchar(max) NULL,
+    [OtherAmountsRecognisedForDefinedBenefitPlans] nvarchar(max) NULL,
+    [CurrentServiceCostDefinedBenefitPlan] nvarchar(max) NULL,
+    [InterestCostDefinedBenefitPlan] nvarchar(max) NULL,
+    [ExpectedReturnOnPlanAssetsDefinedBenefitPlan] nvarchar(max) NULL,
+    [ExpectedReturnOnRecognisedAssetsForReimbursementRightDefinedBenefitPlan] nvarchar(max) NULL,
+    [ActuarialGainsLossesRecognisedInProfitOrLossDefinedBenefitPlan] nvarchar(max) NULL,
+    [PastServiceCostRecognisedInProfitOrLossDefinedBenefitPlan] nvarchar(max) NULL,
+    [EffectOfCurtailmentAndSettlementRecognisedInProfitOrLossDefinedBenefitPlan] nvarchar(max) NULL,
+    [EffectsOfLimitInAS15Paragraph59B] nvarchar(max) NULL,
+    [PostemploymentBenefitExpenseDefinedBenefitPlans] nvarchar(max) NULL,
+    [DescriptionOfLineItemsInStatementOfProfitAndLossInWhichExpenseOfDefinedBenefitPla] nvarchar(max) NULL,
+    [DescriptionOfPercentageOrAmountWhichEachMajorCategoryContributesToFairValueOfTota] nvarchar(max) NULL,
+    [EquityInstrumentsAmountContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [DebtInstrumentsAmountContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [PropertyAmountContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [OtherAssetsAmountContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [EquityInstrumentsPercentageContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [DebtInstrumentsPercentageContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [PropertyPercentageContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [OtherAssetsPercentageContributedToFairValueOfPlanAssets] nvarchar(max) NULL,
+    [AmountsOfEnterprisesOwnFinancialInstrumentsIncludedInFairValueOfPlanAssets] nvarchar(max) NULL,
+    [AmountsOfPropertyOccupiedByEnterpriseIncludedInFairValueOfPlanAssets] nvarchar(max) NULL,
+    [AmountsOfOtherAssetsUsedByEnterpriseIncludedInFairValueOfPlanAssets] nvarchar(max) NULL,
+    [DescriptionOfBasisUsedToDetermineExpectedRateOfReturnOnAssets] nvarchar(max) NULL,
+    [ActualReturnOnPlanAssetsRecognisedAsAsset] nvarchar(max) NULL,
+    [ActualReturnOnReimbursementRightRecognisedAsAsset] nvarchar(max) NULL,
+    [ActualReturnOnPlanAssetsAndReimbursementRightRecognisedAsAsset] nvarchar(max) NULL,
+    [ActuarialAssumptionOfDiscountRates] nvarchar(max) NULL,
+    [ActuarialAssumptionOfExpectedRatesOfReturnOnPlanAssets] nvarchar(max) NULL,
+    [ActuarialAssumptionOfExpectedRatesOfReturnOnReimbursementRightRecognisedAsAsset] nvarchar(max) NULL,
+    [ActuarialAssumptionOfExpectedRatesOfSalaryIncreases] nvarchar(max) NULL,
+    [ActuarialAssumptionOfMedicalCostTrendRates] nvarchar(max) NULL,
+    [OtherMaterialActuarialAssumptions] nvarchar(max) NULL,
+    [AssertionOnFutureSalaryIncreases] nvarchar(max) NULL,
+    [SurplusDeficitInPlan] nvarchar(max) NULL,
+    [ExperienceAdjustmentsOnPlanLiabilities] nvarchar(max) NULL,
+    [ExperienceAdjustmentsOnPlanAssets] nvarchar(max) NULL,
+    [PercentageOfExperienceAdjustmentsOnPlanLiabilities] nvarchar(max) NULL,
+    [PercentageOfExperienceAdjustmentsOnPlanAssets] nvarchar(max) NULL,
+    [EstimateOfContributionsExpectedToBePaidToPlan] nvarchar(max) NULL,
+    [EffectOfIncreaseOfOnePercentagePointAggregateCurrentServiceCostAndInterestCost] nvarchar(max) NULL,
+    [EffectOfDecreaseOfOnePercentagePointAggregateCurrentServiceCostAndInterestCost] nvarchar(max) NULL,
+    [EffectOfIncreaseOfOnePercentagePointAccumulatedPostemploymentBenefitObligationForM] nvarchar(max) NULL,
+    [EffectOfDecreaseOfOnePercentagePointAccumulatedPostemploymentBenefitObligationForM] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
