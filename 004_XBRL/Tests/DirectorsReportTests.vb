@@ -23,11 +23,10 @@ Public Class DirectorsReportTests
         DRALETIX.dtLabelDefination = New DataTable : DRALETIX.dtLabelDefination.Columns.Add("ElementName") : DRALETIX.dtLabelDefination.Columns.Add("StandardLabel")
     End Sub
 
-    ' The main window stays hidden, so Show may raise no Load; Open raises it then.
+    ' A new form, shown with its Load raised (TestSupport.Open; the main window stays hidden).
     Private Shared Function Open() As FrmDisclosuresDirectorsReport
         Dim f As New FrmDisclosuresDirectorsReport
-        f.Show()
-        If Not f.IsHandleCreated Then GetType(Form).GetMethod("OnLoad", Flags).Invoke(f, {EventArgs.Empty})
+        TestSupport.Open(f)
         Return f
     End Function
 

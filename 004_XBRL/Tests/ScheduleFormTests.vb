@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports FarPoint.Win.Spread
 Imports XBRL
 
@@ -7,81 +6,32 @@ Imports XBRL
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ScheduleFormTests
     Const DBName As String = "ScheduleFormTests"
-    Private ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQL_PORT"), "14330")
-
-    Private Function ConnStr(db As String) As String
-        Return "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & db & ";User Id=sa;Password=sa;Pooling=false"
-    End Function
-
-    Private Sub Exec(db As String, sql As String)
-        Using cn As New SqlConnection(ConnStr(db))
-            cn.Open()
-            Using cmd As New SqlCommand(sql, cn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        Try
-            Exec("master", "DROP DATABASE [" & DBName & "]")
-        Catch ex As SqlException
-        End Try
-        Exec("master", "CREATE DATABASE [" & DBName & "]")
         ' The program's own schema script, as its first run creates the database from it.
-        Exec(DBName, IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
-        DRALETIX.strRegConnectionString = ConnStr(DBName)
-        DRALETIX.cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
-        DRALETIX.cnDraleTix.Open()
+        TestSupport.OpenFreshDatabase(DBName, IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
         DRALETIX.intCompanyID = 9
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
         DRALETIX.intNatureOfReport = 0
     End Sub
 
-    ' Runs action while a timer closes the message boxes it opens, and returns their count.
-    Private Shared Function CloseDialogs(action As Action) As Integer
-        Dim n = 0
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Visible AndAlso f.Modal Then n += 1 : f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-        End Try
-        Return n
-    End Function
-
-    ' The main window stays hidden here, so Mono makes no window for its children: Show raises no
-    ' Load and PerformClick skips their (hidden) buttons. Open and Click raise both themselves.
-    Private Shared Sub Open(f As Form)
-        f.Show()
-        If Not f.IsHandleCreated Then GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Click(b As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
     ' Opens a form, types a value into row 0 of column col, saves, closes; then opens a new form
-    ' and returns it (still open) for the caller to look at.
+    ' and returns it (still open) for the caller to look at. The main window stays hidden here, so
+    ' Mono makes no window for its children: Show raises no Load and PerformClick skips their
+    ' (hidden) buttons; TestSupport's Open and Click raise both themselves.
     Private Function SaveAndReopen(Of T As Form)(make As Func(Of T), sheet As Func(Of T, SheetView), save As Func(Of T, Button),
                                                 col As Integer, value As String,
                                                 Optional before As Action(Of T) = Nothing) As T
         Dim f = make()
-        Open(f)
+        TestSupport.Open(f)
         sheet(f).Cells(0, col).Text = value
         If before IsNot Nothing Then before(f)
-        Assert.That(CloseDialogs(Sub() Click(save(f))), Iz.EqualTo(1), "one message: saved")
+        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(save(f))).Count, Iz.EqualTo(1), "one message: saved")
         f.Close()
         Dim g = make()
-        Open(g)
+        TestSupport.Open(g)
         Return g
     End Function
 

@@ -7,28 +7,12 @@ Imports XBRL.My
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SharedFormsTests
 
-    ' Runs action while a timer answers the modal windows it opens: the print settings dialog
-    ' gets clickSettings, every other dialog (the grid's print dialog, a message) is noted and closed.
+    ' Runs action while TestSupport.AnswerDialogs answers the modal windows it opens: the print
+    ' settings dialog gets clickSettings, every other dialog (the grid's print dialog, a message) is
+    ' noted and closed.
     Private Shared Function AnswerDialogs(ByVal action As Action, ByVal clickSettings As Func(Of frmSheetPrintSettings, Button)) As List(Of String)
         Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If Not f.Visible OrElse Not f.Modal Then Continue For
-                                   If TypeOf f Is frmSheetPrintSettings Then
-                                       clickSettings(f).PerformClick()
-                                   Else
-                                       seen.Add(f.GetType().Name)
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-        End Try
+        TestSupport.AnswerDialogs(action, answerWindow:=Sub(f) If TypeOf f Is frmSheetPrintSettings Then clickSettings(f).PerformClick() Else seen.Add(f.GetType().Name) : f.Close())
         Return seen
     End Function
 

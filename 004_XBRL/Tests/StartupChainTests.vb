@@ -8,12 +8,11 @@ Imports XBRL.My
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartupChainTests
     Const DBName As String = "GalreRen XBRL 2012"
-    ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQL_PORT"), "14330")
 
     ' A first run: the database is gone, no settings file lies beside the exe, and the program's
     ' own Data\GalreRen XBRL 2012.mdf (from the build) is there to be attached.
     Private Sub FirstRun()
-        Using cn As New SqlConnection("Data Source=127.0.0.1," & Port & ";Initial Catalog=master;User Id=sa;Password=sa;Pooling=false")
+        Using cn As New SqlConnection(TestSupport.ConnStr("master"))
             cn.Open()
             Call New SqlCommand("DROP DATABASE IF EXISTS [" & DBName & "]", cn).ExecuteNonQuery()
         End Using
@@ -29,7 +28,7 @@ Public Class StartupChainTests
     Private Sub Answer(f As Form, user As String, password As String)
         If TypeOf f Is frmApplicationSetting Then
             Dim s = DirectCast(f, frmApplicationSetting)
-            s.txtServername.Text = "127.0.0.1," & Port
+            s.txtServername.Text = "127.0.0.1," & TestSupport.Port
             s.cboAuthenticationMode.SelectedIndex = 1
             s.txtuserId.Text = "sa"
             s.txtPassword.Text = "sa"
@@ -49,18 +48,7 @@ Public Class StartupChainTests
     <Test, Order(1)>
     Public Sub FirstRunReachesCompanyIndexAndSavesCompany()
         FirstRun()
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Visible AndAlso f.Modal Then Answer(f, "ADMIN", "admin")
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            MyProject.Forms.frmMainForm.Show()
-        Finally
-            t.Stop()
-        End Try
+        TestSupport.AnswerDialogs(Sub() MyProject.Forms.frmMainForm.Show(), answerWindow:=Sub(f) Answer(f, "ADMIN", "admin"))
         Assert.That(File.Exists(Path.Combine(Windows.Forms.Application.StartupPath, "ApplicationSetting2025.xml")))
         Assert.That(DRALETIX.strUserID, Iz.EqualTo("ADMIN"))
         Assert.That(DRALETIX.blnAdminLevel)
