@@ -49,10 +49,14 @@ TESTS=(
 for dll in "${TESTS[@]}"; do
   echo "== test $dll"
   port=$SQL_PORT; case $dll in 001_*) port=$SQL_PORT_001;; esac
-  out=$(cd "$(dirname "$dll")" && SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before --timeout=300000 2>&1)
+  for try in 1 2; do  # a run that ends without its summary (the runner itself died) is run once more
+    out=$(cd "$(dirname "$dll")" && SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before --timeout=300000 2>&1)
+    echo "$out" | grep -q 'Test Count:' && break
+  done
+  echo "$out" > "$RUN/$(basename "$dll" .dll).log"
   echo "$out" | sed -n '/Errors, Failures and Warnings/,/^Run Settings/p;/Test Count:/p'
   line=$(echo "$out" | grep -E 'Test Count: [0-9]+, Passed: [0-9]+, Failed: [0-9]+' | tail -1)
-  if [ -z "$line" ]; then failed=$((failed+1)); continue; fi
+  if [ -z "$line" ]; then echo "$out" | tail -n 20; failed=$((failed+1)); continue; fi
   p=$(echo "$line" | sed -E 's/.*Passed: ([0-9]+).*/\1/'); f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
   passed=$((passed+p)); failed=$((failed+f))
 done

@@ -15,6 +15,10 @@ Public Class ScheduleFormTests
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
         DRALETIX.intNatureOfReport = 0
+        ' The label table the forms name their columns from, empty (the program loads it at start).
+        For Each c In {"ElementName", "StandardLabel"}
+            If Not DRALETIX.dtLabelDefination.Columns.Contains(c) Then DRALETIX.dtLabelDefination.Columns.Add(c)
+        Next
     End Sub
 
     ' Opens a form, types a value into row 0 of column col, saves, closes; then opens a new form
@@ -52,6 +56,63 @@ Public Class ScheduleFormTests
         g.cboFY.SelectedIndex = 1
         Assert.That(g.sprRelatedParty_Sheet1.Cells(0, 3).Text, Iz.EqualTo(""), "saved under the current year only")
         g.Close()
+    End Sub
+
+    ' A party and its transaction amounts saved in the form come back, and reach the financial
+    ' generator's writer of the schedule, the amounts under the party's own context.
+    <Test>
+    Public Sub RelatedPartyTransactionsComeBackAndReachTheGenerator()
+        Dim f = SaveAndReopen(Function() New frmNoteRelatedParties, Function(x) x.sprRelatedParty_Sheet1, Function(x) x.btnSave, 0, "Party One")
+        PressDetails(f)
+        f.sprRelatedPartyTransaction_Sheet1.Cells(0, 0).Text = "1500"
+        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnSaveTransaction)), Iz.EqualTo({"Saved Successfully"}))
+        f.Close()
+        Dim g As New frmNoteRelatedParties
+        TestSupport.Open(g)
+        PressDetails(g)
+        Assert.That(g.sprRelatedPartyTransaction_Sheet1.Cells(0, 0).Text, Iz.EqualTo("1500"))
+        g.Close()
+
+        ' The taxonomy rows the generator looks the axis and elements up in, and its context dates.
+        Dim taxonomy = DRALETIX.dtTaxonomy
+        DRALETIX.dtTaxonomy = New DataTable
+        For Each c In {"ElementName", "Prefix", "DataType", "PeriodType", "Abstract"}
+            DRALETIX.dtTaxonomy.Columns.Add(c)
+        Next
+        DRALETIX.dtTaxonomy.Rows.Add("CategoriesOfRelatedPartiesAxis", "in-gaap", "", "duration", "true")
+        DRALETIX.dtTaxonomy.Rows.Add("NameOfRelatedParty", "in-gaap", "xbrli:stringItemType", "duration", "false")
+        DRALETIX.dtTaxonomy.Rows.Add("PurchasesOfGoodsRelatedPartyTransactions", "in-gaap", "xbrli:monetaryItemType", "duration", "false")
+        If Not DRALETIX.dtMandatory.Columns.Contains("ElementName") Then DRALETIX.dtMandatory.Columns.Add("ElementName")
+        DRALETIX.strCompanyLevelsOfRounding = "Actual"
+        XBRL.My.MyProject.Forms.frmCompanyIndex.mskStartDate.Text = "01/04/2024"
+        XBRL.My.MyProject.Forms.frmCompanyIndex.mskEndDate.Text = "01/03/2025"
+        Dim gen As New frmGenerateInstanceDocument
+        Call New SqlClient.SqlDataAdapter("Select * From ElementTagging", DRALETIX.cnDraleTix).Fill(gen.dsElementTaging, "ElementTagging")
+        Call New SqlClient.SqlDataAdapter("Select * From ContextReference", DRALETIX.cnDraleTix).Fill(gen.dsContextReference, "ContextReference")
+        gen.dtElementTaging = gen.dsElementTaging.Tables("ElementTagging")
+        gen.dtContextReference = gen.dsContextReference.Tables("ContextReference")
+        Dim sw As New IO.StringWriter
+        Dim w As New Xml.XmlTextWriter(sw)
+        w.WriteStartElement("xbrli:xbrl")
+        Try
+            Assert.That(TestSupport.AnswerDialogs(Sub() GetType(frmGenerateInstanceDocument).GetMethod("WriteScheduleDetailsWithoutMember", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gen,
+                New Object() {"NotesDetailsOfRelatedPartyFY12", "CategoriesOfRelatedPartiesAxis", w, 0L, "0", "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable", DRALETIX.strFY, -1, ""})), Iz.Empty)
+        Finally
+            DRALETIX.dtTaxonomy = taxonomy
+            XBRL.My.MyProject.Forms.frmCompanyIndex = Nothing
+            gen.Dispose()
+        End Try
+        w.WriteEndElement()
+        Dim ctx = "contextRef=""D2025-DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable1"""
+        StringAssert.Contains(ctx & ">Party One</in-gaap:NameOfRelatedParty>", sw.ToString())
+        StringAssert.Contains(ctx & " unitRef=""INR"">1500</in-gaap:PurchasesOfGoodsRelatedPartyTransactions>", sw.ToString())
+    End Sub
+
+    ' Presses Space on the Details button of the first party row, as a user opening its transactions.
+    Private Shared Sub PressDetails(f As frmNoteRelatedParties)
+        f.sprRelatedParty_Sheet1.SetActiveCell(0, 8)
+        TestSupport.AnswerDialogs(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.sprRelatedParty, {New KeyEventArgs(Keys.Space)}))
+        Assert.That(f.lblRowId.Text, Iz.EqualTo("0"), "the transactions of row 0 opened")
     End Sub
 
     <Test>

@@ -32,6 +32,8 @@ Partial Class frmNoteRelatedParties
         Dim TextCellType6 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
         Dim TextCellType7 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
         Dim TextCellType8 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim ButtonCellType1 As FarPoint.Win.Spread.CellType.ButtonCellType = New FarPoint.Win.Spread.CellType.ButtonCellType()
+        Dim TipAppearance2 As FarPoint.Win.Spread.TipAppearance = New FarPoint.Win.Spread.TipAppearance()
         Me.lblFormName = New System.Windows.Forms.Label()
         Me.btnSave = New System.Windows.Forms.Button()
         Me.btnDelete = New System.Windows.Forms.Button()
@@ -46,7 +48,16 @@ Partial Class frmNoteRelatedParties
         Me.ViewDisclosureToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DeleteRowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.sprRelatedParty_Sheet1 = New FarPoint.Win.Spread.SheetView()
+        Me.GRPRelatedPartyTransaction = New System.Windows.Forms.GroupBox()
+        Me.lblRowId = New System.Windows.Forms.Label()
+        Me.btnSaveTransaction = New System.Windows.Forms.Button()
+        Me.btnCloseTransaction = New System.Windows.Forms.Button()
+        Me.sprRelatedPartyTransaction = New FarPoint.Win.Spread.FpSpread()
+        Me.sprRelatedPartyTransaction_Sheet1 = New FarPoint.Win.Spread.SheetView()
         CType(Me.sprRelatedParty, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GRPRelatedPartyTransaction.SuspendLayout()
+        CType(Me.sprRelatedPartyTransaction, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.sprRelatedPartyTransaction_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip1.SuspendLayout()
         CType(Me.sprRelatedParty_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -193,7 +204,7 @@ Partial Class frmNoteRelatedParties
         Me.sprRelatedParty_Sheet1.Reset()
         Me.sprRelatedParty_Sheet1.SheetName = "Sheet1"
         Me.sprRelatedParty_Sheet1.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
-        Me.sprRelatedParty_Sheet1.ColumnCount = 8
+        Me.sprRelatedParty_Sheet1.ColumnCount = 9
         Me.sprRelatedParty_Sheet1.RowCount = 10
         Me.sprRelatedParty_Sheet1.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.sprRelatedParty_Sheet1.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
@@ -246,7 +257,96 @@ Partial Class frmNoteRelatedParties
         Me.sprRelatedParty_Sheet1.Columns.Get(7).Label = "Description of nature of transactions with related party"
         Me.sprRelatedParty_Sheet1.Columns.Get(7).Tag = "DescriptionOfNatureOfTransactionsWithRelatedParty"
         Me.sprRelatedParty_Sheet1.Columns.Get(7).Width = 150.0!
+        Me.sprRelatedParty_Sheet1.Columns.Get(8).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        ButtonCellType1.ButtonColor = System.Drawing.Color.FromArgb(CType(CType(179, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(221, Byte), Integer))
+        ButtonCellType1.ButtonColor2 = System.Drawing.SystemColors.ButtonFace
+        ButtonCellType1.Text = "Details"
+        Me.sprRelatedParty_Sheet1.Columns.Get(8).CellType = ButtonCellType1
+        Me.sprRelatedParty_Sheet1.Columns.Get(8).Label = "Related party transactions [Abstract]"
+        Me.sprRelatedParty_Sheet1.Columns.Get(8).Tag = "RelatedPartyTransactionsAbstract"
+        Me.sprRelatedParty_Sheet1.Columns.Get(8).Width = 115.0!
         Me.sprRelatedParty_Sheet1.RowHeader.Columns.Default.Resizable = False
+        '
+        'GRPRelatedPartyTransaction
+        '
+        Me.GRPRelatedPartyTransaction.Controls.Add(Me.lblRowId)
+        Me.GRPRelatedPartyTransaction.Controls.Add(Me.sprRelatedPartyTransaction)
+        Me.GRPRelatedPartyTransaction.Controls.Add(Me.btnSaveTransaction)
+        Me.GRPRelatedPartyTransaction.Controls.Add(Me.btnCloseTransaction)
+        Me.GRPRelatedPartyTransaction.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GRPRelatedPartyTransaction.ForeColor = System.Drawing.Color.Maroon
+        Me.GRPRelatedPartyTransaction.Location = New System.Drawing.Point(3, 86)
+        Me.GRPRelatedPartyTransaction.Name = "GRPRelatedPartyTransaction"
+        Me.GRPRelatedPartyTransaction.Size = New System.Drawing.Size(1004, 200)
+        Me.GRPRelatedPartyTransaction.TabIndex = 175
+        Me.GRPRelatedPartyTransaction.TabStop = False
+        Me.GRPRelatedPartyTransaction.Text = "Related party transactions"
+        Me.GRPRelatedPartyTransaction.Visible = False
+        '
+        'lblRowId
+        '
+        Me.lblRowId.AutoSize = True
+        Me.lblRowId.Location = New System.Drawing.Point(489, 18)
+        Me.lblRowId.Name = "lblRowId"
+        Me.lblRowId.Size = New System.Drawing.Size(51, 15)
+        Me.lblRowId.TabIndex = 136
+        Me.lblRowId.Text = "Row Id"
+        Me.lblRowId.Visible = False
+        '
+        'btnSaveTransaction
+        '
+        Me.btnSaveTransaction.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnSaveTransaction.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSaveTransaction.ForeColor = System.Drawing.Color.Black
+        Me.btnSaveTransaction.Location = New System.Drawing.Point(5, 160)
+        Me.btnSaveTransaction.Name = "btnSaveTransaction"
+        Me.btnSaveTransaction.Size = New System.Drawing.Size(62, 26)
+        Me.btnSaveTransaction.TabIndex = 1
+        Me.btnSaveTransaction.Text = "&Save"
+        Me.btnSaveTransaction.UseVisualStyleBackColor = True
+        '
+        'btnCloseTransaction
+        '
+        Me.btnCloseTransaction.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnCloseTransaction.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCloseTransaction.ForeColor = System.Drawing.Color.Black
+        Me.btnCloseTransaction.Location = New System.Drawing.Point(72, 160)
+        Me.btnCloseTransaction.Name = "btnCloseTransaction"
+        Me.btnCloseTransaction.Size = New System.Drawing.Size(62, 26)
+        Me.btnCloseTransaction.TabIndex = 2
+        Me.btnCloseTransaction.Text = "&Close"
+        Me.btnCloseTransaction.UseVisualStyleBackColor = True
+        '
+        'sprRelatedPartyTransaction
+        '
+        Me.sprRelatedPartyTransaction.About = "3.0.2004.2005"
+        Me.sprRelatedPartyTransaction.AccessibleDescription = "sprRelatedPartyTransaction, Sheet1, Row 0, Column 0, "
+        Me.sprRelatedPartyTransaction.BackColor = System.Drawing.SystemColors.Control
+        Me.sprRelatedPartyTransaction.EditModeReplace = True
+        Me.sprRelatedPartyTransaction.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.sprRelatedPartyTransaction.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.sprRelatedPartyTransaction.Location = New System.Drawing.Point(5, 40)
+        Me.sprRelatedPartyTransaction.Name = "sprRelatedPartyTransaction"
+        Me.sprRelatedPartyTransaction.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.sprRelatedPartyTransaction.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprRelatedPartyTransaction_Sheet1})
+        Me.sprRelatedPartyTransaction.Size = New System.Drawing.Size(991, 110)
+        Me.sprRelatedPartyTransaction.TabIndex = 0
+        TipAppearance2.BackColor = System.Drawing.SystemColors.Info
+        TipAppearance2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        TipAppearance2.ForeColor = System.Drawing.SystemColors.InfoText
+        Me.sprRelatedPartyTransaction.TextTipAppearance = TipAppearance2
+        Me.sprRelatedPartyTransaction.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        '
+        'sprRelatedPartyTransaction_Sheet1
+        '
+        Me.sprRelatedPartyTransaction_Sheet1.Reset()
+        Me.sprRelatedPartyTransaction_Sheet1.SheetName = "Sheet1"
+        Me.sprRelatedPartyTransaction_Sheet1.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
+        Me.sprRelatedPartyTransaction_Sheet1.RowCount = 1
+        Me.sprRelatedPartyTransaction_Sheet1.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.sprRelatedPartyTransaction_Sheet1.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.sprRelatedPartyTransaction_Sheet1.ColumnHeader.Rows.Get(0).Height = 60.0!
+        Me.sprRelatedPartyTransaction_Sheet1.RowHeader.Columns.Default.Resizable = False
         '
         'frmNoteRelatedParties
         '
@@ -264,6 +364,7 @@ Partial Class frmNoteRelatedParties
         Me.Controls.Add(Me.cboFY)
         Me.Controls.Add(Me.lblFY)
         Me.Controls.Add(Me.lblFormName)
+        Me.Controls.Add(Me.GRPRelatedPartyTransaction)
         Me.Controls.Add(Me.sprRelatedParty)
         Me.Name = "frmNoteRelatedParties"
         Me.Tag = "13"
@@ -271,6 +372,10 @@ Partial Class frmNoteRelatedParties
         CType(Me.sprRelatedParty, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip1.ResumeLayout(False)
         CType(Me.sprRelatedParty_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.sprRelatedPartyTransaction, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.sprRelatedPartyTransaction_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GRPRelatedPartyTransaction.ResumeLayout(False)
+        Me.GRPRelatedPartyTransaction.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -289,4 +394,10 @@ Partial Class frmNoteRelatedParties
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ViewDisclosureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GRPRelatedPartyTransaction As System.Windows.Forms.GroupBox
+    Friend WithEvents lblRowId As System.Windows.Forms.Label
+    Friend WithEvents btnSaveTransaction As System.Windows.Forms.Button
+    Friend WithEvents btnCloseTransaction As System.Windows.Forms.Button
+    Friend WithEvents sprRelatedPartyTransaction As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprRelatedPartyTransaction_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class

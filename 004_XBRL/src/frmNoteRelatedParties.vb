@@ -5,7 +5,9 @@ Imports System.Data.SqlClient
 ''' [201600] Notes - Related party: one grid row per entity.
 ''' Each grid is saved to its own table under the company, FY, report type and year detail,
 ''' and each column header's Tag names the table column it is saved to:
-''' sprRelatedParty to [NotesDetailsOfRelatedPartyFY12].
+''' sprRelatedParty to [NotesDetailsOfRelatedPartyFY12]; the transactions of the party row the
+''' Details button opens, sprRelatedPartyTransaction, to [NotesDetailsOfRelatedPartyTransactionFY12]
+''' under that row's index as RelatedID.
 ''' </summary>
 Public Class frmNoteRelatedParties
     Dim blnDataChange As Boolean
@@ -25,6 +27,12 @@ Public Class frmNoteRelatedParties
 
         Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprRelatedParty_Sheet1.GrayAreaBackColor = Me.BackColor
+        sprRelatedPartyTransaction_Sheet1.ColumnCount = TransactionTags.Length
+        For i As Integer = 0 To TransactionTags.Length - 1
+            sprRelatedPartyTransaction_Sheet1.Columns.Get(i).Tag = TransactionTags(i)
+            sprRelatedPartyTransaction_Sheet1.Columns.Get(i).Label = GetLabel(TransactionTags(i), "")
+            sprRelatedPartyTransaction_Sheet1.Columns.Get(i).Width = 150.0!
+        Next
 
         If intNatureOfReport = 0 Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
@@ -65,8 +73,89 @@ L1:     Errors.LogError(Err.Description, "frmNoteRelatedParties_Load")
     End Property
     Private ReadOnly Tables() As String = {"NotesDetailsOfRelatedPartyFY12"}
 
+    ''' <summary>
+    ''' The columns of the transactions grid: the elements the financial generator writes from
+    ''' [NotesDetailsOfRelatedPartyTransactionFY12] for a party, nested under that party's row.
+    ''' </summary>
+    Private ReadOnly TransactionTags() As String = {
+        "PurchasesOfGoodsRelatedPartyTransactions", "RevenueFromSaleOfGoodsRelatedPartyTransactions",
+        "PurchasesOfTangibleAssetsRelatedPartyTransactions", "SalesOfTangibleAssetsRelatedPartyTransactions",
+        "ServicesReceivedRelatedPartyTransactions", "RevenueFromRenderingOfServicesRelatedPartyTransactions",
+        "LeasesAsLessorRelatedPartyTransactions", "LeasesAsLesseeRelatedPartyTransactions", "AdvancesGivenDuringYearRelatedPartyTransactions",
+        "AdvancesTakenDuringYearRelatedPartyTransactions", "InterestReceivedDuringYearRelatedPartyTransactions",
+        "InterestPaidDuringYearRelatedPartyTransactions", "ReimbursementOfExpensesIncurredOnBehalfOfCompanyDuringYearRelatedPartyTransactions",
+        "ReimbursementOfExpensesIncurredByRelatedPartyDuringYearRelatedPartyTransactions", "HirePurchaseAsPurchaserRelatedPartyTransactions",
+        "HirePurchaseAsSellerRelatedPartyTransactions", "ContributionToTrustControlledByCompanyInRelationToCSRExpenditure",
+        "TransfersOfResearchAndDevelopmentFromEntityRelatedPartyTransactions", "TransfersOfResearchAndDevelopmentToEntityRelatedPartyTransactions",
+        "TransfersUnderLicenseAgreementsFromEntityRelatedPartyTransactions", "TransfersUnderLicenseAgreementsToEntityRelatedPartyTransactions",
+        "TransfersOfLoanUnderFinanceAgreementsFromEntityRelatedPartyTransactions", "TransfersOfLoanUnderFinanceAgreementsToEntityRelatedPartyTransactions",
+        "EquityContributionsMadeUnderFinanceAgreementsRelatedPartyTransactions", "EquityContributionsReceivedUnderFinanceAgreementsRelatedPartyTransactions",
+        "ProvisionOfGuaranteesOrCollateralByEntityRelatedPartyTransactions", "ProvisionOfGuaranteesOrCollateralToEntityRelatedPartyTransactions",
+        "ServicesReceivedFromManagementContracts", "RevenueFromServicesRenderedThroughManagementContracts",
+        "ExpenseFromAgencyArrangements", "RevenueFormAgencyArrangements", "OtherRelatedPartyTransactionsExpense",
+        "OtherRelatedPartyTransactionsIncome", "OtherRelatedPartyTransactionsContributionMade", "OtherRelatedPartyTransactionsContributionReceived",
+        "AmountsPayableRelatedPartyTransactions", "AmountsReceivableRelatedPartyTransactions", "ProvisionsForDoubtfulDebtsRelatedToOutstandingBalancesOfRelatedPartyTransaction",
+        "ShareApplicationMoneyReceivedFromRelatedParty", "ShareApplicationMoneyGivenToRelatedParty",
+        "MaximumAmountPayableToRelatedPartyDuringPeriod", "MaximumAmountReceivableFromRelatedPartyDuringPeriod",
+        "RemunerationForKeyManagerialPersonnel", "PurchasesOfGoodsRelatedPartyTransactionsPercentage",
+        "RevenueFromSaleOfGoodsRelatedPartyTransactionsPercentage", "AmountWrittenOffDuringPeriodInRespectOfDebtsDueFromRelatedPartiesPercentage",
+        "PurchasesOfTangibleAssetsRelatedPartyTransactionsPercentage", "SalesOfTangibleAssetsRelatedPartyTransactionsPercentage",
+        "ServicesReceivedRelatedPartyTransactionsPercentage", "RevenueFromRenderingOfServicesRelatedPartyTransactionsPercentage",
+        "LeasesAsLessorRelatedPartyTransactionsPercentage", "LeasesAsLesseeRelatedPartyTransactionsPercentage",
+        "AdvancesGivenDuringYearRelatedPartyTransactionsPercentage", "AdvancesTakenDuringYearRelatedPartyTransactionsPercentage",
+        "InterestReceivedDuringYearRelatedPartyTransactionsPercentage", "InterestPaidDuringYearRelatedPartyTransactionsPercentage",
+        "ReimbursementOfExpensesIncurredOnBehalfOfCompanyDuringYearRelatedPartyTransactionsPercentage",
+        "ReimbursementOfExpensesIncurredByRelatedPartyDuringYearRelatedPartyTransactionsPercentage",
+        "HirePurchaseAsPurchaserRelatedPartyTransactionsPercentage", "HirePurchaseAsSellerRelatedPartyTransactionsPercentage",
+        "ContributionToTrustControlledByCompanyInRelationToCSRExpenditurePercentage", "TransfersOfResearchAndDevelopmentFromEntityRelatedPartyTransactionsPercentage",
+        "TransfersOfResearchAndDevelopmentToEntityRelatedPartyTransactionsPercentage", "TransfersUnderLicenseAgreementsFromEntityRelatedPartyTransactionsPercentage",
+        "TransfersUnderLicenseAgreementsToEntityRelatedPartyTransactionsPercentage", "TransfersOfLoanUnderFinanceAgreementsFromEntityRelatedPartyTransactionsPercentage",
+        "TransfersOfLoanUnderFinanceAgreementsToEntityRelatedPartyTransactionsPercentage", "EquityContributionsMadeUnderFinanceAgreementsRelatedPartyTransactionsPercentage",
+        "EquityContributionsReceivedUnderFinanceAgreementsRelatedPartyTransactionsPercentage", "ProvisionOfGuaranteesOrCollateralByEntityRelatedPartyTransactionsPercentage",
+        "ProvisionOfGuaranteesOrCollateralToEntityRelatedPartyTransactionsPercentage", "ServicesReceivedFromManagementContractsPercentage",
+        "RevenueFromServicesRenderedThroughManagementContractsPercentage", "ExpenseFromAgencyArrangementsPercentage",
+        "RevenueFormAgencyArrangementsPercentage", "OtherRelatedPartyTransactionsExpensePercentage",
+        "OtherRelatedPartyTransactionsIncomePercentage", "OtherRelatedPartyTransactionsContributionMadePercentage",
+        "OtherRelatedPartyTransactionsContributionReceivedPercentage", "RemunerationForKeyManagerialPersonnelPercentage",
+        "AmountsPayableRelatedPartyTransactionsPercentage", "AmountsReceivableRelatedPartyTransactionsPercentage",
+        "ProvisionsForDoubtfulDebtsRelatedToOutstandingBalancesOfRelatedPartyTransactionPercentage",
+        "ShareApplicationMoneyReceivedFromRelatedPartyPercentage", "ShareApplicationMoneyGivenToRelatedPartyPercentage",
+        "MaximumAmountPayableToRelatedPartyDuringPeriodPercentage", "MaximumAmountReceivableFromRelatedPartyDuringPeriodPercentage",
+        "AmountWrittenBackDuringPeriodInRespectOfDebtsDueToRelatedPartiesPercentage", "AmountWrittenOffDuringPeriodInRespectOfDebtsDueFromRelatedParties",
+        "AmountWrittenBackDuringPeriodInRespectOfDebtsDueToRelatedParties", "DescriptionOfInformationAboutTerminationBenefitsForKeyManagementPersonnel",
+        "DescriptionOfInformationShortTermEmployeeBenefitsForKeyManagementPersonnel", "DescriptionOfInformationOnDefinedContributionPlansForKeyManagementPersonnel",
+        "InformationAboutPostemploymentBenefitsForKeyManagementPersonnel", "DescriptionOfOtherRelatedPartyTransactionsWhichAreNecessaryForUnderstandingOfFinancialStatements"}
+
     Private Sub LoadDetails()
+        GRPRelatedPartyTransaction.Visible = False
         lblFillFrom.Visible = LoadScheduleGrids(cboFY.Text, Grids, Tables)
+    End Sub
+
+    ''' <summary>
+    ''' The Details button of a party row opens its transactions; the row index is the RelatedID
+    ''' they are saved under.
+    ''' </summary>
+    Private Sub sprRelatedParty_ButtonClicked(ByVal sender As Object, ByVal e As EditorNotifyEventArgs) Handles sprRelatedParty.ButtonClicked
+        If GRPRelatedPartyTransaction.Visible = False Then
+            lblRowId.Text = e.Row.ToString
+            GRPRelatedPartyTransaction.Text = "Related party transactions of " & sprRelatedParty_Sheet1.Cells(e.Row, 0).Text & " For FY : " & cboFY.Text
+            GRPRelatedPartyTransaction.Visible = True
+            GRPRelatedPartyTransaction.BringToFront()
+            LoadScheduleChildGrid(sprRelatedPartyTransaction_Sheet1, cboFY.Text, "NotesDetailsOfRelatedPartyTransactionFY12", lblRowId.Text)
+        End If
+    End Sub
+
+    Private Sub btnSaveTransaction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSaveTransaction.Click
+        SaveScheduleChildGrid(sprRelatedPartyTransaction_Sheet1, cboFY.Text, "NotesDetailsOfRelatedPartyTransactionFY12", lblRowId.Text)
+        If blnSaved Then
+            MsgBox("Saved Successfully")
+        Else
+            MsgBox("Data Not Saved")
+        End If
+    End Sub
+
+    Private Sub btnCloseTransaction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCloseTransaction.Click
+        GRPRelatedPartyTransaction.Visible = False
     End Sub
 
     Private Sub cboFY_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboFY.SelectedIndexChanged
@@ -88,7 +177,8 @@ L1:     Errors.LogError(Err.Description, "frmNoteRelatedParties - btnSave_Click"
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
-        If DeleteScheduleTables(cboFY.Text, lblFormName.Text, Grids, Tables) Then lblFillFrom.Visible = False
+        ' The transactions hang on the party rows, so they go with them.
+        If DeleteScheduleTables(cboFY.Text, lblFormName.Text, {sprRelatedParty_Sheet1, sprRelatedPartyTransaction_Sheet1}, {Tables(0), "NotesDetailsOfRelatedPartyTransactionFY12"}) Then lblFillFrom.Visible = False
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPreviewPrint.Click
