@@ -542,7 +542,62 @@ Partial Class frmCostProductActivityGroup
         '
         Me.sprDetailsProductORActivity_Sheet1.FrozenColumnCount = 1
         Me.sprDetailsProductORActivity_Sheet1.HorizontalGridLine = New FarPoint.Win.Spread.GridLine(FarPoint.Win.Spread.GridLineType.Flat, System.Drawing.Color.Black, System.Drawing.SystemColors.ControlLightLight, System.Drawing.SystemColors.ControlDark, 1)
-        Me.sprDetailsProductORActivity_Sheet1.Models = CType(resources.GetObject("sprDetailsProductORActivity_Sheet1.Models"),FarPoint.Win.Spread.SheetView.DocumentModels)
+        Dim TextCellTypeDetailsProductORActivity As New FarPoint.Win.Spread.CellType.TextCellType()
+        TextCellTypeDetailsProductORActivity.MaxLength = 0
+        Dim RichTextCellTypeDetailsProductORActivity As New FarPoint.Win.Spread.CellType.RichTextCellType()
+        RichTextCellTypeDetailsProductORActivity.MaxLength = 0
+        RichTextCellTypeDetailsProductORActivity.Multiline = True
+        RichTextCellTypeDetailsProductORActivity.WordWrap = True
+        Dim ComboBoxCellTypeDetailsProductORActivity As New FarPoint.Win.Spread.CellType.ComboBoxCellType()
+        ComboBoxCellTypeDetailsProductORActivity.Items = New String() {"Yes", "No"}
+        ComboBoxCellTypeDetailsProductORActivity.Editable = True
+        Dim NumberCellTypeDetailsProductORActivity As New FarPoint.Win.Spread.CellType.NumberCellType()
+        NumberCellTypeDetailsProductORActivity.DecimalPlaces = 2
+        Me.sprDetailsProductORActivity_Sheet1.ColumnCount = 10
+        Me.sprDetailsProductORActivity_Sheet1.RowCount = 10
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 0).Value = "Select Sector For Classifying Manufactured Product Or Service"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(0).CellType = TextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(0).Tag = "SelectSectorForClassifyingManufacturedProductOrService"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(0).Width = 160!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 1).Value = "Name Of Manufactured Product Or Service"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(1).BackColor = System.Drawing.Color.LightCyan
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(1).CellType = RichTextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(1).Tag = "NameOfManufacturedProductOrService"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(1).Width = 220!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 2).Value = "CETA Code Of Manufactured Product"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(2).CellType = TextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(2).Tag = "CETACodeOfManufacturedProduct"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(2).Width = 110!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 3).Value = "Subheading Of CETA Code"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(3).CellType = TextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(3).Tag = "SubheadingOfCETACode"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(3).Width = 110!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 4).Value = "Service Code"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(4).CellType = TextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(4).Tag = "ServiceCode"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(4).Width = 110!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 5).Value = "Subheading Of Service Code"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(5).CellType = TextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(5).Tag = "SubheadingOfServiceCode"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(5).Width = 110!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 6).Value = "Whether Product Or Activity Group Covered Under Cost Audit"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(6).CellType = ComboBoxCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(6).Tag = "WhetherProductOrActivityGroupCoveredUnderCostAudit"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(6).Width = 120!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 7).Value = "Whether Previous Year Figures Are Reported"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(7).CellType = ComboBoxCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(7).Tag = "WhetherPreviousYearFiguresAreReported"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(7).Width = 120!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 8).Value = "Details For Not Reporting Previous Year Figures"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(8).BackColor = System.Drawing.Color.LightCyan
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(8).CellType = RichTextCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(8).Tag = "DetailsForNotReportingPreviousYearFiguresExplanatory"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(8).Width = 200!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Cells.Get(0, 9).Value = "Net Operational Revenue Of Manufactured Product Or Service"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(9).CellType = NumberCellTypeDetailsProductORActivity
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(9).Tag = "NetOperationalRevenueOfManufacturedProductOrService"
+        Me.sprDetailsProductORActivity_Sheet1.Columns.Get(9).Width = 140!
+        Me.sprDetailsProductORActivity_Sheet1.ColumnHeader.Rows.Get(0).Height = 60.0!
         Me.sprDetailsProductORActivity_Sheet1.VerticalGridLine = New FarPoint.Win.Spread.GridLine(FarPoint.Win.Spread.GridLineType.Flat, System.Drawing.Color.Black, System.Drawing.SystemColors.ControlLightLight, System.Drawing.SystemColors.ControlDark, 1)
         Me.sprDetailsProductORActivity.SetViewportLeftColumn(0, 0, 1)
         Me.sprDetailsProductORActivity.SetActiveViewport(0, 0, -1)

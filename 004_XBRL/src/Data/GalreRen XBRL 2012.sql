@@ -601,7 +601,16 @@ CREATE TABLE [dbo].[Cost - ProductOrActivityGroupDetails2015] (
     [NameOfManufacturedProduct] nvarchar(max) NULL,
     [NameOfManufacturedProductOrService] nvarchar(max) NULL,
     [NameOfProductOrActivityGroup] nvarchar(max) NULL,
-    [NameOfService] nvarchar(max) NULL
+    [NameOfService] nvarchar(max) NULL,
+    [SelectSectorForClassifyingManufacturedProductOrService] nvarchar(max) NULL,
+    [CETACodeOfManufacturedProduct] nvarchar(max) NULL,
+    [SubheadingOfCETACode] nvarchar(max) NULL,
+    [ServiceCode] nvarchar(max) NULL,
+    [SubheadingOfServiceCode] nvarchar(max) NULL,
+    [WhetherProductOrActivityGroupCoveredUnderCostAudit] nvarchar(max) NULL,
+    [WhetherPreviousYearFiguresAreReported] nvarchar(max) NULL,
+    [DetailsForNotReportingPreviousYearFiguresExplanatory] nvarchar(max) NULL,
+    [NetOperationalRevenueOfManufacturedProductOrService] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[Cost - ProductOrActivityGroupFindAnnexure] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -969,7 +978,25 @@ CREATE TABLE [dbo].[DetailsOfClassesOfShareCapitalFY12] (
     [MemberName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
     [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
-    [ScheduleName] nvarchar(max) NULL
+    [ScheduleName] nvarchar(max) NULL,
+    [EquityShares2Member] nvarchar(max) NULL,
+    [EquityShares3Member] nvarchar(max) NULL,
+    [EquityShares4Member] nvarchar(max) NULL,
+    [EquityShares5Member] nvarchar(max) NULL,
+    [EquityShares6Member] nvarchar(max) NULL,
+    [EquityShares7Member] nvarchar(max) NULL,
+    [EquityShares8Member] nvarchar(max) NULL,
+    [EquityShares9Member] nvarchar(max) NULL,
+    [EquityShares10Member] nvarchar(max) NULL,
+    [PreferenceShares2Member] nvarchar(max) NULL,
+    [PreferenceShares3Member] nvarchar(max) NULL,
+    [PreferenceShares4Member] nvarchar(max) NULL,
+    [PreferenceShares5Member] nvarchar(max) NULL,
+    [PreferenceShares6Member] nvarchar(max) NULL,
+    [PreferenceShares7Member] nvarchar(max) NULL,
+    [PreferenceShares8Member] nvarchar(max) NULL,
+    [PreferenceShares9Member] nvarchar(max) NULL,
+    [PreferenceShares10Member] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[DetailsOfEveryClassOfDebenture] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -1153,7 +1180,14 @@ CREATE TABLE [dbo].[DetailsOfShareHoldingFivePercentFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [TypeOfShare] nvarchar(max) NULL,
+    [NameOfShareholder] nvarchar(max) NULL,
+    [CINOfShareholder] nvarchar(max) NULL,
+    [PANOfShareholder] nvarchar(max) NULL,
+    [CountryOfIncorporationOrResidenceOfShareholder] nvarchar(max) NULL,
+    [NumberOfSharesHeldInCompany] nvarchar(max) NULL,
+    [PercentageOfShareholdingInCompany] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[DetailsOfSignatoriesDirector] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2508,7 +2542,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfGoodsPurchasedFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [DescriptionOfGoodsPurchased] nvarchar(max) NULL,
+    [GoodsPurchased] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2532,7 +2568,10 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfManufacturedAndTradedGood
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [AmountOfSales] nvarchar(max) NULL,
+    [AmountOfClosingInventory] nvarchar(max) NULL,
+    [AmountOfOpeningInventory] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2556,7 +2595,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradin
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [AmountOfPurchasesOfTradedGoods] nvarchar(max) NULL,
+    [AmountOfSalesOfTradedGoods] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2579,7 +2620,8 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12]
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [DescriptionOfRawMaterialsCategory] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAndComponentsConsumedFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2594,7 +2636,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAnd
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [ValueConsumed] nvarchar(max) NULL,
+    [PercentageOfConsumption] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfWorkInProgressFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2616,7 +2660,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfWorkInProgressFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [DescriptionOfWorkInProgress] nvarchar(max) NULL,
+    [WorkInProgress] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAmalgamationDiscloserFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -4455,7 +4501,9 @@ CREATE TABLE [dbo].[NotesSubclassificationFY12-LoansAndAdvancesFY12] (
     [ContextRefence] nvarchar(max) NULL,
     [ElementName] nvarchar(max) NULL,
     [TAGName] nvarchar(max) NULL,
-    [TableName] nvarchar(max) NULL
+    [TableName] nvarchar(max) NULL,
+    [DetailsOfLoansAndAdvancesToRelatedParties] nvarchar(max) NULL,
+    [NatureOfOtherLoansAndAdvances] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesSubclassificationFY12-LoansAndAdvancesFY12Summary] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,

@@ -1,0 +1,144 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+Imports XBRL
+
+' Issue 18: the grids whose sheet layout lived in the missing .resx (share capital, subclassification
+' of liabilities and assets, additional information of the statement of profit and loss, cost
+' product details). Values typed into each, saved, come back when the form is opened again; the
+' sub-screens open from their row buttons; the Balance Sheet's Auto Fill takes the saved share
+' capital. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class GridLayoutTests
+    Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    <OneTimeSetUp>
+    Public Sub FreshDatabase()
+        ' The program's own schema script, as its first run creates the database from it.
+        TestSupport.OpenFreshDatabase("GridLayoutTests", IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
+        DRALETIX.intCompanyID = 18
+        DRALETIX.strFY = "2024-2025"
+        DRALETIX.strPreviousYear = "2023-2024"
+        DRALETIX.intNatureOfReport = 0
+        ' The label, mandatory and taxonomy tables the forms look elements up in, empty.
+        For Each dt In {DRALETIX.dtLabelDefination, DRALETIX.dtLabelDefinationCost, DRALETIX.dtMandatory, DRALETIX.dtMandatoryCost, DRALETIX.dtTaxonomyCost}
+            For Each c In {"ElementName", "StandardLabel", "DataType"}
+                If Not dt.Columns.Contains(c) Then dt.Columns.Add(c)
+            Next
+        Next
+    End Sub
+
+    ' A new form of type T, shown with its Load raised.
+    Private Shared Function Open(Of T As {Form, New})() As T
+        Dim f As New T
+        TestSupport.Open(f)
+        Return f
+    End Function
+
+    ' Presses the button cell of a grid row, current-year column, through the form's handler.
+    Private Shared Sub RowButton(f As Form, handler As String, grid As FpSpread, row As Integer)
+        Dim e = Activator.CreateInstance(GetType(EditorNotifyEventArgs), Flags Or BindingFlags.Public, Nothing, {row, 1, Nothing}, Nothing)
+        f.GetType().GetMethod(handler, Flags).Invoke(f, {grid, e})
+    End Sub
+
+    Private Shared Function RowOf(sheet As SheetView, element As String) As Integer
+        For r = 0 To sheet.RowCount - 1
+            If CStr(If(sheet.Cells(r, 0).Tag, sheet.Cells(r, 0).Text)).Trim = element Then Return r
+        Next
+        Return -1
+    End Function
+
+    ' Opens a form of type T (and, given one, the sub-screen of a row button), types values
+    ' (row, column, text) into sheet, saves with save, closes; then opens a new form the same way and
+    ' returns it (still open) for the caller to look at.
+    Private Shared Function SaveAndReopen(Of T As {Form, New})(sheet As Func(Of T, SheetView), save As Func(Of T, Button),
+                                                             values As (Row As Integer, Col As Integer, Text As String)(),
+                                                             Optional opens As Action(Of T) = Nothing) As T
+        Dim f = Open(Of T)()
+        If opens IsNot Nothing Then opens(f)
+        For Each v In values
+            sheet(f).Cells(v.Row, v.Col).Text = v.Text
+        Next
+        Assert.That(AnswerDialogs(Sub() Click(save(f))), Iz.EqualTo({"Saved Successfully"}))
+        f.Close()
+        Dim g = Open(Of T)()
+        If opens IsNot Nothing Then opens(g)
+        Return g
+    End Function
+
+    <Test>
+    Public Sub ShareCapitalReachesBalanceSheetAutoFill()
+        Dim closing = RowOf(Open(Of frmShareCapital)().sprShareDetails_Sheet1, "ShareCapital-Closing *")
+        Dim g = SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareDetails_Sheet1, Function(f) f.btnSaveClassShareCapital,
+                                                  {(0, 1, "Equity"), (closing, 1, "500000"), (closing, 11, "100000")},
+                                                  Sub(f) RowButton(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 2))
+        Assert.That({g.sprShareDetails_Sheet1.Cells(0, 0).Text.Trim, g.sprShareDetails_Sheet1.Cells(closing, 1).Text}, Iz.EqualTo({"TypeOfShare *", "500000"}))
+        g.Close()
+        Dim b = Open(Of frmBalanceSheet)()
+        AnswerDialogs(Sub() Click(b.btnFillFromSchedules))
+        Assert.That(b.sprBalanceSheet_Sheet1.Cells(3, 1).Value, Iz.EqualTo(600000))
+        b.Close()
+    End Sub
+
+    <Test>
+    Public Sub ShareholdingComesBack()
+        Dim g = SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareholding_Sheet1, Function(f) f.btnSaveShareHolding,
+                                                  {(0, 0, "Holder1Member"), (0, 3, "Asha Rao"), (0, 8, "12.5")},
+                                                  Sub(f) RowButton(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 5))
+        Assert.That({g.sprShareholding_Sheet1.Cells(0, 0).Text, g.sprShareholding_Sheet1.Cells(0, 3).Text, g.sprShareholding_Sheet1.Cells(0, 8).Text}, Iz.EqualTo({"Holder1Member", "Asha Rao", "12.50"}))
+        g.Close()
+    End Sub
+
+    <Test>
+    Public Sub AdditionalInformationComesBack()
+        Dim row = RowOf(Open(Of frmAdditionalDetIncomeTaxStmt)().sprIncomeStatement_Sheet1, "RevenueFromSaleOfProducts")
+        Dim g = SaveAndReopen(Of frmAdditionalDetIncomeTaxStmt)(Function(f) f.sprIncomeStatement_Sheet1, Function(f) f.btnSave, {(row, 1, "750")})
+        Assert.That(Val(g.sprIncomeStatement_Sheet1.Cells(row, 1).Text), Iz.EqualTo(750))
+        g.Close()
+    End Sub
+
+    <Test>
+    Public Sub RawMaterialsOpenFromTheirRowButton()
+        Dim g = SaveAndReopen(Of frmAdditionalDetIncomeTaxStmt)(Function(f) f.sprRawMaterial_Sheet1, Function(f) f.btnSaveDetailsOfRawMaterial,
+                                                                {(0, 1, "Steel"), (0, 2, "300")},
+                                                                Sub(f) RowButton(f, "sprIncomeStatement_ButtonClicked", f.sprIncomeStatement, 38))
+        Assert.That({g.grpDetailsOfRawMaterial.Text, g.sprRawMaterial_Sheet1.Cells(0, 1).Text, g.sprRawMaterial_Sheet1.Cells(0, 2).Text},
+                    Iz.EqualTo({"Details of Raw Material Consumed For F.Y. 2024-2025", "Steel", "300.00"}))
+        g.Close()
+    End Sub
+
+    <Test>
+    Public Sub SubclassificationComesBack()
+        Dim row = RowOf(Open(Of frmNotesSubclassification)().sprNotesSubclassification_Sheet1, "OtherCurrentAssets")
+        Dim g = SaveAndReopen(Of frmNotesSubclassification)(Function(f) f.sprNotesSubclassification_Sheet1, Function(f) f.btnSave, {(row, 1, "42")})
+        Assert.That(Val(g.sprNotesSubclassification_Sheet1.Cells(row, 1).Text), Iz.EqualTo(42))
+        g.Close()
+    End Sub
+
+    <Test>
+    Public Sub LoansAndAdvancesOpenFromTheirRowButton()
+        Dim g = SaveAndReopen(Of frmNotesSubclassification)(Function(f) f.sprLoansAndAdvances_Sheet1, Function(f) f.btnSaveLoansAndAdvances,
+                                                            {(0, 0, "LongTermMember"), (0, 1, "OtherLoansAndAdvancesMember"), (0, 5, "900")},
+                                                            Sub(f) RowButton(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, 88))
+        Assert.That({g.lblFY4.Text, g.sprLoansAndAdvances_Sheet1.Cells(0, 1).Text, g.sprLoansAndAdvances_Sheet1.Cells(0, 5).Text},
+                    Iz.EqualTo({"2024-2025", "OtherLoansAndAdvancesMember", "900.00"}))
+        g.Close()
+    End Sub
+
+    <Test>
+    Public Sub ProvisionsScreenOpensFromItsRowButton()
+        Dim f = Open(Of frmNotesSubclassification)()
+        DRALETIX.intGroupBoxVisibleNo = 0
+        RowButton(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, RowOf(f.sprNotesSubclassification_Sheet1, "DisclosureOfBreakupOfProvisionsTable"))
+        Assert.That({DRALETIX.intGroupBoxVisibleNo, CObj(DRALETIX.frmDiscloserFY)}, Iz.EqualTo({1, "2024-2025"}))
+        Assert.That(XBRL.My.MyProject.Forms.frmNotesSubclasificationOne.Visible, Iz.True)
+        XBRL.My.MyProject.Forms.frmNotesSubclasificationOne.Close()
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub CostProductDetailsComeBack()
+        Dim g = SaveAndReopen(Of frmCostProductActivityGroup)(Function(f) f.sprDetailsProductORActivity_Sheet1, Function(f) f.btnSave, {(0, 2, "7214"), (0, 9, "1200")})
+        Assert.That({g.sprDetailsProductORActivity_Sheet1.Cells(0, 2).Text, g.sprDetailsProductORActivity_Sheet1.Cells(0, 9).Text}, Iz.EqualTo({"7214", "1200.00"}))
+        g.Close()
+    End Sub
+End Class
