@@ -25,7 +25,7 @@ Public Class StartupChainTests
     End Sub
 
     ' Answers the start-up dialogs as a user does; any other window (a message box) is closed.
-    Private Sub Answer(f As Form, user As String, password As String)
+    Friend Shared Sub Answer(f As Form, user As String, password As String)
         If TypeOf f Is frmApplicationSetting Then
             Dim s = DirectCast(f, frmApplicationSetting)
             s.txtServername.Text = "127.0.0.1," & TestSupport.Port

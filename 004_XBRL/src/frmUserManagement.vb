@@ -48,7 +48,7 @@ Public Class frmUserManagement
                 Dim sqlParams As New List(Of SqlParameter)
                 StrSql = "Delete From [Login Details] Where Upper(UserID)<>'ADMIN'"
                 For I As Integer = 0 To sprUserinfo_Sheet1.NonEmptyRowCount - 1
-                    If sprUserinfo_Sheet1.Cells(I, 0).Text <> "" Then
+                    If sprUserinfo_Sheet1.Cells(I, 0).Text <> "" And UCase(sprUserinfo_Sheet1.Cells(I, 0).Text) <> "ADMIN" Then
                         StrSql = StrSql & vbCrLf & "Insert Into [Login Details](UserID,Password,CompanyID) Values (@UserID" & I.ToString & ",@Password" & I.ToString & ",'" & intCompanyID.ToString & "')"
                         sqlParams.Add(New SqlParameter("@UserID" & I.ToString, CObj(sprUserinfo_Sheet1.Cells(I, 0).Text)))
                         sqlParams.Add(New SqlParameter("@Password" & I.ToString, CObj(sprUserinfo_Sheet1.Cells(I, 1).Text)))
