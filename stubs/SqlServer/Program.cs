@@ -3,8 +3,8 @@
 // encryption) that keeps each database as one SQLite file and translates the T-SQL the program sends.
 //
 //   dotnet SqlServer.dll --port 14330 --data <folder>      serve on 127.0.0.1:<port>
-//   dotnet SqlServer.dll --make-mdf <script.sql> <out.mdf>  run a T-SQL script (GO lines allowed) into a new
-//                                                           database file (the stand-in's .mdf format: SQLite)
+//   dotnet SqlServer.dll --make-mdf <script.sql>... <out.mdf>  run T-SQL scripts (GO lines allowed), in turn, into a
+//                                                           new database file (the stand-in's .mdf format: SQLite)
 //
 // Files: <data>/databases.tsv lists the databases (master's catalog: name, file, path as the client gave it,
 // id, creation time); <data>/<name>.mdf is a database made by a plain CREATE DATABASE; master, tempdb, model
@@ -35,7 +35,7 @@ namespace SqlServerStandIn
 
         static int Main(string[] args)
         {
-            if (args.Length == 3 && args[0] == "--make-mdf") return MakeMdf(args[1], args[2]);
+            if (args.Length >= 3 && args[0] == "--make-mdf") return MakeMdf(args[1..^1], args[^1]);
             int port = 1433; string data = "data";
             for (int i = 0; i + 1 < args.Length; i++)
             {
@@ -54,7 +54,7 @@ namespace SqlServerStandIn
             }
         }
 
-        static int MakeMdf(string script, string outFile)
+        static int MakeMdf(string[] scripts, string outFile)
         {
             outFile = Path.GetFullPath(outFile);
             Registry.Load(Path.Combine(Path.GetTempPath(), "sqlserver-standin-" + Environment.ProcessId));
@@ -64,7 +64,7 @@ namespace SqlServerStandIn
             Registry.Add(name, outFile, outFile);
             Engine.Open(outFile, () => name).Dispose();
             var s = new Session { Database = name, LoginDatabase = name };
-            var text = File.ReadAllText(script);
+            var text = string.Join("\nGO\n", scripts.Select(File.ReadAllText));
             int n = 0;
             foreach (var chunk in Regex.Split(text, @"^\s*GO\s*(?:--.*)?$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
             {
