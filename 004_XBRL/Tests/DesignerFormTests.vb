@@ -17,17 +17,14 @@ Public Class DesignerFormTests
         For Each t In {"NotesLeases", "NotesNonCurrentInvestmentFY12", "NotesImpairmentAssets", "NotesTangibleAssetsFY12", "ReservsAndSurplus", "NotesEmployeeBenefits", "Cost - GeneralInfo"}
             creates.Add("CREATE TABLE [" & t & "] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), ReportType bit, FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))")
         Next
+        creates.AddRange(TaxonomyTests.TaxonomyTables())
         TestSupport.OpenFreshDatabase("DesignerFormTests", creates.ToArray())
         DRALETIX.intCompanyID = 7
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
         DRALETIX.intNatureOfReport = 0
-        ' The label, mandatory and taxonomy tables the forms look elements up in, empty.
-        For Each dt In {DRALETIX.dtLabelDefination, DRALETIX.dtLabelDefinationCost, DRALETIX.dtMandatory, DRALETIX.dtMandatoryCost, DRALETIX.dtTaxonomyCost}
-            For Each c In {"ElementName", "StandardLabel", "DataType", "Prefix", "PeriodType", "Abstract"}
-                If Not dt.Columns.Contains(c) Then dt.Columns.Add(c)
-            Next
-        Next
+        ' The label, mandatory and taxonomy tables the forms look elements up in, as the program loads them.
+        TaxonomyTests.LoadTaxonomy()
     End Sub
 
     ' The table a detail grid saves to, with one text column per tag (row tags or column tags).
@@ -132,9 +129,6 @@ Public Class DesignerFormTests
     <Test>
     Public Sub CostGeneratorRefusesDemoAndWritesTheCompanysFacts()
         TestSupport.Exec("INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (7, '2024-2025', 'NameOfCompany', 'Demo Co', 0)")
-        Dim el = DRALETIX.dtTaxonomyCost.NewRow()
-        el("ElementName") = "NameOfCompany" : el("DataType") = "xbrli:stringItemType" : el("Prefix") = "in-cost-com" : el("PeriodType") = "duration" : el("Abstract") = "false"
-        DRALETIX.dtTaxonomyCost.Rows.Add(el)
         Dim f As New frmGenerateInstanceDocumentCost
         Open(f)
         DRALETIX.LicenseType = License_Type.DEMO_ACTIVE
@@ -154,7 +148,7 @@ Public Class DesignerFormTests
         w.WriteStartElement("xbrli:xbrl")
         GetType(frmGenerateInstanceDocumentCost).GetMethod("WriteSchedule", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {"Cost - GeneralInfo", w, 0L, "3"})
         w.WriteEndElement()
-        StringAssert.Contains(">Demo Co</in-cost-com:NameOfCompany>", sw.ToString())
+        StringAssert.Contains(">Demo Co</in-cost:NameOfCompany>", sw.ToString())
         f.Close()
     End Sub
 End Class

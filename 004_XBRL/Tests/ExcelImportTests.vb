@@ -14,20 +14,12 @@ Public Class ExcelImportTests
     <OneTimeSetUp>
     Public Sub FreshDatabase()
         TestSupport.OpenFreshDatabase(DBName,
-            "CREATE TABLE [BalanceSheetFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))")
+            {"CREATE TABLE [BalanceSheetFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
         DRALETIX.intNatureOfReport = 0
-        ' The label and taxonomy tables the import looks labels up in; nothing in the program fills
-        ' them yet, so they get the rows of the one label used here.
-        DRALETIX.dtLabelDefination = New DataTable
-        DRALETIX.dtLabelDefination.Columns.Add("ElementName")
-        DRALETIX.dtLabelDefination.Columns.Add("StandardLabel")
-        DRALETIX.dtLabelDefination.Rows.Add("TradePayables", "Trade payables")
-        DRALETIX.dtTaxonomy = New DataTable
-        DRALETIX.dtTaxonomy.Columns.Add("ElementName")
-        DRALETIX.dtTaxonomy.Columns.Add("DataType")
-        DRALETIX.dtTaxonomy.Rows.Add("TradePayables", "xbrli:monetaryItemType")
+        ' The label and taxonomy tables the import looks labels up in, as the program loads them.
+        TaxonomyTests.LoadTaxonomy()
     End Sub
 
     ' A workbook in the template's shape: 46 sheets, the version in E1 of BalanceSheet, labels in
@@ -83,7 +75,7 @@ Public Class ExcelImportTests
         Dim rows = StoredRows()
         Assert.That(rows.Rows.Count, Iz.EqualTo(2))
         Assert.That(rows.Rows(0).ItemArray, Iz.EqualTo({"TradePayables", "1250.75", "980"}))
-        Assert.That(rows.Rows(1)("ElementName"), Iz.EqualTo("Othercurrentliabilities"))
+        Assert.That(rows.Rows(1)("ElementName"), Iz.EqualTo("OtherCurrentLiabilities"))
         Assert.That(rows.Rows(1)("CYAmount"), Iz.EqualTo("75"))
         Assert.That(MyProject.Forms.frmImportFromExcellNew.sprSchedule_Sheet1.Cells(1, 2).Text, Iz.EqualTo("successfully"))
     End Sub

@@ -9,16 +9,13 @@ Public Class ScheduleFormTests
 
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        ' The program's own schema script, as its first run creates the database from it.
-        TestSupport.OpenFreshDatabase(DBName, IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
+        ' The program's own schema script and taxonomy rows, as its first run creates the database from them.
+        TestSupport.OpenFreshDatabase(DBName, TaxonomyTests.Script("GalreRen XBRL 2012.sql"), TaxonomyTests.Script("GalreRen XBRL 2012 Taxonomy.sql"))
+        TaxonomyTests.LoadTaxonomy()
         DRALETIX.intCompanyID = 9
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
         DRALETIX.intNatureOfReport = 0
-        ' The label table the forms name their columns from, empty (the program loads it at start).
-        For Each c In {"ElementName", "StandardLabel"}
-            If Not DRALETIX.dtLabelDefination.Columns.Contains(c) Then DRALETIX.dtLabelDefination.Columns.Add(c)
-        Next
     End Sub
 
     ' Opens a form, types a value into row 0 of column col, saves, closes; then opens a new form
@@ -73,16 +70,7 @@ Public Class ScheduleFormTests
         Assert.That(g.sprRelatedPartyTransaction_Sheet1.Cells(0, 0).Text, Iz.EqualTo("1500"))
         g.Close()
 
-        ' The taxonomy rows the generator looks the axis and elements up in, and its context dates.
-        Dim taxonomy = DRALETIX.dtTaxonomy
-        DRALETIX.dtTaxonomy = New DataTable
-        For Each c In {"ElementName", "Prefix", "DataType", "PeriodType", "Abstract"}
-            DRALETIX.dtTaxonomy.Columns.Add(c)
-        Next
-        DRALETIX.dtTaxonomy.Rows.Add("CategoriesOfRelatedPartiesAxis", "in-gaap", "", "duration", "true")
-        DRALETIX.dtTaxonomy.Rows.Add("NameOfRelatedParty", "in-gaap", "xbrli:stringItemType", "duration", "false")
-        DRALETIX.dtTaxonomy.Rows.Add("PurchasesOfGoodsRelatedPartyTransactions", "in-gaap", "xbrli:monetaryItemType", "duration", "false")
-        If Not DRALETIX.dtMandatory.Columns.Contains("ElementName") Then DRALETIX.dtMandatory.Columns.Add("ElementName")
+        ' The generator's context dates.
         DRALETIX.strCompanyLevelsOfRounding = "Actual"
         XBRL.My.MyProject.Forms.frmCompanyIndex.mskStartDate.Text = "01/04/2024"
         XBRL.My.MyProject.Forms.frmCompanyIndex.mskEndDate.Text = "01/03/2025"
@@ -98,7 +86,6 @@ Public Class ScheduleFormTests
             Assert.That(TestSupport.AnswerDialogs(Sub() GetType(frmGenerateInstanceDocument).GetMethod("WriteScheduleDetailsWithoutMember", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gen,
                 New Object() {"NotesDetailsOfRelatedPartyFY12", "CategoriesOfRelatedPartiesAxis", w, 0L, "0", "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable", DRALETIX.strFY, -1, ""})), Iz.Empty)
         Finally
-            DRALETIX.dtTaxonomy = taxonomy
             XBRL.My.MyProject.Forms.frmCompanyIndex = Nothing
             gen.Dispose()
         End Try

@@ -1,0 +1,189 @@
+Imports System.IO
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports NPOI.HSSF.UserModel
+Imports XBRL
+Imports XBRL.My
+
+' Issue 16: the taxonomy reference rows ship with the database (Data\GalreRen XBRL 2012 Taxonomy.sql).
+' With them the financial generator writes the facts of saved form data, Find Schedule Name finds an
+' element's schedule, and the old and cost Excel imports store each amount in its own year (the new
+' template: ExcelImportTests). Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class TaxonomyTests
+    Const DBName As String = "TaxonomyTests"
+
+    ' A script of src\Data, which the build turns into the program's database.
+    Friend Shared Function Script(name As String) As String
+        Return File.ReadAllText(Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", name))
+    End Function
+
+    ' For a fixture whose database holds only its own tables: the schema's CREATE TABLE of the
+    ' taxonomy tables, then their shipped rows.
+    Friend Shared Function TaxonomyTables() As String()
+        Dim schema = Script("GalreRen XBRL 2012.sql")
+        Dim creates = Regex.Matches(schema, "CREATE TABLE \[dbo\]\.\[(Taxonomy-2016|Label Defination2016|BusinessRule2016|ElementNameWithSchedule2016|Cost - [^\]]*(Taxonomy|Label|BusinessRule|ElementNameWithSchedule)[^\]]*)\] \(.*?\n\)", RegexOptions.Singleline)
+        Return creates.Cast(Of Match)().Select(Function(m) m.Value).Concat({Script("GalreRen XBRL 2012 Taxonomy.sql")}).ToArray()
+    End Function
+
+    ' Fills the program's taxonomy, label and mandatory tables from the database as the company
+    ' index does when the program starts.
+    Friend Shared Sub LoadTaxonomy()
+        DRALETIX.dtBusinessRule = New DataTable
+        DRALETIX.dtBusinessRuleCost = New DataTable
+        DRALETIX.dtTaxonomy = New DataTable
+        DRALETIX.dtTaxonomyCost = New DataTable
+        DRALETIX.dtLabelDefination = New DataTable
+        DRALETIX.dtLabelDefinationCost = New DataTable
+        Using f As New frmCompanyIndex
+            GetType(frmCompanyIndex).GetMethod("LoadTaxonomy", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        End Using
+    End Sub
+
+    <OneTimeSetUp>
+    Public Sub FreshDatabase()
+        TestSupport.OpenFreshDatabase(DBName, Script("GalreRen XBRL 2012.sql"), Script("GalreRen XBRL 2012 Taxonomy.sql"))
+        LoadTaxonomy()
+        DRALETIX.intCompanyID = 1
+        DRALETIX.strFY = "2025-2026"
+        DRALETIX.strPreviousYear = "2024-2025"
+        DRALETIX.intNatureOfReport = 0
+    End Sub
+
+    ' Answers a window a click opens: a message box is noted and closed with its first button; a
+    ' file dialog or an input box gets typed in its box and its Save or OK button pressed.
+    Private Shared Sub Answer(f As Form, typed As String, seen As List(Of String))
+        Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If text IsNot Nothing Then
+            seen.Add(CStr(text.GetValue(f)))
+            f.Controls.OfType(Of Button)().First().PerformClick()
+            Return
+        End If
+        Dim all As New List(Of Control)
+        Dim q As New Queue(Of Control)({f})
+        While q.Count > 0
+            Dim c = q.Dequeue()
+            all.Add(c)
+            For Each k As Control In c.Controls
+                q.Enqueue(k)
+            Next
+        End While
+        Dim box As Control = all.OfType(Of ComboBox)().FirstOrDefault(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then box = all.OfType(Of TextBox)().First()
+        box.Text = typed
+        all.OfType(Of Button)().First(Function(b) {"Save", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+    End Sub
+
+    ' Values saved in the Balance Sheet reach the instance document that the Generate button
+    ' writes for company 1 (standalone, DEMO), under the period contexts of their years.
+    <Test>
+    Public Sub FinancialInstanceHoldsTheSavedBalanceSheet()
+        Dim bs As New frmBalanceSheet
+        TestSupport.Open(bs)
+        Dim r = Enumerable.Range(0, bs.sprBalanceSheet_Sheet1.RowCount).First(Function(i) CStr(bs.sprBalanceSheet_Sheet1.Cells(i, 0).Tag).Trim() = "MoneyReceivedAgainstShareWarrants")
+        bs.sprBalanceSheet_Sheet1.Cells(r, 1).Text = "1234567"
+        bs.sprBalanceSheet_Sheet1.Cells(r, 2).Text = "7654321"
+        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(bs.btnSave)), Iz.EqualTo({"Saved Successfully"}))
+        bs.Close()
+
+        ' The company as the company index shows it, and the date format frmMainForm_Load sets.
+        Dim ci = MyProject.Forms.frmCompanyIndex
+        ci.txtCompanyName.Text = "Alpha Traders Private Limited"
+        ci.mskStartDate.Text = "01/04/2025" : ci.mskEndDate.Text = "31/03/2026"
+        ci.mskStartDatePY.Text = "01/04/2024" : ci.mskEndDatePY.Text = "31/03/2025"
+        DRALETIX.strCompanyLevelsOfRounding = "Actual"
+        DRALETIX.LicenseType = DRALETIX.License_Type.DEMO_ACTIVE
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim cult = CType(culture.Clone(), Globalization.CultureInfo)
+        cult.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        cult.DateTimeFormat.DateSeparator = "/"
+        Threading.Thread.CurrentThread.CurrentCulture = cult
+        Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "temp"))
+        Dim file = Path.Combine(Path.GetTempPath(), "i16-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim seen As New List(Of String)
+        Dim gen = MyProject.Forms.frmGenerateInstanceDocument
+        Try
+            TestSupport.AnswerDialogs(Sub() gen.Show())
+            TestSupport.AnswerDialogs(Sub() TestSupport.Click(gen.btnGenerateFinancialStatementInstanceDocument), answerWindow:=Sub(f) Answer(f, file, seen))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            gen.Close()
+            MyProject.Forms.frmCompanyIndex = Nothing
+        End Try
+        Assert.That(seen.Last(), Does.Contain("Created Successfully"))
+        Assert.That(seen.Where(Function(s) s.Contains("Index was outside")), Iz.Empty)
+        Dim x = IO.File.ReadAllText(file)
+        StringAssert.Contains("contextRef=""I2026"" unitRef=""INR"">1234567</in-gaap:MoneyReceivedAgainstShareWarrants>", x)
+        StringAssert.Contains("contextRef=""I2025"" unitRef=""INR"">7654321</in-gaap:MoneyReceivedAgainstShareWarrants>", x)
+    End Sub
+
+    ' Tools > Find Schedule Name from Element shows the schedule of the element typed.
+    <Test>
+    Public Sub FindScheduleNameShowsTheElementsSchedule()
+        Dim seen As New List(Of String)
+        TestSupport.AnswerDialogs(Sub() GetType(frmMainForm).GetMethod("FindScheduleNameForElementToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MyProject.Forms.frmMainForm, {Nothing, EventArgs.Empty}),
+                                  answerWindow:=Sub(f) Answer(f, "TradePayables", seen))
+        Assert.That(seen.Count, Iz.EqualTo(1))
+        StringAssert.StartsWith("[100100] Balance sheet", seen(0))
+    End Sub
+
+    ' A workbook of sheets named sheets (others blank up to count), with one row on sheet at row
+    ' 4: text in column A, the current year in column cy and the previous year in the next one.
+    Private Shared Function Workbook(count As Integer, sheet As String, label As String, cy As Integer, cyValue As Double, pyValue As Double) As String
+        Dim wb As New HSSFWorkbook
+        For i = 1 To count
+            wb.CreateSheet(If(i = 5, sheet, "Sheet" & i))
+        Next
+        Dim row = wb.GetSheet(sheet).CreateRow(3)
+        row.CreateCell(0).SetCellValue(label)
+        row.CreateCell(cy - 1).SetCellValue(cyValue)
+        row.CreateCell(cy).SetCellValue(pyValue)
+        Dim file = Path.Combine(Path.GetTempPath(), "i16-" & Guid.NewGuid().ToString("N") & ".xls")
+        Using fs As New FileStream(file, FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Return file
+    End Function
+
+    ' Ticks the schedule titled title (column 1 of the list) and presses Import.
+    Private Shared Function Import(frm As Form, list As FarPoint.Win.Spread.SheetView, path As TextBox, chkSelectAll As CheckBox, btnImport As Button, file As String, title As String) As List(Of String)
+        frm.Show()
+        path.Text = file
+        chkSelectAll.Checked = True
+        chkSelectAll.Checked = False
+        list.Cells(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 1).Text.Trim() = title), 0).Value = True
+        Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(btnImport))
+        frm.Close()
+        Return seen
+    End Function
+
+    Private Shared Function Stored(table As String, element As String) As Object()
+        Using da As New SqlDataAdapter("SELECT CYAmount, PYAmount FROM [" & table & "] WHERE CompanyID = 1 AND FY = '2025-2026' AND ElementName = @e", DRALETIX.cnDraleTix)
+            da.SelectCommand.Parameters.AddWithValue("@e", element)
+            Dim dt As New DataTable
+            da.Fill(dt)
+            Return dt.Rows.Cast(Of DataRow)().Single().ItemArray
+        End Using
+    End Function
+
+    ' Old template: the standard label in column A maps to its element; B is this year, C the last.
+    <Test>
+    Public Sub OldTemplateStoresEachAmountInItsYear()
+        Dim frm = MyProject.Forms.frmImportFromExcellOld
+        Dim seen = Import(frm, frm.sprSchedule_Sheet1, frm.txtPath, frm.chkSelectAll, frm.btnImportExcel,
+                          Workbook(102, "Balance Sheet", "Trade payables", 2, 1250.75, 980), "[100100] Balance Sheet")
+        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
+        Assert.That(Stored("BalanceSheetFY12", "TradePayables"), Iz.EqualTo({"1250.75", "980"}))
+    End Sub
+
+    ' Cost template: the element in column A; C is this year, D the last.
+    <Test>
+    Public Sub CostTemplateStoresEachAmountInItsYear()
+        Dim frm = MyProject.Forms.frmImportFromExcellXBRLCOST
+        Dim seen = Import(frm, frm.sprSchedule_Sheet1, frm.txtPath, frm.chkSelectAll, frm.btnImportExcel,
+                          Workbook(23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 3, 5000, 4000), "[100400] Financial position and ratio analysis")
+        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
+        Assert.That(Stored("Cost - FinancialPositionandRatioAnalysis", "ShareCapital"), Iz.EqualTo({"5000", "4000"}))
+    End Sub
+End Class
