@@ -128,62 +128,43 @@ Public Class TaxonomyTests
         StringAssert.StartsWith("[100100] Balance sheet", seen(0))
     End Sub
 
-    ' A workbook of sheets named sheets (others blank up to count), with one row on sheet at row
-    ' 4: text in column A, the current year in column cy and the previous year in the next one.
-    Private Shared Function Workbook(count As Integer, sheet As String, label As String, cy As Integer, cyValue As Double, pyValue As Double) As String
+    ' Old template: the standard label in column A maps to its element; B is this year, C the last.
+    ' Cost template: the element itself in column A; C is this year, D the last. The workbook has
+    ' the template's number of sheets, the data row at row 4 of the sheet the schedule reads.
+    <TestCase("frmImportFromExcellOld", 102, "Balance Sheet", "Trade payables", 1, "[100100] Balance Sheet", "BalanceSheetFY12", "TradePayables")>
+    <TestCase("frmImportFromExcellXBRLCOST", 23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 2, "[100400] Financial position and ratio analysis", "Cost - FinancialPositionandRatioAnalysis", "ShareCapital")>
+    Public Sub TemplateStoresEachAmountInItsYear(form As String, sheets As Integer, sheet As String, label As String, cyColumn As Integer, title As String, table As String, element As String)
         Dim wb As New HSSFWorkbook
-        For i = 1 To count
+        For i = 1 To sheets
             wb.CreateSheet(If(i = 5, sheet, "Sheet" & i))
         Next
         Dim row = wb.GetSheet(sheet).CreateRow(3)
         row.CreateCell(0).SetCellValue(label)
-        row.CreateCell(cy - 1).SetCellValue(cyValue)
-        row.CreateCell(cy).SetCellValue(pyValue)
-        Dim file = Path.Combine(Path.GetTempPath(), "i16-" & Guid.NewGuid().ToString("N") & ".xls")
-        Using fs As New FileStream(file, FileMode.Create)
+        row.CreateCell(cyColumn).SetCellValue(1250.75)
+        row.CreateCell(cyColumn + 1).SetCellValue(980)
+        Dim file = Path.GetTempFileName() & ".xls"
+        Using fs = IO.File.Create(file)
             wb.Write(fs)
         End Using
-        Return file
-    End Function
 
-    ' Ticks the schedule titled title (column 1 of the list) and presses Import.
-    Private Shared Function Import(frm As Form, list As FarPoint.Win.Spread.SheetView, path As TextBox, chkSelectAll As CheckBox, btnImport As Button, file As String, title As String) As List(Of String)
+        ' The import form as the Forms menu opens it; only this schedule ticked, then Import.
+        Dim frm = CType(MyProject.Forms.GetType().GetProperty(form).GetValue(MyProject.Forms), Form)
+        Dim part = Function(name As String) frm.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
         frm.Show()
-        path.Text = file
-        chkSelectAll.Checked = True
-        chkSelectAll.Checked = False
+        CType(part("txtPath"), TextBox).Text = file
+        CType(part("chkSelectAll"), CheckBox).Checked = True
+        CType(part("chkSelectAll"), CheckBox).Checked = False
+        Dim list = CType(part("sprSchedule_Sheet1"), FarPoint.Win.Spread.SheetView)
         list.Cells(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 1).Text.Trim() = title), 0).Value = True
-        Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(btnImport))
+        Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(CType(part("btnImportExcel"), Button)))
         frm.Close()
-        Return seen
-    End Function
+        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
 
-    Private Shared Function Stored(table As String, element As String) As Object()
+        Dim dt As New DataTable
         Using da As New SqlDataAdapter("SELECT CYAmount, PYAmount FROM [" & table & "] WHERE CompanyID = 1 AND FY = '2025-2026' AND ElementName = @e", DRALETIX.cnDraleTix)
             da.SelectCommand.Parameters.AddWithValue("@e", element)
-            Dim dt As New DataTable
             da.Fill(dt)
-            Return dt.Rows.Cast(Of DataRow)().Single().ItemArray
         End Using
-    End Function
-
-    ' Old template: the standard label in column A maps to its element; B is this year, C the last.
-    <Test>
-    Public Sub OldTemplateStoresEachAmountInItsYear()
-        Dim frm = MyProject.Forms.frmImportFromExcellOld
-        Dim seen = Import(frm, frm.sprSchedule_Sheet1, frm.txtPath, frm.chkSelectAll, frm.btnImportExcel,
-                          Workbook(102, "Balance Sheet", "Trade payables", 2, 1250.75, 980), "[100100] Balance Sheet")
-        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
-        Assert.That(Stored("BalanceSheetFY12", "TradePayables"), Iz.EqualTo({"1250.75", "980"}))
-    End Sub
-
-    ' Cost template: the element in column A; C is this year, D the last.
-    <Test>
-    Public Sub CostTemplateStoresEachAmountInItsYear()
-        Dim frm = MyProject.Forms.frmImportFromExcellXBRLCOST
-        Dim seen = Import(frm, frm.sprSchedule_Sheet1, frm.txtPath, frm.chkSelectAll, frm.btnImportExcel,
-                          Workbook(23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 3, 5000, 4000), "[100400] Financial position and ratio analysis")
-        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
-        Assert.That(Stored("Cost - FinancialPositionandRatioAnalysis", "ShareCapital"), Iz.EqualTo({"5000", "4000"}))
+        Assert.That(dt.Rows.Cast(Of DataRow)().Single().ItemArray, Iz.EqualTo({"1250.75", "980"}))
     End Sub
 End Class
