@@ -87,8 +87,9 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         ' When rows 80 and 81 are both empty, this check is skipped and no success message
         ' appears.
         If sprCashFlow_Sheet1.Cells(80, 1).Text <> "" Or sprCashFlow_Sheet1.Cells(81, 1).Text <> "" Then
-            ' Row 79 must equal rows 80 plus 81, e.g. 1500 against 1000 + 500 passes.
-            If Val(sprCashFlow_Sheet1.Cells(79, 1).Text) <> Val(sprCashFlow_Sheet1.Cells(80, 1).Text) + Val(sprCashFlow_Sheet1.Cells(81, 1).Text) Then
+            ' The increase in row 79 must equal closing row 81 less opening row 80, e.g. 500
+            ' against 1500 - 1000 passes.
+            If Val(sprCashFlow_Sheet1.Cells(79, 1).Text) <> Val(sprCashFlow_Sheet1.Cells(81, 1).Text) - Val(sprCashFlow_Sheet1.Cells(80, 1).Text) Then
                 If blnValidateData = True Then
                     ' Column 4 of the active validation row holds the sheet row index to tint.
                     ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
