@@ -241,6 +241,8 @@ L1:
                 ' adding duplicates. The delete and the later insert share no transaction.
                 StrSql = "Delete from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=" & lngTEMCompanyID.ToString & " and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
                 Dim c As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+                ' Getsqlvalue above closed cnDraleTix; the adapters reopen it themselves, a command does not.
+                If cnDraleTix.State <> ConnectionState.Open Then cnDraleTix.Open()
                 c.ExecuteNonQuery()
                 ' CompanyID=-1 returns no rows, only the working table's schema, so only columns
                 ' present in both databases are copied.
