@@ -14,18 +14,13 @@ Public Class FinancialStatementJobTests
 
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        ' The program's own schema script, as its first run creates the database from it.
-        OpenFreshDatabase("FinancialStatementJobTests", IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
+        ' The program's own schema and taxonomy scripts, as its first run creates the database from them.
+        OpenFreshDatabase("FinancialStatementJobTests", TaxonomyTests.Script("GalreRen XBRL 2012.sql"), TaxonomyTests.Script("GalreRen XBRL 2012 Taxonomy.sql"))
         DRALETIX.intCompanyID = Company
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
         DRALETIX.intNatureOfReport = 0
-        ' The label, mandatory and rule tables the forms look elements up in, empty (no taxonomy rows).
-        For Each dt In {DRALETIX.dtLabelDefination, DRALETIX.dtLabelDefinationCost, DRALETIX.dtMandatory, DRALETIX.dtMandatoryCost, DRALETIX.dtBusinessRule, DRALETIX.dtBusinessRuleCost, DRALETIX.dtTaxonomyCost}
-            For Each c In {"ElementName", "StandardLabel", "ScheduleName", "BusinessRule", "DataType"}
-                If Not dt.Columns.Contains(c) Then dt.Columns.Add(c)
-            Next
-        Next
+        TaxonomyTests.LoadTaxonomy()
     End Sub
 
     ' A new form of the menu's kind, shown with its Load raised; no message may open.
@@ -87,7 +82,7 @@ Public Class FinancialStatementJobTests
         f.sprBalanceSheet_Sheet1.Cells(3, 2).Value = 2222
         f.sprBalanceSheet_Sheet1.Cells(44, 2).Value = 2222
         Click(f.btnValidateData)
-        Assert.That(Listed(2, 4), Iz.EqualTo({"Current Year / 23"}), "EquityAndLiabilities, current year only")
+        Assert.That(Listed(2, 4), Has.Member("Current Year / 23").And.Not.Member("Previous Year / 23"), "EquityAndLiabilities, current year only")
         MyProject.Forms.frmValidation.Close()
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
@@ -152,7 +147,7 @@ Public Class FinancialStatementJobTests
         Dim back As New FpSpread
         Assert.That(back.OpenExcel(file), Iz.True)
         Dim rows = Enumerable.Range(0, back.ActiveSheet.RowCount).Select(Function(r) back.ActiveSheet.Cells(r, 0).Text.Trim).ToList()
-        Assert.That(rows, Has.Some.Contains("ShareCapital"))
+        Assert.That(rows, Has.Some.Contains("Share capital"))
         IO.Directory.Delete(dir, True)
     End Sub
 
@@ -257,7 +252,7 @@ Public Class FinancialStatementJobTests
         Assert.That(AnswerDialogs(Sub() Click(f.btnValidateData)), Iz.EqualTo({"Please Enter data and then Validate"}))
         f.sprRelatedPartyTransactions_Sheet1.Cells(0, 6).Text = "SaleOfProductMember"
         AnswerDialogs(Sub() Click(f.btnValidateData))
-        Assert.That(Listed(0, 1), Has.Some.EqualTo("NameOfRelatedParty / It is Mandatory"))
+        Assert.That(Listed(0, 1), Has.Some.EqualTo("Name of related party / It is Mandatory"))
         MyProject.Forms.frmValidation.Close()
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
