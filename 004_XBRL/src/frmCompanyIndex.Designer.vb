@@ -103,6 +103,12 @@ Partial Class frmCompanyIndex
         Me.chkManager = New System.Windows.Forms.CheckBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.mskDateOfSigningBalanceSheet = New System.Windows.Forms.MaskedTextBox()
+        Me.grpDirectorDetails = New System.Windows.Forms.GroupBox()
+        Me.sprDirectorDetails = New FarPoint.Win.Spread.FpSpread()
+        Me.sprDirectorDetails_Sheet1 = New FarPoint.Win.Spread.SheetView()
+        Me.grpPrincipalProduct = New System.Windows.Forms.GroupBox()
+        Me.sprPrincipalProduct = New FarPoint.Win.Spread.FpSpread()
+        Me.sprPrincipalProduct_Sheet1 = New FarPoint.Win.Spread.SheetView()
         Me.cboMaintainBookOnline = New System.Windows.Forms.ComboBox()
         Me.Label19 = New System.Windows.Forms.Label()
         Me.Label50 = New System.Windows.Forms.Label()
@@ -139,6 +145,12 @@ Partial Class frmCompanyIndex
         Me.Label34 = New System.Windows.Forms.Label()
         Me.pnlMain.SuspendLayout()
         Me.grpSignatories.SuspendLayout()
+        Me.grpDirectorDetails.SuspendLayout()
+        CType(Me.sprDirectorDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.sprDirectorDetails_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpPrincipalProduct.SuspendLayout()
+        CType(Me.sprPrincipalProduct, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.sprPrincipalProduct_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.Panel3.SuspendLayout()
@@ -172,6 +184,8 @@ Partial Class frmCompanyIndex
         Me.Panel3.BackColor = System.Drawing.Color.White
         Me.Panel3.Controls.Add(Me.grpFinancialStatment)
         Me.Panel3.Controls.Add(Me.grpSignatories)
+        Me.Panel3.Controls.Add(Me.grpDirectorDetails)
+        Me.Panel3.Controls.Add(Me.grpPrincipalProduct)
         Me.Panel3.Controls.Add(Me.rdoSignatoryDtls)
         Me.Panel3.Controls.Add(Me.rdoPrincipalDtls)
         Me.Panel3.Controls.Add(Me.rdoDirectorDtls)
@@ -1388,6 +1402,86 @@ Partial Class frmCompanyIndex
         Me.mskDateOfSigningBalanceSheet.Size = New System.Drawing.Size(80, 20)
         Me.mskDateOfSigningBalanceSheet.TabIndex = 5
         '
+        'grpDirectorDetails
+        '
+        Me.grpDirectorDetails.BackColor = System.Drawing.Color.Transparent
+        Me.grpDirectorDetails.Controls.Add(Me.sprDirectorDetails)
+        Me.grpDirectorDetails.Location = New System.Drawing.Point(2, 27)
+        Me.grpDirectorDetails.Name = "grpDirectorDetails"
+        Me.grpDirectorDetails.Size = New System.Drawing.Size(812, 290)
+        Me.grpDirectorDetails.TabIndex = 22
+        Me.grpDirectorDetails.TabStop = False
+        Me.grpDirectorDetails.Text = "Director Details"
+        Me.grpDirectorDetails.Visible = False
+        '
+        'sprDirectorDetails
+        '
+        Me.sprDirectorDetails.Location = New System.Drawing.Point(6, 19)
+        Me.sprDirectorDetails.Name = "sprDirectorDetails"
+        Me.sprDirectorDetails.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprDirectorDetails_Sheet1})
+        Me.sprDirectorDetails.Size = New System.Drawing.Size(800, 265)
+        Me.sprDirectorDetails.TabIndex = 0
+        '
+        'sprDirectorDetails_Sheet1
+        '
+        Me.sprDirectorDetails_Sheet1.Reset()
+        Me.sprDirectorDetails_Sheet1.SheetName = "Sheet1"
+        Me.sprDirectorDetails_Sheet1.ColumnCount = 8
+        Me.sprDirectorDetails_Sheet1.RowCount = 10
+        Me.sprDirectorDetails_Sheet1.Columns.Get(0).Label = "DIN"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(0).Width = 80.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(1).Label = "First Name"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(1).Width = 100.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(2).Label = "Middle Name"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(2).Width = 100.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(3).Label = "Last Name"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(3).Width = 100.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(4).Label = "Full Name"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(4).Width = 150.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(5).Label = "Designation"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(5).Width = 100.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(6).Label = "Date of Birth"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(6).Width = 80.0!
+        Me.sprDirectorDetails_Sheet1.Columns.Get(7).Label = "Qualification"
+        Me.sprDirectorDetails_Sheet1.Columns.Get(7).Width = 100.0!
+        '
+        'grpPrincipalProduct
+        '
+        Me.grpPrincipalProduct.BackColor = System.Drawing.Color.Transparent
+        Me.grpPrincipalProduct.Controls.Add(Me.sprPrincipalProduct)
+        Me.grpPrincipalProduct.Location = New System.Drawing.Point(2, 27)
+        Me.grpPrincipalProduct.Name = "grpPrincipalProduct"
+        Me.grpPrincipalProduct.Size = New System.Drawing.Size(812, 290)
+        Me.grpPrincipalProduct.TabIndex = 23
+        Me.grpPrincipalProduct.TabStop = False
+        Me.grpPrincipalProduct.Text = "Principal Product && Services"
+        Me.grpPrincipalProduct.Visible = False
+        '
+        'sprPrincipalProduct
+        '
+        Me.sprPrincipalProduct.Location = New System.Drawing.Point(6, 19)
+        Me.sprPrincipalProduct.Name = "sprPrincipalProduct"
+        Me.sprPrincipalProduct.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprPrincipalProduct_Sheet1})
+        Me.sprPrincipalProduct.Size = New System.Drawing.Size(800, 265)
+        Me.sprPrincipalProduct.TabIndex = 0
+        '
+        'sprPrincipalProduct_Sheet1
+        '
+        Me.sprPrincipalProduct_Sheet1.Reset()
+        Me.sprPrincipalProduct_Sheet1.SheetName = "Sheet1"
+        Me.sprPrincipalProduct_Sheet1.ColumnCount = 5
+        Me.sprPrincipalProduct_Sheet1.RowCount = 10
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(0).Label = "ITC Code"
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(0).Width = 100.0!
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(1).Label = "Description of Product or Services"
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(1).Width = 300.0!
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(2).Label = "Unit of Measurement"
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(2).Width = 130.0!
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(3).Label = "Turnover"
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(3).Width = 130.0!
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(4).Label = "Quantity"
+        Me.sprPrincipalProduct_Sheet1.Columns.Get(4).Width = 100.0!
+        '
         'lblUserID
         '
         Me.lblUserID.AutoSize = True
@@ -1431,6 +1525,12 @@ Partial Class frmCompanyIndex
         Me.Text = "Company Index"
         Me.grpSignatories.ResumeLayout(False)
         Me.grpSignatories.PerformLayout()
+        CType(Me.sprDirectorDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.sprDirectorDetails_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpDirectorDetails.ResumeLayout(False)
+        CType(Me.sprPrincipalProduct, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.sprPrincipalProduct_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpPrincipalProduct.ResumeLayout(False)
         Me.pnlMain.ResumeLayout(False)
         Me.pnlMain.PerformLayout()
         Me.Panel1.ResumeLayout(False)
@@ -1563,5 +1663,11 @@ Partial Class frmCompanyIndex
     Friend WithEvents chkManager As System.Windows.Forms.CheckBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents mskDateOfSigningBalanceSheet As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents grpDirectorDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents sprDirectorDetails As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDirectorDetails_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents grpPrincipalProduct As System.Windows.Forms.GroupBox
+    Friend WithEvents sprPrincipalProduct As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprPrincipalProduct_Sheet1 As FarPoint.Win.Spread.SheetView
 
 End Class

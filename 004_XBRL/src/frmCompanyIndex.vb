@@ -8,6 +8,9 @@ Public Class frmCompanyIndex
     ' CompanyID of the company shown in the company info group; 0 while a new company is entered.
     Dim intShownCompanyID As Integer
     Dim blnFormLoading As Boolean
+    ' The table columns that the Director Details and Principal Product & Services grids show, in order.
+    Dim strDirectorColumns() As String = {"DIN", "FirstName", "MiddleName", "LastName", "FullName", "Designation", "DOB", "Qualification"}
+    Dim strProductColumns() As String = {"ITCNumberOfProduct", "DescriptionOfProductOrServices", "UnitOfMeasurementOfPrincipalProductOrServices", "TurnoverOfPrincipalProductOrServices", "QuantityOfPrincipalProductOrServices"}
 
     Public Sub New()
         InitializeComponent()
@@ -24,6 +27,7 @@ Public Class frmCompanyIndex
         lblDataImporting.Visible = False
         blnFormLoading = False
         Call LoadCompanyList("")
+        Call LoadDirectorAndProducts(0)
         Call LoadTaxonomy()
         Exit Sub
 ErrLabel:
@@ -54,6 +58,7 @@ ErrLabel:
 
     ''' <summary>
     ''' Fills the company list, optionally only the companies whose searched column starts with the text.
+    ''' A user other than ADMIN sees only the companies User Management permitted.
     ''' </summary>
     Private Sub LoadCompanyList(ByVal strSearchText As String)
         Dim strColumn As String = "CompanyName"
@@ -67,9 +72,11 @@ ErrLabel:
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
-        StrSql = "Select CompanyID,CompanyName From [CompanyInfo] Where " & strColumn & " Like @SearchText + '%' Order By CompanyName"
-        Dim da As New SqlDataAdapter(StrSql, cnDraleTix)
+        StrSql = "Select CompanyID,CompanyName From [CompanyInfo] Where " & strColumn & " Like @SearchText + '%'"
+        If Not blnAdminLevel Then StrSql = StrSql & " And CompanyID In (Select CompanyID From [User Permissions] Where Upper(UserID) = @UserID And Permission = 1)"
+        Dim da As New SqlDataAdapter(StrSql & " Order By CompanyName", cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@SearchText", strSearchText)
+        da.SelectCommand.Parameters.AddWithValue("@UserID", UCase(strLoginUserName))
         Dim dt As New DataTable
         da.Fill(dt)
         lstCompanyList.Items.Clear()
@@ -163,10 +170,16 @@ ErrLabel:
                 cboMaintainBookOnline.Text = .Item("WhetherCompanyIsMaintainingBooksOfAccountAndOtherRelevantBooksAndPapersInElectronicForm").ToString
                 txtNoOfEmployee.Text = .Item("NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear").ToString
                 cboPublishedSustainabilityReport.Text = .Item("WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear").ToString
+                chkDirector.Checked = .Item("SignatoryDirector").ToString = "True"
+                chkManager.Checked = .Item("SignatoryManager").ToString = "True"
+                chkCS.Checked = .Item("SignatoryCS").ToString = "True"
+                chkCFO.Checked = .Item("SignatoryCFO").ToString = "True"
+                mskDateOfSigningBalanceSheet.Text = .Item("DateOfSigningBalanceSheet").ToString
             End With
         Else
             Call ClearDocumentInfo()
         End If
+        Call LoadDirectorAndProducts(CompanyID)
 
         intShownCompanyID = CompanyID
         intCompanyID = CompanyID
@@ -183,6 +196,81 @@ ErrLabel:
         For Each ctl As Control In grpFinancialStatment.Controls
             If TypeOf ctl Is TextBox Or TypeOf ctl Is MaskedTextBox Or TypeOf ctl Is ComboBox Then ctl.Text = ""
         Next
+        mskDateOfSigningBalanceSheet.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Shows the company's directors and its principal products for the chosen year in their grids.
+    ''' </summary>
+    Private Sub LoadDirectorAndProducts(ByVal CompanyID As Integer)
+        Call LoadGrid(sprDirectorDetails_Sheet1, strDirectorColumns, "Director Details", "CompanyID = @CompanyID", CompanyID)
+        Call LoadGrid(sprPrincipalProduct_Sheet1, strProductColumns, "Details of Product And ServicesFY12", "CompanyID = @CompanyID And FY = @FY", CompanyID)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the grids for the shown company: its directors (a director without a full name gets the
+    ''' names given), and its principal products for the chosen year and nature of report.
+    ''' </summary>
+    Private Sub SaveDirectorAndProducts()
+        Call SaveGrid(sprDirectorDetails_Sheet1, strDirectorColumns, "Director Details", "CompanyID = @CompanyID",
+                      Sub(dr) If dr("FullName") = "" Then dr("FullName") = Trim(Replace(dr("FirstName") & " " & dr("MiddleName") & " " & dr("LastName"), "  ", " ")))
+        Call SaveGrid(sprPrincipalProduct_Sheet1, strProductColumns, "Details of Product And ServicesFY12", "CompanyID = @CompanyID And FY = @FY",
+                      Sub(dr)
+                          dr("FY") = cboFinancialYear.Text
+                          dr("YearDetail") = cboFinancialYear.Text
+                          dr("ReportType") = IIf(Trim(cboNatureOfReport.Text) = "Consolidated", 1, 0)
+                      End Sub)
+    End Sub
+
+    ' A command on the table's rows of the company for the chosen year (@CompanyID, @FY).
+    Private Function GridCommand(ByVal strSqlText As String, ByVal CompanyID As Integer) As SqlCommand
+        Dim cmd As New SqlCommand(strSqlText, cnDraleTix)
+        cmd.Parameters.AddWithValue("@CompanyID", CompanyID)
+        cmd.Parameters.AddWithValue("@FY", cboFinancialYear.Text)
+        Return cmd
+    End Function
+
+    ''' <summary>
+    ''' Fills the grid with the table's rows that strWhere selects, one grid column a table column, and
+    ''' keeps an empty row below them.
+    ''' </summary>
+    Private Sub LoadGrid(ByVal Sheet As FarPoint.Win.Spread.SheetView, ByVal strColumns() As String, ByVal strTable As String, ByVal strWhere As String, ByVal CompanyID As Integer)
+        Dim dt As New DataTable
+        Dim da As New SqlDataAdapter(GridCommand("Select * From [" & strTable & "] Where " & strWhere & " Order By ID", CompanyID))
+        da.Fill(dt)
+        Sheet.ClearRange(0, 0, Sheet.RowCount, Sheet.ColumnCount, True)
+        If Sheet.RowCount <= dt.Rows.Count Then Sheet.RowCount = dt.Rows.Count + 1
+        For intRow As Integer = 0 To dt.Rows.Count - 1
+            For intCol As Integer = 0 To strColumns.Length - 1
+                Sheet.Cells(intRow, intCol).Text = dt.Rows(intRow)(strColumns(intCol)).ToString
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the table's rows of the shown company that strWhere selects by the grid's filled rows;
+    ''' Complete fills in a row's other columns.
+    ''' </summary>
+    Private Sub SaveGrid(ByVal Sheet As FarPoint.Win.Spread.SheetView, ByVal strColumns() As String, ByVal strTable As String, ByVal strWhere As String, ByVal Complete As Action(Of DataRow))
+        GridCommand("Delete From [" & strTable & "] Where " & strWhere, intShownCompanyID).ExecuteNonQuery()
+        Dim dt As New DataTable
+        Dim da As New SqlDataAdapter(GridCommand("Select * From [" & strTable & "] Where " & strWhere, intShownCompanyID))
+        da.Fill(dt)
+        For intRow As Integer = 0 To Sheet.RowCount - 1
+            Dim dr As DataRow = dt.NewRow
+            Dim blnFilled As Boolean = False
+            For intCol As Integer = 0 To strColumns.Length - 1
+                dr(strColumns(intCol)) = Trim(Sheet.Cells(intRow, intCol).Text)
+                If dr(strColumns(intCol)) <> "" Then blnFilled = True
+            Next
+            If blnFilled Then
+                dr("CompanyID") = intShownCompanyID
+                Complete(dr)
+                dt.Rows.Add(dr)
+            End If
+        Next
+        Dim cmdBld As New SqlCommandBuilder(da)
+        da.Update(dt)
     End Sub
 
     Private Sub btnAddSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddSave.Click
@@ -194,8 +282,8 @@ ErrLabel:
     End Sub
 
     ''' <summary>
-    ''' Saves the shown company (a new row in CompanyInfo when none is shown) and its document info
-    ''' for the chosen year, then lists and selects it.
+    ''' Saves the shown company (a new row in CompanyInfo when none is shown), its document info and
+    ''' signatories for the chosen year, its directors and principal products, then lists and selects it.
     ''' </summary>
     Public Sub SaveCompanyInfo()
         On Error GoTo ErrLabel
@@ -274,9 +362,15 @@ ErrLabel:
         dr("WhetherCompanyIsMaintainingBooksOfAccountAndOtherRelevantBooksAndPapersInElectronicForm") = cboMaintainBookOnline.Text
         dr("NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear") = txtNoOfEmployee.Text
         dr("WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear") = cboPublishedSustainabilityReport.Text
+        dr("SignatoryDirector") = chkDirector.Checked
+        dr("SignatoryManager") = chkManager.Checked
+        dr("SignatoryCS") = chkCS.Checked
+        dr("SignatoryCFO") = chkCFO.Checked
+        dr("DateOfSigningBalanceSheet") = mskDateOfSigningBalanceSheet.Text
         dt.Rows.Add(dr)
         cmdBld = New SqlCommandBuilder(da)
         da.Update(dt)
+        Call SaveDirectorAndProducts()
 
         Dim intSavedCompanyID As Integer = intShownCompanyID
         Call LoadCompanyList("")
@@ -298,6 +392,7 @@ ErrLabel:
         Next
         Call ClearDocumentInfo()
         intShownCompanyID = 0
+        Call LoadDirectorAndProducts(0)
         lstCompanyList.SelectedItems.Clear()
     End Sub
 
@@ -324,9 +419,58 @@ ErrLabel:
         Call LogError(Err.Description, "frmCompanyIndex_ToolStripDeleteCompany_Click")
     End Sub
 
-    Private Sub rdoFinStatment_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoFinStatment.CheckedChanged, rdoSignatoryDtls.CheckedChanged
+    Private Sub rdoFinStatment_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoFinStatment.CheckedChanged, rdoSignatoryDtls.CheckedChanged, rdoDirectorDtls.CheckedChanged, rdoPrincipalDtls.CheckedChanged
         grpFinancialStatment.Visible = rdoFinStatment.Checked
         grpSignatories.Visible = rdoSignatoryDtls.Checked
+        grpDirectorDetails.Visible = rdoDirectorDtls.Checked
+        grpPrincipalProduct.Visible = rdoPrincipalDtls.Checked
+    End Sub
+
+    Private Sub btnMaintainBooksDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMaintainBooksDetails.Click
+        frmCompanyOtherGeneralInfo.Show()
+        frmCompanyOtherGeneralInfo.BringToFront()
+    End Sub
+
+    ' The toolbar's buttons do what the main menu's items of the same name do.
+    Private Sub toolStripSheduleApplicability_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolStripSheduleApplicability.Click
+        frmScheduleApplicability.Show()
+        frmScheduleApplicability.BringToFront()
+    End Sub
+
+    Private Sub ToolStripCreateInstanceDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripCreateInstanceDocument.Click
+        frmMainForm.CreateXBRLInstanceDocumentToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub ToolStripAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripAbout.Click
+        frmAbout.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Starts the database tool beside the program for its unattended backup, which backs up to the
+    ''' folder it keeps (asking for one the first time).
+    ''' </summary>
+    Private Sub ToolStripAutobackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripAutobackup.Click
+        On Error GoTo ErrLabel
+        Process.Start(Application.StartupPath & "\XBRLDatabseUpdate.exe", "BackUpFromXBRL")
+        Exit Sub
+ErrLabel:
+        Call LogError(Err.Description, "frmCompanyIndex_ToolStripAutobackup_Click")
+    End Sub
+
+    Private Sub ToolStripOnlineUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripOnlineUpdate.Click
+        frmMainForm.OnlineUpdateGalreRenXBRLToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub ToolStripHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripHelp.Click
+        frmMainForm.GalreRenXBRLUserGuideToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub ToolimportCompanyfromBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolimportCompanyfromBackup.Click
+        frmMainForm.ImportCompanyFromBackup.PerformClick()
+    End Sub
+
+    Private Sub ToolStripExcelTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripExcelTemplate.Click
+        frmMainForm.GalreRenXBRLExcelTemplateToolStripMenuItem.PerformClick()
     End Sub
 
     Private Sub btnAutoFill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAutoFill.Click, LinkLabel1.Click

@@ -179,7 +179,12 @@ CREATE TABLE [dbo].[Company Document Info] (
     [SRNNo] nvarchar(max) NULL,
     [TypeOfBalanceSheet] nvarchar(max) NULL,
     [TypeOfCashFlow] nvarchar(max) NULL,
-    [TypeOfPLStatement] nvarchar(max) NULL
+    [TypeOfPLStatement] nvarchar(max) NULL,
+    [SignatoryDirector] bit NULL,
+    [SignatoryManager] bit NULL,
+    [SignatoryCS] bit NULL,
+    [SignatoryCFO] bit NULL,
+    [DateOfSigningBalanceSheet] nvarchar(10) NULL
 )
 CREATE TABLE [dbo].[CompanyInfo] (
     [CompanyID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -867,18 +872,14 @@ CREATE TABLE [dbo].[Details of Product And Services - Other Info FY12] (
 CREATE TABLE [dbo].[Details of Product And ServicesFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [CompanyID] bigint NULL,
-    [ContextRefence] nvarchar(max) NULL,
-    [DescriptionOfNatureOfRelatedPartyRelationship] nvarchar(max) NULL,
-    [ElementName] nvarchar(max) NULL,
-    [NameOfKeyManagerialPersonnelOrDirector] nvarchar(max) NULL,
-    [NameofDirector] nvarchar(max) NULL,
-    [PrincipalDueRemainingUnpaid] nvarchar(max) NULL,
-    [TAGName] nvarchar(max) NULL,
-    [NameOfCostAuditorOrCostAuditorsFirm] nvarchar(max) NULL,
-    [NameOfManufacturedProduct] nvarchar(max) NULL,
-    [NameOfManufacturedProductOrService] nvarchar(max) NULL,
-    [NameOfProductOrActivityGroup] nvarchar(max) NULL,
-    [NameOfService] nvarchar(max) NULL
+    [FY] nvarchar(10) NULL,
+    [YearDetail] nvarchar(10) NULL,
+    [ReportType] bit NULL,
+    [ITCNumberOfProduct] nvarchar(max) NULL,
+    [DescriptionOfProductOrServices] nvarchar(max) NULL,
+    [UnitOfMeasurementOfPrincipalProductOrServices] nvarchar(max) NULL,
+    [TurnoverOfPrincipalProductOrServices] nvarchar(max) NULL,
+    [QuantityOfPrincipalProductOrServices] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[DetailsAuditorFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
