@@ -451,7 +451,7 @@ ErrLabel:
     ''' </summary>
     Private Sub ToolStripAutobackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripAutobackup.Click
         On Error GoTo ErrLabel
-        Process.Start(Application.StartupPath & "\XBRLDatabseUpdate.exe", "BackUpFromXBRL")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "XBRLDatabseUpdate.exe"), "BackUpFromXBRL")
         Exit Sub
 ErrLabel:
         Call LogError(Err.Description, "frmCompanyIndex_ToolStripAutobackup_Click")
