@@ -22,9 +22,11 @@ Public Class CompanyIndexTests
         Assert.That(DRALETIX.intCompanyID, Iz.EqualTo(1))
     End Sub
 
+    ' Selecting a company enabled the main window's menu: later fixtures get a new main window.
     <OneTimeTearDown>
     Public Sub CloseIndex()
         MyProject.Forms.frmCompanyIndex = Nothing
+        MyProject.Forms.frmMainForm = Nothing
     End Sub
 
     ' The company index as the program shows it after login; a new one, as after a restart, when asked.
