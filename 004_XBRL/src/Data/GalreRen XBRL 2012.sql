@@ -606,7 +606,16 @@ CREATE TABLE [dbo].[Cost - ProductOrActivityGroupDetails2015] (
     [NameOfManufacturedProduct] nvarchar(max) NULL,
     [NameOfManufacturedProductOrService] nvarchar(max) NULL,
     [NameOfProductOrActivityGroup] nvarchar(max) NULL,
-    [NameOfService] nvarchar(max) NULL
+    [NameOfService] nvarchar(max) NULL,
+    [SelectSectorForClassifyingManufacturedProductOrService] nvarchar(max) NULL,
+    [CETACodeOfManufacturedProduct] nvarchar(max) NULL,
+    [SubheadingOfCETACode] nvarchar(max) NULL,
+    [ServiceCode] nvarchar(max) NULL,
+    [SubheadingOfServiceCode] nvarchar(max) NULL,
+    [WhetherProductOrActivityGroupCoveredUnderCostAudit] nvarchar(max) NULL,
+    [WhetherPreviousYearFiguresAreReported] nvarchar(max) NULL,
+    [DetailsForNotReportingPreviousYearFiguresExplanatory] nvarchar(max) NULL,
+    [NetOperationalRevenueOfManufacturedProductOrService] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[Cost - ProductOrActivityGroupFindAnnexure] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -970,7 +979,25 @@ CREATE TABLE [dbo].[DetailsOfClassesOfShareCapitalFY12] (
     [MemberName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
     [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
-    [ScheduleName] nvarchar(max) NULL
+    [ScheduleName] nvarchar(max) NULL,
+    [EquityShares2Member] nvarchar(max) NULL,
+    [EquityShares3Member] nvarchar(max) NULL,
+    [EquityShares4Member] nvarchar(max) NULL,
+    [EquityShares5Member] nvarchar(max) NULL,
+    [EquityShares6Member] nvarchar(max) NULL,
+    [EquityShares7Member] nvarchar(max) NULL,
+    [EquityShares8Member] nvarchar(max) NULL,
+    [EquityShares9Member] nvarchar(max) NULL,
+    [EquityShares10Member] nvarchar(max) NULL,
+    [PreferenceShares2Member] nvarchar(max) NULL,
+    [PreferenceShares3Member] nvarchar(max) NULL,
+    [PreferenceShares4Member] nvarchar(max) NULL,
+    [PreferenceShares5Member] nvarchar(max) NULL,
+    [PreferenceShares6Member] nvarchar(max) NULL,
+    [PreferenceShares7Member] nvarchar(max) NULL,
+    [PreferenceShares8Member] nvarchar(max) NULL,
+    [PreferenceShares9Member] nvarchar(max) NULL,
+    [PreferenceShares10Member] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[DetailsOfEveryClassOfDebenture] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -1154,7 +1181,14 @@ CREATE TABLE [dbo].[DetailsOfShareHoldingFivePercentFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [TypeOfShare] nvarchar(max) NULL,
+    [NameOfShareholder] nvarchar(max) NULL,
+    [CINOfShareholder] nvarchar(max) NULL,
+    [PANOfShareholder] nvarchar(max) NULL,
+    [CountryOfIncorporationOrResidenceOfShareholder] nvarchar(max) NULL,
+    [NumberOfSharesHeldInCompany] nvarchar(max) NULL,
+    [PercentageOfShareholdingInCompany] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[DetailsOfSignatoriesDirector] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2509,7 +2543,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfGoodsPurchasedFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [DescriptionOfGoodsPurchased] nvarchar(max) NULL,
+    [GoodsPurchased] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2533,7 +2569,10 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfManufacturedAndTradedGood
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [AmountOfSales] nvarchar(max) NULL,
+    [AmountOfClosingInventory] nvarchar(max) NULL,
+    [AmountOfOpeningInventory] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2557,7 +2596,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradin
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [AmountOfPurchasesOfTradedGoods] nvarchar(max) NULL,
+    [AmountOfSalesOfTradedGoods] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2580,7 +2621,8 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12]
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [DescriptionOfRawMaterialsCategory] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAndComponentsConsumedFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2595,7 +2637,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAnd
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [ValueConsumed] nvarchar(max) NULL,
+    [PercentageOfConsumption] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfWorkInProgressFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -2617,7 +2661,9 @@ CREATE TABLE [dbo].[NotesAdditionalInformationDetailsOfWorkInProgressFY12] (
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [DescriptionOfWorkInProgress] nvarchar(max) NULL,
+    [WorkInProgress] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesAmalgamationDiscloserFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -4456,7 +4502,9 @@ CREATE TABLE [dbo].[NotesSubclassificationFY12-LoansAndAdvancesFY12] (
     [ContextRefence] nvarchar(max) NULL,
     [ElementName] nvarchar(max) NULL,
     [TAGName] nvarchar(max) NULL,
-    [TableName] nvarchar(max) NULL
+    [TableName] nvarchar(max) NULL,
+    [DetailsOfLoansAndAdvancesToRelatedParties] nvarchar(max) NULL,
+    [NatureOfOtherLoansAndAdvances] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesSubclassificationFY12-LoansAndAdvancesFY12Summary] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
