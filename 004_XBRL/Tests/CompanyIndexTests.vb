@@ -9,10 +9,13 @@ Imports XBRL.My
 Public Class CompanyIndexTests
     Const FY As String = "2025-2026"
 
-    ' The program's own schema; company 1, standalone, added through the index as ADMIN.
+    ' The program's own database (schema and taxonomy rows); company 1, standalone, added through the
+    ' index as ADMIN in DEMO.
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        TestSupport.OpenFreshDatabase("CompanyIndexTests", File.ReadAllText(Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
+        TestSupport.OpenFreshDatabase("CompanyIndexTests", TaxonomyTests.Script("GalreRen XBRL 2012.sql"), TaxonomyTests.Script("GalreRen XBRL 2012 Taxonomy.sql"))
+        TaxonomyTests.LoadTaxonomy()
+        DRALETIX.LicenseType = DRALETIX.License_Type.DEMO_ACTIVE
         DRALETIX.blnAdminLevel = True
         DRALETIX.strLoginUserName = "ADMIN"
         Dim ci = Index()
@@ -22,11 +25,16 @@ Public Class CompanyIndexTests
         Assert.That(DRALETIX.intCompanyID, Iz.EqualTo(1))
     End Sub
 
-    ' Selecting a company enabled the main window's menu: later fixtures get a new main window.
+    ' Selecting a company enabled the main window's menu: later fixtures get a new main window, and
+    ' no taxonomy loaded.
     <OneTimeTearDown>
     Public Sub CloseIndex()
         MyProject.Forms.frmCompanyIndex = Nothing
         MyProject.Forms.frmMainForm = Nothing
+        DRALETIX.dtBusinessRule = New DataTable : DRALETIX.dtBusinessRuleCost = New DataTable
+        DRALETIX.dtTaxonomy = New DataTable : DRALETIX.dtTaxonomyCost = New DataTable
+        DRALETIX.dtLabelDefination = New DataTable : DRALETIX.dtLabelDefinationCost = New DataTable
+        DRALETIX.dtMandatory = New DataTable : DRALETIX.dtMandatoryCost = New DataTable
     End Sub
 
     ' The company index as the program shows it after login; a new one, as after a restart, when asked.
@@ -43,6 +51,11 @@ Public Class CompanyIndexTests
         ci.lstCompanyList.Handle.ToString()
         ci.lstCompanyList.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = name).Selected = True
     End Sub
+
+    ' The controls of a window, nested ones too.
+    Private Shared Function Inside(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Inside(k)))
+    End Function
 
     <Test>
     Public Sub CreateInstanceDocumentButtonOpensTheGenerator()
@@ -65,10 +78,11 @@ Public Class CompanyIndexTests
         Assert.That(ci.mskDateOfSigningBalanceSheet.Text, Iz.EqualTo("20/05/2026"))
     End Sub
 
-    ' A director typed into the Director Details grid and saved with the company is what the Directors'
-    ' report loads with "Load From Director Detail".
+    ' A director typed into the Director Details grid and saved with the company is written by the
+    ' generator's signatory block, once a signatory row of the year names him (as the Excel import's
+    ' signatory sheet writes it).
     <Test>
-    Public Sub DirectorSavedWithTheCompanyReachesItsReaders()
+    Public Sub DirectorReachesTheGeneratorsSignatoryBlock()
         Dim ci = Index()
         SelectCompany(ci, "Alpha Ltd")
         ci.rdoDirectorDtls.Checked = True
@@ -78,14 +92,35 @@ Public Class CompanyIndexTests
             .Cells(0, 3).Text = "Shah"
             .Cells(0, 5).Text = "Director"
         End With
+        ci.chkDirector.Checked = True
+        ci.mskStartDate.Text = "01/04/2025"
+        ci.mskEndDate.Text = "31/03/2026"
         TestSupport.Click(ci.btnAddSave)
         Assert.That(TestSupport.Exec("SELECT FullName FROM [Director Details] WHERE CompanyID = 1 AND DIN = @p0", "01234567"), Iz.EqualTo("Ravi Shah"))
-        Assert.That(ci.sprDirectorDetails_Sheet1.Cells(0, 4).Text, Iz.EqualTo("Ravi Shah"))
-        Dim report As New FrmDisclosuresDirectorsReport
-        TestSupport.Open(report)
-        TestSupport.Click(report.btnLoadFromDirectorDetail)
-        Assert.That({report.SprDirecorReport_Sheet1.Cells(0, 0).Text, report.SprDirecorReport_Sheet1.Cells(0, 3).Text, report.SprDirecorReport_Sheet1.Cells(0, 4).Text}, Iz.EqualTo({"Ravi", "Director", "01234567"}))
-        report.Close()
+        TestSupport.Exec("INSERT INTO [Signatory Director] (CompanyID, FY, ReportType, DirectorName, DateOfSigning) VALUES (1, @p0, 0, @p1, @p2)", FY, "Ravi Shah", "20/05/2026")
+
+        Dim xml = Path.Combine(Path.GetTempPath(), "h19-" & Guid.NewGuid().ToString("N") & ".xml")
+        Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "temp"))
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim gen = MyProject.Forms.frmGenerateInstanceDocument
+        Try
+            TestSupport.AnswerDialogs(Sub() gen.Show())
+            TestSupport.AnswerDialogs(Sub() TestSupport.Click(gen.btnGenerateFinancialStatementInstanceDocument),
+                                      answerWindow:=Sub(f)
+                                                        If f.GetType().Name <> "DialogForm" Then f.Close() : Return
+                                                        Inside(f).OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = xml
+                                                        Inside(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = "Save").PerformClick()
+                                                    End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            gen.Close()
+        End Try
+        Dim text = File.ReadAllText(xml)
+        Dim context = "contextRef=""D2026-DetailsOfDirectorsSigningFinancialStatementsTable1"">"
+        StringAssert.Contains(context & "Ravi</in-gaap:FirstNameOfDirector>", text)
+        StringAssert.Contains(context & "01234567</in-gaap:DirectorIdentificationNumberOfDirector>", text)
+        StringAssert.Contains(context & "2026-05-20</in-gaap:DateOfSigningOfFinancialStatementsByDirector>", text)
     End Sub
 
     ' A product row typed for the year is saved under the keys the generator reads it by (company, FY,
