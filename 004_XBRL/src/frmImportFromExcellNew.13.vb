@@ -94,7 +94,7 @@ Partial Public Class frmImportFromExcellNew
                         ImportDocumentInfo("Company Document Info", 2)
 
                         Sheet = excel.Sheets.Item(3)
-                        ImportDetailsOfPrincipalProduct("Details of Product And Services", 3)
+                        ImportDetailsOfPrincipalProduct("Details of Product And ServicesFY12", 3)
                     End If
 
                 ' Sheets.Item raises an error for a name that is not in the workbook. Passing the

@@ -66,7 +66,7 @@ Partial Public Class frmImportFromExcellOld
                         ImportDocumentInfo("Company Document Info", 2)
 
                         Sheet = excel.Sheets(3)
-                        ImportDetailsOfPrincipalProduct("Details of Product And Services", 3)
+                        ImportDetailsOfPrincipalProduct("Details of Product And ServicesFY12", 3)
                     End If
                 Case "[100100] Balance Sheet"
                     If sprSchedule_Sheet1.Cells(i, 0).Value = True Then
