@@ -136,7 +136,9 @@ Public Class SchemaSweepTests
         Return f
     End Function
 
-    <Test>
+    ' About 70 forms, some with many detail grids: longer than test.sh's default of 5 minutes a test
+    ' on a slow machine.
+    <Test, Timeout(900000)>
     Public Sub EveryMenuFormSavesItsGridsAndTheValuesComeBack()
         Dim failed As New List(Of String)
         Dim notBack As New List(Of String)
