@@ -13,22 +13,16 @@ Imports XBRL
 Public Class SchemaSweepTests
     Const Entry As String = "17"
 
-    ' Issue 18 gives these forms their grid layouts and their tables the columns; until then their
-    ' blank grids save nothing.
-    Shared ReadOnly Issue18 As String() = {"frmNotesSubclassification", "frmShareCapital", "frmAdditionalDetIncomeTaxStmt", "frmCostProductActivityGroup"}
-
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        TestSupport.OpenFreshDatabase("SchemaSweepTests", IO.File.ReadAllText(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
+        TestSupport.OpenFreshDatabase("SchemaSweepTests", TaxonomyTests.Script("GalreRen XBRL 2012.sql"), TaxonomyTests.Script("GalreRen XBRL 2012 Taxonomy.sql"))
         DRALETIX.intCompanyID = 17
         DRALETIX.strFY = "2025-2026"
         DRALETIX.strPreviousYear = "2024-2025"
         DRALETIX.intNatureOfReport = 0
-        ' The taxonomy, label and rule tables the forms look elements up in, loaded from the schema
-        ' as the company index loads them at the program's start.
-        Using index As New frmCompanyIndex
-            GetType(frmCompanyIndex).GetMethod("LoadTaxonomy", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(index, Nothing)
-        End Using
+        ' The taxonomy, label and rule tables the forms look elements up in, as the company index
+        ' loads them at the program's start.
+        TaxonomyTests.LoadTaxonomy()
     End Sub
 
     ' The forms that frmMainForm's event handlers open: each call or New in a handler's body that
@@ -147,7 +141,7 @@ Public Class SchemaSweepTests
             Dim f = DirectCast(Activator.CreateInstance(t), Form)
             Dim dataEntry = Sheets(f).Any() AndAlso SaveButtons(f).Any()
             f.Dispose()
-            If Not dataEntry OrElse Issue18.Contains(t.Name) Then Continue For
+            If Not dataEntry Then Continue For
             swept += 1
             f = OpenForm(t)
             Dim typed = FillAndSave(f, failed)
