@@ -1283,10 +1283,12 @@ Partial Class frmAdditionalDetIncomeTaxStmt
         Me.sprGoodsTraded_Sheet1.ColumnHeader.Cells.Get(0, 5).Value = "Amount Of Purchases Of Traded Goods"
         Me.sprGoodsTraded_Sheet1.Columns.Get(5).CellType = NumberCellTypeGoodsTraded
         Me.sprGoodsTraded_Sheet1.Columns.Get(5).Tag = "AmountOfPurchasesOfTradedGoods"
+        Me.sprGoodsTraded_Sheet1.Columns.Get(5).Visible = False
         Me.sprGoodsTraded_Sheet1.Columns.Get(5).Width = 120!
         Me.sprGoodsTraded_Sheet1.ColumnHeader.Cells.Get(0, 6).Value = "Amount Of Sales Of Traded Goods"
         Me.sprGoodsTraded_Sheet1.Columns.Get(6).CellType = NumberCellTypeGoodsTraded
         Me.sprGoodsTraded_Sheet1.Columns.Get(6).Tag = "AmountOfSalesOfTradedGoods"
+        Me.sprGoodsTraded_Sheet1.Columns.Get(6).Visible = False
         Me.sprGoodsTraded_Sheet1.Columns.Get(6).Width = 120!
         Me.sprGoodsTraded.SetViewportLeftColumn(0, 0, 1)
         Me.sprGoodsTraded.SetActiveViewport(0, 0, -1)

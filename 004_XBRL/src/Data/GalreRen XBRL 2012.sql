@@ -4673,7 +4673,17 @@ CREATE TABLE [dbo].[NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [AllowancesForBadAndDoubtfulDebts] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByDirectors] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByDirectorsOtherOfficersOrOthers] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByFirmsInWhichAnyDirectorIsPartner] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByFirmsOrCompaniesInWhichAnyDirectorIsPartnerOrDirector] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByOtherOfficers] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByOthers] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByPrivateCompaniesInWhichAnyDirectorIsDirector] nvarchar(max) NULL,
+    [LongTermTradeReceivablesDueByPrivateCompaniesInWhichAnyDirectorIsMember] nvarchar(max) NULL,
+    [LongTermTradeReceivablesGross] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesSubclassificationFY12-DetailsTradeReceivablesFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -4724,7 +4734,20 @@ CREATE TABLE [dbo].[NotesSubclassificationFY12-DisclosurePreproducingPropertiesF
     [TAGName] nvarchar(max) NULL,
     [TableName] nvarchar(max) NULL,
     [ClassificationBasedOnTimePeriodMember] nvarchar(max) NULL,
-    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL
+    [ClassificationOfAssetsBasedOnSecurityMember] nvarchar(max) NULL,
+    [GrossExpenditureDuringYearOnPreproducingProperties] nvarchar(max) NULL,
+    [GrossTransferToPreproducingProperties] nvarchar(max) NULL,
+    [GrossTransferToStatementOfProfitAndLossPreproducingProperties] nvarchar(max) NULL,
+    [GrossOtherAdjustmentsPreproducingProperties] nvarchar(max) NULL,
+    [GrossChangesInPreproducingProperties] nvarchar(max) NULL,
+    [DepletionPreproducingProperties-Opening] nvarchar(max) NULL,
+    [DepletionExpenditureDuringYearOnPreproducingProperties] nvarchar(max) NULL,
+    [DepletionTransferToPreproducingProperties] nvarchar(max) NULL,
+    [DepletionDepreciationOrDepletionPreproducingProperties] nvarchar(max) NULL,
+    [DepletionTransferToStatementOfProfitAndLossPreproducingProperties] nvarchar(max) NULL,
+    [DepletionOtherAdjustmentsPreproducingProperties] nvarchar(max) NULL,
+    [DepletionChangesInPreproducingProperties] nvarchar(max) NULL,
+    [NetCarrying-Opening] nvarchar(max) NULL
 )
 CREATE TABLE [dbo].[NotesSubclassificationFY12-LoansAndAdvancesFY12] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
