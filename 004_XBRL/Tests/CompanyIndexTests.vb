@@ -53,10 +53,6 @@ Public Class CompanyIndexTests
     End Sub
 
     ' The controls of a window, nested ones too.
-    Private Shared Function Inside(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Inside(k)))
-    End Function
-
     <Test>
     Public Sub CreateInstanceDocumentButtonOpensTheGenerator()
         Dim ci = Index()
@@ -109,8 +105,8 @@ Public Class CompanyIndexTests
             TestSupport.AnswerDialogs(Sub() TestSupport.Click(gen.btnGenerateFinancialStatementInstanceDocument),
                                       answerWindow:=Sub(f)
                                                         If f.GetType().Name <> "DialogForm" Then f.Close() : Return
-                                                        Inside(f).OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = xml
-                                                        Inside(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = "Save").PerformClick()
+                                                        AllControls(f).OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = xml
+                                                        AllControls(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = "Save").PerformClick()
                                                     End Sub)
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture

@@ -46,7 +46,7 @@ Public Class DesignerFormTests
     ' Presses Space on a grid's button cell, as a user opening its detail grid does.
     Private Shared Sub PressButtonCell(spread As FpSpread, row As Integer, col As Integer)
         spread.ActiveSheet.SetActiveCell(row, col)
-        Dim seen = TestSupport.AnswerDialogs(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {New KeyEventArgs(Keys.Space)}))
+        Dim seen = TestSupport.AnswerDialogs(Sub() PressKey(spread, Keys.Space))
         Assert.That(seen, Iz.Empty, "messages opening the detail grid")
     End Sub
 

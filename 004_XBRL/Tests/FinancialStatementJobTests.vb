@@ -41,17 +41,11 @@ Public Class FinancialStatementJobTests
         Return Enumerable.Range(0, s.RowCount).Where(Function(r) s.Cells(r, 0).Text <> "").Select(Function(r) String.Join(" / ", cols.Select(Function(c) s.Cells(r, c).Text.Trim))).ToList()
     End Function
 
-    ' Presses a grid's button cell as a mouse click does.
-    Private Shared Sub PressButton(f As Form, handler As String, spread As FpSpread, row As Integer, col As Integer)
-        Dim e = Activator.CreateInstance(GetType(EditorNotifyEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {row, col, Nothing}, Nothing)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {spread, e})
-    End Sub
-
     ' The reserves note's changes-in-reserves grid saved with Capital reserves 5000 + 1000 and
     ' Debenture redemption reserve 2000: the grid's own formulas close Reserves at 8000.
     Private Shared Sub SaveReserves()
         Dim n = Opened(Of frmNotesReservesAndSurplus)()
-        PressButton(n, "sprReservesAndSurplus_ButtonClicked", n.sprReservesAndSurplus, 2, 1)
+        ClickButtonCell(n, "sprReservesAndSurplus_ButtonClicked", n.sprReservesAndSurplus, 2, 1)
         Dim s = n.sprStatemetofChangesInReserves_Sheet1
         s.Cells(1, 1).Value = 5000
         s.Cells(1, 3).Value = 1000
@@ -151,14 +145,6 @@ Public Class FinancialStatementJobTests
         IO.Directory.Delete(dir, True)
     End Sub
 
-    Private Shared Function AllControls(c As Control) As List(Of Control)
-        Dim list As New List(Of Control)
-        For Each x As Control In c.Controls
-            list.Add(x)
-            list.AddRange(AllControls(x))
-        Next
-        Return list
-    End Function
 
     ' Revenue from sale of products saved in the subclassification note as gross 1111 less
     ' rebates 2222 (-1111) reaches the statement, and the statement's totals follow it.
@@ -229,7 +215,7 @@ Public Class FinancialStatementJobTests
     <Test>
     Public Sub CsrNetProfitsSubGridSavesAndDeletes()
         Dim f = Opened(Of FrmNotesCorporateSocialResposibility)()
-        PressButton(f, "sprCorporateSpecialResponsibility_ButtonClicked", f.sprCorporateSpecialResponsibility, 3, 1)
+        ClickButtonCell(f, "sprCorporateSpecialResponsibility_ButtonClicked", f.sprCorporateSpecialResponsibility, 3, 1)
         Assert.That(f.lblFYNetProfit.Text, Iz.EqualTo("2024-2025"))
         Dim s = f.sprNetProfitLast3FY_Sheet1
         s.Cells(0, 4).Value = 300

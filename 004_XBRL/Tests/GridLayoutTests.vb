@@ -9,8 +9,6 @@ Imports XBRL
 ' capital. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class GridLayoutTests
-    Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
     <OneTimeSetUp>
     Public Sub FreshDatabase()
         ' The program's own schema script, as its first run creates the database from it.
@@ -35,11 +33,6 @@ Public Class GridLayoutTests
     End Function
 
     ' Presses the button cell of a grid row, current-year column, through the form's handler.
-    Private Shared Sub RowButton(f As Form, handler As String, grid As FpSpread, row As Integer)
-        Dim e = Activator.CreateInstance(GetType(EditorNotifyEventArgs), Flags Or BindingFlags.Public, Nothing, {row, 1, Nothing}, Nothing)
-        f.GetType().GetMethod(handler, Flags).Invoke(f, {grid, e})
-    End Sub
-
     Private Shared Function RowOf(sheet As SheetView, element As String) As Integer
         For r = 0 To sheet.RowCount - 1
             If CStr(If(sheet.Cells(r, 0).Tag, sheet.Cells(r, 0).Text)).Trim = element Then Return r
@@ -70,7 +63,7 @@ Public Class GridLayoutTests
         Dim closing = RowOf(Open(Of frmShareCapital)().sprShareDetails_Sheet1, "ShareCapital-Closing *")
         Dim g = SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareDetails_Sheet1, Function(f) f.btnSaveClassShareCapital,
                                                   {(0, 1, "Equity"), (closing, 1, "500000"), (closing, 11, "100000")},
-                                                  Sub(f) RowButton(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 2))
+                                                  Sub(f) ClickButtonCell(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 2, 1))
         Assert.That({g.sprShareDetails_Sheet1.Cells(0, 0).Text.Trim, g.sprShareDetails_Sheet1.Cells(closing, 1).Text}, Iz.EqualTo({"TypeOfShare *", "500000"}))
         g.Close()
         Dim b = Open(Of frmBalanceSheet)()
@@ -83,7 +76,7 @@ Public Class GridLayoutTests
     Public Sub ShareholdingComesBack()
         Dim g = SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareholding_Sheet1, Function(f) f.btnSaveShareHolding,
                                                   {(0, 0, "Holder1Member"), (0, 3, "Asha Rao"), (0, 8, "12.5")},
-                                                  Sub(f) RowButton(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 5))
+                                                  Sub(f) ClickButtonCell(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 5, 1))
         Assert.That({g.sprShareholding_Sheet1.Cells(0, 0).Text, g.sprShareholding_Sheet1.Cells(0, 3).Text, g.sprShareholding_Sheet1.Cells(0, 8).Text}, Iz.EqualTo({"Holder1Member", "Asha Rao", "12.50"}))
         g.Close()
     End Sub
@@ -100,7 +93,7 @@ Public Class GridLayoutTests
     Public Sub RawMaterialsOpenFromTheirRowButton()
         Dim g = SaveAndReopen(Of frmAdditionalDetIncomeTaxStmt)(Function(f) f.sprRawMaterial_Sheet1, Function(f) f.btnSaveDetailsOfRawMaterial,
                                                                 {(0, 1, "Steel"), (0, 2, "300")},
-                                                                Sub(f) RowButton(f, "sprIncomeStatement_ButtonClicked", f.sprIncomeStatement, 38))
+                                                                Sub(f) ClickButtonCell(f, "sprIncomeStatement_ButtonClicked", f.sprIncomeStatement, 38, 1))
         Assert.That({g.grpDetailsOfRawMaterial.Text, g.sprRawMaterial_Sheet1.Cells(0, 1).Text, g.sprRawMaterial_Sheet1.Cells(0, 2).Text},
                     Iz.EqualTo({"Details of Raw Material Consumed For F.Y. 2024-2025", "Steel", "300.00"}))
         g.Close()
@@ -118,7 +111,7 @@ Public Class GridLayoutTests
     Public Sub LoansAndAdvancesOpenFromTheirRowButton()
         Dim g = SaveAndReopen(Of frmNotesSubclassification)(Function(f) f.sprLoansAndAdvances_Sheet1, Function(f) f.btnSaveLoansAndAdvances,
                                                             {(0, 0, "LongTermMember"), (0, 1, "OtherLoansAndAdvancesMember"), (0, 5, "900")},
-                                                            Sub(f) RowButton(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, 88))
+                                                            Sub(f) ClickButtonCell(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, 88, 1))
         Assert.That({g.lblFY4.Text, g.sprLoansAndAdvances_Sheet1.Cells(0, 1).Text, g.sprLoansAndAdvances_Sheet1.Cells(0, 5).Text},
                     Iz.EqualTo({"2024-2025", "OtherLoansAndAdvancesMember", "900.00"}))
         g.Close()
@@ -128,7 +121,7 @@ Public Class GridLayoutTests
     Public Sub ProvisionsScreenOpensFromItsRowButton()
         Dim f = Open(Of frmNotesSubclassification)()
         DRALETIX.intGroupBoxVisibleNo = 0
-        RowButton(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, RowOf(f.sprNotesSubclassification_Sheet1, "DisclosureOfBreakupOfProvisionsTable"))
+        ClickButtonCell(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, RowOf(f.sprNotesSubclassification_Sheet1, "DisclosureOfBreakupOfProvisionsTable"), 1)
         Assert.That({DRALETIX.intGroupBoxVisibleNo, CObj(DRALETIX.frmDiscloserFY)}, Iz.EqualTo({1, "2024-2025"}))
         Assert.That(XBRL.My.MyProject.Forms.frmNotesSubclasificationOne.Visible, Iz.True)
         XBRL.My.MyProject.Forms.frmNotesSubclasificationOne.Close()

@@ -81,7 +81,7 @@ Public Class ImportBackupTests
         frm.cboImportFY.SelectedItem = "2025-2026"
         ' The company's row is selected as the arrow key from its name to its PAN does.
         frm.sprAssesseeImport_Sheet1.SetActiveCell(0, 1)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.sprAssesseeImport, {New KeyEventArgs(Keys.Right)})
+        PressKey(frm.sprAssesseeImport, Keys.Right)
         seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportStandaloneDataFromBackup), "Yes")
         Assert.That(seen.Last(), Iz.EqualTo("Data Imported Successfully."))
         frm.Close()

@@ -98,7 +98,7 @@ Public Class ScheduleFormTests
     ' Presses Space on the Details button of the first party row, as a user opening its transactions.
     Private Shared Sub PressDetails(f As frmNoteRelatedParties)
         f.sprRelatedParty_Sheet1.SetActiveCell(0, 8)
-        TestSupport.AnswerDialogs(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.sprRelatedParty, {New KeyEventArgs(Keys.Space)}))
+        TestSupport.AnswerDialogs(Sub() PressKey(f.sprRelatedParty, Keys.Space))
         Assert.That(f.lblRowId.Text, Iz.EqualTo("0"), "the transactions of row 0 opened")
     End Sub
 

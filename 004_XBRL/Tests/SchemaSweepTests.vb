@@ -47,10 +47,6 @@ Public Class SchemaSweepTests
         Return forms
     End Function
 
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
     Private Shared Function SaveButtons(f As Form) As List(Of Button)
         Return AllControls(f).OfType(Of Button)().Where(Function(b) b.Text.Replace("&", "").Trim().StartsWith("Save", StringComparison.OrdinalIgnoreCase)).ToList()
     End Function
@@ -120,7 +116,7 @@ Public Class SchemaSweepTests
     Private Shared Sub PressButtonCell(spread As FpSpread, s As SheetView, r As Integer, c As Integer)
         spread.ActiveSheet = s
         s.SetActiveCell(r, c)
-        TestSupport.AnswerDialogs(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, {New KeyEventArgs(Keys.Space)}))
+        TestSupport.AnswerDialogs(Sub() PressKey(spread, Keys.Space))
     End Sub
 
     Private Shared Function OpenForm(t As Type) As Form

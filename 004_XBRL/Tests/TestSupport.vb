@@ -58,6 +58,22 @@ Friend Module TestSupport
         If Not f.IsHandleCreated Then GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
     End Sub
 
+    ' A control's controls and theirs, all the way down.
+    Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ' Raises a key on a control as the keyboard does (Space on a grid's button cell presses it).
+    Sub PressKey(c As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(key)})
+    End Sub
+
+    ' Calls the form's ButtonClicked handler for the grid's button cell at row, col, as a mouse click does.
+    Sub ClickButtonCell(f As Form, handler As String, spread As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
+        Dim e = Activator.CreateInstance(GetType(FarPoint.Win.Spread.EditorNotifyEventArgs), BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance, Nothing, {row, col, Nothing}, Nothing)
+        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {spread, e})
+    End Sub
+
     ' Runs action while a timer answers each modal window it opens: a message box's text is noted
     ' and its button named answer pressed (closed if none); any other window's type is noted and it
     ' is closed (a file dialog so cancels). Given answerWindow, each window goes to it instead.
