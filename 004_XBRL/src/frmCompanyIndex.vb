@@ -197,6 +197,10 @@ ErrLabel:
             If TypeOf ctl Is TextBox Or TypeOf ctl Is MaskedTextBox Or TypeOf ctl Is ComboBox Then ctl.Text = ""
         Next
         mskDateOfSigningBalanceSheet.Text = ""
+        chkDirector.Checked = False
+        chkManager.Checked = False
+        chkCS.Checked = False
+        chkCFO.Checked = False
     End Sub
 
     ''' <summary>
