@@ -7,8 +7,9 @@ Imports XBRL
 ' handler no item names included) keeps what is typed into its grids. Each editable value cell of
 ' each grid gets a value, each Save button is pressed (and again after each button cell of a grid
 ' opens its detail grid): no save may end in "does not belong to table" or "Data not Saved", and
-' values come back when the form is opened again. Needs the SQL Server stand-in on
-' 127.0.0.1:SQL_PORT; run under Xvfb.
+' values come back when the form is opened again. Issue 24: after Load and after each detail grid
+' opens, every locked column 0 cell whose Tag names an element shows a label. Needs the SQL Server
+' stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SchemaSweepTests
     Const Entry As String = "17"
@@ -119,6 +120,15 @@ Public Class SchemaSweepTests
         TestSupport.AnswerDialogs(Sub() PressKey(spread, Keys.Space))
     End Sub
 
+    ' The rows of f's grids whose column 0 is a label (locked) whose Tag names an element, and
+    ' which show no label there.
+    Private Shared Function BlankLabels(f As Form) As IEnumerable(Of String)
+        Return From spread In AllControls(f).OfType(Of FpSpread)() Let s = spread.Sheets(0)
+               From r In Enumerable.Range(0, s.RowCount)
+               Where s.Cells(r, 0).Locked AndAlso TypeOf s.Cells(r, 0).Tag Is String AndAlso CStr(s.Cells(r, 0).Tag).Trim <> "" AndAlso s.Cells(r, 0).Text.Trim = ""
+               Select f.Name & "." & spread.Name & " row " & r
+    End Function
+
     Private Shared Function OpenForm(t As Type) As Form
         TestSupport.Exec("DELETE FROM [ManageXBRLForms]")
         Dim f = DirectCast(Activator.CreateInstance(t), Form)
@@ -132,6 +142,7 @@ Public Class SchemaSweepTests
     Public Sub EveryMenuFormSavesItsGridsAndTheValuesComeBack()
         Dim failed As New List(Of String)
         Dim notBack As New List(Of String)
+        Dim blank As New List(Of String)
         Dim swept = 0
         For Each t In MenuForms()
             Dim f = DirectCast(Activator.CreateInstance(t), Form)
@@ -140,6 +151,7 @@ Public Class SchemaSweepTests
             If Not dataEntry Then Continue For
             swept += 1
             f = OpenForm(t)
+            blank.AddRange(BlankLabels(f))
             Dim typed = FillAndSave(f, failed)
             For Each spread In AllControls(f).OfType(Of FpSpread)().ToList()
                 Dim s = spread.Sheets(0)
@@ -147,6 +159,7 @@ Public Class SchemaSweepTests
                     For c = 0 To s.ColumnCount - 1
                         If TypeOf TypeOfCell(s, r, c) Is ButtonCellType AndAlso s.Rows(r).Visible AndAlso s.Columns(c).Visible Then
                             PressButtonCell(spread, s, r, c)
+                            blank.AddRange(BlankLabels(f))
                             FillAndSave(f, failed)
                         End If
                     Next
@@ -160,6 +173,20 @@ Public Class SchemaSweepTests
         Next
         Assert.That(failed.Distinct(), Iz.Empty, "saves that failed")
         Assert.That(notBack, Iz.Empty, "forms whose typed values did not come back")
+        Assert.That(blank.Distinct(), Iz.Empty, "element rows that show no label after Load or a detail grid's opening: " & String.Join(", ", blank.Distinct()))
         Assert.That(swept, Iz.GreaterThan(60), "data-entry forms found")
+    End Sub
+
+    ' Issue 24: Employee benefits' defined benefit plans grid, opened from its row button as a user
+    ' does, shows the label that Load writes into column 0 of its number rows.
+    <Test>
+    Public Sub DefinedBenefitPlansRowsShowTheirLabels()
+        Dim f = DirectCast(OpenForm(GetType(frmNoteEmployeeBenefits)), frmNoteEmployeeBenefits)
+        PressButtonCell(f.sprNotes, f.sprNotes_Sheet1, 2, 1)
+        Dim s = f.sprEmployeeBenefits_Sheet1
+        Dim rows = {4}.Concat(Enumerable.Range(6, 14)).Concat(Enumerable.Range(21, 5)).ToList()
+        Assert.That(rows.Where(Function(r) s.Cells(r, 0).Text.Trim = ""), Iz.Empty, "rows without a label")
+        Assert.That(s.Cells(6, 0).Text.Trim, Iz.EqualTo("Increase decrease through current service cost defined benefit obligation at present value"))
+        TestSupport.AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 End Class

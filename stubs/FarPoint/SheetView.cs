@@ -419,7 +419,8 @@ namespace FarPoint.Win.Spread
             Touch();
         }
 
-        internal void SetText(int r, int c, string text) => SetValue(r, c, EffectiveType(r, c).Parse(text));
+        // Text the program's code puts into a cell is kept when its type can't parse it (a label in a number row).
+        internal void SetText(int r, int c, string text) => SetValue(r, c, EffectiveType(r, c).Parse(text) ?? (string.IsNullOrWhiteSpace(text) ? null : text));
 
         internal string HeaderText(int hr, int c)
         {
