@@ -69,17 +69,20 @@ namespace BridaZo.Chrome.Host
                 stdin.Read(lengthBytes, 0, 4);
                 length = BitConverter.ToInt32(lengthBytes, 0);
                 WriteLog("IN ReadBuffer() length " + length);
-                var buffer = new char[length];
+                var buffer = new byte[length];
                 WriteLog("IN ReadBuffer() buffer " + buffer.ToString());
                 using (var reader = new StreamReader(stdin))
                 {
                     WriteLog("IN ReadBuffer() reader " + reader.ToString());
-                    if (reader.Peek() >= 0)
+                    if (length > 0)
                     {
                         WriteLog("Before reader.Read ");
-                        reader.Read(buffer, 0, buffer.Length);
-                        WriteLog("After reader.Read " + new String(buffer)); 
-                         jObject = JsonConvert.DeserializeObject<JObject>(new String(buffer));
+                        int offset = 0, count;
+                        while (offset < buffer.Length && (count = stdin.Read(buffer, offset, buffer.Length - offset)) > 0)
+                            offset += count;
+                        var json = System.Text.Encoding.UTF8.GetString(buffer, 0, offset);
+                        WriteLog("After reader.Read " + json); 
+                         jObject = JsonConvert.DeserializeObject<JObject>(json);
                         WriteLog("jObject " + (jObject == null ? "Null" : jObject.ToString()) );
                     }
                     stdin.Close();
@@ -375,9 +378,10 @@ namespace BridaZo.Chrome.Host
         {
 
             String b64_sign = "";
-            Byte[] DataBytes = System.Text.Encoding.UTF8.GetBytes(Hash);
+            Byte[] DataBytes;
             try
             {
+                DataBytes = Convert.FromBase64String(Hash);
                 SelCertResp selCert = ShowOrSelectCert.SelCertByThumbPrintOrShowUI(CertThumbPrint);
                 if (selCert.IsSuccess)
                 {
