@@ -74,22 +74,33 @@ namespace BridaZo.Chrome.Host.Tests
             Assert.That(p.ExitCode, Is.EqualTo(0), file + " " + args + "\n" + err.Result);
         }
 
-        // the browser's part: 4-byte little-endian length + UTF-8 JSON in, one framed reply out
-        JObject Call(object message)
+        // the browser's part: each message as 4-byte little-endian length + UTF-8 JSON in, one framed reply each out
+        JObject Call(object message) => CallAll(message)[0];
+
+        JObject[] CallAll(params object[] messages)
         {
-            byte[] body = Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(message));
             Process p = Start("mono", "\"" + Path.Combine(TestContext.CurrentContext.TestDirectory, "BridaZo.Chrome.Host.exe") + "\"");
             Stream stdin = p.StandardInput.BaseStream;
-            stdin.Write(BitConverter.GetBytes(body.Length), 0, 4);
-            stdin.Write(body, 0, body.Length);
+            foreach (object message in messages)
+            {
+                byte[] body = Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(message));
+                stdin.Write(BitConverter.GetBytes(body.Length), 0, 4);
+                stdin.Write(body, 0, body.Length);
+            }
             stdin.Close();
             var err = p.StandardError.ReadToEndAsync();
             var reply = new MemoryStream();
             p.StandardOutput.BaseStream.CopyTo(reply);
             p.WaitForExit();
             byte[] o = reply.ToArray();
-            Assert.That(o.Length > 4 && BitConverter.ToInt32(o, 0) == o.Length - 4, err.Result);
-            return JObject.Parse(Encoding.UTF8.GetString(o, 4, o.Length - 4));
+            var replies = new System.Collections.Generic.List<JObject>();
+            for (int at = 0; at + 4 <= o.Length; at += 4 + BitConverter.ToInt32(o, at))
+            {
+                Assert.That(at + 4 + BitConverter.ToInt32(o, at) <= o.Length, err.Result);
+                replies.Add(JObject.Parse(Encoding.UTF8.GetString(o, at + 4, BitConverter.ToInt32(o, at))));
+            }
+            Assert.That(replies.Count, Is.EqualTo(messages.Length), err.Result);
+            return replies.ToArray();
         }
 
         string Ok(object message)
@@ -126,9 +137,19 @@ namespace BridaZo.Chrome.Host.Tests
             Assert.That(pub.VerifyData(Encoding.UTF8.GetBytes("token"), "SHA256", Sig(new { action = "SignAuthToken", authToken = "token", hashAlgorithm = "SHA-256", certThumbPrint = thumb })));
 
         [Test]
-        public void SignHash_SignsTheHashTextAsDigest() =>
-            Assert.That(pub.VerifyHash(Encoding.UTF8.GetBytes("0123456789abcdef0123456789abcdef"), CryptoConfig.MapNameToOID("SHA256"),
-                Sig(new { action = "SignHash", hash = "0123456789abcdef0123456789abcdef", certThumbPrint = thumb })));
+        public void SignHash_SignsTheBase64Digest() =>
+            Assert.That(pub.VerifyHash(Sha256("document"), CryptoConfig.MapNameToOID("SHA256"),
+                Sig(new { action = "SignHash", hash = Convert.ToBase64String(Sha256("document")), certThumbPrint = thumb })));
+
+        [Test]
+        public void TwoMessagesInARow_MultiByteText_EachSigned()
+        {
+            JObject[] r = CallAll(new { action = "SignAuthToken", authToken = "Grüße ₹", certThumbPrint = thumb, nonce = "1" },
+                                  new { action = "SignAuthToken", authToken = "token", certThumbPrint = thumb, nonce = "2" });
+            Assert.That(pub.VerifyData(Encoding.UTF8.GetBytes("Grüße ₹"), "SHA256", Convert.FromBase64String((string)r[0]["result"])));
+            Assert.That(pub.VerifyData(Encoding.UTF8.GetBytes("token"), "SHA256", Convert.FromBase64String((string)r[1]["result"])));
+            Assert.That((string)r[1]["nonce"], Is.EqualTo("2"));
+        }
 
         [TestCase(Pan)]
         [TestCase("")]
