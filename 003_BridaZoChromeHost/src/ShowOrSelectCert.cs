@@ -105,7 +105,7 @@ namespace BridaZo.Chrome.Host
                         PANno = builder.ToString();
                     }
 
-                    var SubjectStr = collection[i].Subject.ToString();
+                    var SubjectStr = collection[i].Subject;
                     var ArrCertAttr = SubjectStr.Split(',');
                     var Sno = "";
                     foreach (var Attr in ArrCertAttr)
