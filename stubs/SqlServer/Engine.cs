@@ -104,8 +104,7 @@ namespace SqlServerStandIn
         {
             try
             {
-                var stmts = TSql.Parse(sql);
-                Exec(stmts);
+                Exec(TSql.Parse(sql));
                 return !HadError;
             }
             catch (SqlError e) { w.Error(e.Number, e.Class, e.Message); w.Done(DoneToken, TokenWriter.DONE_ERROR, 0, 0); return false; }
@@ -824,8 +823,7 @@ namespace SqlServerStandIn
 
         public static SqlError Map(SqliteException e)
         {
-            var m = e.Message;
-            string msg = Regex.Replace(m, "^SQLite Error \\d+: '(.*)'\\.?$", "$1", RegexOptions.Singleline);
+            string msg = Regex.Replace(e.Message, "^SQLite Error \\d+: '(.*)'\\.?$", "$1", RegexOptions.Singleline);
             Match x;
             if ((x = Regex.Match(msg, "no such table: (?:main\\.|temp\\.)?(.+)")).Success) return new SqlError(208, $"Invalid object name '{x.Groups[1].Value}'.");
             if ((x = Regex.Match(msg, "no such column: \"?([^\"]+?)\"?(?: - should this.*)?$")).Success) return new SqlError(207, $"Invalid column name '{x.Groups[1].Value.Split('.').Last().Trim('`')}'.");

@@ -101,8 +101,7 @@ namespace SqlServerStandIn
         public static List<Stmt> Parse(string sql)
         {
             var toks = Tokenize(sql); int pos = 0;
-            var list = ParseList(toks, ref pos, false);
-            return list;
+            return ParseList(toks, ref pos, false);
         }
 
         static List<Stmt> ParseList(List<Token> t, ref int pos, bool untilEnd)
