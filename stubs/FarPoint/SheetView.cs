@@ -397,7 +397,7 @@ namespace FarPoint.Win.Spread
             return v is FormulaError ? null : v;
         }
 
-        internal ICellType EffectiveCellType(int r, int c) => (ICellType)Data.Peek(r, c)?.CellType ?? RowAxis.Peek(r)?.CellType ?? ColAxis.Peek(c)?.CellType ?? GeneralCellType.Instance;
+        internal ICellType EffectiveCellType(int r, int c) => Data.Peek(r, c)?.CellType ?? RowAxis.Peek(r)?.CellType ?? ColAxis.Peek(c)?.CellType ?? GeneralCellType.Instance;
 
         internal BaseCellType EffectiveType(int r, int c) => EffectiveCellType(r, c) as BaseCellType ?? GeneralCellType.Instance;
 
