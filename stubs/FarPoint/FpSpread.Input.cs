@@ -357,8 +357,7 @@ namespace FarPoint.Win.Spread
                 if (cb.ListWidth > 0) comboEditor.DropDownWidth = cb.ListWidth;
                 editor = comboEditor;
                 committing = true;
-                int idx = Array.IndexOf(cb.Items ?? new string[0], editOriginal);
-                comboEditor.SelectedIndex = idx;
+                comboEditor.SelectedIndex = Array.IndexOf(cb.Items ?? new string[0], editOriginal);
                 if (cb.Editable) comboEditor.Text = initial ?? editOriginal;
                 committing = false;
             }

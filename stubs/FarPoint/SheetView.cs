@@ -411,8 +411,7 @@ namespace FarPoint.Win.Spread
 
         internal void SetValue(int r, int c, object value)
         {
-            var d = Data.Get(r, c);
-            d.Value = value;
+            Data.Get(r, c).Value = value;
             Version++;
             Owner?.CellWrittenByCode(this, r, c);
             RaiseCellChanged(r, c);
@@ -620,8 +619,7 @@ namespace FarPoint.Win.Spread
             get => Peek?.CellType;
             set
             {
-                var d = Data;
-                d.CellType = value;
+                Data.CellType = value;
                 sheet.Version++;
                 Styled();
             }
