@@ -98,18 +98,19 @@ namespace FarPoint.Win.Spread
     public class SheetSkin
     {
         internal readonly string Name;
-        internal readonly Color BackColor, CellBackColor, CellForeColor, HeaderForeColor, GridLineColor, HeaderBackColor,
-            SelectionBackColor, SelectionForeColor, AlternateBackColor, CornerBackColor;
+        internal readonly Color BackColor, CellBackColor, CellForeColor, GridLineColor, HeaderBackColor, HeaderForeColor,
+            SelectionBackColor, SelectionForeColor, EvenRowBackColor, OddRowBackColor;
         internal readonly GridLines GridLines;
 
-        public SheetSkin(string name, Color backColor, Color cellBackColor, Color cellForeColor, Color headerForeColor,
-            GridLines gridLines, Color gridLineColor, Color headerBackColor, Color selectionBackColor, Color selectionForeColor,
-            Color alternateBackColor, Color cornerBackColor, bool a, bool b, bool c, bool d, bool e)
+        public SheetSkin(string name, Color backColor, Color cellBackColor, Color cellForeColor, Color gridLineColor,
+            GridLines gridLines, Color headerBackColor, Color headerForeColor, Color selectionBackColor, Color selectionForeColor,
+            Color evenRowBackColor, Color oddRowBackColor, bool flatColumnHeader, bool flatRowHeader, bool headerFontBold,
+            bool showColumnHeader, bool showRowHeader)
         {
             Name = name; BackColor = backColor; CellBackColor = cellBackColor; CellForeColor = cellForeColor;
-            HeaderForeColor = headerForeColor; GridLines = gridLines; GridLineColor = gridLineColor;
-            HeaderBackColor = headerBackColor; SelectionBackColor = selectionBackColor; SelectionForeColor = selectionForeColor;
-            AlternateBackColor = alternateBackColor; CornerBackColor = cornerBackColor;
+            GridLineColor = gridLineColor; GridLines = gridLines; HeaderBackColor = headerBackColor;
+            HeaderForeColor = headerForeColor; SelectionBackColor = selectionBackColor; SelectionForeColor = selectionForeColor;
+            EvenRowBackColor = evenRowBackColor; OddRowBackColor = oddRowBackColor;
         }
     }
 
