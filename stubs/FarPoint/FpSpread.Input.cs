@@ -430,7 +430,7 @@ namespace FarPoint.Win.Spread
             {
                 case Keys.Escape: EndEdit(false); Focus(); e.Handled = e.SuppressKeyPress = true; break;
                 case Keys.Enter:
-                    if (editor is TextBox tb && tb.Multiline && (e.Alt || e.Control)) { int p = tb.SelectionStart; tb.SelectedText = Environment.NewLine; e.Handled = e.SuppressKeyPress = true; break; }
+                    if (editor is TextBox tb && tb.Multiline && (e.Alt || e.Control)) { tb.SelectedText = Environment.NewLine; e.Handled = e.SuppressKeyPress = true; break; }
                     if (editor is ComboBox cbx && cbx.DroppedDown) break;
                     EndEdit(true); Focus(); MoveBy(1, 0, false); e.Handled = e.SuppressKeyPress = true; break;
                 case Keys.Tab: EndEdit(true); Focus(); TabMove(!e.Shift); e.Handled = e.SuppressKeyPress = true; break;

@@ -121,7 +121,7 @@ namespace SqlServerStandIn
         {
             var x = t[i];
             if (x.Kind != TK.Word || !Starters.Contains(x.Value)) return false;
-            if (x.Is("WITH")) return i + 2 < t.Count && t[i + 1].IsName && (t[i + 2].Is("AS") || t[i + 2].Kind == TK.LParen && false);
+            if (x.Is("WITH")) return i + 2 < t.Count && t[i + 1].IsName && t[i + 2].Is("AS");
             return true;
         }
 
@@ -323,7 +323,7 @@ namespace SqlServerStandIn
                     if (FuncMap.TryGetValue(x.Value, out var f)) { outp.Add(f); continue; }
                     outp.Add(x.Value); continue;
                 }
-                if (next != null && next.Kind == TK.LParen && i + 2 < t.Count && Hints.Contains(t[i + 2].Value) && (x.Is("WITH") || prev != null && (prev.IsName || prev.Kind == TK.RParen) && x.Kind == TK.LParen && false))
+                if (next != null && next.Kind == TK.LParen && i + 2 < t.Count && Hints.Contains(t[i + 2].Value) && x.Is("WITH"))
                 { i = Match(t, i + 1); continue; }
                 if (x.Kind == TK.LParen && next != null && Hints.Contains(next.Value) && next.Kind == TK.Word && prev != null && prev.IsName)
                 { i = Match(t, i); continue; }
