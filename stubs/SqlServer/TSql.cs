@@ -101,8 +101,7 @@ namespace SqlServerStandIn
         public static List<Stmt> Parse(string sql)
         {
             var toks = Tokenize(sql); int pos = 0;
-            var list = ParseList(toks, ref pos, false);
-            return list;
+            return ParseList(toks, ref pos, false);
         }
 
         static List<Stmt> ParseList(List<Token> t, ref int pos, bool untilEnd)
@@ -122,7 +121,7 @@ namespace SqlServerStandIn
         {
             var x = t[i];
             if (x.Kind != TK.Word || !Starters.Contains(x.Value)) return false;
-            if (x.Is("WITH")) return i + 2 < t.Count && t[i + 1].IsName && (t[i + 2].Is("AS") || t[i + 2].Kind == TK.LParen && false);
+            if (x.Is("WITH")) return i + 2 < t.Count && t[i + 1].IsName && t[i + 2].Is("AS");
             return true;
         }
 
@@ -324,7 +323,7 @@ namespace SqlServerStandIn
                     if (FuncMap.TryGetValue(x.Value, out var f)) { outp.Add(f); continue; }
                     outp.Add(x.Value); continue;
                 }
-                if (next != null && next.Kind == TK.LParen && i + 2 < t.Count && Hints.Contains(t[i + 2].Value) && (x.Is("WITH") || prev != null && (prev.IsName || prev.Kind == TK.RParen) && x.Kind == TK.LParen && false))
+                if (next != null && next.Kind == TK.LParen && i + 2 < t.Count && Hints.Contains(t[i + 2].Value) && x.Is("WITH"))
                 { i = Match(t, i + 1); continue; }
                 if (x.Kind == TK.LParen && next != null && Hints.Contains(next.Value) && next.Kind == TK.Word && prev != null && prev.IsName)
                 { i = Match(t, i); continue; }
