@@ -503,7 +503,7 @@ Partial Module DRALETIX
             i = 0
             ' This table is walked row by row. Within each row, every column from 1 onward is
             ' matched on its header Tag.
-            For i = 0 To Spread.NonEmptyRowCount - 1                'For bug No 1771
+            For i = 0 To Spread.NonEmptyRowCount - 1
 
                 ' Column 0 is skipped. Only the ChangesInReserves and Reserves-Closing columns are
                 ' required.
@@ -876,7 +876,7 @@ Partial Module DRALETIX
 
                         ' The loop starts at row 1, so row 0 of the long-term receivables sheet is
                         ' never checked for blanks.
-                        For i = 1 To Spread.NonEmptyRowCount - 1    'For Bug No 1900, 1881 
+                        For i = 1 To Spread.NonEmptyRowCount - 1
 
                             If Spread.Cells(i, j).Text = "" Then
                                 TableLabel = Trim(Spread.ColumnHeader.Columns.Get(j).Tag)
@@ -902,7 +902,7 @@ Partial Module DRALETIX
                 Select Case TableLabel
                     Case "TradeReceivablesGross", "AllowanceForBadAndDoubtfulDebts", "TradeReceivables", "TradeReceivablesDueByDirectors", "TradeReceivablesDueByOtherOfficers", "TradeReceivablesDueByFirmsOrCompaniesInWhichAnyDirectorIsPartnerOrDirector"
                         ' As for long-term receivables, row 0 is left out of the blank check.
-                        For i = 1 To Spread.NonEmptyRowCount - 1    'For Bug No 1900, 1881 
+                        For i = 1 To Spread.NonEmptyRowCount - 1
                             If Spread.Cells(i, j).Text = "" Then
                                 TableLabel = Trim(Spread.ColumnHeader.Columns.Get(j).Tag)
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
