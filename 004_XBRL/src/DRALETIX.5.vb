@@ -325,7 +325,7 @@ L1:
                     ElseIf TableNameToSave = "[DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany]" And i < 27 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
                         ' This table matches the saved MemberName against the column-0 Text rather
                         ' than its Tag.
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
@@ -349,25 +349,25 @@ L1:
                         End If
                         'condition for NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12 table
                     ElseIf TableNameToSave = "[NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12]" And i < 4 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesSubclassificationFY12-DetailsTradeReceivablesFY12 table
                     ElseIf TableNameToSave = "[NotesSubclassificationFY12-DetailsTradeReceivablesFY12]" And i < 4 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for "[NotesSubclassificationFY12-DetailsInventoriesFY12]" table
                     ElseIf TableNameToSave = "[NotesSubclassificationFY12-DetailsInventoriesFY12]" And i < 13 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for "[DisclosureOfNumberAndWeightedAverageExerciseFY12]" table
                     ElseIf TableNameToSave = "[DisclosureOfNumberAndWeightedAverageExerciseFY12]" And i < 7 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
@@ -411,7 +411,7 @@ L1:
                         End If
                         'condition for "[DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany]" table
                     ElseIf TableNameToSave = "[DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany]" And i < 27 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
@@ -435,26 +435,26 @@ L1:
                         End If
                         'condition for "[NotesSubclassificationFY11-DetailsLongTermTradeReceivablesFY11]" table
                     ElseIf TableNameToSave = "[NotesSubclassificationFY11-DetailsLongTermTradeReceivablesFY11]" And i < 4 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for "[NotesSubclassificationFY11-DetailsTradeReceivablesFY11]" table
                     ElseIf TableNameToSave = "[NotesSubclassificationFY11-DetailsTradeReceivablesFY11]" And i < 4 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
 
                         'condition for "[NotesSubclassificationFY11-DetailsInventoriesFY11]" table
                     ElseIf TableNameToSave = "[NotesSubclassificationFY11-DetailsInventoriesFY11]" And i < 13 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for "[DisclosureOfNumberAndWeightedAverageExerciseFY11]" table
                     ElseIf TableNameToSave = "[DisclosureOfNumberAndWeightedAverageExerciseFY11]" And i < 7 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Text).Trim() <> CStr(NewRow.Item("MemberName").ToString()) Then
+                        If Spread.Cells.Item(RowCount, 0).Text.Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If

@@ -328,7 +328,7 @@ Public Class frmAdditionalDetIncomeTaxStmt
         Dim Row As Integer
         For Row = 0 To Spread.NonEmptyRowCount - 1
             For COl = 0 To Spread.NonEmptyColumnCount - 1
-                If Spread.Cells(Row, COl).BackColor <> Color.FromArgb(CInt(192), CInt(192), CInt(255)) Then
+                If Spread.Cells(Row, COl).BackColor <> Color.FromArgb(192, 192, 255) Then
                     Spread.Cells(Row, COl).Text = ""
                 End If
             Next
@@ -541,7 +541,7 @@ ERR1:    MsgBox(Err.Description)
         ' is used as a row index into ActiveSheet, and that row's column 0 is marked with the
         ' colour ClearSpread skips.
         If blnValidateData = True Then
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CInt(192), CInt(192), CInt(255))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         grpDetailsOfRawMaterial.Visible = False
         blnSpreadVisible = False
@@ -893,7 +893,7 @@ ERR1:    MsgBox(Err.Description)
     Private Sub btnValidateData_Click(sender As Object, e As EventArgs) Handles btnValidateData.Click
 
         If blnValidateData = True Then
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CInt(192), CInt(192), CInt(255))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
 
         Dim cmdPrevYear As New SqlCommand
@@ -996,7 +996,7 @@ ERR1:    MsgBox(Err.Description)
         ' is closed first and then reopened, so it shows this run's results.
         MatchCYPY("NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12", strFY, strPreviousYear)
         If blnValidateData = True Then
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CInt(192), CInt(192), CInt(255))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         frmValidation.Close()
 
