@@ -115,9 +115,7 @@ L1:
             lblstatus.Text = "This form is already open in " & UserCompName
             sprAbridgedCost.Enabled = False
         Else
-            Dim strFormName As String = Me.Name
-            Dim objForm As Form = Me
-            DRALETIX.setFormStatus(strFormName, objForm)
+            DRALETIX.setFormStatus(Me.Name, Me)
             lblstatus.Visible = False
             sprAbridgedCost.Enabled = True
         End If
