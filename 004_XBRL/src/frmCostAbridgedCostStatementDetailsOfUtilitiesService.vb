@@ -22,7 +22,7 @@ L1:
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         On Error GoTo L1
-        If MsgBox("Do you want to delete All Data saved in the form?", 36) = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to delete All Data saved in the form?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The shared connection is reopened only when Closed or Broken; any other state is
             ' used as it stands.
             If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -66,7 +66,7 @@ L1:
 
     Private Sub frmCostAbridgedCostStatementDetailsOfUtilitiesService_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange Then
-            If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", 36) = MsgBoxResult.Yes Then
+            If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The save handler traps its own errors, so closing goes on even if saving fails.
                 btnSave_Click(sender, e)
             End If
