@@ -34,7 +34,7 @@ L1:     LogError(Err.Description, "frmComplianceGeneralInfo _ btnSave_Click")
         Dim DA As SqlDataAdapter
         Dim DRow As DataRow
         Dim DTable As New DataTable
-        Dim ColIndex As Integer
+        Dim RowIndex As Integer
 
         ' Reset first, so any error before the end leaves it False and the caller reports "Data
         ' Not Saved".
@@ -62,32 +62,32 @@ L1:     LogError(Err.Description, "frmComplianceGeneralInfo _ btnSave_Click")
         DA.Fill(DS, TableNameToSave)
         DTable = DS.Tables(TableNameToSave)
 
-        For ColIndex = 0 To Spread.NonEmptyRowCount - 1
+        For RowIndex = 0 To Spread.NonEmptyRowCount - 1
 
             ' Section header rows are recognised only by their gray back colour (224,224,224) set
             ' in the designer. If that colour changes, header rows would be saved as elements.
-            If Spread.Cells(ColIndex, 1).BackColor = Color.FromArgb(224, 224, 224) Then
+            If Spread.Cells(RowIndex, 1).BackColor = Color.FromArgb(224, 224, 224) Then
                 '------To ignore Gray Area-----
             Else
 
                 DRow = DTable.NewRow
                 DRow("CompanyID") = intCompanyID
                 DRow("FY") = strFY
-                DRow("ElementName") = Spread.Cells(ColIndex, 0).Tag.Trim
+                DRow("ElementName") = Spread.Cells(RowIndex, 0).Tag.Trim
                 ' Rich text cells store Value. Other cells store the displayed Text, so date cells
                 ' are saved in their dd/MM/yyyy format.
-                If TypeOf Spread.Cells(ColIndex, 1).CellType Is RichTextCellType Then
-                    DRow("CYAmount") = Spread.Cells(ColIndex, 1).Value
+                If TypeOf Spread.Cells(RowIndex, 1).CellType Is RichTextCellType Then
+                    DRow("CYAmount") = Spread.Cells(RowIndex, 1).Value
                 Else
-                    DRow("CYAmount") = Spread.Cells(ColIndex, 1).Text
+                    DRow("CYAmount") = Spread.Cells(RowIndex, 1).Text
                 End If
                 DRow("ReportType") = intNatureOfReport
-                DRow("FootNotesCY") = Spread.Cells(ColIndex, 1).Note
+                DRow("FootNotesCY") = Spread.Cells(RowIndex, 1).Note
                 DTable.Rows.Add(DRow)
 
             End If
 
-        Next ColIndex
+        Next RowIndex
 
         Dim cmdbuild As New SqlCommandBuilder
         ' Builds the insert command that DA.Update uses for the added rows. It must exist before
@@ -108,7 +108,7 @@ L1:     LogError(Err.Description, "SaveVerticleSpreadDetails")
         Dim DS As New DataSet
         Dim DA As SqlDataAdapter
         Dim DTable As New DataTable
-        Dim ColIndex As Integer
+        Dim RowIndex As Integer
         Dim StrElementName As String
 
         blnLoadFromSave = False
@@ -131,24 +131,24 @@ L1:     LogError(Err.Description, "SaveVerticleSpreadDetails")
         If DTable.Rows.Count <= 0 Then Exit Sub
 
 
-        For ColIndex = 0 To Spread.NonEmptyRowCount - 1
-            If Spread.Cells(ColIndex, 1).BackColor = Color.FromArgb(224, 224, 224) Then
+        For RowIndex = 0 To Spread.NonEmptyRowCount - 1
+            If Spread.Cells(RowIndex, 1).BackColor = Color.FromArgb(224, 224, 224) Then
                 '------To ignore Gray Area-----
             Else
-                StrElementName = Spread.Cells(ColIndex, 0).Tag.Trim
+                StrElementName = Spread.Cells(RowIndex, 0).Tag.Trim
                 If DTable.Select("ElementName ='" & StrElementName & "'").Length > 0 Then
-                    If TypeOf Spread.Cells(ColIndex, 1).CellType Is RichTextCellType Then
-                        Spread.Cells(ColIndex, 1).Value = IIf(IsDBNull(DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount")), "", DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount"))
+                    If TypeOf Spread.Cells(RowIndex, 1).CellType Is RichTextCellType Then
+                        Spread.Cells(RowIndex, 1).Value = IIf(IsDBNull(DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount")), "", DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount"))
 
 
                     Else
-                        Spread.Cells(ColIndex, 1).Text = IIf(IsDBNull(DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount")), "", DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount"))
+                        Spread.Cells(RowIndex, 1).Text = IIf(IsDBNull(DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount")), "", DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("CYAmount"))
                     End If
-                    Spread.Cells(ColIndex, 1).Note = IIf(IsDBNull(DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("FootNotesCY")), "", DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("FootNotesCY"))
+                    Spread.Cells(RowIndex, 1).Note = IIf(IsDBNull(DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("FootNotesCY")), "", DTable.Select("ElementName ='" & StrElementName & "'")(0).Item("FootNotesCY"))
                 Else
                     ' A non-gray row with no saved entry is blanked, including values prefilled
                     ' from the company index.
-                    Spread.Cells(ColIndex, 1).Text = ""
+                    Spread.Cells(RowIndex, 1).Text = ""
                 End If
             End If
         Next

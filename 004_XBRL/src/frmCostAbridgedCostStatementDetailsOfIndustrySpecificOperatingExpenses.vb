@@ -151,8 +151,8 @@ ErrHandler:
     Private Sub sprAbridgedCost_CellDoubleClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprAbridgedCost.CellDoubleClick
 
         Dim k As Integer = 0
-        For each_row = 0 To sprAbridgedCost_Sheet1.NonEmptyColumnCount - 1
-            If sprAbridgedCost_Sheet1.Cells(sprAbridgedCost_Sheet1.ActiveRowIndex, each_row).Text = "" Or sprAbridgedCost_Sheet1.Cells(sprAbridgedCost_Sheet1.ActiveRowIndex, each_row).Text = "0.000" Then
+        For intCol = 0 To sprAbridgedCost_Sheet1.NonEmptyColumnCount - 1
+            If sprAbridgedCost_Sheet1.Cells(sprAbridgedCost_Sheet1.ActiveRowIndex, intCol).Text = "" Or sprAbridgedCost_Sheet1.Cells(sprAbridgedCost_Sheet1.ActiveRowIndex, intCol).Text = "0.000" Then
                 k = k + 1
             End If
         Next

@@ -46,15 +46,15 @@ ErrHandler:
         lblstatus.Location = New System.Drawing.Point(0, lblstatus.Location.Y)
         Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprCostAccountingPolicy_Sheet1.GrayAreaBackColor = Me.BackColor
-        Dim MaxCols As Integer
+        Dim intRow As Integer
         Dim i As Integer
         Dim strContent As String
         Dim strSpace As String = ""
         ' The loop only reaches rows that hold data, so a row added in the designer without an
         ' element name gets no label, tag or mandatory mark.
-        For MaxCols = 0 To sprCostAccountingPolicy_Sheet1.NonEmptyRowCount - 1
+        For intRow = 0 To sprCostAccountingPolicy_Sheet1.NonEmptyRowCount - 1
             strSpace = ""
-            strContent = sprCostAccountingPolicy_Sheet1.Cells(MaxCols, 0).Text
+            strContent = sprCostAccountingPolicy_Sheet1.Cells(intRow, 0).Text
             ' Counts the leading spaces so the label keeps the element's indent. For example, "
             ' CostAccountingPolicyExplanatory" gives five spaces.
             For i = 0 To strContent.Length - 1
@@ -67,15 +67,15 @@ ErrHandler:
             ' Column 0's Tag keeps the raw element name, leading spaces included, before Text is
             ' replaced by the label. EnterCell and the footnote panel read this Tag with Trim as
             ' the element ID, so this must run before the label overwrites Text.
-            sprCostAccountingPolicy_Sheet1.Cells(MaxCols, 0).Tag = strContent
+            sprCostAccountingPolicy_Sheet1.Cells(intRow, 0).Tag = strContent
             If strSearchedElement = strContent.Trim Then
-                sprCostAccountingPolicy_Sheet1.Cells(MaxCols, 0).BackColor = Color.Yellow
+                sprCostAccountingPolicy_Sheet1.Cells(intRow, 0).BackColor = Color.Yellow
             End If
-            sprCostAccountingPolicy_Sheet1.Cells(MaxCols, 0).Text = GetLabel(strContent.Trim, strSpace, True)
+            sprCostAccountingPolicy_Sheet1.Cells(intRow, 0).Text = GetLabel(strContent.Trim, strSpace, True)
             If dtMandatoryCost.Select("ElementName ='" & strContent.Trim & "'").Length > 0 Then
                 ' The mandatory suffix is added after GetLabel, so it appears only in the shown
                 ' text and never in the Tag.
-                sprCostAccountingPolicy_Sheet1.Cells(MaxCols, 0).Text = sprCostAccountingPolicy_Sheet1.Cells(MaxCols, 0).Text & " -  (Mandatory)"
+                sprCostAccountingPolicy_Sheet1.Cells(intRow, 0).Text = sprCostAccountingPolicy_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
             End If
         Next
 

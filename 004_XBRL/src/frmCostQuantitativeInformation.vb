@@ -259,7 +259,7 @@ ErrHandle:
     End Sub
 
     Private Sub sprProductOrActivityGroup_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprProductOrActivityGroup.Advance
-        Dim intCol As Short
+        Dim intRow As Short
 
         ' Moving past the last column adds one. For example, with 4 columns a fifth is added and
         ' gets column 1's cell types and formulas, since the copy is not data-only. Its text is
@@ -272,8 +272,8 @@ ErrHandle:
             ' The width and heading are copied from the previous column.
             sprProductOrActivityGroup_Sheet1.Columns(sprProductOrActivityGroup_Sheet1.ColumnCount - 1).Label = sprProductOrActivityGroup_Sheet1.Columns(sprProductOrActivityGroup_Sheet1.ColumnCount - 2).Label
             'clear copied value
-            For intCol = 0 To sprProductOrActivityGroup_Sheet1.RowCount - 1
-                sprProductOrActivityGroup_Sheet1.Cells(intCol, sprProductOrActivityGroup_Sheet1.ColumnCount - 1).Text = ""
+            For intRow = 0 To sprProductOrActivityGroup_Sheet1.RowCount - 1
+                sprProductOrActivityGroup_Sheet1.Cells(intRow, sprProductOrActivityGroup_Sheet1.ColumnCount - 1).Text = ""
             Next
         End If
         ' Recounted on every Advance, even when no column was added.
