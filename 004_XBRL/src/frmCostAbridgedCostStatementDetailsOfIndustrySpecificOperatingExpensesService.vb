@@ -160,16 +160,16 @@ ErrHandler:
                 lngRowCount = lngRowCount + 1
             End If
         Next i
-        Dim blnMergeCell As Boolean
+        Dim blnRowblank As Boolean
         If lngRowCount = sprAbridgedCost_Sheet1.NonEmptyColumnCount Then
             MsgBox("If Any Previous Row is Blank Completely, Then Data Entered After Such Row Does Not Save Successfully", MsgBoxStyle.Critical)
-            blnMergeCell = True
+            blnRowblank = True
         Else
-            blnMergeCell = False
+            blnRowblank = False
         End If
         ' Excel data is offered only for a completely blank row, while the sheet has at most 12
         ' rows, and never in column 0, which holds the domain member combo.
-        If blnMergeCell = True And sprAbridgedCost_Sheet1.RowCount <= 12 Then
+        If blnRowblank = True And sprAbridgedCost_Sheet1.RowCount <= 12 Then
             If e.Column <> 0 Then
                 LoadExcelData(sprAbridgedCost_Sheet1, e.Row, e.Column)
             End If

@@ -281,18 +281,18 @@ L1:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         Dim intRow As Integer
         Dim intCount As Integer
-        Dim blnData As Integer = 0
+        Dim intBlankCount As Integer = 0
         For intCount = 1 To sprProductOrActivityGroup_Sheet1.NonEmptyColumnCount - 1
             For intRow = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
                 ' "0.000" matches a zero shown with the three decimal places the number cells use,
                 ' so it counts as empty.
                 If sprProductOrActivityGroup_Sheet1.Cells.Item(intRow, intCount).Text = "" Or sprProductOrActivityGroup_Sheet1.Cells.Item(intRow, intCount).Text = "0.000" Then
-                    blnData = blnData + 1
+                    intBlankCount = intBlankCount + 1
                 End If
             Next
-            If blnData = sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then Exit For
+            If intBlankCount = sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then Exit For
         Next
-        If blnData = sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then
+        If intBlankCount = sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then
             MsgBox("Please Enter Data and then Validate")
             Exit Sub
         End If
