@@ -356,10 +356,10 @@ L1:
                     SqlCmnd = Cmd.Clone
                     strQry = "SELECT  physical_name AS current_file_location FROM sys.master_files Where name='GalreRen XBRL 2012'"
                     Cmd = New SqlCommand(strQry, Con)
-                    Dim strUMUBbFileName As String
+                    Dim strDBPath As String
 
-                    strUMUBbFileName = IIf(IsDBNull(Cmd.ExecuteScalar), "", Cmd.ExecuteScalar)
-                    strUMUBbFileName = Mid(strUMUBbFileName, 1, strUMUBbFileName.Length - 22)
+                    strDBPath = IIf(IsDBNull(Cmd.ExecuteScalar), "", Cmd.ExecuteScalar)
+                    strDBPath = Mid(strDBPath, 1, strDBPath.Length - 22)
                     strConstring = txtConnectionString.Text
                     strRegConnectionString = strConstring & " Initial Catalog =GalreRen XBRL 2012 ; timeOut= 0 "
 
@@ -370,9 +370,9 @@ L1:
                     AddUpdateApplicationSetting("SQLConnectionString", Trim(strRegConnectionString))
                     AddUpdateApplicationSetting("ServerPCName", Trim(txtSiteKeyServerPCName.Text))
                     AddUpdateApplicationSetting("InstallationType", intInstallationType.ToString)
-                    If Trim(strUMUBbFileName) <> "" Then
-                        AddUpdateApplicationSetting("TPXBRLDBPathServer", strUMUBbFileName)
-                        AddUpdateApplicationSetting("TPXBRLDBPathClient", "\\" & Split(txtServername.Text, "\")(0) & "\" & strUMUBbFileName)
+                    If Trim(strDBPath) <> "" Then
+                        AddUpdateApplicationSetting("TPXBRLDBPathServer", strDBPath)
+                        AddUpdateApplicationSetting("TPXBRLDBPathClient", "\\" & Split(txtServername.Text, "\")(0) & "\" & strDBPath)
                     End If
                     rdrData.Close()
                 End If
