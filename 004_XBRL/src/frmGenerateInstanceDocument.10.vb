@@ -385,11 +385,11 @@ Partial Public Class frmGenerateInstanceDocument
                                                     ' folder under the startup path must exist, or the
                                                     ' write fails into L1.
                                                     If strTempDisclosure = "" Then
-                                                        Dim rtfPipeConverter As New RTFtoHTML()
-                                                        rtfPipeConverter.rtf = rDisclosure.Rtf
+                                                        Dim objRTFtoHTML As New RTFtoHTML()
+                                                        objRTFtoHTML.rtf = rDisclosure.Rtf
                                                         ' lnDisclosure makes each temp file name distinct
                                                         ' within the run.
-                                                        IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", rtfPipeConverter.html)
+                                                        IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
                                                         objBrowser.Visible = False
                                                         objBrowser.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
 

@@ -719,9 +719,9 @@ Partial Public Class frmGenerateInstanceDocument
                                                                 ' must exist, or WriteAllText raises an error that
                                                                 ' goes to the handler.
                                                                 If strValue = "" Then
-                                                                    Dim rtfPipe2Tp As New RTFtoHTML()
-                                                                    rtfPipe2Tp.rtf = rDisclosure.Rtf
-                                                                    File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", rtfPipe2Tp.html)
+                                                                    Dim objRTFtoHTML As New RTFtoHTML()
+                                                                    objRTFtoHTML.rtf = rDisclosure.Rtf
+                                                                    File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
                                                                     wbTPDocumnet.Visible = False
                                                                     wbTPDocumnet.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                                     ' This pumps messages until the page reports
