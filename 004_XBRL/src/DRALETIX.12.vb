@@ -287,18 +287,18 @@ Partial Module DRALETIX
                     ' year and report type. If no such record exists, or it is blank, the row is
                     ' never flagged.
                     If TableLabel = "SharesInCompanyHeldByHoldingCompanyOrUltimateHoldingCompanyOrByItsSubsidiariesOrAssociates" Then
-                        Dim IsSubsidiaryCompany As SqlCommand = New SqlCommand
+                        Dim cmdSubsidiaryCompany As SqlCommand = New SqlCommand
                         Dim rsSubsidiaryCompany As SqlDataReader
                         Dim strSubsidiaryCompany As String = ""
                         StrSql = "Select * From NotesRelatedParty Where FY = @FY And CompanyID = @CompanyID And ElementName = 'WhetherCompanyIsSubsidiaryCompany'  And ReportType = @ReportType"
-                        IsSubsidiaryCompany = New SqlCommand(StrSql, cnDraleTix)
-                        IsSubsidiaryCompany.Parameters.AddWithValue("@FY", strFY)
-                        IsSubsidiaryCompany.Parameters.AddWithValue("@CompanyID", intCompanyID)
-                        IsSubsidiaryCompany.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+                        cmdSubsidiaryCompany = New SqlCommand(StrSql, cnDraleTix)
+                        cmdSubsidiaryCompany.Parameters.AddWithValue("@FY", strFY)
+                        cmdSubsidiaryCompany.Parameters.AddWithValue("@CompanyID", intCompanyID)
+                        cmdSubsidiaryCompany.Parameters.AddWithValue("@ReportType", intNatureOfReport)
                         ' The reader runs on the shared connection cnDraleTix, which must already be
                         ' open. It is closed before any other command uses the connection, because
                         ' a SqlConnection without MARS allows only one open reader at a time.
-                        rsSubsidiaryCompany = IsSubsidiaryCompany.ExecuteReader
+                        rsSubsidiaryCompany = cmdSubsidiaryCompany.ExecuteReader
                         If rsSubsidiaryCompany.Read Then
                             ' The FY argument chooses the column: FY equal to the module's strFY
                             ' reads CYAmount, and any other value reads PYAmount. The query itself

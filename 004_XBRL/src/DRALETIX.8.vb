@@ -14,8 +14,8 @@ Partial Module DRALETIX
 		Dim RowCnt As Integer
 		Dim ElementName As String
 		' These two strings go into grid column 2 to mark which year's column failed.
-		Dim ErrorType As String = "Current Year"
-		Dim ErrorType1 As String = "Previous Year"
+		Dim strCurrentYearName As String = "Current Year"
+		Dim strPreviousYearName As String = "Previous Year"
 		RowCnt = 0
 		ValidationRow = 0
 		ActiveSheet = Nothing
@@ -49,7 +49,7 @@ Partial Module DRALETIX
                             ' with the year and 4 with the sheet row index as text.
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             ' The preferred height depends on the cell contents, so it has to be
                             ' taken after the label and rule text are set.
@@ -62,7 +62,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -75,7 +75,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -84,7 +84,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -98,7 +98,7 @@ Partial Module DRALETIX
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
                         End If
@@ -110,7 +110,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -119,7 +119,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -133,7 +133,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -142,7 +142,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -154,7 +154,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -163,7 +163,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -178,7 +178,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -187,7 +187,7 @@ Partial Module DRALETIX
                             If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -201,7 +201,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -212,7 +212,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -228,7 +228,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -239,7 +239,7 @@ Partial Module DRALETIX
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -253,7 +253,7 @@ Partial Module DRALETIX
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -263,7 +263,7 @@ Partial Module DRALETIX
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow += 1
@@ -278,7 +278,7 @@ Partial Module DRALETIX
                     If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType
+                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                     frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                     ValidationRow += 1
@@ -288,7 +288,7 @@ Partial Module DRALETIX
                     If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ErrorType1
+                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                     frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                     ValidationRow += 1

@@ -195,10 +195,10 @@ L1:     LogError(Err.Description, "frmCostProductActivityGroup_btnDelete_Click")
     ''' </summary>
     Private Sub ClearSpread1(ByRef Spread As FarPoint.Win.Spread.SheetView, Optional ByVal k As Integer = 0)
         Dim iColCount As Integer
-        Dim iMonthCount As Integer
-        For iMonthCount = k To Spread.NonEmptyRowCount - 1
+        Dim iRowCount As Integer
+        For iRowCount = k To Spread.NonEmptyRowCount - 1
             For iColCount = 0 To Spread.ColumnCount - 1
-                Spread.Cells(iMonthCount, iColCount).Text = ""
+                Spread.Cells(iRowCount, iColCount).Text = ""
             Next
         Next
     End Sub
