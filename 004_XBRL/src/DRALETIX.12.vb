@@ -287,18 +287,18 @@ Partial Module DRALETIX
                     ' year and report type. If no such record exists, or it is blank, the row is
                     ' never flagged.
                     If TableLabel = "SharesInCompanyHeldByHoldingCompanyOrUltimateHoldingCompanyOrByItsSubsidiariesOrAssociates" Then
-                        Dim IsSubsidiaryCompany As SqlCommand = New SqlCommand
+                        Dim cmdSubsidiaryCompany As SqlCommand = New SqlCommand
                         Dim rsSubsidiaryCompany As SqlDataReader
                         Dim strSubsidiaryCompany As String = ""
                         StrSql = "Select * From NotesRelatedParty Where FY = @FY And CompanyID = @CompanyID And ElementName = 'WhetherCompanyIsSubsidiaryCompany'  And ReportType = @ReportType"
-                        IsSubsidiaryCompany = New SqlCommand(StrSql, cnDraleTix)
-                        IsSubsidiaryCompany.Parameters.AddWithValue("@FY", strFY)
-                        IsSubsidiaryCompany.Parameters.AddWithValue("@CompanyID", intCompanyID)
-                        IsSubsidiaryCompany.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+                        cmdSubsidiaryCompany = New SqlCommand(StrSql, cnDraleTix)
+                        cmdSubsidiaryCompany.Parameters.AddWithValue("@FY", strFY)
+                        cmdSubsidiaryCompany.Parameters.AddWithValue("@CompanyID", intCompanyID)
+                        cmdSubsidiaryCompany.Parameters.AddWithValue("@ReportType", intNatureOfReport)
                         ' The reader runs on the shared connection cnDraleTix, which must already be
                         ' open. It is closed before any other command uses the connection, because
                         ' a SqlConnection without MARS allows only one open reader at a time.
-                        rsSubsidiaryCompany = IsSubsidiaryCompany.ExecuteReader
+                        rsSubsidiaryCompany = cmdSubsidiaryCompany.ExecuteReader
                         If rsSubsidiaryCompany.Read Then
                             ' The FY argument chooses the column: FY equal to the module's strFY
                             ' reads CYAmount, and any other value reads PYAmount. The query itself
@@ -503,7 +503,7 @@ Partial Module DRALETIX
             i = 0
             ' This table is walked row by row. Within each row, every column from 1 onward is
             ' matched on its header Tag.
-            For i = 0 To Spread.NonEmptyRowCount - 1                'For bug No 1771
+            For i = 0 To Spread.NonEmptyRowCount - 1
 
                 ' Column 0 is skipped. Only the ChangesInReserves and Reserves-Closing columns are
                 ' required.
@@ -876,7 +876,7 @@ Partial Module DRALETIX
 
                         ' The loop starts at row 1, so row 0 of the long-term receivables sheet is
                         ' never checked for blanks.
-                        For i = 1 To Spread.NonEmptyRowCount - 1    'For Bug No 1900, 1881 
+                        For i = 1 To Spread.NonEmptyRowCount - 1
 
                             If Spread.Cells(i, j).Text = "" Then
                                 TableLabel = Trim(Spread.ColumnHeader.Columns.Get(j).Tag)
@@ -902,7 +902,7 @@ Partial Module DRALETIX
                 Select Case TableLabel
                     Case "TradeReceivablesGross", "AllowanceForBadAndDoubtfulDebts", "TradeReceivables", "TradeReceivablesDueByDirectors", "TradeReceivablesDueByOtherOfficers", "TradeReceivablesDueByFirmsOrCompaniesInWhichAnyDirectorIsPartnerOrDirector"
                         ' As for long-term receivables, row 0 is left out of the blank check.
-                        For i = 1 To Spread.NonEmptyRowCount - 1    'For Bug No 1900, 1881 
+                        For i = 1 To Spread.NonEmptyRowCount - 1
                             If Spread.Cells(i, j).Text = "" Then
                                 TableLabel = Trim(Spread.ColumnHeader.Columns.Get(j).Tag)
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
