@@ -419,7 +419,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     strHTMLContent1 = DRALETIX.CleanHtml(strHTMLContent1, chkIncludeBorder.Checked)
                                                     ' If cleaning leaves nothing, the plain text of the
                                                     ' disclosure is written instead.
-                                                    textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTMLContent1), CStr(rDisclosure.Text), strHTMLContent1).ToString)
+                                                    textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTMLContent1), rDisclosure.Text, strHTMLContent1).ToString)
                                                 End If
                                             End If
                                         Case Else

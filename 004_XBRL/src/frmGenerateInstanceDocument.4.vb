@@ -544,7 +544,7 @@ Partial Public Class frmGenerateInstanceDocument
                     ' a previous period starting on the first of a month gives the last day of the
                     ' month before. CDate reads the masked text under the current culture and
                     ' throws if it is not a date.
-                    textWriter.WriteElementString("xbrli:instant", CDate(CDate(frmCompanyIndex.mskStartDatePY.Text).AddDays(-1)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:instant", CDate(frmCompanyIndex.mskStartDatePY.Text).AddDays(-1).ToString("yyyy-MM-dd"))
                     textWriter.WriteEndElement()
 
                     textWriter.WriteStartElement("xbrli:scenario")

@@ -146,7 +146,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 textWriter.WriteEndElement()
                 textWriter.WriteStartElement("xbrli:period", "")
                 If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strPYStartDate) Then
-                    textWriter.WriteElementString("xbrli:instant", CDate(CDate(strPYStartDate).AddDays(-1)).ToString("yyyy-MM-dd"))
+                    textWriter.WriteElementString("xbrli:instant", CDate(strPYStartDate).AddDays(-1).ToString("yyyy-MM-dd"))
                 Else
                     textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
                 End If
@@ -269,7 +269,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             textWriter.WriteEndElement()
             textWriter.WriteStartElement("xbrli:period", "")
             If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strCYStartDate) Then
-                textWriter.WriteElementString("xbrli:instant", CDate(CDate(strPYStartDate).AddDays(-1)).ToString("yyyy-MM-dd"))
+                textWriter.WriteElementString("xbrli:instant", CDate(strPYStartDate).AddDays(-1).ToString("yyyy-MM-dd"))
             Else
                 textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
             End If

@@ -121,7 +121,7 @@ L1:     LogError(Err.Description, "frmNoteChangesInAccountingPolicies_Load")
         If sprNotes_Sheet1.ActiveColumnIndex <> -1 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
-            lblElementName.Text = CType(sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag, Object).trim
+            lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = DRALETIX.strFY
             ElseIf sprNotes_Sheet1.ActiveColumnIndex = 2 Then
@@ -236,7 +236,7 @@ L1:     LogError(Err.Description, "frmNoteChangesInAccountingPolicies - btnDelet
         If e.Row <> -1 Then
             Dim strElement As String = ""
 
-            strElement = CType(sprNotes_Sheet1.Cells(e.Row, 0).Tag, Object).Trim
+            strElement = sprNotes_Sheet1.Cells(e.Row, 0).Tag.Trim
             If strElement <> "" Then
                 txtRule.Text = LoadRule(strElement, False, "DisclosureOfAccountingPoliciesChangesInAccountingPoliciesAndEstimates")
                 txtDefination.Text = LoadLabelDefination(strElement, False)
