@@ -227,31 +227,31 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                 End If
 
-                If CType(Sheet, Excel.Worksheet).Name = "DetailsOfBorrowings" Then
+                If Sheet.Name = "DetailsOfBorrowings" Then
                     ' Short holds row numbers only up to 32,767. A later row overflows here and
                     ' ends the import through the error handler.
                     Dim col As Short = i
                     ' The row is skipped only when Excel reports the whole B to K span as locked.
-                    blnSkip = CBool(CType(Sheet, Excel.Worksheet).Cells.Range("B" + CStr(col), "K" + CStr(col)).Locked)
+                    blnSkip = CBool(Sheet.Cells.Range("B" + CStr(col), "K" + CStr(col)).Locked)
 
                 End If
 
-                If CType(Sheet, Excel.Worksheet).Name = "StatementOfChangesInReserves" Then
+                If Sheet.Name = "StatementOfChangesInReserves" Then
                     Dim col As Short = i
-                    blnSkip = CBool(CType(Sheet, Excel.Worksheet).Cells.Range("B" + CStr(col), "D" + CStr(col)).Locked)
+                    blnSkip = CBool(Sheet.Cells.Range("B" + CStr(col), "D" + CStr(col)).Locked)
 
                 End If
 
 
                 'row change 28.09
-                If CType(Sheet, Excel.Worksheet).Name = "DisclOfSecondaryReportableSeg" And i = 48 Then
+                If Sheet.Name = "DisclOfSecondaryReportableSeg" And i = 48 Then
                     Dim col As Short = i
                     blnSkip = True
                 End If
 
-                If CType(Sheet, Excel.Worksheet).Name = "Classification Of Inventories" Then
+                If Sheet.Name = "Classification Of Inventories" Then
                     Dim col As Short = i
-                    blnSkip = CBool(CType(Sheet, Excel.Worksheet).Cells.Range("B" + CStr(col), "G" + CStr(col)).Locked)
+                    blnSkip = CBool(Sheet.Cells.Range("B" + CStr(col), "G" + CStr(col)).Locked)
 
                 End If
 
@@ -298,11 +298,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                             ' And binds tighter than Or, so on this sheet columns 33 and 34 are
                             ' both skipped. Skipped columns do not use up a table column.
-                            If CType(Sheet, Excel.Worksheet).Name = "Subsidiary Information" And j = 33 Or CType(Sheet, Excel.Worksheet).Name = "Subsidiary Information" And j = 34 Then
+                            If Sheet.Name = "Subsidiary Information" And j = 33 Or Sheet.Name = "Subsidiary Information" And j = 34 Then
                                 blnSkipColumn = True
                             End If
 
-                            If CType(Sheet, Excel.Worksheet).Name = "DetailsOfNoncurrentInvestmentCY" And j = 9 Then
+                            If Sheet.Name = "DetailsOfNoncurrentInvestmentCY" And j = 9 Then
                                 blnSkipColumn = True
                             End If
 
@@ -324,95 +324,95 @@ Partial Public Class frmImportFromExcellXBRLCOST
                             End If
                         Next j
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclosureOfBreakupOfProvisions" Then
+                        If Sheet.Name = "DisclosureOfBreakupOfProvisions" Then
                             ' For the listed sheets, the row label's element name is kept in
                             ' ElementName or MemberName. Each of those tables must have that
                             ' column.
                             oDR("ElementName") = strFieldName
                         End If
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclOfClassesOfShareCapital" Then
+                        If Sheet.Name = "DisclOfClassesOfShareCapital" Then
                             oDR("ElementName") = strFieldName
 
                         End If
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DetailsOfBorrowings" Then
+                        If Sheet.Name = "DetailsOfBorrowings" Then
 
                             oDR("MemberName") = strFieldName
 
                         End If
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclosureOfDetailOfProdProp" Then
+                        If Sheet.Name = "DisclosureOfDetailOfProdProp" Then
 
                             oDR("MemberName") = strFieldName
 
                         End If
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclOfPreproducingProperties" Then
+                        If Sheet.Name = "DisclOfPreproducingProperties" Then
 
                             oDR("MemberName") = strFieldName
 
                         End If
 
-                        If CType(Sheet, Excel.Worksheet).Name = "Loans And Advances" Then
-
-                            oDR("MemberName") = strFieldName
-
-                        End If
-
-
-                        If CType(Sheet, Excel.Worksheet).Name = "ClassOfLTermTradeRecbls" Then
+                        If Sheet.Name = "Loans And Advances" Then
 
                             oDR("MemberName") = strFieldName
 
                         End If
 
 
-                        If CType(Sheet, Excel.Worksheet).Name = "Classification Of Inventories" Then
+                        If Sheet.Name = "ClassOfLTermTradeRecbls" Then
 
                             oDR("MemberName") = strFieldName
 
                         End If
 
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclOfSholdMTFivePInComp" Then
-                            oDR("MemberName") = strFieldName
-                        End If
+                        If Sheet.Name = "Classification Of Inventories" Then
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DtlTablesOnAddInfoProfilAndLoss" Then
                             oDR("MemberName") = strFieldName
-                        End If
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclImpmtLoss&RevOfImpmtLoss" Then
-                            oDR("MemberName") = strFieldName
                         End If
 
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DetailOfContingentLiabilities" Then
+                        If Sheet.Name = "DisclOfSholdMTFivePInComp" Then
                             oDR("MemberName") = strFieldName
                         End If
 
-
-                        If CType(Sheet, Excel.Worksheet).Name = "DetOfManufAndTradedGoods" Then
+                        If Sheet.Name = "DtlTablesOnAddInfoProfilAndLoss" Then
                             oDR("MemberName") = strFieldName
                         End If
 
-
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclosureOfDefinedBenefitPlans" Then
+                        If Sheet.Name = "DisclImpmtLoss&RevOfImpmtLoss" Then
                             oDR("MemberName") = strFieldName
                         End If
 
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclOfRevAsstBasedOnLocation" Then
-                            oDR("MemberName") = strFieldName
-                        End If
-
-                        If CType(Sheet, Excel.Worksheet).Name = "DetailsOfLeasesTables" Then
+                        If Sheet.Name = "DetailOfContingentLiabilities" Then
                             oDR("MemberName") = strFieldName
                         End If
 
 
-                        If CType(Sheet, Excel.Worksheet).Name = "DisclOfSecondaryReportableSeg" Then
+                        If Sheet.Name = "DetOfManufAndTradedGoods" Then
+                            oDR("MemberName") = strFieldName
+                        End If
+
+
+                        If Sheet.Name = "DisclosureOfDefinedBenefitPlans" Then
+                            oDR("MemberName") = strFieldName
+                        End If
+
+
+                        If Sheet.Name = "DisclOfRevAsstBasedOnLocation" Then
+                            oDR("MemberName") = strFieldName
+                        End If
+
+                        If Sheet.Name = "DetailsOfLeasesTables" Then
+                            oDR("MemberName") = strFieldName
+                        End If
+
+
+                        If Sheet.Name = "DisclOfSecondaryReportableSeg" Then
                             oDR("MemberName") = strFieldName
                         End If
 

@@ -243,7 +243,7 @@ Err_Handler:
             strMainSheet = strMainSheet.Trim
             ' Tangible sheets fill the class axis and MemberName. Intangible sheets fill
             ' CompanyTotalIntangibleAssetsMember and SubMember, and take MemberName from column 3.
-            If CType(Sheet, Excel.Worksheet).Name = "DisclosureOfTangibleAssets" Or CType(Sheet, Excel.Worksheet).Name = "DisclOfAdinalInfoTangibleAsset" Then
+            If Sheet.Name = "DisclosureOfTangibleAssets" Or Sheet.Name = "DisclOfAdinalInfoTangibleAsset" Then
 
                 drNew.Item("ClassesOfTangibleAssetsAxis") = strMainSheet
                 If intCounter = 1 Then
@@ -261,7 +261,7 @@ Err_Handler:
                 End If
                 intCounter += 1
                 drNew.Item("SubClassesOfTangibleAssetsAxis") = CType(Sheet.Cells(intRowCount, 3), Excel.Range).Text.ToString
-            ElseIf CType(Sheet, Excel.Worksheet).Name = "DisclosureOfIntangibleAssets" Or CType(Sheet, Excel.Worksheet).Name = "DisclOfAdinalInfoIntangibleAsts" Then
+            ElseIf Sheet.Name = "DisclosureOfIntangibleAssets" Or Sheet.Name = "DisclOfAdinalInfoIntangibleAsts" Then
                 drNew.Item("CompanyTotalIntangibleAssetsMember") = strMainSheet
 
                 ' Only the first two rows of an intangible group get SubMember. Later rows in a
@@ -282,7 +282,7 @@ Err_Handler:
 
             intColumnCount = 8
             For intCounter2 As Integer = intColumnIndex To intLastCol
-                If CType(Sheet, Excel.Worksheet).Name = "DisclosureOfTangibleAssets" Or CType(Sheet, Excel.Worksheet).Name = "DisclosureOfIntangibleAssets" Then
+                If Sheet.Name = "DisclosureOfTangibleAssets" Or Sheet.Name = "DisclosureOfIntangibleAssets" Then
                     ' On these two sheets the headings sit in three header rows. Columns 5–8,
                     ' 15–20 and 27–28 use row intRowHeader+1, columns 9–14 and 21–26 use
                     ' intRowHeader+2, and columns 4, 29 and 30 use intRowHeader. Any other column
