@@ -62,7 +62,7 @@ Partial Public Class frmGenerateInstanceDocument
         ' The prefix for the shareholder axis comes from the taxonomy. Indexing (0) throws when
         ' the taxonomy has no NameOfShareholderAxis row.
         Dim strPrefix As String = DRALETIX.dtTaxonomy.Select("ElementName='NameOfShareholderAxis'")(0)("Prefix")
-        Dim srlParameter As Object
+        Dim strElementDataType As Object
         If strPrefix = "" Then
             MsgBox(strTableName)
         End If
@@ -121,8 +121,8 @@ Partial Public Class frmGenerateInstanceDocument
                 End If
                 If Not bolWriteDisclosure Then
                     If IIf(IsDBNull(dttGeneralInfo.Rows(intRowCounter)(strColumnName)), "", dttGeneralInfo.Rows(intRowCounter)(strColumnName)) <> "" Then
-                        srlParameter = DRALETIX.dtTaxonomy.Select("ElementName='" & strElementName & "'")(0)("DataType")
-                        If srlParameter = "xbrli:monetaryItemType" OrElse srlParameter = "xbrli:monetaryitemtype" OrElse srlParameter = "num:perShareItemType" OrElse srlParameter = "num:pershareitemtype" OrElse srlParameter = "xbrli:sharesItemType" OrElse srlParameter = "xbrli:sharesitemtype" OrElse srlParameter = "num:percentItemType" OrElse srlParameter = "num:percentitemtype" OrElse srlParameter = "xbrli:decimalItemType" OrElse srlParameter = "xbrli:decimalitemtype" OrElse srlParameter = "xbrli:pureItemType" Then
+                        strElementDataType = DRALETIX.dtTaxonomy.Select("ElementName='" & strElementName & "'")(0)("DataType")
+                        If strElementDataType = "xbrli:monetaryItemType" OrElse strElementDataType = "xbrli:monetaryitemtype" OrElse strElementDataType = "num:perShareItemType" OrElse strElementDataType = "num:pershareitemtype" OrElse strElementDataType = "xbrli:sharesItemType" OrElse strElementDataType = "xbrli:sharesitemtype" OrElse strElementDataType = "num:percentItemType" OrElse strElementDataType = "num:percentitemtype" OrElse strElementDataType = "xbrli:decimalItemType" OrElse strElementDataType = "xbrli:decimalitemtype" OrElse strElementDataType = "xbrli:pureItemType" Then
 
                             If Val(IIf(IsDBNull(dttGeneralInfo.Rows(intRowCounter)(strColumnName)), "", dttGeneralInfo.Rows(intRowCounter)(strColumnName))) <> 0 Then
                                 bolWriteDisclosure = True

@@ -47,15 +47,15 @@ Partial Public Class frmImportFromExcellOld
         daTaxData.Fill(DsTaxData, strTableName)
         dtTaxData = DsTaxData.Tables(strTableName)
 
-        Dim intKeyChar As Integer
+        Dim intLastRowIndex As Integer
         Dim intTempRowIndex As Integer = 5
         If intLastRow > 0 Then
-            intKeyChar = intLastRow
+            intLastRowIndex = intLastRow
         Else
             ' With no last row given, the loop runs to the worksheet's full row count. Once
             ' positions pass the table's last column, Columns.Item raises an error. Control then
             ' jumps to L1 and Update is skipped.
-            intKeyChar = Sheet.Rows.Count()
+            intLastRowIndex = Sheet.Rows.Count()
 
         End If
 
@@ -71,7 +71,7 @@ Partial Public Class frmImportFromExcellOld
             ' takes the next position. For example, the first counted row fills column 5 and the
             ' third fills column 7.
             intTempRowIndex = 5
-            For i = intRowIndex To intKeyChar
+            For i = intRowIndex To intLastRowIndex
                 Dim blnEmptyRowData As Boolean = False
                 ' Range.Text is the cell's displayed text, so values are stored as formatted,
                 ' including thousands separators or "#" fill when the column is too narrow.
@@ -187,12 +187,12 @@ L1:
         daTaxData.Fill(DsTaxData, strTableName)
         dtTaxData = DsTaxData.Tables(strTableName)
 
-        Dim intKeyChar As Integer
+        Dim intLastRowIndex As Integer
         Dim intTempRowIndex As Integer = 5
         If intLastRow > 0 Then
-            intKeyChar = intLastRow
+            intLastRowIndex = intLastRow
         Else
-            intKeyChar = Sheet.Rows.Count()
+            intLastRowIndex = Sheet.Rows.Count()
 
         End If
 
@@ -204,7 +204,7 @@ L1:
             drTaxData.Item("YearDetail") = strPreviousYear
             drTaxData.Item("ReportType") = intNatureOfReport
             intTempRowIndex = 5
-            For i = intRowIndex To intKeyChar
+            For i = intRowIndex To intLastRowIndex
                 Dim blnEmptyRowData As Boolean = False
                 strCellValue = Trim(CType(Sheet.Cells(i, 1), Excel.Range).Text.ToString)
                 If dtLabelDefination.Select("StandardLabel ='" & strCellValue.Trim().Replace("'", "''") & "'").Length > 0 Then
