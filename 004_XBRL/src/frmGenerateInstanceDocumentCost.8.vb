@@ -377,8 +377,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                 ' are then written with two decimals, a leading
                                                 ' zero, no parentheses and no digit grouping. For
                                                 ' example, 1234.5 becomes 1234.50.
-                                                Dim dblstrActualAmount As Double = ConvertToActualAmount(strCostLevelsOfRounding, Val(IIf(IsDBNull(dtMainType.Rows(intRow).Item(strRefName)), 0, dtMainType.Rows(intRow).Item(strRefName))))
-                                                textWriter.WriteString(FormatNumber(dblstrActualAmount, 2, TriState.True, TriState.False, TriState.False))
+                                                textWriter.WriteString(FormatNumber(ConvertToActualAmount(strCostLevelsOfRounding, Val(IIf(IsDBNull(dtMainType.Rows(intRow).Item(strRefName)), 0, dtMainType.Rows(intRow).Item(strRefName)))), 2, TriState.True, TriState.False, TriState.False))
                                             Case "xbrli:nonNegativeIntegerItemType", "xbrli:integerItemType"
                                                 textWriter.WriteAttributeString("unitRef", "INR")
                                                 textWriter.WriteString(Val(IIf(IsDBNull(dtMainType.Rows(intRow).Item(strRefName)), 0, dtMainType.Rows(intRow).Item(strRefName))))
