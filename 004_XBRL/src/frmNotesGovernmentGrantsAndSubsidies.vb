@@ -283,12 +283,12 @@ L1:     Errors.LogError(Err.Description, "frmNotesGovernmentGrantsAndSubsidies -
     End Sub
 
     Private Sub sprNotes_KeyDown(sender As Object, e As KeyEventArgs) Handles sprNotes.KeyDown
-        Dim al As Integer = sprNotes_Sheet1.ActiveRowIndex
-        Dim ak As Integer = sprNotes_Sheet1.ActiveColumnIndex
+        Dim intRow As Integer = sprNotes_Sheet1.ActiveRowIndex
+        Dim intCol As Integer = sprNotes_Sheet1.ActiveColumnIndex
         If e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Escape Then
             ' Column 0 is locked, so Delete or Escape never clears a label.
-            If sprNotes_Sheet1.IsSelected(al, ak) And Not sprNotes_Sheet1.Cells(al, ak).Locked Then
-                sprNotes_Sheet1.Cells(al, ak).ResetText()
+            If sprNotes_Sheet1.IsSelected(intRow, intCol) And Not sprNotes_Sheet1.Cells(intRow, intCol).Locked Then
+                sprNotes_Sheet1.Cells(intRow, intCol).ResetText()
             End If
         End If
     End Sub
