@@ -229,19 +229,19 @@ Partial Module XBRLCostAudit
                         Case "FirmsRegistrationNumber"
                             'frmCompanyIndex
 
-                            For pering As Integer = 1 To Spread.NonEmptyColumnCount - 1
+                            For iCol As Integer = 1 To Spread.NonEmptyColumnCount - 1
 
                                 ' Each auditor occupies one column, with the category in the row
                                 ' above. The registration number is required only where that
                                 ' category reads FIRM. The entry carries the column label so the
                                 ' user can tell which auditor it refers to.
-                                If Trim(UCase(Spread.Cells(i - 1, pering).Text)) = "FIRM" And Trim(Spread.Cells(i, pering).Text) = "" Then
+                                If Trim(UCase(Spread.Cells(i - 1, iCol).Text)) = "FIRM" And Trim(Spread.Cells(i, iCol).Text) = "" Then
                                     If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                         frmValidation.sprvalidation_Sheet1.RowCount += 1
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = Spread.Columns.Get(pering).Label
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = Spread.Columns.Get(iCol).Label
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                     DRALETIX.ValidationRow += 1
@@ -473,8 +473,8 @@ Partial Module XBRLCostAudit
                             ' columns past the last filled one are also reported when blank,
                             ' unlike the loops that stop at NonEmptyColumnCount.
                             If i = 1 Or i = 2 Then
-                                For pering As Integer = 1 To Spread.ColumnCount - 1
-                                    If Spread.Cells(i, pering).Text = "" Then
+                                For iCol As Integer = 1 To Spread.ColumnCount - 1
+                                    If Spread.Cells(i, iCol).Text = "" Then
                                         If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                             frmValidation.sprvalidation_Sheet1.RowCount += 1
                                         End If
