@@ -89,15 +89,14 @@ Partial Public Class frmNotesTangibleAssests
     End Sub
     ''' <summary>
     ''' Blanks the text of every column from index 3 onwards in each non-empty row, so columns 0 to
-    ''' 2 keep their text. The outer counter walks rows and the inner one walks columns, despite
-    ''' their names.
+    ''' 2 keep their text. The outer counter walks rows and the inner one walks columns.
     ''' </summary>
     Public Sub ClearSpread1(ByRef Spread As SheetView, Optional ByVal k As Integer = 0)
         Dim iRowChart As Integer
         Dim iColChart As Integer
-        For iColChart = 0 To Spread.NonEmptyRowCount - 1
-            For iRowChart = 3 To Spread.ColumnCount - 1
-                Spread.Cells(iColChart, iRowChart).Text = ""
+        For iRowChart = 0 To Spread.NonEmptyRowCount - 1
+            For iColChart = 3 To Spread.ColumnCount - 1
+                Spread.Cells(iRowChart, iColChart).Text = ""
             Next
         Next
     End Sub
