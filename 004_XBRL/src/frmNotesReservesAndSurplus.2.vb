@@ -34,7 +34,7 @@ Partial Public Class frmNotesReservesAndSurplus
         Dim i As Integer
         Dim k As Integer
         Dim strSpace As String = ""
-        Dim StrsearchedText As Integer = -1
+        Dim intSearchedRow As Integer = -1
         ' Leading spaces on each element name are counted and passed to GetLabel. This keeps the
         ' row's indentation in the display label.
         For i = 0 To sprReservesAndSurplus_Sheet1.NonEmptyRowCount - 1
@@ -56,7 +56,7 @@ Partial Public Class frmNotesReservesAndSurplus
             ' active cell after the data loads.
             If strSearchedElement = strText.Trim Then
                 sprReservesAndSurplus_Sheet1.Cells(i, 0).BackColor = Color.Yellow
-                StrsearchedText = i
+                intSearchedRow = i
             End If
             sprReservesAndSurplus_Sheet1.Cells(i, 0).Text = GetLabel(strText.Trim, strSpace, False)
             ' Elements listed in dtMandatory get the "(Mandatory)" suffix and blue text.
@@ -72,8 +72,8 @@ Partial Public Class frmNotesReservesAndSurplus
         End If
 
         LoadReservsAndSurplus()
-        If StrsearchedText <> -1 Then
-            sprReservesAndSurplus_Sheet1.SetActiveCell(StrsearchedText, 1)
+        If intSearchedRow <> -1 Then
+            sprReservesAndSurplus_Sheet1.SetActiveCell(intSearchedRow, 1)
         End If
 
         ' If another user already has this form open, save and delete are disabled. Otherwise this
