@@ -250,7 +250,7 @@ Partial Public Class frmNotesSubclasificationOne
             ' Rows whose column-1 cell is painted (224, 224, 224) are heading rows and are never
             ' saved. LoadBreakupOfProvision tests the same colour, so a change to that colour must
             ' be made in both places.
-            If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(CInt(224), CInt(224), CInt(224)) Then
+            If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                 With sprDisclosureBreakupofProvisionsFirst_Sheet1
                     dtrInv = dttLedger.NewRow
                     dtrInv.Item("CompanyID") = intCompanyID
@@ -318,7 +318,7 @@ L1:     LogError(Err.Description, "frmNotesSubclassification _ SaveBreakupOfProv
         ' are never looked up.
         For iRow = introw To (sprDisclosureBreakupofProvisionsFirst_Sheet1.NonEmptyRowCount - 1)
 
-            If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(CInt(224), CInt(224), CInt(224)) Then
+            If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                 strTag = CStr(sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).Tag).Trim
                 If dttTB.Select("ElementName='" & strTag & "'").Length > 0 Then
                     ' A NULL in the database is shown as an empty cell, not as the text of DBNull.
