@@ -33,9 +33,7 @@ Public Class frmUpdateMassage
         req = WebRequest.Create(url)
         Dim response As WebResponse
         response = req.GetResponse
-        Dim img As Image
-        img = Image.FromStream(response.GetResponseStream)
-        Return img
+        Return Image.FromStream(response.GetResponseStream)
     End Function
 
     Private Sub butOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOk.Click
