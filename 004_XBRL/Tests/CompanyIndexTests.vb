@@ -2,7 +2,7 @@ Imports System.IO
 Imports XBRL
 Imports XBRL.My
 
-' Issue 19: the company index's own controls: a toolbar button, the signatories, the Director Details
+' The company index's own controls: a toolbar button, the signatories, the Director Details
 ' and Principal Product & Services grids, and the company list of a user other than ADMIN. Needs the
 ' SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports FarPoint.Win.Spread
 Imports XBRL
 
-' Issue 10: forms whose designer body was lost. Each opens with its grids, and a value entered and
+' Forms whose designer body was lost. Each opens with its grids, and a value entered and
 ' saved comes back when the form is opened again; the cost generator refuses DEMO and, behind that
 ' check, writes the company's facts. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under
 ' Xvfb. Every step that may open a modal window runs under TestSupport.AnswerDialogs.

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports XBRL
 
-' Issue 10: [400400] Disclosures - Directors report. An element value and a director signing the
+' [400400] Disclosures - Directors report. An element value and a director signing the
 ' board report, entered and saved, come back when the form is opened again. Needs the SQL Server
 ' stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

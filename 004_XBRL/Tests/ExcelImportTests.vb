@@ -5,7 +5,7 @@ Imports NPOI.HSSF.UserModel
 Imports XBRL
 Imports XBRL.My
 
-' Issue 6: the new-template Excel import through frmImportFromExcellNew, and ConvertToHTML's
+' The new-template Excel import through frmImportFromExcellNew, and ConvertToHTML's
 ' WebBrowser round trip. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ExcelImportTests

@@ -3,7 +3,7 @@ Imports FarPoint.Win.Spread
 Imports XBRL
 Imports XBRL.My
 
-' Issue 21: the jobs of the financial statements and their notes that had no test: the balance
+' The jobs of the financial statements and their notes that had no test: the balance
 ' sheet's Auto Fill, difference, Validate, footnote, Delete and Export; the profit and loss
 ' statement's Auto Fill; the cash flow totals and checks; a note's sub-grid; Validate on a cost
 ' and a compliance form; the generate dialog's Delete Log. Needs the SQL Server stand-in on

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports FarPoint.Win.Spread
 Imports XBRL
 
-' Issue 18: the grids whose sheet layout lived in the missing .resx (share capital, subclassification
+' The grids whose sheet layout lived in the missing .resx (share capital, subclassification
 ' of liabilities and assets, additional information of the statement of profit and loss, cost
 ' product details). Values typed into each, saved, come back when the form is opened again; the
 ' sub-screens open from their row buttons; the Balance Sheet's Auto Fill takes the saved share

@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports XBRL
 Imports XBRL.My
 
-' Issue 20: Tools > Import Data from Backup through frmImportDataFromBackup. Needs the SQL Server
+' Tools > Import Data from Backup through frmImportDataFromBackup. Needs the SQL Server
 ' stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ImportBackupTests

@@ -1,7 +1,7 @@
 Imports XBRL
 Imports XBRL.My
 
-' Issue 11 (004 side): the licence stays DEMO against the refusing licence stand-in
+' The licence stays DEMO against the refusing licence stand-in
 ' (127.0.0.1:LICENCE_PORT), and the generators keep their DEMO rules. Needs the SQL Server
 ' stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

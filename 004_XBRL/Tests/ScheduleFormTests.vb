@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread
 Imports XBRL
 
-' Issue 9: the schedule forms the menus open. A row entered and saved in each comes back when the
+' The schedule forms the menus open. A row entered and saved in each comes back when the
 ' form is opened again. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ScheduleFormTests

@@ -3,11 +3,11 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports XBRL
 
-' Issue 17: every data-entry form that a handler of frmMainForm opens (hidden menu items and the
+' Every data-entry form that a handler of frmMainForm opens (hidden menu items and the
 ' handler no item names included) keeps what is typed into its grids. Each editable value cell of
 ' each grid gets a value, each Save button is pressed (and again after each button cell of a grid
 ' opens its detail grid): no save may end in "does not belong to table" or "Data not Saved", and
-' values come back when the form is opened again. Issue 24: after Load and after each detail grid
+' values come back when the form is opened again. After Load and after each detail grid
 ' opens, every locked column 0 cell whose Tag names an element shows a label. Needs the SQL Server
 ' stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -177,7 +177,7 @@ Public Class SchemaSweepTests
         Assert.That(swept, Iz.GreaterThan(60), "data-entry forms found")
     End Sub
 
-    ' Issue 24: Employee benefits' defined benefit plans grid, opened from its row button as a user
+    ' Employee benefits' defined benefit plans grid, opened from its row button as a user
     ' does, shows the label that Load writes into column 0 of its number rows.
     <Test>
     Public Sub DefinedBenefitPlansRowsShowTheirLabels()

@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread
 Imports XBRL
 Imports XBRL.My
 
-' Issue 21: the jobs of a session past the start: the company index (search, a second year, delete),
+' The jobs of a session past the start: the company index (search, a second year, delete),
 ' the main window (picHome, picNext/picPrevious, F12, About > Delete License) and Tools (Application
 ' Setting, Appearance, User Management). On the program's database made from its shipped script, on the
 ' SQL Server stand-in 127.0.0.1:SQL_PORT, as ADMIN; run under Xvfb.

@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports XBRL
 Imports XBRL.My
 
-' Issue 8: the View Disclosure popup, the print settings dialog in front of a grid's print, and
+' The View Disclosure popup, the print settings dialog in front of a grid's print, and
 ' the RTF to HTML conversion the instance-document generators clean. Run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SharedFormsTests

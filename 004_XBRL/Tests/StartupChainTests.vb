@@ -3,7 +3,7 @@ Imports System.IO
 Imports XBRL
 Imports XBRL.My
 
-' Issue 7: frmMainForm_Load from no settings file and no database (the stand-in on 127.0.0.1:SQL_PORT)
+' frmMainForm_Load from no settings file and no database (the stand-in on 127.0.0.1:SQL_PORT)
 ' through frmApplicationSetting, frmLogin and frmRegistration in DEMO to the company index. Run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartupChainTests

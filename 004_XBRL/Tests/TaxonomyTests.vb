@@ -6,7 +6,7 @@ Imports NPOI.HSSF.UserModel
 Imports XBRL
 Imports XBRL.My
 
-' Issue 16: the taxonomy reference rows ship with the database (Data\GalreRen XBRL 2012 Taxonomy.sql).
+' The taxonomy reference rows ship with the database (Data\GalreRen XBRL 2012 Taxonomy.sql).
 ' With them the financial generator writes the facts of saved form data, Find Schedule Name finds an
 ' element's schedule, and the old and cost Excel imports store each amount in its own year (the new
 ' template: ExcelImportTests). Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
