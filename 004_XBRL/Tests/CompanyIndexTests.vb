@@ -95,7 +95,7 @@ Public Class CompanyIndexTests
         Assert.That(TestSupport.Exec("SELECT FullName FROM [Director Details] WHERE CompanyID = 1 AND DIN = @p0", "01234567"), Iz.EqualTo("Ravi Shah"))
         TestSupport.Exec("INSERT INTO [Signatory Director] (CompanyID, FY, ReportType, DirectorName, DateOfSigning) VALUES (1, @p0, 0, @p1, @p2)", FY, "Ravi Shah", "20/05/2026")
 
-        Dim xml = Path.Combine(Path.GetTempPath(), "h19-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim xml = Path.Combine(Path.GetTempPath(), "instance-" & Guid.NewGuid().ToString("N") & ".xml")
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "temp"))
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")

@@ -38,7 +38,7 @@ Public Class ExcelImportTests
         r = bs.CreateRow(3)
         r.CreateCell(0).SetCellValue("Other current liabilities")
         r.CreateCell(2).SetCellValue(75)
-        Dim file = Path.Combine(Path.GetTempPath(), "h10-template-" & Guid.NewGuid().ToString("N") & ".xls")
+        Dim file = Path.Combine(Path.GetTempPath(), "template-" & Guid.NewGuid().ToString("N") & ".xls")
         Using fs As New FileStream(file, FileMode.Create)
             wb.Write(fs)
         End Using

@@ -56,7 +56,7 @@ Public Class ImportBackupTests
 
         SaveBalanceSheet("5000", "4000", "300")
         Dim saved = BalanceSheet()
-        Call New SqlCommand("BACKUP DATABASE [" & DBName & "] TO DISK = N'C:\h20.bak'", master).ExecuteNonQuery()
+        Call New SqlCommand("BACKUP DATABASE [" & DBName & "] TO DISK = N'C:\backup.bak'", master).ExecuteNonQuery()
         master.Close()
         SaveBalanceSheet("1", "2", "3")
 
@@ -74,7 +74,7 @@ Public Class ImportBackupTests
                     all.AddRange(all(i).Controls.Cast(Of Control)())
                     i += 1
                 End While
-                all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.Combine(data, "C", "h20.bak")
+                all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.Combine(data, "C", "backup.bak")
                 all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
             End Sub)
         Assert.That(seen, Iz.EqualTo({"Company Imported Successfully from Backup."}))

@@ -100,7 +100,7 @@ Public Class TaxonomyTests
         cult.DateTimeFormat.DateSeparator = "/"
         Threading.Thread.CurrentThread.CurrentCulture = cult
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "temp"))
-        Dim file = Path.Combine(Path.GetTempPath(), "i16-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim file = Path.Combine(Path.GetTempPath(), "instance-" & Guid.NewGuid().ToString("N") & ".xml")
         Dim seen As New List(Of String)
         Dim gen = MyProject.Forms.frmGenerateInstanceDocument
         Try
