@@ -2,7 +2,7 @@ Imports System.IO
 Imports XBRL
 Imports XBRL.My
 
-' Issue 19: the company index's own controls: a toolbar button, the signatories, the Director Details
+' The company index's own controls: a toolbar button, the signatories, the Director Details
 ' and Principal Product & Services grids, and the company list of a user other than ADMIN. Needs the
 ' SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -95,7 +95,7 @@ Public Class CompanyIndexTests
         Assert.That(TestSupport.Exec("SELECT FullName FROM [Director Details] WHERE CompanyID = 1 AND DIN = @p0", "01234567"), Iz.EqualTo("Ravi Shah"))
         TestSupport.Exec("INSERT INTO [Signatory Director] (CompanyID, FY, ReportType, DirectorName, DateOfSigning) VALUES (1, @p0, 0, @p1, @p2)", FY, "Ravi Shah", "20/05/2026")
 
-        Dim xml = Path.Combine(Path.GetTempPath(), "h19-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim xml = Path.Combine(Path.GetTempPath(), "instance-" & Guid.NewGuid().ToString("N") & ".xml")
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "temp"))
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")

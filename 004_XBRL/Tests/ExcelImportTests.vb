@@ -5,7 +5,7 @@ Imports NPOI.HSSF.UserModel
 Imports XBRL
 Imports XBRL.My
 
-' Issue 6: the new-template Excel import through frmImportFromExcellNew, and ConvertToHTML's
+' The new-template Excel import through frmImportFromExcellNew, and ConvertToHTML's
 ' WebBrowser round trip. Needs the SQL Server stand-in on 127.0.0.1:SQL_PORT; run under Xvfb.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ExcelImportTests
@@ -38,7 +38,7 @@ Public Class ExcelImportTests
         r = bs.CreateRow(3)
         r.CreateCell(0).SetCellValue("Other current liabilities")
         r.CreateCell(2).SetCellValue(75)
-        Dim file = Path.Combine(Path.GetTempPath(), "h10-template-" & Guid.NewGuid().ToString("N") & ".xls")
+        Dim file = Path.Combine(Path.GetTempPath(), "template-" & Guid.NewGuid().ToString("N") & ".xls")
         Using fs As New FileStream(file, FileMode.Create)
             wb.Write(fs)
         End Using
