@@ -52,7 +52,6 @@ Public Class CompanyIndexTests
         ci.lstCompanyList.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = name).Selected = True
     End Sub
 
-    ' The controls of a window, nested ones too.
     <Test>
     Public Sub CreateInstanceDocumentButtonOpensTheGenerator()
         Dim ci = Index()

@@ -32,7 +32,6 @@ Public Class GridLayoutTests
         Return f
     End Function
 
-    ' Presses the button cell of a grid row, current-year column, through the form's handler.
     Private Shared Function RowOf(sheet As SheetView, element As String) As Integer
         For r = 0 To sheet.RowCount - 1
             If CStr(If(sheet.Cells(r, 0).Tag, sheet.Cells(r, 0).Text)).Trim = element Then Return r
