@@ -149,7 +149,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim oDt As DataTable = New DataTable()
         Dim oDR As DataRow
 
-        'Database Bogey issue K2
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             ' A closed or broken shared connection is replaced with a new one opened from
             ' strRegConnectionString.

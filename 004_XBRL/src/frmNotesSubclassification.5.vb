@@ -13,7 +13,7 @@ Partial Public Class frmNotesSubclassification
         cmdFilter.Parameters.AddWithValue("@ReportType", intNatureOfReport)
     End Sub
 
-#Region "Sprint-3"
+#Region "Producing and preproducing properties"
     Private Sub btnValidateProducing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidateProducing.Click
         On Error GoTo Err_Handler:
 
@@ -208,7 +208,7 @@ Err_Handler:
         Resume Exit_Handler
     End Sub
 #End Region
-#Region "Sprint-1"
+#Region "Refresh and loans and advances"
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         If MsgBox("This will assign the text to specified Cell! Are you sure you want to assign the changed text.", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
 
@@ -333,7 +333,7 @@ Err_Handler:
         Next i
     End Sub
 #End Region
-#Region "Sprint-4"
+#Region "Delete and validate"
     Private Sub btnDeleteLongTermTradeReceivables_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteLongTermTradeReceivables.Click
         DeleteTableDetails(SprLongTermTradeReceivables_Sheet1, DiscloserFY, "NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12", 1)
     End Sub
@@ -456,7 +456,7 @@ Err_Handler:
         End If
     End Sub
 #End Region
-#Region "Sprint-3 Delete Row"
+#Region "Delete Row"
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         If Me.ActiveControl.Equals(sprLoansAndAdvances) Then
             ' Only the sheet row is removed. No database call is made here.
