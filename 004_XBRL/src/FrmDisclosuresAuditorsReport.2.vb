@@ -148,9 +148,9 @@ ErrorHandler:
         Next
         ' intNatureOfReport is 0 for standalone and 1 for consolidated. Any other value leaves the
         ' title unchanged. The same value is the ReportType in every query.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " " & "( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " " & "( Consolidated )"
         End If
         LoadDisclosuresAuditorsReport()

@@ -48,9 +48,9 @@ Partial Public Class FrmDisclosuresDirectorsReport
         Next
         ' intNatureOfReport also selects ReportType in the queries: 0 is Standalone, 1 is
         ' Consolidated, and any other value adds no suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblDirectorReport.Text = lblDirectorReport.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblDirectorReport.Text = lblDirectorReport.Text & " ( Consolidated )"
         End If
 

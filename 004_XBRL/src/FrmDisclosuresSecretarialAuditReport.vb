@@ -116,9 +116,9 @@ L1:
         Next
         ' 0 is shown as Standalone and 1 as Consolidated. The same value is used as ReportType
         ' when deleting.
-        If DRALETIX.intNatureOfReport = 0 Then
+        If DRALETIX.intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf DRALETIX.intNatureOfReport = 1 Then
+        ElseIf DRALETIX.intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
         '-------------------------------------------

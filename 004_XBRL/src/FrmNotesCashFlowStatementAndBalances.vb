@@ -93,9 +93,9 @@ CheckError:
 
         ' 0 is standalone and 1 consolidated; any other value leaves the title unchanged. The same
         ' value is the ReportType used by delete.
-        If DRALETIX.intNatureOfReport = 0 Then
+        If DRALETIX.intNatureOfReport = enumNatureOfReport.Standalone Then
             lblCashFlowStatementAndBalances.Text = lblCashFlowStatementAndBalances.Text & " ( Standalone )"
-        ElseIf DRALETIX.intNatureOfReport = 1 Then
+        ElseIf DRALETIX.intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblCashFlowStatementAndBalances.Text = lblCashFlowStatementAndBalances.Text & " ( Consolidated )"
         End If
 

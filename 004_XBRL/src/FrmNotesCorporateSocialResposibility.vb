@@ -117,9 +117,9 @@ PROC_ERR:
 
         ' intNatureOfReport 0 means standalone and 1 means consolidated. The same value is the
         ' ReportType key used when deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
 

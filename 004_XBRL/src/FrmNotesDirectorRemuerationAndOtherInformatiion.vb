@@ -148,9 +148,9 @@ L1:
 
         ' 0 means standalone and 1 means consolidated. Any other value leaves the title without a
         ' suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblDROI.Text = lblDROI.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblDROI.Text = lblDROI.Text & " ( Consolidated )"
         End If
         lblFY.Text = strFY

@@ -238,9 +238,9 @@ L1:
         Next
 
         ' Any other report nature leaves the title unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblSegmentReport.Text = lblSegmentReport.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblSegmentReport.Text = lblSegmentReport.Text & " ( Consolidated )"
         End If
         ' The data is loaded only after the labels have been rewritten.

@@ -455,9 +455,9 @@ ERR1:
         Next
         ' A report type of 0 adds "Standalone" and 1 adds "Consolidated"; any other value adds
         ' nothing. This label text is also repeated in the delete prompt.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblIncomeStatement.Text = lblIncomeStatement.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblIncomeStatement.Text = lblIncomeStatement.Text & " : Consolidated "
         End If
         LoadAdditionalDetailsIncomeStatement()

@@ -208,9 +208,9 @@ ErrHandler:
         Next
         ' 0 means standalone and 1 consolidated. Any other value leaves the heading as it is. The
         ' same value is used as ReportType in the deletes.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblAddDetailsBalanceSheet.Text = lblAddDetailsBalanceSheet.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblAddDetailsBalanceSheet.Text = lblAddDetailsBalanceSheet.Text & " ( Consolidated )"
         End If
         LoadAdditionalDetailsBalanceSheet()

@@ -118,9 +118,9 @@ L1:     LogError(Err.Description, "frmBalanceSheet _ btnSave_Click")
             End If
         Next
         ' 0 is standalone and 1 is consolidated. Any other value leaves the title unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblBalanceSheet.Text = lblBalanceSheet.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblBalanceSheet.Text = lblBalanceSheet.Text & " : Consolidated "
         End If
         LoadBalanceSheet()

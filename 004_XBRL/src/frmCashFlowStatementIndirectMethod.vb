@@ -88,9 +88,9 @@ err_handler:
         Next
 
         ' Only 0 and 1 change the title. The same value is the ReportType key used by Delete.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblCashFlow.Text = lblCashFlow.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblCashFlow.Text = lblCashFlow.Text & " : Consolidated "
         End If
         Call LoadCashFlowStatementIndirectMethod()

@@ -97,9 +97,9 @@ ErrHandler:
         Next
         ' intNatureOfReport 0 is Standalone and 1 is Consolidated. The same value is the
         ' ReportType key used when deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblScheduleName.Text = lblScheduleName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblScheduleName.Text = lblScheduleName.Text & " ( Consolidated )"
         End If
         LoadCompanyOtherGeneralInfo()

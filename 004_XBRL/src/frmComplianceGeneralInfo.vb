@@ -249,9 +249,9 @@ L1:     LogError(Err.Description, "LoadVerticleSpreadDetails")
         Next Row
 
         ' ReportType 0 is standalone and 1 is consolidated. Other values add no suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " : Consolidated "
         End If
         LoadVerticleSpreadDetailsGeneralInfo(sprGeneralInfo_Sheet1, "[Cost - ComplianceGeneralInfo]")

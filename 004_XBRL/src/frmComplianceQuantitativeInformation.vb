@@ -50,9 +50,9 @@ ErrHandler:
 
         ' The same intNatureOfReport value is used as ReportType when deleting, so the heading and
         ' the deleted rows refer to the same report kind.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " : " & "Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " : " & "Consolidated "
         End If
 

@@ -109,9 +109,9 @@ L1:
             End If
         Next
         'display consolidated or standalone in the header depending on intNatureOfReport
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " : " & "Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " : " & "Consolidated "
         End If
         'calling function to load data if any to the specific sheet

@@ -42,9 +42,9 @@ Public Class frmComplianceReconciliationStatementDetailsofExpensesNotConsidered
 
         ' Only 0 and 1 extend the heading. Any other value leaves it unchanged. The same value is
         ' used as ReportType when deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " : Consolidated "
         End If
         objSheet = Me.sprReconciliationStatementDetails_Sheet1

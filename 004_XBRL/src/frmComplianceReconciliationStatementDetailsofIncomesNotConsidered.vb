@@ -46,9 +46,9 @@ Public Class frmComplianceReconciliationStatementDetailsofIncomesNotConsidered
         Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprReconciliationStatementDetails_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text + " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text + " : Consolidated "
         End If
 

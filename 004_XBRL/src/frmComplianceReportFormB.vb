@@ -89,9 +89,9 @@ Public Class frmComplianceReportFormB
 
         ' 0 means Standalone and 1 means Consolidated. Any other value leaves the heading
         ' unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " : Consolidated "
         End If
 

@@ -100,9 +100,9 @@ L1:
             cboFY.Items.Add(strFY)
             cboFY.Items.Add(strPreviousYear)
 
-            If intNatureOfReport = 0 Then
+            If intNatureOfReport = enumNatureOfReport.Standalone Then
                 lblFormName.Text = lblFormName.Text & " ( Standalone )"
-            ElseIf intNatureOfReport = 1 Then
+            ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
                 lblFormName.Text = lblFormName.Text & " ( Consolidated )"
             End If
 

@@ -87,9 +87,9 @@ L1:     LogError(Err.Description, "frmCostAbridgeCostDetaildOfMaterialConsumed_ 
         cboFY.Items.Add(strFY)
         cboFY.Items.Add(strPreviousYear)
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Me.lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             Me.lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

@@ -59,9 +59,9 @@ Partial Public Class frmCostAbridgedCostStatement
                 sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(introw, 0).Text = sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(introw, 0).Text & " -  (Mandatory)"
             End If
         Next
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Consolidated )"
         End If
 

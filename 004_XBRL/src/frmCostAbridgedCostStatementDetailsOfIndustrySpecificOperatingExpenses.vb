@@ -97,9 +97,9 @@ ErrHandler:
         cboFY.Items.Add(DRALETIX.strFY)
         cboFY.Items.Add(DRALETIX.strPreviousYear)
         ' Values other than 0 and 1 add no suffix to the title.
-        If DRALETIX.intNatureOfReport = 0 Then
+        If DRALETIX.intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf DRALETIX.intNatureOfReport = 1 Then
+        ElseIf DRALETIX.intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

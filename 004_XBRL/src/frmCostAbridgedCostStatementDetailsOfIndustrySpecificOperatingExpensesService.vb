@@ -100,9 +100,9 @@ ErrHandler:
         cboFY.Items.Add(strPreviousYear)
 
         ' 0 is Standalone and 1 is Consolidated. Any other value adds no suffix to the title.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

@@ -102,9 +102,9 @@ ErrHandler:
         cboFY.Items.Add(strFY)
         cboFY.Items.Add(strPreviousYear)
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
         ' If another user has the form open, save, delete and the grid are disabled.

@@ -66,9 +66,9 @@ Partial Public Class frmCostAbridgedCostStatementService
             End If
         Next
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Consolidated )"
         End If
 

@@ -80,9 +80,9 @@ ErrHandler:
         Next
 
         ' Values other than 0 or 1 leave the heading without a suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
 

@@ -88,9 +88,9 @@ Public Class frmCostAuditReportFormII
                 sprCostAuditor_Sheet1.Cells(intRow, 0).Text = sprCostAuditor_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
             End If
         Next
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " ( Consolidated )"
         End If
         Call LoadCostAuditReportFormII()

@@ -91,9 +91,9 @@ err_Handler:
         Next
         ' Report type 0 is Standalone and 1 is Consolidated. Any other value leaves the heading
         ' unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
 

@@ -85,9 +85,9 @@ Public Class frmCostGeneralInformation
 
         ' Any value other than 0 or 1 leaves the heading without a report type. The same value is
         ' the ReportType key used by Delete.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " : " & "Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " : " & "Consolidated "
         End If
 

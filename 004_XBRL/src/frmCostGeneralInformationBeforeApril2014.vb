@@ -93,9 +93,9 @@ Public Class frmCostGeneralInformationBeforeApril2014
 
         ' Only 0 and 1 change the title. The same value is used as ReportType in the load and
         ' delete queries.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " ( Consolidated )"
         End If
 

@@ -142,9 +142,9 @@ L1:
             End If
         Next
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
         If intDotPosition <> -1 Then

@@ -67,9 +67,9 @@ L1:     LogError(Err.Description, "frmCostProductActivityGroup_btnSave_Click")
 
         ' 0 is standalone and 1 is consolidated. The same value is used as ReportType when
         ' deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text + " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text + " ( Consolidated )"
         End If
         For i = 0 To sprProductActivityMain_Sheet1.NonEmptyRowCount - 1

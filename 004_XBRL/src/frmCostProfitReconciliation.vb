@@ -109,9 +109,9 @@ L1:     Errors.LogError(Err.Description, Me.Name & "_ btnSave_Click")
         Next
         ' A report type of 0 is standalone and 1 is consolidated. Any other value leaves the title
         ' unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
         If intActiveRowIndex <> -1 Then

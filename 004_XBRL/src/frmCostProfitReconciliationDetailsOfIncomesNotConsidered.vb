@@ -89,9 +89,9 @@ L1:
         CboFY.Items.Add(strPreviousYear)
 
         ' Only 0 and 1 add a suffix; any other value leaves the title unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblAuditorsReport.Text = lblAuditorsReport.Text & " ( Consolidated )"
         End If
 

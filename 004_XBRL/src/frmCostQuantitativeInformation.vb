@@ -171,9 +171,9 @@ ErrHandle:
             End If
         Next
         ' Only 0 and 1 change the title. The same value is used as ReportType when deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
         If SearchedRow <> -1 Then

@@ -105,9 +105,9 @@ L1:     LogError(Err.Description, "frmCostReconciliationOfIndirectaxes_ btnSave_
         Next
 
         ' Report type 0 is labelled Standalone and 1 is labelled Consolidated.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

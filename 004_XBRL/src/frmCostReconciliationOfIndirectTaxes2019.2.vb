@@ -139,9 +139,9 @@ L1:
 
         ' Only 0 (Standalone) and 1 (Consolidated) add a suffix. Any other value leaves the title
         ' as it is.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
         ' The first matching row is highlighted, but the last row that matches strSearchedElement

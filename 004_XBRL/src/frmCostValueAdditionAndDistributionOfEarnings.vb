@@ -98,9 +98,9 @@ L1:     LogError(Err.Description, "frmValueAdditionAndDistributionOfEarnings_btn
             End If
         Next
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
         LoadVerticleSpreadDetails(sprValueAddition_Sheet1, "[Cost - ValueAdditionandDistributionofEarnings]")

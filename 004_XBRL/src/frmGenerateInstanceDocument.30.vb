@@ -520,7 +520,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         ' Associates and joint ventures are written only when intNatureOfReport is 0. The demo
         ' check above treats a non-zero value as the consolidated statement.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Dim objDsInvestmentAssociates As DataSet
             Dim dtInvestmentAssociates As DataTable
             Dim daInvestmentAssociates As SqlClient.SqlDataAdapter
@@ -550,7 +550,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         End If
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblStatus.Text = "Please wait checking and writing [202500] Notes - Financial reporting of interests in joint ventures"
             Application.DoEvents()
             WriteSchedule("NotesFinancialReportingofInterestsinJointVenturesFY12", xwriter, lngDirector, strRoundOff1)
@@ -561,7 +561,7 @@ Partial Public Class frmGenerateInstanceDocument
         End If
         ' Written only when the value is exactly 1. Any value other than 0 or 1 gets neither the
         ' standalone-only sections nor this one.
-        If intNatureOfReport = 1 Then
+        If intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblStatus.Text = "Please wait checking and writing [202600] Notes - Consolidated financial statements"
             Application.DoEvents()
 
@@ -619,7 +619,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         End If
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Dim cmdReport As SqlClient.SqlCommand
             Dim drReport As SqlClient.SqlDataReader
             lblStatus.Text = "Please wait checking and writing [300700] Notes - Key managerial personnels and directors remuneration and other information"
@@ -645,7 +645,7 @@ Partial Public Class frmGenerateInstanceDocument
             ' Director details are written for the current FY only, after the text block above.
             WriteScheduleDetailsWithoutMember("NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector2015", "KeyManagerialPersonnelsAndDirectorsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDirectorsAndRemunerationToDirectorsTable", strFY, -1, "")
         End If
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Dim objDsTemp As DataSet
             Dim dtTemp As DataTable
             Dim daTemp As SqlClient.SqlDataAdapter
@@ -723,7 +723,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         ' Signatory sections are written only when intNatureOfReport is 0, and each section also
         ' needs its own check box ticked on the company form.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             'Director
             If frmCompanyIndex.chkDirector.Checked Then
                 Dim daDirector As SqlClient.SqlDataAdapter
@@ -932,7 +932,7 @@ Partial Public Class frmGenerateInstanceDocument
         End If
 
         ' Directors' report sections are written for standalone only and for the current FY only.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
 
             lblStatus.Text = "Please wait checking and writing [400400] Disclosures - Directors report"
             Application.DoEvents()
@@ -1138,14 +1138,14 @@ Partial Public Class frmGenerateInstanceDocument
         WriteSchedule("NotesFinancialinstrumentsFY12", xwriter, lngDirector, strRoundOff1)
         ' CSR and secretarial audit sections are standalone-only and current-year only; the
         ' three-year net profit table is also written once.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblStatus.Text = "Please wait checking and writing [301000] Notes - Corporate social responsibility"
             Application.DoEvents()
             WriteSchedule("NotesCorporateSocialResponsibility", xwriter, lngDirector, strRoundOff1)
             WriteScheduleDetailsWithoutMember("NotesCorporateSocialResponsibility-ClassificationOfCSRSpendingTable", "ClassificationOfCSRSpendingAxis", xwriter, lngDirector, strRoundOff1, "ClassificationOfCSRSpendingTable", strFY, -1, "")
             WriteScheduleDetailsWithOneAxisAndMembers("NotesCorporateSocialResponsibility-NetProfitsForLastThreeFinancialYears", "NetProfitsForLastThreeFinancialYearsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfNetProfitsForLastThreeFinancialYearsTable", strFY, 0, "", False)
         End If
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblStatus.Text = "Please wait checking and writing [400500] Disclosures - Secretarial audit report"
             Application.DoEvents()
             WriteSchedule("SecretarialAuditReport", xwriter, lngDirector, strRoundOff1)
@@ -1212,7 +1212,7 @@ Partial Public Class frmGenerateInstanceDocument
             If .cboPublishedSustainabilityReport.Text <> "" Then
                 WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear", .cboPublishedSustainabilityReport.Text, "", "")
             End If
-            If intNatureOfReport = 0 Then
+            If intNatureOfReport = enumNatureOfReport.Standalone Then
                 If IsDate(.mskDateOfBoardMeeting.Text) Then
                     WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfBoardMeetingWhenFinalAccountsWereApproved", .mskDateOfBoardMeeting.Text, "", "")
                 End If
@@ -1257,7 +1257,7 @@ Partial Public Class frmGenerateInstanceDocument
             End If
             WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DisclosureWebLinkOfCompanyAtWhichAnnualReportIsPlaced", .txtDisclosureWebLink.Text, "", "")
 
-            If intNatureOfReport = 0 Then
+            If intNatureOfReport = enumNatureOfReport.Standalone Then
                 If IsDate(.mskRegMemClosedFrom.Text) Then
                     WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateFromWhichRegisterOfMembersRemainedClosed", .mskRegMemClosedFrom.Text, "", "")
                 End If
@@ -1269,7 +1269,7 @@ Partial Public Class frmGenerateInstanceDocument
             WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NameOfRegistrarAndTransferAgent", .txtNameOfRegistrar.Text, "", "")
             WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "AddressAndContactDetailsOfRegistrarAndTransferAgent", .txtAddressOfRegistrar.Text, "", "")
 
-            If intNatureOfReport = 0 Then
+            If intNatureOfReport = enumNatureOfReport.Standalone Then
                 WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyIsMaintainingBooksOfAccountAndOtherRelevantBooksAndPapersInElectronicForm", .cboMaintainBookOnline.Text, "", "")
                 ' The combo text is matched exactly against "Yes". The extra schedule is skipped
                 ' for any other text, while the answer itself is always written above.
@@ -1280,7 +1280,7 @@ Partial Public Class frmGenerateInstanceDocument
         End With
         ' Product and service details are written for standalone only, from the first matching row
         ' plus the detail table.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
 
             lblStatus.Text = "Please wait checking and writing Details of Product And Services - Only In PL"
             Application.DoEvents()

@@ -131,7 +131,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                 ' ReportType 0 is the standalone report. Elements that ISConsolidated reports as
                 ' consolidated are left out of it entirely, for both years.
-                If intNatureOfReport = 0 And ISConsolidated(strPrevElement) = True Then
+                If intNatureOfReport = enumNatureOfReport.Standalone And ISConsolidated(strPrevElement) = True Then
                     ' Do not print element for standalone result if that is consolidated 
                 Else
                     ' Abstract elements get no fact in the current-year pass or the first
@@ -224,7 +224,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' where intNatureOfReport is 1. In other reports it follows the
                                 ' zero test.
                                 Case "MinorityInterest"
-                                    If intNatureOfReport = 1 Then
+                                    If intNatureOfReport = enumNatureOfReport.Consolidated Then
                                         blnTagElement = True
                                     End If
                             End Select
@@ -233,7 +233,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 Case "RevenueFromSaleOfProducts", "RevenueFromSaleOfServices"
                                     blnTagElement = True
                                 Case "ProfitLossOfMinorityInterest"
-                                    If intNatureOfReport = 1 Then
+                                    If intNatureOfReport = enumNatureOfReport.Consolidated Then
                                         blnTagElement = True
                                     End If
                             End Select

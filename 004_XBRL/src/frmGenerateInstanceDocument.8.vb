@@ -47,7 +47,7 @@ Partial Public Class frmGenerateInstanceDocument
         End If
         ' Abstract elements are skipped before any tag number is used. So are elements for which
         ' ISConsolidated is true when intNatureOfReport is 0.
-        If (DRALETIX.intNatureOfReport = 0 And DRALETIX.ISConsolidated(strMasterElementName) = True) OrElse dtTaxonomy.Select("ElementName='" & strMasterElementName & "'")(0)("Abstract").ToString.ToLower = "true" Then
+        If (DRALETIX.intNatureOfReport = enumNatureOfReport.Standalone And DRALETIX.ISConsolidated(strMasterElementName) = True) OrElse dtTaxonomy.Select("ElementName='" & strMasterElementName & "'")(0)("Abstract").ToString.ToLower = "true" Then
             Exit Sub
         End If
 

@@ -148,7 +148,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
             ' When intNatureOfReport is 0, any element that ISConsolidated reports as consolidated
             ' is left out.
-            If intNatureOfReport = 0 And ISConsolidated(strElementName) = True Then GoTo SkipThisElement
+            If intNatureOfReport = enumNatureOfReport.Standalone And ISConsolidated(strElementName) = True Then GoTo SkipThisElement
 
             ' Abstract elements are headings in the taxonomy and never carry a value.
             If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("Abstract").ToString.ToLower = "true" Then GoTo SkipThisElement

@@ -148,7 +148,7 @@ L1:
 
     Private Sub btnImportConsolidateDataFromBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportConsolidateDataFromBackup.Click
         ' This value is compared with the ReportType column: 1 for consolidated, 0 for standalone.
-        intImportNatureOfReport = 1
+        intImportNatureOfReport = enumNatureOfReport.Consolidated
         Call ImportDataForSelectedFY()
     End Sub
 
@@ -203,7 +203,7 @@ L1:
             Exit Sub
         End If
 
-        If intImportNatureOfReport = 1 Then
+        If intImportNatureOfReport = enumNatureOfReport.Consolidated Then
             strNatureOfXBRL = "Consolidate"
         Else
             strNatureOfXBRL = "Standalone"
@@ -287,7 +287,7 @@ L1:
     End Sub
 
     Private Sub btnImportStandaloneDataFromBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportStandaloneDataFromBackup.Click
-        intImportNatureOfReport = 0
+        intImportNatureOfReport = enumNatureOfReport.Standalone
         Call ImportDataForSelectedFY()
     End Sub
 

@@ -239,9 +239,9 @@ Partial Public Class frmImportFromExcellNew
                                 ' Only the exact text "Consolidated" gives 1. Blank or differently
                                 ' cased values give 0.
                                 If strColumnValue = "Consolidated" Then
-                                    intNatureOfReport = 1
+                                    intNatureOfReport = enumNatureOfReport.Consolidated
                                 Else
-                                    intNatureOfReport = 0
+                                    intNatureOfReport = enumNatureOfReport.Standalone
                                 End If
                                 dr("ReportType") = intNatureOfReport
                             Case "DescriptionOfPresentationCurrency"

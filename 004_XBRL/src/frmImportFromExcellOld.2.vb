@@ -272,9 +272,9 @@ L1:
                         ' Only the exact text "Consolidated" gives 1. Blank or any other text
                         ' gives 0.
                         If strValue = "Consolidated" Then
-                            intNatureOfReport = 1
+                            intNatureOfReport = enumNatureOfReport.Consolidated
                         Else
-                            intNatureOfReport = 0
+                            intNatureOfReport = enumNatureOfReport.Standalone
                         End If
                         dtrTable("ReportType") = intNatureOfReport
 

@@ -165,9 +165,9 @@ Err_Handler:
 
         ' 0 means Standalone and 1 means Consolidated. The same value is the ReportType key in the
         ' fill and delete queries.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblIncomeStatement.Text = lblIncomeStatement.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblIncomeStatement.Text = lblIncomeStatement.Text & " : Consolidated "
         End If
         LoadIncomeStatement()

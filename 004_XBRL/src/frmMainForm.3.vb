@@ -11,7 +11,7 @@ Partial Public Class frmMainForm
     Private Sub NotesSubsidiaryInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Only a nature-of-report value of 0 opens the subsidiary note. Every other value is
         ' treated as consolidated and gets the message.
-        If DRALETIX.intNatureOfReport <> 0 Then
+        If DRALETIX.intNatureOfReport <> enumNatureOfReport.Standalone Then
             MsgBox("This is not applicable if Nature of Report is Consolidated", MsgBoxStyle.Information)
         Else
 
@@ -45,7 +45,7 @@ Partial Public Class frmMainForm
     Private Sub NotesDirectorsRemunerationAndOtherInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Same rule as the subsidiary note: the remuneration note opens only when the nature of
         ' report is 0.
-        If DRALETIX.intNatureOfReport <> 0 Then
+        If DRALETIX.intNatureOfReport <> enumNatureOfReport.Standalone Then
             MsgBox("This is not applicable if Nature of Report is Consolidated", MsgBoxStyle.Information)
         Else
             FrmNotesDirectorRemuerationAndOtherInformatiion.Show()

@@ -26,9 +26,9 @@ Public Class frmNoteAmalgamation
         Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprAmalgamation_Sheet1.GrayAreaBackColor = Me.BackColor
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

@@ -82,9 +82,9 @@ L1:     LogError(Err.Description, "frmNoteChangesInAccountingPolicies _ LoadChan
         Next
 
         ' Only 0 and 1 change the title. The same value is used as ReportType when deleting rows.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblChangesInAccPolicy.Text = lblChangesInAccPolicy.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblChangesInAccPolicy.Text = lblChangesInAccPolicy.Text & " ( Consolidated )"
         End If
 

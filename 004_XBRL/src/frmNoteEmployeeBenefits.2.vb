@@ -49,9 +49,9 @@ Partial Public Class frmNoteEmployeeBenefits
 
         ' A report type of 0 means standalone and 1 means consolidated. Any other value adds no
         ' suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblEmployeeBenefits.Text = lblEmployeeBenefits.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblEmployeeBenefits.Text = lblEmployeeBenefits.Text & " ( Consolidated )"
         End If
 

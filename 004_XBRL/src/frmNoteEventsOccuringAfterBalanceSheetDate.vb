@@ -113,9 +113,9 @@ Err_Handler:
         Next
         ' A value of 0 means Standalone and 1 means Consolidated. Any other value leaves the title
         ' as it is. The delete code uses the same value as ReportType.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblBalanceSheetDate.Text = lblBalanceSheetDate.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblBalanceSheetDate.Text = lblBalanceSheetDate.Text & " ( Consolidated )"
         End If
         ' Saved data is loaded only after the labels and Tags are set up. The searched row is then

@@ -125,9 +125,9 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction _ LoadForei
 
         ' Only 0 and 1 tag the title. Any other value leaves it unchanged. The same value is the
         ' ReportType used when deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblForeignTransaction.Text = lblForeignTransaction.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblForeignTransaction.Text = lblForeignTransaction.Text & " ( Consolidated )"
         End If
 

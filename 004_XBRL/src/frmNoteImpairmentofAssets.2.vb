@@ -114,9 +114,9 @@ Error_Renamed:
         Next
         ' 0 means standalone and 1 means consolidated. Any other value leaves the heading
         ' unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblImpairment.Text = lblImpairment.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblImpairment.Text = lblImpairment.Text & " ( Consolidated )"
         End If
         ' Values are loaded only after every label row has its Tag set.

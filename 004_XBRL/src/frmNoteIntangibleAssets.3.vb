@@ -63,9 +63,9 @@ Partial Public Class frmNoteIntangibleAssets
         Next
 
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblIntangibleAssets.Text = lblIntangibleAssets.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblIntangibleAssets.Text = lblIntangibleAssets.Text & " ( Consolidated )"
         End If
         LoadIntangibleAssets()

@@ -30,9 +30,9 @@ Public Class frmNoteInvestmentsinAssociates
         sprAssociatesYetToCommence_Sheet1.GrayAreaBackColor = Me.BackColor
         sprAssociatesLiquidated_Sheet1.GrayAreaBackColor = Me.BackColor
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

@@ -98,9 +98,9 @@ ErrHandler:
             End If
         Next
         ' Any other report nature leaves the title unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblLeases.Text = lblLeases.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblLeases.Text = lblLeases.Text & " ( Consolidated )"
         End If
         LoadLeases()

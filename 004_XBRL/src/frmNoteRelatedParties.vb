@@ -34,9 +34,9 @@ Public Class frmNoteRelatedParties
             sprRelatedPartyTransaction_Sheet1.Columns.Get(i).Width = 150.0!
         Next
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

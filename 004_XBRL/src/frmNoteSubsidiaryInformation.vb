@@ -32,9 +32,9 @@ Public Class frmNoteSubsidiaryInformation
         sprSubsidiariesYetToCommence_Sheet1.GrayAreaBackColor = Me.BackColor
         sprSubsidiariesLiquidated_Sheet1.GrayAreaBackColor = Me.BackColor
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

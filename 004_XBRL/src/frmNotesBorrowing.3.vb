@@ -41,9 +41,9 @@ Partial Public Class frmNotesBorrowing
             End If
         Next
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text &= " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text &= " ( Consolidated )"
         End If
 

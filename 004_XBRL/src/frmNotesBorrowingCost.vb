@@ -92,9 +92,9 @@ L1:     LogError(Err.Description, "frmBorrowingCost _ LoadBorrowingCost")
             End If
         Next
         ' Only 0 and 1 change the title; any other value leaves it unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Consolidated )"
         End If
         ' Saved data loads after the labels are set up. The searched row is only activated

@@ -28,9 +28,9 @@ Public Class frmNotesConsolidateFinancialStatement
         sprSubsidiaries_Sheet1.GrayAreaBackColor = Me.BackColor
         sprEntitiesConsolidated_Sheet1.GrayAreaBackColor = Me.BackColor
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

@@ -72,9 +72,9 @@ Err_Handler:
             End If
         Next i
         ' Only 0 and 1 add a suffix. The same value is used as ReportType when deleting.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
         LoadVerticleSpreadDetails(sprConstruction_Sheet1, "NotesConstructionContractsFY12")

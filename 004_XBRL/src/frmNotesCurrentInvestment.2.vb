@@ -443,9 +443,9 @@ L1:
             End If
         Next
 
-        If DRALETIX.intNatureOfReport = 0 Then
+        If DRALETIX.intNatureOfReport = enumNatureOfReport.Standalone Then
             lblReserveAndSurplus.Text = lblReserveAndSurplus.Text & " ( Standalone )"
-        ElseIf DRALETIX.intNatureOfReport = 1 Then
+        ElseIf DRALETIX.intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblReserveAndSurplus.Text = lblReserveAndSurplus.Text & " ( Consolidated )"
         End If
 

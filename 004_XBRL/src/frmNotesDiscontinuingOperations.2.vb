@@ -84,9 +84,9 @@ ErrHand:
         Next
 
         ' Values other than 0 and 1 leave the heading without a suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblNotes.Text = lblNotes.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblNotes.Text = lblNotes.Text & " ( Consolidated )"
         End If
         LoadDiscontinuingOperations()

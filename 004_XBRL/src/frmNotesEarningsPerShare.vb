@@ -99,9 +99,9 @@ ErrorHandler:
                 sprNotes_Sheet1.Cells(i, 0).ForeColor = Color.Blue
             End If
         Next
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblNotesEarningPerShare.Text = lblNotesEarningPerShare.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblNotesEarningPerShare.Text = lblNotesEarningPerShare.Text & " ( Consolidated )"
         End If
 

@@ -94,9 +94,9 @@ L1:     LogError(Err.Description, "frmNotesEmployeeShare_btnSave_Click")
         Next
 
         ' Only 0 and 1 add a suffix; any other value leaves the heading unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text + " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text + " ( Consolidated )"
         End If
         ' Labels are built from column 0 before the stored values are loaded for the current

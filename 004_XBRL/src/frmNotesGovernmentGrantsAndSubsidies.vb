@@ -104,9 +104,9 @@ L1:     Errors.LogError(Err.Description, "frmNotesGovernmentGrantsAndSubsidies _
 
 
         ' Values other than 0 or 1 leave the title unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblSubsidies.Text = lblSubsidies.Text & " ( Consolidated )"
         End If
 

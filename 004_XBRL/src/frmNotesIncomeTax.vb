@@ -114,9 +114,9 @@ L1: LogError(Err.Description, "frmNoteProvisionsAndContingencies _ LoadProvision
 
         ' 0 means standalone and 1 means consolidated. Any other value adds no suffix. The same
         ' value is the ReportType used by the delete.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Me.lblProvision.Text = lblProvision.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             Me.lblProvision.Text = lblProvision.Text & " ( Consolidated )"
         End If
 

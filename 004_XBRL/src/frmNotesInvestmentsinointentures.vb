@@ -30,9 +30,9 @@ Public Class frmNotesInvestmentsinointentures
         sprJointVenturesYetToCommence_Sheet1.GrayAreaBackColor = Me.BackColor
         sprJointVenturesLiquidated_Sheet1.GrayAreaBackColor = Me.BackColor
 
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblFormName.Text = lblFormName.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 

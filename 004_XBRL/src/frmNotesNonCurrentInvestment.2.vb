@@ -412,9 +412,9 @@ Err_Handler:
         Next
 
         ' Report types other than 0 and 1 leave the heading unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text + " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text + " ( Consolidated )"
         End If
         Call LoadNotesNonCurrentInvestment()

@@ -60,9 +60,9 @@ Partial Public Class frmNotesOtherProvisions
 
         ' intNatureOfReport also filters ReportType in every query on this form. Other values
         ' leave the caption unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblProvision.Text = lblProvision.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblProvision.Text = lblProvision.Text & " ( Consolidated )"
         End If
 

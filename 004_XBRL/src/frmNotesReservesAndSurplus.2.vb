@@ -65,9 +65,9 @@ Partial Public Class frmNotesReservesAndSurplus
                 sprReservesAndSurplus_Sheet1.Cells(i, 0).ForeColor = Color.Blue
             End If
         Next
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblReserveAndSurplus.Text = lblReserveAndSurplus.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblReserveAndSurplus.Text = lblReserveAndSurplus.Text & " ( Consolidated )"
         End If
 

@@ -72,9 +72,9 @@ Err_Renamed: LogError(Err.Description, "frmNotesRevenue_btnSave_Click")
                 sprRevenue_Sheet1.Cells(intRow, 0).ForeColor = Color.Blue
             End If
         Next intRow
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblHeading.Text = lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblHeading.Text = lblHeading.Text & " ( Consolidated )"
         End If
         LoadVerticleSpreadDetails(sprRevenue_Sheet1, "NotesRevenueFY12")

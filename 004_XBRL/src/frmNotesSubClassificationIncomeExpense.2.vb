@@ -84,9 +84,9 @@ Err_Handler:
         Next
 
         ' Only 0 and 1 add a suffix; any other value leaves the heading unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Me.lblHeading.Text = Me.lblHeading.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             Me.lblHeading.Text = Me.lblHeading.Text & " ( Consolidated )"
         End If
 

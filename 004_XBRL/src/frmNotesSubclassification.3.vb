@@ -362,9 +362,9 @@ Partial Public Class frmNotesSubclassification
         Next
         ' Only 0 (Standalone) and 1 (Consolidated) add a suffix. Any other value leaves the
         ' caption as it is.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblReserveAndSurplus.Text = lblReserveAndSurplus.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblReserveAndSurplus.Text = lblReserveAndSurplus.Text & " ( Consolidated )"
         End If
 

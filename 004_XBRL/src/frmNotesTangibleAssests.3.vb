@@ -166,9 +166,9 @@ ErrHand:
         Next
         ' 0 is shown as Standalone and 1 as Consolidated. Any other value leaves the title
         ' unchanged.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblTangibleAssets.Text = lblTangibleAssets.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblTangibleAssets.Text = lblTangibleAssets.Text & " ( Consolidated )"
         End If
 

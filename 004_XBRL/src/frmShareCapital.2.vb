@@ -222,9 +222,9 @@ Partial Public Class frmShareCapital
 
         ' Any value other than 0 (Standalone) or 1 (Consolidated) leaves the title without a
         ' suffix.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             Me.lblShareCapital.Text = lblShareCapital.Text & " ( Standalone )"
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             Me.lblShareCapital.Text = lblShareCapital.Text & " ( Consolidated )"
         End If
         LoadShareCapital()

@@ -135,9 +135,9 @@ L1:
 
         ' Values other than 0 or 1 leave the heading unchanged; the heading text is reused in the
         ' delete prompt.
-        If intNatureOfReport = 0 Then
+        If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblIncomeStatement.Text = lblIncomeStatement.Text & " : Standalone "
-        ElseIf intNatureOfReport = 1 Then
+        ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblIncomeStatement.Text = lblIncomeStatement.Text & " : Consolidated "
 
         End If
