@@ -278,7 +278,7 @@ L1:
         LoadVerticleSpreadSubTableDetail(sprProductOrActivityGroup_Sheet1, cboFY.Text, "Cost - ProfitabilityOfProductOrService2015", 1)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
+    Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         Dim intRow As Integer
         Dim intCount As Integer
         Dim intBlankCount As Integer = 0

@@ -394,7 +394,7 @@ ErrLabel:
         frmNotesReservesAndSurplus.BringToFront()
     End Sub
 
-    Private Sub ScheduleMiscellaneousExpenditureNotWrittenOffToolStripMenuItem_Click(ByVal sender As Object, _
+    Private Sub mnuNotesSubsidiaryInformation_Click(ByVal sender As Object, _
                   ByVal e As System.EventArgs) Handles mnuNotesSubsidiaryInformation.Click
         frmNoteSubsidiaryInformation.Show()
         frmNoteSubsidiaryInformation.BringToFront()
