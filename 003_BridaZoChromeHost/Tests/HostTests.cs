@@ -94,10 +94,11 @@ namespace BridaZo.Chrome.Host.Tests
             p.WaitForExit();
             byte[] o = reply.ToArray();
             var replies = new System.Collections.Generic.List<JObject>();
-            for (int at = 0; at + 4 <= o.Length; at += 4 + BitConverter.ToInt32(o, at))
+            for (int at = 0, length; at + 4 <= o.Length; at += 4 + length)
             {
-                Assert.That(at + 4 + BitConverter.ToInt32(o, at) <= o.Length, err.Result);
-                replies.Add(JObject.Parse(Encoding.UTF8.GetString(o, at + 4, BitConverter.ToInt32(o, at))));
+                length = BitConverter.ToInt32(o, at);
+                Assert.That(at + 4 + length <= o.Length, err.Result);
+                replies.Add(JObject.Parse(Encoding.UTF8.GetString(o, at + 4, length)));
             }
             Assert.That(replies.Count, Is.EqualTo(messages.Length), err.Result);
             return replies.ToArray();
