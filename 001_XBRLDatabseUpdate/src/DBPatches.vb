@@ -89,6 +89,7 @@ Partial Module DBPatches
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Question)
+            End
         End Try
 
 
