@@ -43,9 +43,9 @@ Module RegistryAccess
     Function GetKeyValueHKLU(ByVal KeyName As String, ByVal SubKeyEntry As String) As String
         Dim OpenKey As RegistryKey
         Try
-            ' Same as GetKeyValue but under HKEY_LOCAL_MACHINE, where opening for write usually
-            ' needs administrator rights.
-            OpenKey = Registry.LocalMachine.CreateSubKey(KeyName)
+            ' Same as GetKeyValue but under HKEY_LOCAL_MACHINE, opened read-only since opening
+            ' for write usually needs administrator rights.
+            OpenKey = Registry.LocalMachine.OpenSubKey(KeyName)
             GetKeyValueHKLU = OpenKey.GetValue(SubKeyEntry, "").ToString()
         Catch ex As NullReferenceException
             GetKeyValueHKLU = ""
