@@ -1006,7 +1006,7 @@ Module XBRL
       Dim strJobFileInfo As FileInfo = New FileInfo(strJobFileName)
 
       'Open file and read script.
-      Dim strJobScript As String = strJobFileInfo.OpenText.ReadToEnd()
+      Dim strJobScript As String = File.ReadAllText(strJobFileInfo.FullName)
       DBUpdateCommand = New SqlCommand(strJobScript, cnTpForms)
       DBUpdateCommand.CommandTimeout = 0
       ' No transaction is opened here. A syntax error anywhere in the file stops the batch before
@@ -1038,7 +1038,7 @@ Module XBRL
       Dim strJobFileInfo As FileInfo = New FileInfo(strJobFileName)
 
       'Open file and read script.
-      Dim strJobScript As String = strJobFileInfo.OpenText.ReadToEnd()
+      Dim strJobScript As String = File.ReadAllText(strJobFileInfo.FullName)
       DBUpdateCommand = New SqlCommand(strJobScript, cnTpForms)
       DBUpdateCommand.CommandTimeout = 0
       DBUpdateCommand.ExecuteNonQuery()
