@@ -34,19 +34,26 @@ Public Class Connect
             cmd = New SqlCommand(sql, cnDraleTix, t)
         End If
 
-        fast = cmd.ExecuteReader
+        fast = Nothing
         varReturnValue = ""
+        Try
+            fast = cmd.ExecuteReader
 
-        If fast.Read() Then
-            varReturnValue = fast.Item(0).ToString
-        Else
-            varReturnValue = ""
-        End If
-
-        cmd.Dispose()
-        cmd = Nothing
-        fast.Close()
-        cnDraleTix.Close()
+            If fast.Read() Then
+                varReturnValue = fast.Item(0).ToString
+            Else
+                varReturnValue = ""
+            End If
+        Finally
+            If fast IsNot Nothing Then
+                fast.Close()
+            End If
+            cmd.Dispose()
+            cmd = Nothing
+            If t Is Nothing Then
+                cnDraleTix.Close()
+            End If
+        End Try
 
 
         Return IIf(IsDBNull(varReturnValue), "", varReturnValue)
@@ -68,9 +75,12 @@ Public Class Connect
         End If
 
         myDuplicateCmd = New SqlCommand(sql, cnDraleTix)
-        myDuplicateCmd.ExecuteNonQuery()
-        myDuplicateCmd.Dispose()
-        cnDraleTix.Close()
+        Try
+            myDuplicateCmd.ExecuteNonQuery()
+        Finally
+            myDuplicateCmd.Dispose()
+            cnDraleTix.Close()
+        End Try
     End Sub
 
     Shared Sub OpenConnection()
