@@ -29,7 +29,7 @@ Module ConvertToHTML
 
         strHTML = strHTML.Replace("&nbsp;", "")
         strHTML = strHTML.Replace("amp;", "")
-        strHTML = strHTML.Replace("&", "&amp;")
+        strHTML = Regex.Replace(strHTML, "&(?!(?:[a-zA-Z]+|#[0-9]+|#[xX][0-9a-fA-F]+);)", "&amp;")
         strHTML = strHTML.Replace("Â", "")
 
         '-----------------------------------Special Characters--------------------------------------------------
