@@ -33,19 +33,19 @@ Module DBChanges
     Public Sub CheckDBConnection()
         Try
             ' Only Closed and Broken cause a reconnect; a connection that is Open, Connecting,
-            ' Executing or Fetching is kept as it is. If cnDraleTix is Nothing, reading State
-            ' throws, the empty Catch swallows it, and no connection is created.
-            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+            ' Executing or Fetching is kept as it is. If cnDraleTix is Nothing, a new connection
+            ' is created and opened.
+            If cnDraleTix Is Nothing OrElse cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                 ' A new SqlConnection object replaces the shared one instead of calling Open
                 ' again, because ADO.NET does not reopen a Broken connection that has not been
                 ' closed first.
                 cnDraleTix = New SqlConnection(strRegConnectionString)
-                ' If Open fails, the empty Catch leaves cnDraleTix as a new, closed connection.
-                ' Callers find out only when their own commands fail, and most of them swallow
-                ' that failure too.
+                ' If Open fails, cnDraleTix is left as a new, closed connection and the failure
+                ' is shown to the user in a message box.
                 cnDraleTix.Open()
             End If
-        Catch
+        Catch ex As Exception
+            MsgBox("Error at DBChanges : CheckDBConnection " & vbCrLf & ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -239,32 +239,32 @@ L1:
 
     Private Sub AddElementToTaxonomy2016()
         ' Any failure jumps to the end. The remaining inserts are skipped, rows already written
-        ' stay because no transaction wraps them, and the caller sees no error. Combined with the
-        ' any-of-three guard, a later run will not add the rows that were skipped.
+        ' stay because no transaction wraps them, and the caller sees no error. A later run adds
+        ' the rows that were skipped, because each insert checks for its own element.
         On Error GoTo L0
         Dim mcmd As New SqlCommand
-        ' The guard counts rows matching any of the three element names and inserts all three only
-        ' when that count is 0. If one or two of them are already present, for example after an
-        ' earlier run stopped partway, the count is 1 or 2 and none of the absent rows are
-        ' inserted. The IN list and the three inserted names must stay the same set, or the guard
-        ' stops describing what the block writes.
+        ' The guard counts rows matching any of the three element names and runs the inserts while
+        ' that count is below 3. Each insert checks for its own element name, so if one or two of
+        ' them are already present, for example after an earlier run stopped partway, only the
+        ' absent rows are inserted. The IN list and the three inserted names must stay the same
+        ' set, or the guard stops describing what the block writes.
         StrSql = "Select IsNull(Count(*),0) as ElementCount From [Taxonomy-2016] Where ElementName IN ('NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty')"
-        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar = 0 Then
+        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar < 3 Then
             ' IDs 3658 to 3660 are given explicitly and reused for the same three elements in
             ' Label Defination2016. Keep each pair identical. Abstract and Nillable are the text
             ' 'TRUE'/'FALSE', and BalanceType and DomainName are empty strings rather than NULL,
             ' so IS NULL tests will not find these rows.
-            StrSql = "INSERT INTO [Taxonomy-2016]([ID],[Prefix],[ElementName],[Abstract],[DataType],[SubstitutionGroup],[BalanceType],[PeriodType],[Nillable],[DomainName])VALUES(3658,'in-ca','NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','FALSE','xbrli:decimalItemType','xbrli:item','','duration','TRUE','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [Taxonomy-2016] WHERE ElementName='NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear') INSERT INTO [Taxonomy-2016]([ID],[Prefix],[ElementName],[Abstract],[DataType],[SubstitutionGroup],[BalanceType],[PeriodType],[Nillable],[DomainName])VALUES(3658,'in-ca','NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','FALSE','xbrli:decimalItemType','xbrli:item','','duration','TRUE','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [Taxonomy-2016]([ID],[Prefix],[ElementName],[Abstract],[DataType],[SubstitutionGroup],[BalanceType],[PeriodType],[Nillable],[DomainName])VALUES(3659,'in-ca','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','FALSE','xbrli:booleanItemType','xbrli:item','','duration','TRUE','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [Taxonomy-2016] WHERE ElementName='WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear') INSERT INTO [Taxonomy-2016]([ID],[Prefix],[ElementName],[Abstract],[DataType],[SubstitutionGroup],[BalanceType],[PeriodType],[Nillable],[DomainName])VALUES(3659,'in-ca','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','FALSE','xbrli:booleanItemType','xbrli:item','','duration','TRUE','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [Taxonomy-2016]([ID],[Prefix],[ElementName],[Abstract],[DataType],[SubstitutionGroup],[BalanceType],[PeriodType],[Nillable],[DomainName])VALUES(3660,'in-ca','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','FALSE','xbrli:booleanItemType','xbrli:item','','duration','TRUE','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [Taxonomy-2016] WHERE ElementName='WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty') INSERT INTO [Taxonomy-2016]([ID],[Prefix],[ElementName],[Abstract],[DataType],[SubstitutionGroup],[BalanceType],[PeriodType],[Nillable],[DomainName])VALUES(3660,'in-ca','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','FALSE','xbrli:booleanItemType','xbrli:item','','duration','TRUE','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
@@ -277,25 +277,25 @@ L0:
         ' were already inserted.
         On Error GoTo L0
         Dim mcmd As New SqlCommand
-        ' The same any-of-three guard as the taxonomy table. If one of these names is present, all
-        ' three inserts are skipped.
+        ' The same guard as the taxonomy table: while fewer than three of these names are present,
+        ' each insert checks for its own element name, so only the absent rows are inserted.
         StrSql = "Select IsNull(Count(*),0) as ElementCount From [ElementNameWithSchedule2016] Where ElementName IN ('NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty')"
-        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar = 0 Then
+        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar < 3 Then
             ' IDs 4091 to 4093 are separate from the taxonomy IDs. Depth and ElementOrder are
             ' stored as text. The two general-information elements take ElementOrder 9.0 and 10.0
             ' in schedule 400100, and the related-party approval element takes 6.0 at depth 4 in
             ' schedule 400400.
-            StrSql = "INSERT INTO [ElementNameWithSchedule2016]([ID],[ElementName],[ScheduleName],[ScheduleLabel],[Depth],[ElementOrder]) VALUES(4091,'NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','[400100] Disclosure of general information about company','2','9.0')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [ElementNameWithSchedule2016] WHERE ElementName='NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear') INSERT INTO [ElementNameWithSchedule2016]([ID],[ElementName],[ScheduleName],[ScheduleLabel],[Depth],[ElementOrder]) VALUES(4091,'NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','[400100] Disclosure of general information about company','2','9.0')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [ElementNameWithSchedule2016]([ID],[ElementName],[ScheduleName],[ScheduleLabel],[Depth],[ElementOrder]) VALUES(4092,'WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','[400100] Disclosure of general information about company','2','10.0')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [ElementNameWithSchedule2016] WHERE ElementName='WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear') INSERT INTO [ElementNameWithSchedule2016]([ID],[ElementName],[ScheduleName],[ScheduleLabel],[Depth],[ElementOrder]) VALUES(4092,'WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','[400100] Disclosure of general information about company','2','10.0')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [ElementNameWithSchedule2016]([ID],[ElementName],[ScheduleName],[ScheduleLabel],[Depth],[ElementOrder]) VALUES(4093,'WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','DirectorsReport','[400400] Disclosures - Directors report','4','6.0')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [ElementNameWithSchedule2016] WHERE ElementName='WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty') INSERT INTO [ElementNameWithSchedule2016]([ID],[ElementName],[ScheduleName],[ScheduleLabel],[Depth],[ElementOrder]) VALUES(4093,'WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','DirectorsReport','[400400] Disclosures - Directors report','4','6.0')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
@@ -308,24 +308,24 @@ L0:
         ' were already inserted.
         On Error GoTo L0
         Dim mcmd As New SqlCommand
-        ' The same any-of-three guard as the taxonomy table. If one of these names is present, all
-        ' three inserts are skipped.
+        ' The same guard as the taxonomy table: while fewer than three of these names are present,
+        ' each insert checks for its own element name, so only the absent rows are inserted.
         StrSql = "Select IsNull(Count(*),0) as ElementCount From [Label Defination2016] Where ElementName IN ('NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty')"
-        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar = 0 Then
+        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar < 3 Then
             ' IDs match the taxonomy rows 3658 to 3660 for the same element names. Only
             ' StandardLabel is filled; every other label and reference column is an empty string,
             ' not NULL.
-            StrSql = "INSERT INTO [Label Defination2016]([ID],[Prefix],[ElementName],[StandardLabel],[PeriodStartLabel],[PeriodEndLabel],[TotalLabel],[NegativeLabel],[NegatedtotalLabel],[netLabel] ,[terseLabel],[negatedTerseLabel],[Defination],[Publisher],[ReferenceName],[Reference]) VALUES (3658,'in-ca','NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','Number of employees in the company at the end of the financial Year','','','','','','','','','','','','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [Label Defination2016] WHERE ElementName='NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear') INSERT INTO [Label Defination2016]([ID],[Prefix],[ElementName],[StandardLabel],[PeriodStartLabel],[PeriodEndLabel],[TotalLabel],[NegativeLabel],[NegatedtotalLabel],[netLabel] ,[terseLabel],[negatedTerseLabel],[Defination],[Publisher],[ReferenceName],[Reference]) VALUES (3658,'in-ca','NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','Number of employees in the company at the end of the financial Year','','','','','','','','','','','','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [Label Defination2016]([ID],[Prefix],[ElementName],[StandardLabel],[PeriodStartLabel],[PeriodEndLabel],[TotalLabel],[NegativeLabel],[NegatedtotalLabel],[netLabel] ,[terseLabel],[negatedTerseLabel],[Defination],[Publisher],[ReferenceName],[Reference]) VALUES (3659,'in-ca','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','Whether company has published sustainability report for the financial Year','','','','','','','','','','','','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [Label Defination2016] WHERE ElementName='WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear') INSERT INTO [Label Defination2016]([ID],[Prefix],[ElementName],[StandardLabel],[PeriodStartLabel],[PeriodEndLabel],[TotalLabel],[NegativeLabel],[NegatedtotalLabel],[netLabel] ,[terseLabel],[negatedTerseLabel],[Defination],[Publisher],[ReferenceName],[Reference]) VALUES (3659,'in-ca','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','Whether company has published sustainability report for the financial Year','','','','','','','','','','','','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [Label Defination2016]([ID],[Prefix],[ElementName],[StandardLabel],[PeriodStartLabel],[PeriodEndLabel],[TotalLabel],[NegativeLabel],[NegatedtotalLabel],[netLabel] ,[terseLabel],[negatedTerseLabel],[Defination],[Publisher],[ReferenceName],[Reference]) VALUES (3660,'in-ca','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','Whether approval taken from board for material contracts/arrangements/transactions with related party','','','','','','','','','','','','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [Label Defination2016] WHERE ElementName='WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty') INSERT INTO [Label Defination2016]([ID],[Prefix],[ElementName],[StandardLabel],[PeriodStartLabel],[PeriodEndLabel],[TotalLabel],[NegativeLabel],[NegatedtotalLabel],[netLabel] ,[terseLabel],[negatedTerseLabel],[Defination],[Publisher],[ReferenceName],[Reference]) VALUES (3660,'in-ca','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','Whether approval taken from board for material contracts/arrangements/transactions with related party','','','','','','','','','','','','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
@@ -338,26 +338,26 @@ L0:
         ' were already inserted.
         On Error GoTo L0
         Dim mcmd As New SqlCommand
-        ' The same any-of-three guard as the taxonomy table. If one of these names is present, all
-        ' three inserts are skipped.
+        ' The same guard as the taxonomy table: while fewer than three of these names are present,
+        ' each insert checks for its own element name, so only the absent rows are inserted.
         StrSql = "Select IsNull(Count(*),0) as ElementCount From [BusinessRule2016] Where ElementName IN ('NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty')"
-        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar = 0 Then
+        If New SqlCommand(StrSql, cnDraleTix).ExecuteScalar < 3 Then
             ' Business-rule IDs 4050 to 4052 are numbered independently of the taxonomy, schedule
             ' and label IDs. The first two elements share the reporting-period condition text that
             ' UpdateBusinessRule2016 also writes.
-            StrSql = "INSERT INTO [BusinessRule2016]([ID],[Prefix],[ElementName],[ScheduleName],[Abstract],[DataType],[Balance],[PeriodType],[SubstitutionGroup],[Nillable] ,[Enumerations],[BusinessRule]) VALUES (4050,'in-ca','NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','FALSE','xbrli:decimalItemType','','duration','xbrli:item','TRUE','','Mandatory if DateOfStartOfReportingPeriod is more than 01/04/2018')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [BusinessRule2016] WHERE ElementName='NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear') INSERT INTO [BusinessRule2016]([ID],[Prefix],[ElementName],[ScheduleName],[Abstract],[DataType],[Balance],[PeriodType],[SubstitutionGroup],[Nillable] ,[Enumerations],[BusinessRule]) VALUES (4050,'in-ca','NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','FALSE','xbrli:decimalItemType','','duration','xbrli:item','TRUE','','Mandatory if DateOfStartOfReportingPeriod is more than 01/04/2018')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
-            StrSql = "INSERT INTO [BusinessRule2016]([ID],[Prefix],[ElementName],[ScheduleName],[Abstract],[DataType],[Balance],[PeriodType],[SubstitutionGroup],[Nillable] ,[Enumerations],[BusinessRule]) VALUES (4051,'in-ca','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','FALSE','xbrli:booleanItemType','','duration','xbrli:item','TRUE','','Mandatory if DateOfStartOfReportingPeriod is more than 01/04/2018')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [BusinessRule2016] WHERE ElementName='WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear') INSERT INTO [BusinessRule2016]([ID],[Prefix],[ElementName],[ScheduleName],[Abstract],[DataType],[Balance],[PeriodType],[SubstitutionGroup],[Nillable] ,[Enumerations],[BusinessRule]) VALUES (4051,'in-ca','WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear','DisclosureOfGeneralInformationAboutCompany','FALSE','xbrli:booleanItemType','','duration','xbrli:item','TRUE','','Mandatory if DateOfStartOfReportingPeriod is more than 01/04/2018')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
 
             ' This row's BusinessRule is an empty string, so no condition text is attached to the
             ' related-party approval element.
-            StrSql = "INSERT INTO [BusinessRule2016]([ID],[Prefix],[ElementName],[ScheduleName],[Abstract],[DataType],[Balance],[PeriodType],[SubstitutionGroup],[Nillable] ,[Enumerations],[BusinessRule]) VALUES (4052,'in-ca','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','DirectorsReport','FALSE','xbrli:booleanItemType','','duration','xbrli:item','TRUE','','')"
+            StrSql = "IF NOT EXISTS (SELECT 1 FROM [BusinessRule2016] WHERE ElementName='WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty') INSERT INTO [BusinessRule2016]([ID],[Prefix],[ElementName],[ScheduleName],[Abstract],[DataType],[Balance],[PeriodType],[SubstitutionGroup],[Nillable] ,[Enumerations],[BusinessRule]) VALUES (4052,'in-ca','WhetherApprovalTakenFromBoardForMaterialContractsorArrangementsorTransactionsWithRelatedParty','DirectorsReport','FALSE','xbrli:booleanItemType','','duration','xbrli:item','TRUE','','')"
             mcmd = New SqlCommand(StrSql, cnDraleTix)
             mcmd.ExecuteNonQuery()
             mcmd = Nothing
