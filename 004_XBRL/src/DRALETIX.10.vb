@@ -120,6 +120,7 @@ Partial Module DRALETIX
                     ' non-numeric text gives 0 and is not. Column 1 is taken as the current-year
                     ' amount.
                     If Val(Spread.Cells(intRow, 1).Text) < 0 Then
+                        blnValidateData = True
                         If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
@@ -133,6 +134,7 @@ Partial Module DRALETIX
                     ' Column 2 is taken as the previous-year amount, and it is checked separately,
                     ' so one row can produce two entries.
                     If Val(Spread.Cells(intRow, 2).Text) < 0 Then
+                        blnValidateData = True
                         If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
