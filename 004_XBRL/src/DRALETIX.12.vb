@@ -419,8 +419,10 @@ Partial Module DRALETIX
                         cmdNoOfEquityPrefer.Parameters.AddWithValue("@CompanyID", intCompanyID)
                         cmdNoOfEquityPrefer.Parameters.AddWithValue("@YearDetail", strYearDetail.ToString)
                         rsNoOfEquityPrefer = cmdNoOfEquityPrefer.ExecuteReader
-                        ' Only the first matching row is read. With no row, the two counts are
-                        ' never set.
+                        ' Only the first matching row is read. With no row, the two counts stay
+                        ' blank.
+                        NoofEquity = ""
+                        NoofPreference = ""
                         If rsNoOfEquityPrefer.Read Then
                             NoofEquity = rsNoOfEquityPrefer("NoOfEquityShare").ToString
                             NoofPreference = rsNoOfEquityPrefer("NoOfPreferenceShare").ToString
@@ -429,13 +431,24 @@ Partial Module DRALETIX
                         For i = 0 To Spread.NonEmptyRowCount - 1
                             TypeOfnote = ""
                             TypeOfnote = Spread.Cells(i, 1).Text
-                            ' Every row up to NonEmptyRowCount needs text in column 1. Substring
-                            ' on an empty string throws before the E/P switch is reached. Text
-                            ' that is not long enough for the offsets used below throws the same
-                            ' way. Rows whose text starts with anything other than "E" or "P" are
-                            ' passed over without an entry.
-                            Dim strTypeCode As String = TypeOfnote.Substring(0, 1)
+                            ' Every row up to NonEmptyRowCount needs text in column 1. A blank
+                            ' cell is reported as mandatory. Text that is not long enough for the
+                            ' offsets used below reads those positions as empty. Rows whose text
+                            ' starts with anything other than "E" or "P" are passed over without
+                            ' an entry.
+                            Dim strTypeCode As String = Mid(TypeOfnote, 1, 1)
                             Select Case strTypeCode
+                                Case ""
+                                    If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
+                                        frmValidation.sprvalidation_Sheet1.RowCount += 1
+                                    End If
+                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = "ClassesOfShareCapitalAxis"
+                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
+                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = IndividualValidation
+                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = i.ToString
+                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 5).Text = j.ToString
+                                    frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
+                                    ValidationRow = ValidationRow + 1
                                 Case "E"
                                     ' An equity member's class number is read from fixed positions
                                     ' in the column 1 text. If the character at index 13 is "0",
@@ -443,10 +456,10 @@ Partial Module DRALETIX
                                     ' used. For example, index 12 = "1" and index 13 = "0" gives
                                     ' class 10, and index 12 = "3" with index 13 = "x" gives class
                                     ' 3. Only classes 1 to 10 can be told apart this way.
-                                    If TypeOfnote.Substring(13, 1) = "0" Then
+                                    If Mid(TypeOfnote, 14, 1) = "0" Then
                                         strTypeCode = "10"
                                     Else
-                                        strTypeCode = TypeOfnote.Substring(12, 1)
+                                        strTypeCode = Mid(TypeOfnote, 13, 1)
                                     End If
                                     ' The comparison uses Val on both sides. A class number above
                                     ' the saved equity count is reported, for example class 3 when
@@ -473,8 +486,8 @@ Partial Module DRALETIX
                                     ' The digit at index 16 is the class, and index 17 = "0" turns
                                     ' it into class 10. Changing the member naming scheme moves
                                     ' these offsets.
-                                    strTypeCode = TypeOfnote.Substring(16, 1)
-                                    If TypeOfnote.Substring(17, 1) = "0" Then
+                                    strTypeCode = Mid(TypeOfnote, 17, 1)
+                                    If Mid(TypeOfnote, 18, 1) = "0" Then
                                         strTypeCode = "10"
                                     End If
                                     If Val(strTypeCode) > Val(NoofPreference) Then
@@ -534,6 +547,7 @@ Partial Module DRALETIX
                 TableLabel = Trim(Spread.ColumnHeader.Columns.Get(j).Tag)
                 Select Case TableLabel
                     Case "NatureOfSecurity"
+                        For i = 0 To Spread.NonEmptyRowCount - 1
                         ' Nature of security is required only for rows whose cell two columns to
                         ' the left reads exactly "SecuredBorrowingsMember". The rule relies on
                         ' that column order in the borrowings sheet.
@@ -549,7 +563,9 @@ Partial Module DRALETIX
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow = ValidationRow + 1
                         End If
+                        Next
                     Case "OutstandingAmountOfContinuingDefaultPrincipal"
+                        For i = 0 To Spread.NonEmptyRowCount - 1
                         ' The principal default amount is required whenever the column directly to
                         ' its left is filled.
                         If Trim(Spread.Cells(i, j - 1).Text) <> "" And Trim(Spread.Cells(i, j).Text) = "" Then
@@ -565,7 +581,9 @@ Partial Module DRALETIX
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow = ValidationRow + 1
                         End If
+                        Next
                     Case "OutstandingAmountOfContinuingDefaultInterest"
+                        For i = 0 To Spread.NonEmptyRowCount - 1
                         ' The interest default amount is required whenever the column two places
                         ' to its left is filled. With the usual layout, that is the same column
                         ' that triggers the principal rule.
@@ -582,6 +600,7 @@ Partial Module DRALETIX
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow = ValidationRow + 1
                         End If
+                        Next
                     ' The header Tag here includes the trailing " *". A row with column 1 filled
                     ' must also have a borrowing amount.
                     Case "Borrowings *"
@@ -728,7 +747,7 @@ Partial Module DRALETIX
                 Select Case TableLabel
                     Case "NatureOfOtherProvisions"
                         For j = 1 To Spread.NonEmptyColumnCount - 1
-                            If Trim(Spread.Cells(i - 2, 1).Text) <> "" Or Trim(Spread.Cells(i - 2, 2).Text) <> "" And Trim(Spread.Cells(i, 1).Text) = "" Then
+                            If (Trim(Spread.Cells(i - 2, 1).Text) <> "" Or Trim(Spread.Cells(i - 2, 2).Text) <> "") And Trim(Spread.Cells(i, 1).Text) = "" Then
                                 TableLabel = Trim(Spread.Cells(i, 0).Text)
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -739,6 +758,7 @@ Partial Module DRALETIX
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 5).Text = j.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow = ValidationRow + 1
+                                Exit For
                             End If
 
                         Next
@@ -854,6 +874,9 @@ Partial Module DRALETIX
                         Case "Inventories", "ModeOfValuation"
 
                             If Spread.Cells(i, j).Text = "" Then
+                                If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
+                                    frmValidation.sprvalidation_Sheet1.RowCount += 1
+                                End If
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(TableLabel, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = IndividualValidation
@@ -1460,6 +1483,9 @@ Partial Module DRALETIX
                         For i = 0 To Spread.NonEmptyRowCount() - 1
                             If Spread.Cells(i, j).Text = "" Then
                                 ' The blank-date entry reuses the current cursor row.
+                                If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
+                                    frmValidation.sprvalidation_Sheet1.RowCount += 1
+                                End If
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(TableLabel, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = IndividualValidation
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = i.ToString
@@ -1496,6 +1522,9 @@ Partial Module DRALETIX
                             If Spread.Cells(i, j).Text = "" Then
                                 ' As for the report date, a blank balance-sheet signing date gets
                                 ' the fixed mandatory message.
+                                If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
+                                    frmValidation.sprvalidation_Sheet1.RowCount += 1
+                                End If
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(TableLabel, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = IndividualValidation
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = i.ToString
@@ -1524,6 +1553,9 @@ Partial Module DRALETIX
                     Case "CategoryOfAuditor", "NameOfAuditorSigningReport", "MembershipNumberOfAuditor", "AddressOfAuditors", "PermanentAccountNumberOfAuditorOrAuditorsFirm", "SRNOfForm23B"
                         For i = 0 To Spread.NonEmptyRowCount() - 1
                             If Spread.Cells(i, j).Text = "" Then
+                                If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
+                                    frmValidation.sprvalidation_Sheet1.RowCount += 1
+                                End If
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(TableLabel, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = IndividualValidation
