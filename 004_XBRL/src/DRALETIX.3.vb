@@ -73,7 +73,7 @@ ErrorHandler:
             Case "Crores"
                 Return Math.Round(dblAmount / 10000000, 2)
             Case "Billions"
-                Return Math.Round(dblAmount / 100000000, 2)
+                Return Math.Round(dblAmount / 1000000000, 2)
         End Select
     End Function
     Public Function CleanHtml(ByVal [html] As String, ByVal blnIncludeBorder As Boolean) As String
@@ -102,8 +102,8 @@ ErrorHandler:
         html = Regex.Replace([html], "<(p)[^>]*?>", "<p>", RegexOptions.IgnoreCase)
         html = Regex.Replace([html], "<({*})[^>]*?>", "", RegexOptions.IgnoreCase)
         html = Regex.Replace([html], "<({*})[^>]*?>", "", RegexOptions.IgnoreCase)
-        html = Regex.Replace([html], "<?(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
-        html = Regex.Replace([html], "<?(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
         ' The replacement keeps the attribute name in $2 and drops $3, so <div align="left" id=x>
         ' becomes <div align>. The Replace calls below then remove the leftover " align>", "
         ' valign>" and " halign>".
