@@ -174,20 +174,11 @@ Herr:
                     ElementName = Spread.Cells(I, 0).Tag.Trim
                     If dTable.Select("ElementName ='" & ElementName & "'").Length > 0 Then
                         If TypeOf Spread.Cells(I, 1).CellType Is FarPoint.Win.Spread.CellType.RichTextCellType Then
-
-                            If TableNameToSave = "[DisclosuresAuditorsReport]" And I = 0 Then
-                                FrmDisclosuresAuditorsReport.rtxtDisclosure.Rtf = IIf(IsDBNull(dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount")) = True, "", dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount"))
-                                Spread.Cells(I, 2).Value = IIf(IsDBNull(dTable.Select("ElementName ='" & ElementName & "'")(0).Item("PYAmount")) = True, "", dTable.Select("ElementName ='" & ElementName & "'")(0).Item("PYAmount"))
-
-                            Else
-                                Spread.Cells(I, 1).Value = IIf(IsDBNull(dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount")) = True, "", dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount"))
-                                Spread.Cells(I, 2).Value = IIf(IsDBNull(dTable.Select("ElementName ='" & ElementName & "'")(0).Item("PYAmount")) = True, "", dTable.Select("ElementName ='" & ElementName & "'")(0).Item("PYAmount"))
-                            End If
-
+                            Spread.Cells(I, 2).Value = IIf(IsDBNull(dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount")) = True, "", dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount"))
                         Else
                             ' For plain cells, this year's saved CYAmount becomes the grid's
                             ' previous-year column 2, and column 1 is left as it was. Rich text
-                            ' cells above still fill both columns from CYAmount and PYAmount.
+                            ' cells above are filled the same way through Value.
                             Spread.Cells(I, 2).Text = IIf(IsDBNull(dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount")) = True, "", dTable.Select("ElementName ='" & ElementName & "'")(0).Item("CYAmount"))
 
                         End If
@@ -244,10 +235,6 @@ Herr:
             For I = 0 To dTable.Rows.Count - 1
                 drow = dTable.Rows(I)
                 While (True)
-                    ' The grid grows by one row whenever the search reaches its end.
-                    If CurrntRow = Spread.RowCount Then
-                        Spread.RowCount = Spread.RowCount + 1
-                    End If
                     ' For these three tables, when fewer saved rows than the threshold exist (21,
                     ' 3, 21), grid rows are skipped until column 0's Tag equals the row's
                     ' MemberName. This keeps each saved member on its own labelled line.
