@@ -48,7 +48,8 @@ Module DRALETIX
         ' every row built from the grid.
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & "" _
                     & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        Dim tr As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, tr)
         ' A Nothing year is sent as an empty string, so the filter compares against an empty
         ' YearDetail.
         cmd.Parameters.AddWithValue("@YearDetail", If(FY, ""))
@@ -64,6 +65,7 @@ Module DRALETIX
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FY, ""))
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
 
+        da.SelectCommand.Transaction = tr
         da.Fill(ds, TableNameToSave)
 
         dt = ds.Tables(TableNameToSave)
@@ -116,15 +118,19 @@ Module DRALETIX
         ' The builder derives the insert command from the Select text of da. It has to be attached
         ' before Update is called.
         builder = New SqlCommandBuilder(da)
+        da.InsertCommand = builder.GetInsertCommand()
+        da.InsertCommand.Transaction = tr
         ' Only rows added to dt since the Fill are sent, each as one insert.
         da.Update(dt)
+        tr.Commit()
         blnSaved = True
 L0:
         Exit Sub
 L1:
         ' Errors are logged under this method's name and the method returns normally. Callers
-        ' learn of a failure only through blnSaved. By then the delete may already have run.
+        ' learn of a failure only through blnSaved. Any delete already run is rolled back.
         Call LogError(Err.Description, "SaveHoriZontalSpreadDetails")
+        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
         Resume L0
     End Sub
 
@@ -152,7 +158,8 @@ L1:
 
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & "" _
                     & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        Dim tr As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, tr)
         cmd.Parameters.AddWithValue("@YearDetail", If(FY, ""))
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.ExecuteNonQuery()
@@ -164,6 +171,7 @@ L1:
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FY, ""))
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
 
+        da.SelectCommand.Transaction = tr
         da.Fill(ds, TableNameToSave)
 
         dt = ds.Tables(TableNameToSave)
@@ -222,12 +230,16 @@ L1:
 
         Dim builder As SqlCommandBuilder = New SqlCommandBuilder()
         builder = New SqlCommandBuilder(da)
+        da.InsertCommand = builder.GetInsertCommand()
+        da.InsertCommand.Transaction = tr
         da.Update(dt)
+        tr.Commit()
         blnSaved = True
 L0:
         Exit Sub
 L1:
         Call LogError(Err.Description, "SaveHoriZontalSpreadDetailsWithHeader")
+        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
         Resume L0
     End Sub
 
@@ -538,7 +550,8 @@ L1:
 
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & "" _
                    & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        Dim tr As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, tr)
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.ExecuteNonQuery()
         cmd.Dispose()
@@ -547,6 +560,7 @@ L1:
                  & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         da = New SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        da.SelectCommand.Transaction = tr
         da.Fill(ds, TableNameToSave)
         dt = ds.Tables(TableNameToSave)
 
@@ -600,12 +614,16 @@ L1:
 
         Dim builder As SqlCommandBuilder = New SqlCommandBuilder()
         builder = New SqlCommandBuilder(da)
+        da.InsertCommand = builder.GetInsertCommand()
+        da.InsertCommand.Transaction = tr
         da.Update(dt)
+        tr.Commit()
         blnSaved = True
 L0:
         Exit Sub
 L1:
         Call LogError(Err.Description, "SaveVerticleSpreadDetails")
+        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
         Resume L0
     End Sub
 End Module
