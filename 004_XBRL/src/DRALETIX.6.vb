@@ -44,7 +44,7 @@ Partial Module DRALETIX
                 Row = dtHoriZontalDetails.Rows(i)
                 ' When the sheet runs out of rows, one is added and given the Tags of the row
                 ' above, so its cells still map to column names.
-                If i > Spread.RowCount - 1 Then
+                If introw > Spread.RowCount - 1 Then
                     Spread.RowCount = Spread.RowCount + 1
                     For k As Integer = 0 To Spread.ColumnCount - 1
                         Spread.Cells(Spread.RowCount - 1, k).Tag = Trim(Spread.Cells(Spread.RowCount - 2, k).Tag)
@@ -56,7 +56,7 @@ Partial Module DRALETIX
                     If Spread.Cells(introw, j).BackColor <> Color.FromArgb(224, 224, 224) AndAlso Spread.Cells(introw, j).BackColor <> Color.FromArgb(192, 192, 255) Then
                         ' The cell Tag in the target row names the DataTable column to read.
                         strColumnName = Spread.Cells(introw, j).Tag.Trim
-                        If TypeOf Spread.Cells(i, j).CellType Is CellType.RichTextCellType Then
+                        If TypeOf Spread.Cells(introw, j).CellType Is CellType.RichTextCellType Then
                             Spread.Cells(introw, j).Value = IIf(IsDBNull(Row(strColumnName)) = True, "", Row(strColumnName))
                         Else
                             Spread.Cells(introw, j).Text = IIf(IsDBNull(Row(strColumnName)) = True, "", Row(strColumnName))
@@ -87,6 +87,7 @@ Error_Renamed:
         Dim dtHoriZontalDetails As New DataTable
         Dim daHorizontalDetails As SqlClient.SqlDataAdapter
         Dim cmbHoriZontalDetails As SqlCommandBuilder
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Dim Row As DataRow
         Dim i As Integer, j As Integer
 
@@ -97,11 +98,13 @@ Error_Renamed:
         End If
 
         ' Every existing row for this company, year detail, FY and report type is removed first,
-        ' so a save replaces the data rather than merging with it. If a later step fails, those
-        ' rows stay deleted and blnSaved stays False.
+        ' so a save replaces the data rather than merging with it. If a later step fails, the
+        ' delete is rolled back and blnSaved stays False.
+        tran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & _
                      " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim delCmd As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        delCmd.Transaction = tran
         delCmd.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         delCmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         delCmd.ExecuteNonQuery()
@@ -112,6 +115,7 @@ Error_Renamed:
         StrSql = "Select * From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & _
                     " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         daHorizontalDetails = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daHorizontalDetails.SelectCommand.Transaction = tran
         daHorizontalDetails.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         daHorizontalDetails.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daHorizontalDetails.Fill(dsHoriZontalDetails, TableNameToSave)
@@ -146,14 +150,18 @@ Error_Renamed:
 
         Dim cmd As New SqlClient.SqlCommandBuilder
         cmbHoriZontalDetails = New SqlClient.SqlCommandBuilder(daHorizontalDetails)
+        daHorizontalDetails.InsertCommand = cmbHoriZontalDetails.GetInsertCommand()
+        daHorizontalDetails.InsertCommand.Transaction = tran
         ' Every row added above is sent as an INSERT.
         daHorizontalDetails.Update(dtHoriZontalDetails)
+        tran.Commit()
 
         blnSaved = True
 L0:
         Exit Sub
 Error_Renamed:
         Call LogError(Err.Description, "SaveHoriZontalSpreadDetails")
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         Resume L0
     End Sub
 
