@@ -178,6 +178,7 @@ Partial Module DRALETIX
                             ' current FY and told apart by YearDetail.
                             da1.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
                             da1.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+                            DS5.Clear()
                             da1.Fill(DS5, "DetailsOfShareHoldingFivePercentFY12")
                             If DS5.Tables("DetailsOfShareHoldingFivePercentFY12").Rows.Count = 0 Then
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
@@ -192,12 +193,13 @@ Partial Module DRALETIX
                                 ValidationRow = ValidationRow + 1
                             End If
 
-                        ElseIf Trim(Spread.Cells(i - 1, 1).Text) = "No" Then
+                        ElseIf Trim(Spread.Cells(i - 1, 2).Text) = "No" Then
 
                             StrSql = "Select * From DetailsOfShareHoldingFivePercentFY12 Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString & " Order by ID"
                             Dim da1 As SqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
-                            da1.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+                            da1.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
                             da1.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+                            DS5.Clear()
                             da1.Fill(DS5, "DetailsOfShareHoldingFivePercentFY12")
                             If DS5.Tables("DetailsOfShareHoldingFivePercentFY12").Rows.Count > 0 Then
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
@@ -637,7 +639,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         dtNonCurrent.NewRow()
                         Dim k1 As Integer
                         For k1 = 0 To dtNonCurrent.Rows.Count - 1
-                            If dtNonCurrent.Rows(0)("NoncurrentInvestments").ToString <> "" Then
+                            If dtNonCurrent.Rows(k1)("NoncurrentInvestments").ToString <> "" Then
                                 ' These are fixed sheet rows 6 to 9 in the current-year column,
                                 ' not offsets from i, so the check only holds while the investment
                                 ' detail items stay on those rows. All four cells must have
@@ -672,7 +674,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         dtNonCurrent.NewRow()
                         Dim j1 As Integer
                         For j1 = 0 To dtNonCurrent.Rows.Count - 1
-                            If dtNonCurrent.Rows(0)("NoncurrentInvestments").ToString <> "" Then
+                            If dtNonCurrent.Rows(j1)("NoncurrentInvestments").ToString <> "" Then
                                 ' The previous-year check uses the same fixed rows 6 to 9, in
                                 ' column 2.
                                 If Spread.Cells(6, 2).Text = "" And Spread.Cells(7, 2).Text = "" And Spread.Cells(8, 2).Text = "" And Spread.Cells(9, 2).Text = "" Then
@@ -733,7 +735,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         Dim k1 As Integer
 
                         For k1 = 0 To dtCurrent.Rows.Count - 1
-                            If dtCurrent.Rows(0)("CurrentInvestments").ToString <> "" Then
+                            If dtCurrent.Rows(k1)("CurrentInvestments").ToString <> "" Then
                                 ' The current investments check reads the same fixed rows 6 to 9
                                 ' as the non-current check.
                                 If Spread.Cells(6, 1).Text = "" And Spread.Cells(7, 1).Text = "" And Spread.Cells(8, 1).Text = "" And Spread.Cells(9, 1).Text = "" Then
@@ -764,7 +766,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         dtCurrent.NewRow()
                         Dim j1 As Integer
                         For j1 = 0 To dtCurrent.Rows.Count - 1
-                            If dtCurrent.Rows(0)("CurrentInvestments").ToString <> "" Then
+                            If dtCurrent.Rows(j1)("CurrentInvestments").ToString <> "" Then
                                 If Spread.Cells(6, 2).Text = "" And Spread.Cells(7, 2).Text = "" And Spread.Cells(8, 2).Text = "" And Spread.Cells(9, 2).Text = "" Then
                                     If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                         frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -1228,7 +1230,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                             da15.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
                             da15.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
                             da15.Fill(DS15, "NotesInvestmentInAssociatesDisclosureFY12")
-                            If DS15.Tables("NotesInvestmentInAssociatesDisclosureFY12").Rows.Count >= 0 Then
+                            If DS15.Tables("NotesInvestmentInAssociatesDisclosureFY12").Rows.Count > 0 Then
                             Else
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -1280,7 +1282,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                             da6.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
                             da6.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
                             da6.Fill(DS16, "NotesFinancialReportingofInterestsinJointVenturesDiscloserFY12")
-                            If DS16.Tables("NotesFinancialReportingofInterestsinJointVenturesDiscloserFY12").Rows.Count >= 0 Then
+                            If DS16.Tables("NotesFinancialReportingofInterestsinJointVenturesDiscloserFY12").Rows.Count > 0 Then
                             Else
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
