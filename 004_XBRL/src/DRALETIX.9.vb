@@ -20,9 +20,9 @@ Partial Module DRALETIX
         ValidationRow = 0
         ActiveSheet = Nothing
         ActiveSheet = Spread
-        ' Stops one short of the last non-empty row. With NonEmptyRowCount = 50, rows 0 to 48 are
+        ' Runs through the last non-empty row. With NonEmptyRowCount = 50, rows 0 to 49 are
         ' checked.
-        For ValLastRow = 0 To Spread.NonEmptyRowCount - 2
+        For ValLastRow = 0 To Spread.NonEmptyRowCount - 1
             Dim ElementCode As String
             ' With Option Strict Off, an unset Tag compares equal to "", so the displayed text is
             ' used as the element code.
