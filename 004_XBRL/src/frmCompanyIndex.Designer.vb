@@ -389,7 +389,7 @@ Partial Class frmCompanyIndex
         '
         Me.cboFinancialYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboFinancialYear.FormattingEnabled = True
-        Me.cboFinancialYear.Items.AddRange(New Object() {"2015-2016", "2016-2017", "2018-2019"})
+        Me.cboFinancialYear.Items.AddRange(New Object() {"2015-2016", "2016-2017", "2017-2018", "2018-2019"})
         Me.cboFinancialYear.Location = New System.Drawing.Point(97, 402)
         Me.cboFinancialYear.Name = "cboFinancialYear"
         Me.cboFinancialYear.Size = New System.Drawing.Size(119, 21)
