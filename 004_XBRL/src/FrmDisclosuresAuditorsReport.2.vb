@@ -78,10 +78,10 @@ Partial Public Class FrmDisclosuresAuditorsReport
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrorHandler
         SaveVerticleSpreadDetails(sprDisclosure_Sheet1, "[DisclosuresAuditorsReport]")
-        ' Resets the change flag, which stops the close prompt from asking again.
-        blnDataChange = False
         ' blnSaved is set by the shared save routine, so the message reflects its result.
         If blnSaved = True Then
+            ' Resets the change flag, which stops the close prompt from asking again.
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
