@@ -225,6 +225,7 @@ Partial Public Class FrmDisclosuresDirectorsReport
         Dim dtDisclosuresDirectorReport As DataTable = New DataTable
         Dim drDisclosuresDirectorReport As DataRow
         Dim intRowindex As Integer
+        Dim trnDisclosures As SqlTransaction = Nothing
 
         ' The shared connection is replaced when it is Closed or Broken. For any other state it is
         ' used as it stands.
@@ -232,12 +233,13 @@ Partial Public Class FrmDisclosuresDirectorsReport
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
+        trnDisclosures = cnDraleTix.BeginTransaction()
         ' Saving replaces every stored row for this company, financial year and report type with
         ' what is on screen now. Rows dropped from the grid therefore disappear from the database,
         ' and no older row survives alongside a new one.
         StrSql = "Delete From DisclosuresDirectorReport " & _
                 " Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim cmdDelete As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdDelete As SqlCommand = New SqlCommand(StrSql, cnDraleTix, trnDisclosures)
         cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdDelete.Parameters.AddWithValue("@FY", strFY)
         cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -249,6 +251,7 @@ Partial Public Class FrmDisclosuresDirectorsReport
         StrSql = "Select * From DisclosuresDirectorReport " & _
                 " Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         daDisclosuresDirectorReport = New SqlDataAdapter(StrSql, cnDraleTix)
+        daDisclosuresDirectorReport.SelectCommand.Transaction = trnDisclosures
         daDisclosuresDirectorReport.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         daDisclosuresDirectorReport.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         daDisclosuresDirectorReport.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -293,7 +296,10 @@ Partial Public Class FrmDisclosuresDirectorsReport
         ' for the rows added above. Every row is in the Added state, so Update issues inserts
         ' only.
         cbDisclosuresDirectorReport = New SqlCommandBuilder(daDisclosuresDirectorReport)
+        daDisclosuresDirectorReport.InsertCommand = cbDisclosuresDirectorReport.GetInsertCommand()
+        daDisclosuresDirectorReport.InsertCommand.Transaction = trnDisclosures
         daDisclosuresDirectorReport.Update(dtDisclosuresDirectorReport)
+        trnDisclosures.Commit()
         ' The flag is cleared only after Update succeeds. On any error, control jumps to L1, so
         ' the flag stays set and the success message is not shown.
         blnDataChange = False
@@ -301,20 +307,35 @@ Partial Public Class FrmDisclosuresDirectorsReport
 L0:
         Exit Sub
 L1:
-        ' Any failure from the delete onward is logged under this fixed name, and the sub then
-        ' exits without telling the user.
+        ' Any failure from the delete onward is logged under this fixed name, the stored rows are
+        ' restored, and the user is told that the save did not complete.
         LogError(Err.Description, "SaveVerticlesprDisclosure_Sheet1Details")
+        RollbackDisclosures(trnDisclosures)
+        MsgBox("Save failed: " & Err.Description, MsgBoxStyle.Exclamation)
         Resume L0
     End Sub
 
+    Private Sub RollbackDisclosures(ByVal trn As SqlTransaction)
+        If trn Is Nothing Then Exit Sub
+        Try
+            trn.Rollback()
+        Catch ex As Exception
+            LogError(ex.Message, "SaveVerticlesprDisclosure_Sheet1Details")
+        End Try
+    End Sub
+
     ''' <summary>
-    ''' The close is never cancelled. If the user answers Yes and the save fails, the form still
-    ''' closes with the flag set, and that failure is only logged.
+    ''' If the user answers Yes and the save fails, the close is cancelled so the form stays open
+    ''' with the flag set.
     ''' </summary>
     Private Sub FrmDisclosuresDirectorsReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange = True Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' This runs whether or not the user chose to save.
