@@ -3,6 +3,10 @@ Imports FarPoint.Win.Spread
 Partial Public Class FrmDisclosuresDirectorsReport
     Inherits System.Windows.Forms.Form
 
+    ' True while a submitted lookup has neither returned to the blank verify page nor ended
+    ' on some other page.
+    Private blnAwaitingResult As Boolean
+
     Private Sub AutoFillDirectorDetailsFromDINForSelectedRowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoFillDirectorDetailsFromDINForSelectedRowToolStripMenuItem.Click
         ' Any failure, such as a missing page element, is skipped without a message.
         On Error Resume Next
@@ -48,6 +52,9 @@ Partial Public Class FrmDisclosuresDirectorsReport
                 ' finished.
                 WebBrowser1.Navigate("http://mca.gov.in/mcafoportal/showVerifyDIN.do")
             End If
+        ElseIf Not e.Url.ToString().StartsWith("http://mca.gov.in/mcafoportal/showVerifyDIN.do?DIN=") Then
+            ' Any other page, such as an error page, ends the pending lookup.
+            blnAwaitingResult = False
         End If
     End Sub
 
@@ -60,9 +67,9 @@ Partial Public Class FrmDisclosuresDirectorsReport
             For i = 0 To SprDirecorReport_Sheet1.NonEmptyRowCount - 1
                 ' The first row has no earlier lookup to wait for.
                 If i > 0 Then
-                    ' Waits until the previous row's lookup has returned to the blank verify page,
-                    ' so intDirectorRow is not moved on before its names are written.
-                    Do While WebBrowser1.Url.ToString() <> "http://mca.gov.in/mcafoportal/showVerifyDIN.do"
+                    ' Waits until the previous row's lookup has returned to the blank verify page
+                    ' or ended elsewhere, so intDirectorRow is not moved on before its names are written.
+                    Do While blnAwaitingResult AndAlso WebBrowser1.Url.ToString() <> "http://mca.gov.in/mcafoportal/showVerifyDIN.do"
                         Application.DoEvents()
                     Loop
                 End If
@@ -80,6 +87,8 @@ Partial Public Class FrmDisclosuresDirectorsReport
                     Do While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
                         Application.DoEvents()
                     Loop
+                    blnAwaitingResult = False
+                    blnAwaitingResult = WebBrowser1.Document.GetElementById("verifyDIN_0") IsNot Nothing
                     WebBrowser1.Document.GetElementById("verifyDIN_0").InvokeMember("Click")
                 End If
             Next
