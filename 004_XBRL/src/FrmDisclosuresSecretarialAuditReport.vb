@@ -54,7 +54,7 @@ L1:
     End Sub
 
     Private Sub FrmDisclosuresSecretarialAuditReport_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Reuses the Save handler, so its messages and error logging also apply on close.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = vbYes Then
                 btnSave_Click(sender, e)
