@@ -20,9 +20,9 @@ Public Class FrmNotesCashFlowStatementAndBalances
         On Error GoTo CheckError
 
         DRALETIX.SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesCashFlowStatementAndBalance")
-        blnDataChange = False
 
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -240,6 +240,7 @@ CheckError:
         If e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Escape Then
             If sprNotes_Sheet1.IsSelected(intRowIndex, intcolumnIndex) = True And sprNotes_Sheet1.Cells.Get(intRowIndex, intcolumnIndex).Locked = False Then
                 sprNotes_Sheet1.Cells.Get(intRowIndex, intcolumnIndex).ResetText()
+                blnDataChange = True
             End If
         End If
     End Sub
@@ -290,10 +291,11 @@ CheckError:
         Dim cmd As SqlCommand = New SqlCommand()
         Dim rd As SqlDataReader
 
-        DRALETIX.StrSql = "select * from CashFlowIndirectMethod where CompanyID = @CompanyID and FY = @FY and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
+        DRALETIX.StrSql = "select * from CashFlowIndirectMethod where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
         Dim sqlcmdCY As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         sqlcmdCY.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         sqlcmdCY.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
+        sqlcmdCY.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
 
         rd = sqlcmdCY.ExecuteReader()
         ' When a statement has no saved row its amounts stay 0. Val also turns empty text into 0.
@@ -303,10 +305,11 @@ CheckError:
         End If
         rd.Close()
 
-        DRALETIX.StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = @CompanyID and FY = @FY and ElementName = 'CashAndCashEquivalents'"
+        DRALETIX.StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalents'"
         Dim sqlcmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         sqlcmd1.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         sqlcmd1.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
+        sqlcmd1.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         rd = sqlcmd1.ExecuteReader()
         If (rd.Read()) Then
             intValue1CY = Val(rd("CYAmount").ToString())
@@ -314,10 +317,11 @@ CheckError:
         End If
         rd.Close()
 
-        DRALETIX.StrSql = "select * from NotesSubclassificationFY12 where CompanyID = @CompanyID and FY = @FY and ElementName = 'CashAndBankBalances'"
+        DRALETIX.StrSql = "select * from NotesSubclassificationFY12 where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndBankBalances'"
         Dim sqlcmd2 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         sqlcmd2.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         sqlcmd2.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
+        sqlcmd2.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         rd = sqlcmd2.ExecuteReader()
 
         If (rd.Read()) Then
