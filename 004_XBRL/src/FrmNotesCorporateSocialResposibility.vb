@@ -32,9 +32,8 @@ Public Class FrmNotesCorporateSocialResposibility
         On Error GoTo PROC_ERR
         DRALETIX.SaveVerticleSpreadDetails(sprCorporateSpecialResponsibility_Sheet1, "NotesCorporateSocialResponsibility")
 
-        blnDataChange = False
-
         If DRALETIX.blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -59,7 +58,7 @@ PROC_ERR:
     End Sub
 
     Private Sub FrmNotesCorporateSocialResposibility_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             ' Save runs before the open-form entry is removed, so the form still counts as held
             ' while it saves.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
@@ -445,8 +444,12 @@ PROC_ERR:
         ' Sums fixed rows 0 to 2, matching the designer's three-row sheet. Val turns a blank cell
         ' into 0, so with the example the total is 300 and the average is 150.
         TotalCSRT = Val(sprNetProfitLast3FY_Sheet1.Cells(0, 4).Text) + Val(sprNetProfitLast3FY_Sheet1.Cells(1, 4).Text) + Val(sprNetProfitLast3FY_Sheet1.Cells(2, 4).Text)
-        AverageCSRT = TotalCSRT / intNoOfFinlYear
-        sprCorporateSpecialResponsibility_Sheet1.Cells(13, 1).Text = TotalCSRT / intNoOfFinlYear
+        If intNoOfFinlYear > 0 Then
+            AverageCSRT = TotalCSRT / intNoOfFinlYear
+            sprCorporateSpecialResponsibility_Sheet1.Cells(13, 1).Text = TotalCSRT / intNoOfFinlYear
+        Else
+            sprCorporateSpecialResponsibility_Sheet1.Cells(13, 1).Text = ""
+        End If
 
     End Sub
     Private Sub btnDeleteNetProfit3FY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteNetProfit3FY.Click
