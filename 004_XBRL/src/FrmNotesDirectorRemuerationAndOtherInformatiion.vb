@@ -17,6 +17,9 @@ Public Class FrmNotesDirectorRemuerationAndOtherInformatiion
     ''' into this row, so it must be set before each navigation. -1 means no lookup has started.
     ''' </summary>
     Public intDirectorRow As Integer = -1
+    ' True while a submitted lookup has neither returned to the blank verify page nor ended
+    ' on some other page.
+    Private blnAwaitingResult As Boolean
     Dim i As Integer
     Public Sub New()
 
@@ -127,7 +130,7 @@ L1:
     End Sub
 
     Private Sub FrmNotesDirectorRemuerationAndOtherInformatiion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Save runs before deleteFormStatus, so the form is still marked open while it saves.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = vbYes Then
                 Call btnSave_Click(sender, e)
@@ -357,8 +360,8 @@ L1:
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         On Error Resume Next
-        ' Only the result page is handled. Other loads, including the return to the blank form,
-        ' fall through.
+        ' Only the result page fills the row. Other loads, including the return to the blank form,
+        ' end a pending lookup unless they are the lookup page itself.
         If e.Url.ToString() = "http://mca.gov.in/mcafoportal/verifyDIN.do" Then
             ' This skips rows whose DIN was cleared while the lookup was pending.
             If SprDetailsOfDirector_Sheet1.Cells(intDirectorRow, 1).Text <> "" Then
@@ -370,6 +373,9 @@ L1:
                 ' waits for this page address.
                 WebBrowser1.Navigate("http://mca.gov.in/mcafoportal/showVerifyDIN.do")
             End If
+        ElseIf Not e.Url.ToString().StartsWith("http://mca.gov.in/mcafoportal/showVerifyDIN.do?DIN=") Then
+            ' Any other page, such as an error page, ends the pending lookup.
+            blnAwaitingResult = False
         End If
     End Sub
 
@@ -381,8 +387,9 @@ L1:
         For i As Integer = 0 To SprDetailsOfDirector_Sheet1.NonEmptyRowCount - 1
             If i > 0 Then
                 ' From the second row on, this waits until the previous lookup has sent the
-                ' browser back to the form. That way only one row owns intDirectorRow at a time.
-                While WebBrowser1.Url.ToString() <> "http://mca.gov.in/mcafoportal/showVerifyDIN.do"
+                ' browser back to the form, or has ended on some other page. That way only one
+                ' row owns intDirectorRow at a time.
+                While blnAwaitingResult AndAlso WebBrowser1.Url.ToString() <> "http://mca.gov.in/mcafoportal/showVerifyDIN.do"
                     Application.DoEvents()
                 End While
             End If
@@ -398,6 +405,8 @@ L1:
                 While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
                     Application.DoEvents()
                 End While
+                blnAwaitingResult = False
+                blnAwaitingResult = WebBrowser1.Document.GetElementById("verifyDIN_0") IsNot Nothing
                 WebBrowser1.Document.GetElementById("verifyDIN_0").InvokeMember("Click")
 
 
