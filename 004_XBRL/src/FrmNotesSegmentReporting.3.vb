@@ -155,13 +155,13 @@ Partial Public Class FrmNotesSegmentReporting
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Any error is logged and the sub exits without showing a message.
+        ' Any error is logged and shown to the user before the sub exits.
         On Error GoTo L1
 
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesSegmentReporting")
-        ' The change flag is cleared whether or not the save succeeded.
-        blnDataChange = False
+        ' The change flag is cleared only when the save succeeded.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -170,6 +170,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "FrmNotesSegmentReporting _ btnSave_Click")
+        MsgBox("Data Not Saved: " & Err.Description)
         Resume L0
 
     End Sub
@@ -180,6 +181,10 @@ L1:
             ' status is released.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' The form status is removed on every close.
