@@ -394,7 +394,7 @@ PROC_ERR:
         End If
     End Sub
     Private Sub btnPreviewAddGeoRevenueCustLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewAddGeoRevenueCustLoc.Click
-        DRALETIX.PrintSpreadSheet(SprDetailsOfCustomerBasedLoc, Me.Text + " Additional Geographical Disclosure Of Revenue From Customers Based On Customer Location For F.Y." + lblFinYear.Text, "GalreRen XBRL")
+        DRALETIX.PrintSpreadSheet(SprDetailsOfCustomerBasedLoc, Me.Text + " Additional Geographical Disclosure Of Revenue From Customers Based On Customer Location For F.Y." + lblFYCustLoc.Text, "GalreRen XBRL")
     End Sub
     Private Sub sprNotes_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprNotes.CellClick
     End Sub
