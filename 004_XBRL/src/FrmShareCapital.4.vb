@@ -191,12 +191,13 @@ Partial Public Class frmShareCapital
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 0).Text = sprShareDetails_Sheet1.Cells(27, 0).Text
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 1).Text = sprShareDetails_Sheet1.Cells(27, i).Note
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 2).Text = sprShareDetails_Sheet1.Columns.Get(i).Label
-                ' The 1-based grid row (28 for row 27, 52 for row 51) is stored for the read-back
-                ' at the start of the validate handlers.
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = 28
+                ' The grid row index (27 or 51) is stored for the read-back at the start of the
+                ' validate handlers.
+                frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 4).Text = 27
 
                 'Set Row Height of Exception sheet
                 frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).GetPreferredHeight
+                LastExceptionRow = LastExceptionRow + 1
 
             End If
 
@@ -208,10 +209,11 @@ Partial Public Class frmShareCapital
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 0).Text = sprShareDetails_Sheet1.Cells(27, 0).Text
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 1).Text = sprShareDetails_Sheet1.Cells(27, i + 10).Note
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 2).Text = sprShareDetails_Sheet1.Columns.Get(i + 10).Label
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = 28.ToString
+                frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 4).Text = 27.ToString
 
                 'Set Row Height of Exception sheet
                 frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).GetPreferredHeight
+                LastExceptionRow = LastExceptionRow + 1
 
             End If
 
@@ -223,10 +225,11 @@ Partial Public Class frmShareCapital
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 0).Text = sprShareDetails_Sheet1.Cells(51, 0).Text
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 1).Text = sprShareDetails_Sheet1.Cells(51, i).Note
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 2).Text = sprShareDetails_Sheet1.Columns.Get(i).Label
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = 52.ToString
+                frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 4).Text = 51.ToString
 
                 'Set Row Height of Exception sheet
                 frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).GetPreferredHeight
+                LastExceptionRow = LastExceptionRow + 1
 
             End If
 
@@ -238,10 +241,11 @@ Partial Public Class frmShareCapital
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 0).Text = sprShareDetails_Sheet1.Cells(51, 0).Text
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 1).Text = sprShareDetails_Sheet1.Cells(51, i + 10).Note
                 frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 2).Text = sprShareDetails_Sheet1.Columns.Get(i + 10).Label
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = 52
+                frmValidation.sprvalidation_Sheet1.Cells(LastExceptionRow, 4).Text = 51
 
                 'Set Row Height of Exception sheet
                 frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(LastExceptionRow).GetPreferredHeight
+                LastExceptionRow = LastExceptionRow + 1
 
             End If
         Next
