@@ -32,6 +32,8 @@ Partial Public Class frmImportFromExcellNew
             DRALETIX.cnDraleTix = New System.Data.SqlClient.SqlConnection(DRALETIX.strRegConnectionString)
             DRALETIX.cnDraleTix.Open()
         End If
+        Dim tx As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Try
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' A table name cannot be a parameter, so it is concatenated inside brackets. The brackets
         ' are needed because several names contain spaces and hyphens.
@@ -41,15 +43,16 @@ Partial Public Class frmImportFromExcellNew
                         "FY = @FY And " & _
                         "ReportType = @ReportType"
         Objdr = New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Objdr.Transaction = tx
         Objdr.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' Nothing is turned into an empty string because a parameter given Nothing is not sent,
         ' and the command then fails for lack of a value.
         Objdr.Parameters.AddWithValue("@PreviousYear", If(DRALETIX.strPreviousYear, ""))
         Objdr.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Objdr.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
-        ' The delete runs before any row is read, and no transaction covers it. If reading the
-        ' sheet or the final Update fails, the earlier rows for this company, year and report type
-        ' are already gone.
+        ' The delete runs before any row is read, inside a transaction committed only after the
+        ' final Update. If reading the sheet or the final Update fails, the delete is rolled back
+        ' and the earlier rows for this company, year and report type remain.
         Objdr.ExecuteNonQuery()
 
         ' These tables list their columns explicitly so that the order lines up with the sheet
@@ -404,6 +407,7 @@ Partial Public Class frmImportFromExcellNew
 
         End If
         DtAdp = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        DtAdp.SelectCommand.Transaction = tx
         DtAdp.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         DtAdp.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         DtAdp.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -445,7 +449,7 @@ Partial Public Class frmImportFromExcellNew
                 If dtLabelDefination.Select("StandardLabel ='" & cellContent.Trim & "'").Length > 0 Then
                     labelName = dtLabelDefination.Select("StandardLabel ='" & cellContent.Trim & "'")(0).Item("ElementName")
                 Else
-                    labelName = cellContent.Trim
+                    labelName = Replace(cellContent, "''", "'").Trim
                 End If
             End If
 
@@ -564,7 +568,7 @@ Partial Public Class frmImportFromExcellNew
                         If Sheet.Name = "DisclOfClassesOfShareCapital" Then
                             If UCase(Microsoft.VisualBasic.Right(cellContent, 1)) = "*" Then
                                 If UCase(Microsoft.VisualBasic.Right(labelName, 7)) = "OPENING" Or UCase(Microsoft.VisualBasic.Right(labelName, 7)) = "CLOSING" Then
-                                    labelName = cellContent
+                                    labelName = Replace(cellContent, "''", "'")
                                 Else
                                     labelName = labelName & " *"
                                 End If
@@ -639,6 +643,11 @@ Partial Public Class frmImportFromExcellNew
         ' the fetched rows produce no statements.
         cmdBuilder = New SqlClient.SqlCommandBuilder(DtAdp)
         DtAdp.Update(dt)
+        tx.Commit()
+        Catch
+            tx.Rollback()
+            Throw
+        End Try
         ' Set only when every step above has completed. An exception anywhere leaves the flag as
         ' it was.
         blnUploadStatus = True
