@@ -118,8 +118,8 @@ Partial Module XBRLCostAudit
                         End If
                     Case "NameOfMemberSigningReport"
                         ' The category is read eight rows above. A blank name here with "IN
-                        ' EMPLOYMENT" at that row produces two entries, because the unconditional
-                        ' blank check below also fires.
+                        ' EMPLOYMENT" at that row produces one entry, because the blank check below
+                        ' skips that category.
                         If Trim(UCase(Spread.Cells(i - 8, 1).Text)) = "IN EMPLOYMENT" And Trim(Spread.Cells(i, 1).Text) = "" Then
                             If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = DRALETIX.GetLabel(ElementName, "", False)
@@ -129,9 +129,9 @@ Partial Module XBRLCostAudit
                             frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                             DRALETIX.ValidationRow += 1
                         End If
-                        ' This applies whatever the category is, so a blank name is always flagged
-                        ' at least once.
-                        If Trim(Spread.Cells(i, 1).Text) = "" Then
+                        ' This applies to every other category, so a blank name is always flagged
+                        ' exactly once.
+                        If Trim(Spread.Cells(i, 1).Text) = "" And Trim(UCase(Spread.Cells(i - 8, 1).Text)) <> "IN EMPLOYMENT" Then
                             If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = DRALETIX.GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = DRALETIX.LoadRule(ElementName, True, "")
@@ -166,9 +166,8 @@ Partial Module XBRLCostAudit
                         End If
 
                     Case "DateOfSigningComplianceReportbyCostAccountant"
-                        ' The signing date must not fall before the date eleven rows above. If
-                        ' either cell is blank, an entry is added even when this date itself is
-                        ' filled.
+                        ' The signing date must not fall before the date eleven rows above. When
+                        ' either cell is blank, only a blank signing date is flagged.
                         If Spread.Cells(i, 1).Text <> "" And Spread.Cells(i - 11, 1).Text <> "" Then
                             If CDate(Spread.Cells(i, 1).Text) < CDate(Spread.Cells(i - 11, 1).Text) Then
                                 If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -180,6 +179,7 @@ Partial Module XBRLCostAudit
                                 DRALETIX.ValidationRow += 1
                             End If
                         Else
+                            If Spread.Cells(i, 1).Text = "" Then
                             If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                             frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = DRALETIX.GetLabel(ElementName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = DRALETIX.LoadRule(ElementName, True, "")
@@ -187,6 +187,7 @@ Partial Module XBRLCostAudit
                             frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                             DRALETIX.ValidationRow += 1
+                            End If
 
                         End If
                     ' These elements are required unconditionally. A trimmed blank value is an
@@ -257,10 +258,9 @@ Partial Module XBRLCostAudit
                         Dim DR1 As SqlDataReader
                         DR1 = cmd.ExecuteReader()
 
-                        ' Only the first row returned is read, so the profit or loss figure is
-                        ' demanded only when that row's group is marked "Yes"; any later groups
-                        ' have no effect here.
-                        If DR1.Read() Then
+                        ' Every row returned is read, so the profit or loss figure is demanded
+                        ' when any group is marked "Yes", and it is flagged at most once.
+                        Do While DR1.Read()
                             ' A null flag is treated as "", so only an exact "Yes" after trimming
                             ' makes this value mandatory.
                             If Trim(IIf(IsDBNull(DR1("WhetherProductOrActivityGroupCoveredUnderCostAudit")), "", DR1("WhetherProductOrActivityGroupCoveredUnderCostAudit"))) = "Yes" And Trim(Spread.Cells(i, 1).Text) = "" Then
@@ -271,8 +271,9 @@ Partial Module XBRLCostAudit
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
+                                Exit Do
                             End If
-                        End If
+                        Loop
 
                         DR1.Close()
 
@@ -333,7 +334,7 @@ Partial Module XBRLCostAudit
             dr.Close()
 
             If Amt <> "" Then
-                Dim TotAmt As String
+                Dim TotAmt As Decimal
                 ' A stored total with an empty detail table gives one entry naming the table, and
                 ' the method ends there.
                 If Spread.NonEmptyRowCount = 0 Then
@@ -346,18 +347,17 @@ Partial Module XBRLCostAudit
                     DRALETIX.ValidationRow += 1
                     Exit Sub
                 Else
-                    ' TotAmt is a String, so each pass converts it back with Val before adding.
-                    ' For example, cells holding 1200.5 and 300 leave "1500.5", which is then
-                    ' compared with Val(Amt).
+                    ' TotAmt is a Decimal, so each cell is added exactly after CDec.
+                    ' For example, cells holding 1200.5 and 300 leave 1500.5, which is then
+                    ' compared with CDec(Amt).
                     TotAmt = 0
                     ' Reuses i, which is free once the row loop has finished.
                     For i = 0 To Spread.NonEmptyRowCount - 1
-                        TotAmt = Val(TotAmt) + Spread.Cells(i, 1).Value
+                        TotAmt = TotAmt + CDec(Spread.Cells(i, 1).Value)
                     Next
-                    ' Val reads only leading digits and a dot and is not culture-aware, so a
-                    ' stored amount such as "1,500" compares as 1. The comparison is exact Double
-                    ' equality.
-                    If Val(Amt) <> Val(TotAmt) Then
+                    ' CDec parses the stored amount with the current culture, as it was read,
+                    ' and the comparison is exact Decimal equality.
+                    If CDec(Amt) <> TotAmt Then
                         If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = DRALETIX.GetLabel("AmountOfIncomesNotConsideredInCostAccounts", "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = DRALETIX.LoadRule("AmountOfIncomesNotConsideredInCostAccounts", False, "")
@@ -387,7 +387,7 @@ Partial Module XBRLCostAudit
 
             dr.Close()
             If Amt <> "" Then
-                Dim TotAmt As String
+                Dim TotAmt As Decimal
                 If Spread.NonEmptyRowCount = 0 Then
                     If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = DRALETIX.GetLabel("DetailsOfExpensesNotConsideredInCostAccountsTable", "", False)
@@ -398,9 +398,9 @@ Partial Module XBRLCostAudit
                 Else
                     TotAmt = 0
                     For i = 0 To Spread.NonEmptyRowCount - 1
-                        TotAmt = Val(TotAmt) + Spread.Cells(i, 1).Value
+                        TotAmt = TotAmt + CDec(Spread.Cells(i, 1).Value)
                     Next
-                    If Val(Amt) <> Val(TotAmt) Then
+                    If CDec(Amt) <> TotAmt Then
                         If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = DRALETIX.GetLabel("AmountOfExpensesnotConsideredInCostAccounts", "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = DRALETIX.LoadRule("AmountOfExpensesnotConsideredInCostAccounts", False, "")
