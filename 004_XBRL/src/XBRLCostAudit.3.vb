@@ -952,9 +952,9 @@ Partial Module XBRLCostAudit
                             crB = cmd1.ExecuteReader
 
 
-                            For iCol As Integer = 0 To Spread.NonEmptyColumnCount - 1
+                            For iCol As Integer = 1 To Spread.NonEmptyColumnCount - 1
 
-                                ' The reader advances one record per column, starting at column 0.
+                                ' The reader advances one record per column, starting at column 1.
                                 ' Column iCol of this sheet is therefore paired with the iCol-th
                                 ' row the query returns. When the query returns fewer rows than
                                 ' there are columns, Read returns False and the remaining columns
@@ -982,7 +982,9 @@ Partial Module XBRLCostAudit
                                             result = IIf(IsDBNull(crB("CostOfIndustrySpecificOperatingExpenses")) = True, "", crB("CostOfIndustrySpecificOperatingExpenses"))
                                         Case "RatioOfPackingCost"
                                             result = IIf(IsDBNull(crB("CostOfPrimaryPacking")) = True, "", crB("CostOfPrimaryPacking"))
-                                            result = IIf(IsDBNull(crB("CostOfSecondaryPacking")) = True, "", crB("CostOfSecondaryPacking"))
+                                            If Val(result) <= 0 Then
+                                                result = IIf(IsDBNull(crB("CostOfSecondaryPacking")) = True, "", crB("CostOfSecondaryPacking"))
+                                            End If
                                         Case "RatioOfFinishedGoodPurchased"
                                             result = IIf(IsDBNull(crB("CostOfFinishedGoodsPurchased")) = True, "", crB("CostOfFinishedGoodsPurchased"))
                                         Case "RatioOfAdministrativeOverheads"
@@ -996,7 +998,7 @@ Partial Module XBRLCostAudit
                                     ' A ratio becomes required only when the paired saved amount
                                     ' is above zero. A null column reads as "", and zero or
                                     ' negative amounts leave the ratio optional. For example, a
-                                    ' saved CostOfUtilitiesConsumed of 2500 on the second row
+                                    ' saved CostOfUtilitiesConsumed of 2500 on the first row
                                     ' returned, with column 1 blank here, gives one entry.
                                     If Val(result) > 0 And Spread.Cells(i, iCol).Text = "" Then
                                         If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
