@@ -13,6 +13,7 @@ Partial Module XBRLCostAudit
         Dim SaveDataSet As New DataSet
         Dim AuditFeesDataTable As New DataTable
         Dim row As DataRow
+        Dim SaveTransaction As SqlTransaction = Nothing
 
         ' This stays False if any step fails, because the error handler exits without setting it.
         blnSaved = False
@@ -26,13 +27,15 @@ Partial Module XBRLCostAudit
         ' A save replaces every stored record for this company, year detail, FY and report type,
         ' so the select below starts empty. The table name is bracketed with any ] doubled.
         StrSql = "Delete From [" & TableNameToSave.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim DeleteCMD As New SqlCommand(StrSql, cnDraleTix)
+        SaveTransaction = cnDraleTix.BeginTransaction()
+        Dim DeleteCMD As New SqlCommand(StrSql, cnDraleTix, SaveTransaction)
         DeleteCMD.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         DeleteCMD.Parameters.AddWithValue("@FY", If(strFY, ""))
         DeleteCMD.ExecuteNonQuery()
 
         StrSql = "Select * From [" & TableNameToSave.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         SaveAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
+        SaveAdapter.SelectCommand.Transaction = SaveTransaction
         SaveAdapter.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         SaveAdapter.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         ' After the delete this fill returns no rows but gives the table schema, so every spread
@@ -78,13 +81,19 @@ Partial Module XBRLCostAudit
         ' The builder supplies the insert command that Update needs, so it must exist before
         ' Update runs.
         c_s = New SqlCommandBuilder(SaveAdapter)
+        SaveAdapter.InsertCommand = c_s.GetInsertCommand()
+        SaveAdapter.InsertCommand.Transaction = SaveTransaction
 
         SaveAdapter.Update(AuditFeesDataTable)
+        SaveTransaction.Commit()
 
         blnSaved = True
 
 L0:     Exit Sub
 L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
+        If Not SaveTransaction Is Nothing AndAlso Not SaveTransaction.Connection Is Nothing Then
+            SaveTransaction.Rollback()
+        End If
         Resume L0
     End Sub
 
