@@ -2,17 +2,19 @@ Option Strict Off
 Option Explicit On
 Module XBRLModule
 	
-	Private Declare Function URLDownloadToFile Lib "urlmon"  Alias "URLDownloadToFileA"(ByVal pCaller As IntPtr, ByVal szURL As String, ByVal szFileName As String, ByVal dwReserved As IntPtr, ByVal lpfnCB As IntPtr) As Long
-	Private Declare Function InternetOpen Lib "wininet"  Alias "InternetOpenA"(ByVal sAgent As String, ByVal lAccessType As Long, ByVal sProxyName As String, ByVal sProxyBypass As String, ByVal lFlags As Long) As Long
+	Private Declare Function URLDownloadToFile Lib "urlmon"  Alias "URLDownloadToFileA"(ByVal pCaller As IntPtr, ByVal szURL As String, ByVal szFileName As String, ByVal dwReserved As IntPtr, ByVal lpfnCB As IntPtr) As Integer
+	Private Declare Function InternetOpen Lib "wininet"  Alias "InternetOpenA"(ByVal sAgent As String, ByVal lAccessType As Integer, ByVal sProxyName As String, ByVal sProxyBypass As String, ByVal lFlags As Integer) As IntPtr
+	Private Declare Function InternetCloseHandle Lib "wininet" (ByVal hInet As IntPtr) As Integer
 	
 	Public Function InternetGetFile(ByVal sURLFileName As String, ByVal sSaveToFile As String, Optional ByVal bOverwriteExisting As Boolean = False) As Boolean
 		
-		Dim lRslt As Long
+		Dim lRslt As Integer
+		Dim hInternet As IntPtr
 		Const INTERNET_OPEN_TYPE_DIRECT As Integer = 1 ' resolve all host names locally
 		
 		' A failed delete is swallowed here; the file then remains and no download happens.
 		On Error Resume Next 'Ignore errors for now
-		lRslt = InternetOpen("", INTERNET_OPEN_TYPE_DIRECT, vbNullString, vbNullString, 0)
+		hInternet = InternetOpen("", INTERNET_OPEN_TYPE_DIRECT, vbNullString, vbNullString, 0)
 		'Delete existing file if the flag is set
 		If bOverwriteExisting = True Then
 			If ((System.IO.File.Exists(sSaveToFile) = True)) Then
@@ -38,6 +40,7 @@ Module XBRLModule
 			End If
 		End If
 		
+		If hInternet <> IntPtr.Zero Then InternetCloseHandle(hInternet)
 		On Error GoTo 0 'reset error checking
 		
 	End Function
