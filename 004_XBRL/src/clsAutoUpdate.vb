@@ -14,12 +14,14 @@ Public Class clsAutoUpdate
     Public Shared Function CheckUpdateXBRL(strOnlineVersion As String) As Boolean
         Try
             System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
-            Dim client As New Net.WebClient
             Dim APIRes As APIResp = Nothing
-            APIRes = JsonConvert.DeserializeObject(Of APIResp)(New IO.StreamReader(client.OpenRead("https://updates.vendor.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=AutoUpdate")).ReadToEnd)
+            Using client As New Net.WebClient
+                Using reader As New IO.StreamReader(client.OpenRead("https://updates.vendor.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=AutoUpdate"))
+                    APIRes = JsonConvert.DeserializeObject(Of APIResp)(reader.ReadToEnd)
+                End Using
+            End Using
             If APIRes.Status_cd = "1" Then
                 strUpdateLink = JsonConvert.DeserializeObject(Of DownloadProductLink)(APIRes.Data).ProductLink
-            End If
             Dim trayIcon = New System.Windows.Forms.NotifyIcon() With {
                 .Icon = System.Drawing.SystemIcons.Application,
             .BalloonTipTitle = "GalreRen Auto Update",
@@ -29,6 +31,8 @@ Public Class clsAutoUpdate
             }
             trayIcon.ShowBalloonTip(30)
             GalreRenUpdate.Updater.Update(strUpdateLink)
+                Return True
+            End If
         Catch ex As Exception
             If Not (Err.Description = "The remote name could not be resolved: 'updates.vendor.example'" Or Err.Description = "Unable to connect to the remote server") Then
                 MsgBox(Err.Description)
