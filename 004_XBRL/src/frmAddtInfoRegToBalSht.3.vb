@@ -205,6 +205,7 @@ ErrorHandler:
         Dim dt As New DataTable
         Dim dr As DataRow
         Dim daGalreRen As SqlDataAdapter
+        Dim trn As SqlTransaction = Nothing
         Dim strMemb, strLineMemb As String
         strMemb = ""
         strLineMemb = ""
@@ -213,11 +214,12 @@ ErrorHandler:
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
+        trn = cnDraleTix.BeginTransaction()
 
         ' Saving replaces every row for this company, year, year detail and report type. Nothing
         ' is updated in place.
         StrSql = "Delete From [AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And YearDetail = @YearDetail And ReportType = " & intNatureOfReport.ToString
-        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix, trn)
         cmdDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdDelete.Parameters.AddWithValue("@YearDetail", If(lblFYShareHolder.Text, ""))
         cmdDelete.ExecuteNonQuery()
@@ -227,6 +229,7 @@ ErrorHandler:
         StrSql = "Select * From [AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And YearDetail = @YearDetail And ReportType = " & intNatureOfReport.ToString
 
         daGalreRen = New SqlDataAdapter(StrSql, cnDraleTix)
+        daGalreRen.SelectCommand.Transaction = trn
         daGalreRen.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daGalreRen.SelectCommand.Parameters.AddWithValue("@YearDetail", If(lblFYShareHolder.Text, ""))
         daGalreRen.Fill(ds, "DetailsOfShareholdingPatternOfPromotersAndPublic")
@@ -283,7 +286,11 @@ ErrorHandler:
         ' The builder bound to the adapter generates the insert command that Update uses for the
         ' added rows.
         cb1 = New SqlCommandBuilder(daGalreRen)
+        daGalreRen.InsertCommand = cb1.GetInsertCommand()
+        daGalreRen.InsertCommand.Transaction = trn
         daGalreRen.Update(dt)
+        trn.Commit()
+        trn = Nothing
         blnSaved = True
         ' Row 28 of columns 1, 4 and 7 is copied into rows 47 to 49 of the main sheet. It goes to
         ' column 1 for the current year and column 2 for the previous year. For any other year
@@ -303,14 +310,18 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         LogError(Err.Description, "btnSaveShareHolding_Click")
+        If Not trn Is Nothing AndAlso Not trn.Connection Is Nothing Then
+            trn.Rollback()
+            trn = Nothing
+        End If
         Resume ExitHandler
 
     End Sub
     Private Sub btnDeleteShareHolding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteShareHolding.Click
-        DeleteTableDetails(sprAcquisition_Sheet1, lblFYShareHolder.Text, "AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic", 0)
+        DeleteTableDetails(sprShareHolding_Sheet1, lblFYShareHolder.Text, "AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic", 1)
     End Sub
     Private Sub btnPreviewShareHolding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewShareHolding.Click
-        PrintSpreadSheet(sprAcquisition, "Details of shareholding pattern of promoters and public For F.Y." & Me.lblFYShareHolder.Text, "GalreRen XBRL")
+        PrintSpreadSheet(sprShareHolding, "Details of shareholding pattern of promoters and public For F.Y." & Me.lblFYShareHolder.Text, "GalreRen XBRL")
     End Sub
     Private Sub btnCloseShareHolding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseShareHolding.Click
         ' Hiding the panel keeps the grid contents, so edits that were not saved stay in the grid
