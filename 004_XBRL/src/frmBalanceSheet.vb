@@ -59,7 +59,7 @@ L1:     LogError(Err.Description, "frmBalanceSheet _ LoadBalanceSheet")
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprBalanceSheet_Sheet1, "BalanceSheetFY12")
-        blnDataChange = False
+        If blnSaved Then blnDataChange = False
         ' The message depends on blnSaved as it stands after the save call.
         If blnSaved Then MsgBox("Saved Successfully") Else MsgBox("Data not Saved")
 L0:     Exit Sub
@@ -580,7 +580,7 @@ L1:     LogError(Err.Description, "frmBalanceSheet_Load")
         With CreateSqlCommand(strPreviousYear)
             Dim dr As SqlClient.SqlDataReader = .ExecuteReader
             If dr.Read Then
-                sprBalanceSheet_Sheet1.Cells(34, 2).Value = Math.Round(Val(IIf(IsDBNull(dr("Noncurrent")), "0", dr("Noncurrent"))), 2)
+                sprBalanceSheet_Sheet1.Cells(34, 2).Value = Math.Round(Val(IIf(IsDBNull(dr("Noncurrent")), "0", dr("Noncurrent"))), 6)
             End If
             dr.Close()
         End With
@@ -723,14 +723,14 @@ L1:     LogError(Err.Description, "frmBalanceSheet - btnDelete_Click")
 
     Private Sub btnExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExcel.Click
         Dim dlgSave As New SaveFileDialog
-        ' FilterIndex 2 preselects All files. ".xls" is always added to the chosen name.
+        ' FilterIndex 2 preselects All files. ".xls" is added when the chosen name lacks it.
         dlgSave.Filter = "xls files (*.xls)|*.xls|All files (*.*)|*.*"
         dlgSave.FilterIndex = 2
         dlgSave.RestoreDirectory = True
         dlgSave.FileName = "Balance Sheet"
         If dlgSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Only custom column headers are written to the file.
-            sprBalanceSheet.SaveExcel(dlgSave.FileName & ".xls", FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly)
+            sprBalanceSheet.SaveExcel(If(dlgSave.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), dlgSave.FileName, dlgSave.FileName & ".xls"), FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly)
             MsgBox("File Exported Successfully.")
         End If
     End Sub
