@@ -14,16 +14,16 @@ Public Class frmCINDINDetails
     ''' <summary>
     ''' Builds a SOAP request for the selected tab, posts it to the prefill service, and fills that
     ''' tab's fields from the reply. Any failure (network, malformed XML, unparsable date) is
-    ''' swallowed by the empty Catch, so the user sees only cleared or partly filled fields.
+    ''' reported in a message box, and the fields may be left cleared or partly filled.
     ''' </summary>
     Private Sub GetCINDINDetails(ByVal CINDIN As String)
+        Dim HResult As HttpWebResponse = Nothing
+        Dim oResult As StreamReader = Nothing
         Try
             Dim sxml As String = Nothing
             Dim xmlhttp As HttpWebRequest
             Dim xmlDoc As XmlDocument = New XmlDocument
             Dim i As Integer
-            Dim HResult As HttpWebResponse
-            Dim oResult As StreamReader
             ' The branch is chosen by the tab caption, so these strings must match the designer's
             ' tab Text exactly; a renamed tab leaves sxml as Nothing.
             Select Case DetailsTab.SelectedTab.Text
@@ -66,7 +66,7 @@ Public Class frmCINDINDetails
             wStream.Flush()
             wStream.Close()
             HResult = DirectCast(xmlhttp.GetResponse(), HttpWebResponse)
-            oResult = New StreamReader(HResult.GetResponseStream, System.Text.Encoding.Default)
+            oResult = New StreamReader(HResult.GetResponseStream, System.Text.Encoding.UTF8)
             sxml = oResult.ReadToEnd
 
             xmlDoc.LoadXml(sxml)
@@ -75,10 +75,8 @@ Public Class frmCINDINDetails
                     ' Fields are cleared before parsing, so values from an earlier lookup never
                     ' linger beside a new reply.
                     txtAuthorisedCapital.Text = ""
-                    txtCIN.Text = ""
                     txtCompanyAddress.Text = ""
                     txtCompanyName.Text = ""
-                    txtDIN.Text = ""
                     txtDOC.Text = ""
                     txtGov.Text = ""
                     txtMail.Text = ""
@@ -153,10 +151,12 @@ Public Class frmCINDINDetails
             End Select
 
 
-            oResult.Close()
-            HResult.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
+        Finally
+            If oResult IsNot Nothing Then oResult.Close()
+            If HResult IsNot Nothing Then HResult.Close()
         End Try
     End Sub
     Private Sub btnCINDetails_Click(sender As Object, e As EventArgs) Handles btnCINDetails.Click
