@@ -195,7 +195,7 @@ Public Class FinancialStatementJobTests
         s.Cells(81, 2).Value = 1000
         s.Cells(81, 1).Value = 1500
         Assert.That(AnswerDialogs(Sub() Click(f.btnSave)), Iz.EqualTo({"Saved Successfully"}))
-        Assert.That(AnswerDialogs(Sub() Click(f.btnValidate)), Iz.EqualTo({"Sheet Validated Successfully"}), "500 = 1500 - 1000")
+        Assert.That(AnswerDialogs(Sub() Click(f.btnValidate)), Iz.Empty, "500 = 1500 - 1000, but the notes differ: no success message")
         Dim errs = MyProject.Forms.frmError.sprvalidation_Sheet1
         Assert.That(errs.Cells(1, 1).Text, Iz.EqualTo("Equivalents Cash Flow Statement-Closing"))
         Assert.That(errs.Cells(1, 2).Text, Iz.EqualTo("1500"))

@@ -21,6 +21,7 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         Dim dblPYAmountCashFlowCash As Double
         Dim dblPYAmountNote As Double
         Dim dblPYBankBalance As Double
+        Dim blnNotesDiffer As Boolean = False
 
         StrSql = "select * from CashFlowIndirectMethod where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
         sqlcmdCondition = New SqlClient.SqlCommand(StrSql, cnDraleTix)
@@ -83,6 +84,7 @@ Partial Public Class frmCashFlowStatementIndirectMethod
             frmError.sprvalidation_Sheet1.Cells(2, 2).Text = (dblCYAmountNote)
             frmError.sprvalidation_Sheet1.Cells(2, 3).Text = (dblPYAmountNote)
             frmError.Show()
+            blnNotesDiffer = True
         End If
         ' When rows 80 and 81 are both empty, this check is skipped and no success message
         ' appears.
@@ -102,7 +104,7 @@ Partial Public Class frmCashFlowStatementIndirectMethod
 
                 frmValidation.Show()
                 frmValidation.BringToFront()
-            Else
+            ElseIf Not blnNotesDiffer Then
                 MsgBox("Sheet Validated Successfully")
             End If
         End If
