@@ -10,10 +10,9 @@ Partial Public Class frmCashFlowStatementIndirectMethod
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo err_handler
         DRALETIX.SaveVerticleSpreadDetails(sprCashFlow_Sheet1, "CashFlowIndirectMethod")
-        ' This is cleared even when the save reports failure, so closing afterwards will not
-        ' prompt again.
-        blnDataChange = False
+        ' This is cleared only when the save succeeds, so closing after a failed save prompts again.
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -35,7 +34,7 @@ err_handler:
         Resume EXIT_HANDLER
     End Sub
     Private Sub frmCashFlowStatementIndirectMethod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange And Me.btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", vbQuestion + vbYesNo) = vbYes Then
                 ' Closing goes ahead whatever the save result, because Cancel is never set.
                 btnSave_Click(sender, e)
