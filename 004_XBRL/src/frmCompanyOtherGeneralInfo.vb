@@ -16,7 +16,7 @@ Public Class frmCompanyOtherGeneralInfo
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
         On Error GoTo ErrHandler
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "CompanyOtherGeneralInfo")
-        blnDataChange = False
+        If blnSaved = True Then blnDataChange = False
         ' Reads blnSaved as it was left by SaveVerticleSpreadDetails.
         If blnSaved = True Then
             MsgBox("Saved Successfully")
