@@ -17,7 +17,7 @@ Public Class frmComplianceQuantitativeInformation
         ' The element sheet is saved first, then the detail rows.
         SaveVerticleSpreadDetails(sprProductActivityMain_Sheet1, "[Compliance - QuantitativeInformation]")
         SaveHoriZontalSpreadDetailsWithHeader(sprQuantitativeInformation_Sheet1, strFY, "[Compliance - QuantitativeInformationDetails]", -1)
-        blnDataChange = False
+        If blnSaved Then blnDataChange = False
         If blnSaved Then
             MsgBox("Saved Successfully")
         Else
@@ -211,6 +211,7 @@ ErrHandler:
                 intTotal += Val(sprQuantitativeInformation_Sheet1.Cells(intK, 5).Value)
             Next
             txtTotal.Text = intTotal
+            sprProductActivityMain_Sheet1.Cells(5, 1).Value = intTotal
         End If
     End Sub
 
