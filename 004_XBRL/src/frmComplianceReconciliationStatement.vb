@@ -3,7 +3,7 @@ Imports System.Xml
 Public Class frmComplianceReconciliationStatement
 
     ''' <summary>
-    ''' Set by cell edits and footnote changes. Cleared after a save attempt.
+    ''' Set by cell edits and footnote changes. Cleared after a successful save.
     ''' </summary>
     Dim blnDataChange As Boolean 'Variable declaration for change in data
 
@@ -14,16 +14,16 @@ Public Class frmComplianceReconciliationStatement
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Any error is logged and the handler exits without telling the user.
+        ' Any error is logged and reported to the user before the handler exits.
         On Error GoTo L1      'if error occurs, the control shifts to L1
         'calling function to save data in database(pass the sheetview, and Subroutine/Function name to identify the sheet in database)
         DRALETIX.SaveVerticleSpreadDetails(sprReconciliationStatement_Sheet1, "[Compliance - ReconciliationStatement]")
 
-        ' The flag is cleared whether or not blnSaved reports success. After a failed save,
-        ' closing will not ask again.
-        blnDataChange = False
+        ' The flag is cleared only when blnSaved reports success. After a failed save,
+        ' closing will ask again.
         'checking save status (True/False)
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved " & "Successfully", MsgBoxStyle.OkOnly)  'If data saved successfully display a message to the user
         Else
             MsgBox("Data not Saved")
@@ -33,14 +33,19 @@ L0:
         'if any error occurs, the action that caused the error is identified and is logged in the error file
 L1:
         LogError(Err.Description, "frmComplianceReconciliationStatement_btnSave_Click") 'Log the errror in a file
+        MsgBox("Data not Saved: " & Err.Description, MsgBoxStyle.Exclamation)
         Resume L0
     End Sub
 
     Private Sub frmComplianceReconciliationStatement_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing goes ahead whatever the answer or the save result. The close is never cancelled.
+        ' Closing goes ahead unless the user chose to save and the save did not succeed.
         If blnDataChange = True Then 'checks change in data
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbYes Then
                 btnSave_Click(sender, e) 'Calls function to save the data in the database
+                If blnDataChange = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         'free the form name to be reopened
