@@ -89,10 +89,10 @@ L1:
         objSheet = Me.sprReconciliationStatementDetails_Sheet1
         SaveHoriZontalSpreadDetailsWithHeader(objSheet, strFY, "[Compliance - ReconciliationStatementDetailsofExpencesNotConsidered]", -1)
         Me.sprReconciliationStatementDetails_Sheet1 = objSheet
-        ' The change flag is cleared before the result is checked. The message depends on
+        ' The change flag is cleared only when the save succeeds. The message depends on
         ' blnSaved, which the save helper sets.
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -154,6 +154,7 @@ L1:
 
     Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteRowToolStripMenuItem.Click
         Me.sprReconciliationStatementDetails_Sheet1.ActiveRow.Remove()
+        blnDataChange = True
     End Sub
 
     Private Sub sprReconciliationStatementDetails_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprReconciliationStatementDetails.Advance
