@@ -38,10 +38,11 @@ Partial Public Class frmCostAbridgedCostStatement
         lblFillFrom.Visible = False
 L0:
         Exit Sub
-' Errors are logged and swallowed, so the user sees no message and the caller never gets an
+' Errors are logged and reported to the user, and the caller never gets an
 ' exception.
 L1:
         LogError(Err.Description, "frmCostAbridgedCostStatement - btnDelete_Click")
+        MsgBox("Data not Deleted", MsgBoxStyle.Critical)
         Resume L0
     End Sub
 
@@ -54,7 +55,7 @@ L1:
         ' The save writes to the same table that btnDelete_Click clears, and reports its result
         ' through blnSaved.
         XBRLCostAudit.SaveVerticleSpreadSubTableDetail(sprTypeOfIndirectTaxesOfCompany_Sheet1, strFY, cboFY.Text, "Cost - AbridgedCostStatementOfProductOrActivityGroupDetails2015", 1)
-        blnDataChange = False
+        If blnSaved = True Then blnDataChange = False
         If blnSaved = True Then
             MsgBox("Saved Successfully")
         Else
@@ -66,18 +67,23 @@ L0:
 ' If the save throws, blnDataChange stays True, so closing the form prompts again.
 L1:
         LogError(Err.Description, "frmCostAbridgedCostStatement_ btnSave_Click")
+        MsgBox("Data not Saved")
         Resume L0
     End Sub
 
     Private Sub frmCostAbridgedCostStatement_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If blnDataChange = True Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                ' A failed save is only logged, and the close still goes ahead because e.Cancel is
-                ' never set.
+                ' A failed save leaves blnDataChange set, and the close is then cancelled so the
+                ' changes stay on screen.
                 btnSave_Click(sender, e)
+                If blnDataChange = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
-        ' This runs on every close, whether or not the changes were saved.
+        ' This runs on every close that goes ahead, whether or not the changes were saved.
         deleteFormStatus(Me.Name)
     End Sub
 
