@@ -352,15 +352,16 @@ L1:
     Private Sub btnValidateData_Click(sender As Object, e As EventArgs) Handles btnValidateData.Click
         Dim introw, intcolumn As Integer
         Dim introwvalidation As Integer = 0
-        ' Blank and "0.000" cells are counted across the value columns. After each column the
-        ' count is compared with the row count, and a match ends the scan.
+        ' Blank and "0.000" cells are counted for each value column. After each column the
+        ' count is compared with the row count, and a column holding data ends the scan.
         For intcolumn = 1 To sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyColumnCount - 1
+            introwvalidation = 0
             For introw = 0 To sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount - 1
                 If sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Item(introw, intcolumn).Text = "" Or sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Item(introw, intcolumn).Text = "0.000" Then
                     introwvalidation = introwvalidation + 1
                 End If
             Next
-            If introwvalidation = sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount Then
+            If introwvalidation <> sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount Then
                 Exit For
             End If
         Next
@@ -398,6 +399,8 @@ L1:
             frmValidation.sprvalidation_Sheet1.Cells.Item(ValidationRow, 1).Text = "This Table is mandatory in case Yes is selected in 'WhetherProductOrActivityGroupCoveredUnderCostAudit' in any member in '[100320] Product or activity group'."
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow += 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
             frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width = frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width - frmValidation.sprvalidation_Sheet1.Columns.Get(2).Width
