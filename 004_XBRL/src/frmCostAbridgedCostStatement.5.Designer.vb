@@ -130,7 +130,7 @@ Partial Class frmCostAbridgedCostStatement
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).CellType = NumberCellType100
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).Formula = "R[-1]C-R[-2]C"
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).Locked = False
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).Locked = True
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).Tag = "PerUnitMarginAsPerCostAccountsOfProductOrActivityGroup"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 1).Value = 0.0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
@@ -140,7 +140,7 @@ Partial Class frmCostAbridgedCostStatement
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).CellType = NumberCellType101
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).Formula = "R[-1]C-R[-2]C"
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).Locked = False
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).Locked = True
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).Tag = "PerUnitMarginAsPerCostAccountsOfProductOrActivityGroup"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 2).Value = 0.0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
@@ -150,7 +150,7 @@ Partial Class frmCostAbridgedCostStatement
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).CellType = NumberCellType102
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).Formula = "R[-1]C-R[-2]C"
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).Locked = False
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).Locked = True
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).Tag = "PerUnitMarginAsPerCostAccountsOfProductOrActivityGroup"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(77, 3).Value = 0.0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(78, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
