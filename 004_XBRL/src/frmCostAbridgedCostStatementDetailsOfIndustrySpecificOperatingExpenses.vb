@@ -7,10 +7,10 @@ Public Class frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpen
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrHandler
-        ' The dirty flag is cleared whether or not blnSaved comes back True.
+        ' The dirty flag is cleared only when blnSaved comes back True.
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, "[Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetails2015]", 0)
-        blnDataChange = False
         If (DRALETIX.blnSaved) Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
