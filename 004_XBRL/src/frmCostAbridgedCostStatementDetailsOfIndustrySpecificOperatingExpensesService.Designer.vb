@@ -141,7 +141,7 @@ Partial Class frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpe
         Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(0, 2).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(0, 2).Value = "Values"
         Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(0, 2).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
-        Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(0, 3).ColumnSpan = 6
+        Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(0, 3).ColumnSpan = 4
         Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(0, 3).Value = "Details of industry specific elements of operating expenses"
         Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(1, 0).Value = "Details of industry specific elements of operating expenses domain"
         Me.sprAbridgedCost_Sheet1.ColumnHeader.Cells.Get(1, 1).Value = "Name of service "
