@@ -11,10 +11,10 @@ Public Class frmCostAbridgedCostStatementDetailsOfUtilities
         ' Saves under the year selected in cboFY. blnSaved is set by the shared save routine and
         ' read only after it returns.
         Call SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, "[Cost - AbridgedCostStatementDetailsOfUtilities2015]", 0)
-        ' The unsaved-changes flag is cleared whatever the outcome of the save, so closing will
+        ' The unsaved-changes flag is cleared only when the save succeeds, so closing will
         ' not prompt again.
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -61,7 +61,7 @@ ErrHandler:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfUtilities_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
