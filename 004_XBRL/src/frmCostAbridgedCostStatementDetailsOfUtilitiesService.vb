@@ -1,14 +1,13 @@
 Public Class frmCostAbridgedCostStatementDetailsOfUtilitiesService
     Dim blnDataChange As Boolean
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        ' Any runtime error is logged and execution resumes at L0, so a failed save shows neither
-        ' message box.
+        ' Any runtime error is logged, reported as not saved, and execution resumes at L0.
         On Error GoTo L1
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, "[Cost - AbridgedCostStatementDetailsOfUtilitiesService2015]", 0)
-        ' The change flag is cleared whether or not blnSaved reports success, so closing
+        ' The change flag is cleared only when blnSaved reports success, so closing
         ' afterwards will not prompt again.
-        blnDataChange = False
         If DRALETIX.blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -17,6 +16,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmCostAbridgedCostStatementDetailsOfUtilitiesService_btnSave_Click")
+        MsgBox("Data not Saved")
         Resume L0
     End Sub
 
@@ -60,15 +60,19 @@ L1:
     End Sub
 
     Private Sub btnPreviewPrint_Click(sender As Object, e As EventArgs) Handles btnPreviewPrint.Click
-        ' The title uses strFY, whatever year is shown in cboFY.
-        PrintSpreadSheet(sprAbridgedCost, Me.Text + "For F.Y." + strFY, "GalreRen XBRL")
+        ' The title uses the year shown in cboFY.
+        PrintSpreadSheet(sprAbridgedCost, Me.Text + "For F.Y." + cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfUtilitiesService_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                ' The save handler traps its own errors, so closing goes on even if saving fails.
+                ' The save handler traps its own errors; closing is cancelled if saving fails.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Runs on every close, saved or not, to release this form's open status.
