@@ -376,15 +376,16 @@ EventErr:
         Dim intCol As Integer
         Dim intRow As Integer
         Dim intCount As Integer = 0
-        ' Counts cells that are empty or show "0.000". intCount is not reset between columns, and
-        ' the loop stops once it reaches NonEmptyRowCount.
+        ' Counts cells that are empty or show "0.000". intCount is reset for each column, and
+        ' the loop stops at the first column holding data.
         For intCol = 1 To sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyColumnCount - 1
+            intCount = 0
             For intRow = 0 To sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount - 1
                 If sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(intRow, intCol).Text = "" Or sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(intRow, intCol).Text = "0.000" Then
                     intCount = intCount + 1
                 End If
             Next
-            If intCount = sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount Then Exit For
+            If intCount <> sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount Then Exit For
         Next
         ' A count equal to NonEmptyRowCount is treated as no data entered, and validation does not
         ' run.
@@ -420,6 +421,8 @@ EventErr:
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "This Table is mandatory in case Yes is selected in 'WhetherProductOrActivityGroupCoveredUnderCostAudit' in any member in '[100320] Product or activity group'."
             frmValidation.sprvalidation_Sheet1.Rows(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
             Exit Sub
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
