@@ -335,7 +335,7 @@ Partial Class frmCostAbridgedCostStatementService
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).CellType = NumberCellType46
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).Formula = "R[-1]C-R[-2]C"
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).Locked = False
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).Locked = True
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).Tag = "PerUnitMarginAsPerCostAccountsOfProductOrActivityGroup"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 1).Value = 0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
@@ -345,7 +345,7 @@ Partial Class frmCostAbridgedCostStatementService
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).CellType = NumberCellType47
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).Formula = "R[-1]C-R[-2]C"
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).Locked = False
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).Locked = True
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).Tag = "PerUnitMarginAsPerCostAccountsOfProductOrActivityGroup"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 2).Value = 0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
@@ -355,7 +355,7 @@ Partial Class frmCostAbridgedCostStatementService
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).CellType = NumberCellType48
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).Formula = "R[-1]C-R[-2]C"
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).Locked = False
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).Locked = True
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).Tag = "PerUnitMarginAsPerCostAccountsOfProductOrActivityGroup"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(64, 3).Value = 0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(65, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
