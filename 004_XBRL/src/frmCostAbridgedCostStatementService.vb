@@ -37,10 +37,11 @@ Partial Public Class frmCostAbridgedCostStatementService
         End If
 L0:
         Exit Sub
-' Errors are logged and the routine exits without a message, so a failed delete or save shows
-' nothing on screen.
+' Errors are logged and shown to the user before the routine exits, so a failed delete is
+' reported on screen.
 L1:
         LogError(Err.Description, "frmCostAbridgedCostStatementService - btnDelete_Click")
+        MsgBox("Data not Deleted: " & Err.Description, MsgBoxStyle.Critical)
         Resume L0
     End Sub
 
@@ -53,10 +54,10 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         XBRLCostAudit.SaveVerticleSpreadSubTableDetail(sprTypeOfIndirectTaxesOfCompany_Sheet1, strFY, cboFY.Text, "Cost - AbridgedCostStatementOfProductOrServiceGroupDetails2015", 1)
-        ' The unsaved-changes flag is cleared here, so closing afterwards does not prompt.
-        blnDataChange = False
         ' Success is read from the shared blnSaved flag rather than from a return value.
         If blnSaved = True Then
+            ' The unsaved-changes flag is cleared only on success, so closing afterwards does not prompt.
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
