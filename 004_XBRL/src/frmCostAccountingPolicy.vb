@@ -1,5 +1,7 @@
 Public Class frmCostAccountingPolicy
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteCol As Integer
     Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -24,9 +26,9 @@ Public Class frmCostAccountingPolicy
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrHandler
         SaveVerticleSpreadDetails(sprCostAccountingPolicy_Sheet1, "[Cost - AccountingPolicy]")
-        ' The changed flag is cleared whether or not blnSaved reports success.
-        blnDataChange = False
+        ' The changed flag is cleared only when blnSaved reports success.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -149,6 +151,8 @@ ErrHandler:
         ' Footnotes go only on value columns. Column 1 is the current year and column 2 is the
         ' previous year.
         If sprCostAccountingPolicy_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = sprCostAccountingPolicy_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprCostAccountingPolicy_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprCostAccountingPolicy_Sheet1.Cells(sprCostAccountingPolicy_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -171,9 +175,8 @@ ErrHandler:
         End If
     End Sub
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when Ok is pressed, not necessarily the cell
-        ' the panel was opened for.
-        sprCostAccountingPolicy_Sheet1.Cells(sprCostAccountingPolicy_Sheet1.ActiveRowIndex, sprCostAccountingPolicy_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell the panel was opened for.
+        sprCostAccountingPolicy_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
