@@ -356,6 +356,8 @@ L1:
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule("DetailsOfCostAuditorTable", True, "")
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
             ' Column 2 is made visible again and its width taken from column 1, reversing the
@@ -379,10 +381,10 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
 
-        ' The helper sets blnSaved. The change flag is cleared whatever the result.
+        ' The helper sets blnSaved. The change flag is cleared only when the save succeeds.
         SaveVerticleSpreadSubTableDetail(sprCostAuditor_Sheet1, strFY, strFY, "Cost - CostAuditReport2015", 1)
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
