@@ -23,13 +23,13 @@ Public Class frmCostFinancialPositionAndRatioAnalysis
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Errors are logged and no message is shown to the user.
+        ' Errors are logged and reported to the user.
         On Error GoTo err_Handler
         '------ Code for Saving Lines ----'
         SaveVerticleSpreadDetails(sprFinancialPositionandRatioAnalysis_Sheet1, "[Cost - FinancialPositionandRatioAnalysis]")
-        ' The change flag is cleared whenever the save call returns without raising an error.
-        blnDataChange = False
+        ' The change flag is cleared only when the save reports success.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -38,6 +38,7 @@ ExitHandler:
         Exit Sub
 err_Handler:
         Call LogError(Err.Description, "frmCostFinancialPositionAndRatioAnalysis_btnSave_Click")
+        MsgBox("Data not Saved")
         Resume ExitHandler
     End Sub
 
