@@ -139,8 +139,8 @@ Errorhandler:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo Errorhandler
         SaveVerticleSpreadDetails(Me.sprGeneralInfo_Sheet1, "[Cost - GeneralInfo]")
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
