@@ -324,6 +324,8 @@ L1:
 
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
             frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width = frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width - frmValidation.sprvalidation_Sheet1.Columns.Get(2).Width
@@ -431,12 +433,9 @@ L1:
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, 0).Tag.trim
-            ' Column 1 maps to strFY and column 2 to strPreviousYear. For any other column,
-            ' lblFootNoteFY keeps its previous text.
-            If sprCostAuditor_Sheet1.ActiveColumnIndex = 1 Then
+            ' Every auditor column belongs to the same year, so each maps to strFY.
+            If sprCostAuditor_Sheet1.ActiveColumnIndex >= 1 Then
                 lblFootNoteFY.Text = strFY
-            ElseIf sprCostAuditor_Sheet1.ActiveColumnIndex = 2 Then
-                lblFootNoteFY.Text = strPreviousYear
             End If
             txtFootNote.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, sprCostAuditor_Sheet1.ActiveColumnIndex).Note
         End If
