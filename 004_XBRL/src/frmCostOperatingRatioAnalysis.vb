@@ -56,7 +56,7 @@ L1:
         On Error GoTo L1
 
         SaveVerticleSpreadSubTableDetail(sprProductOrActivityGroup_Sheet1, strFY, cboFY.Text, "Cost - ProfitabilityOfProductOrService2015", 1)
-        blnDataChange = False
+        If blnSaved = True Then blnDataChange = False
 
         If blnSaved = True Then
             MsgBox("Saved Successfully")
@@ -168,6 +168,7 @@ L1:
         End If
         ' Setting the index raises SelectedIndexChanged, which clears the grid and loads strFY.
         cboFY.SelectedIndex = 0
+        DiscloserFY = cboFY.Text
         grpProductOrActivityGroup.Text = "Product Or Activity Group For FY : " & DiscloserFY
         ' Sizes follow the main form, with 180 and 80 pixels kept for the surrounding controls.
         grpProductOrActivityGroup.Height = frmMainForm.Height - 180
@@ -321,6 +322,8 @@ L1:
             frmValidation.sprvalidation_Sheet1.Cells.Item(ValidationRow, 1).Text = "Table is mandatory in case Yes is selected in 'WhetherProductOrActivityGroupCoveredUnderCostAudit' in any member in '[100320] Product or activity group'."
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
             Exit Sub
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
