@@ -180,7 +180,7 @@ L1:     LogError(Err.Description, "frmCostProductActivityGroup_btnDelete_Click")
         Resume L0
     End Sub
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprDetailsProductORActivity, Me.Text + "For F.Y. " & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprProductActivityMain, Me.Text + "For F.Y. " & strFY, "GalreRen XBRL")
     End Sub
     Private Sub sprDetailsProductORActivity_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprDetailsProductORActivity.Advance
         ' Advance fires when keyboard movement runs past the end of the sheet. Moving forward adds
