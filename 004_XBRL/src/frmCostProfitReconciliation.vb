@@ -40,8 +40,8 @@ L1:     LogError(Err.Description, Me.Name & " - btnDelete_Click")
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprProfitReconciliation_Sheet1, "[Cost - ProfitReconciliation]")
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -52,7 +52,7 @@ L1:     Errors.LogError(Err.Description, Me.Name & "_ btnSave_Click")
     End Sub
 
     Private Sub frmCostProfitReconciliation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' Answering No discards the changes. The close is never cancelled.
                 btnSave_Click(sender, e)
