@@ -13,7 +13,7 @@ Public Class frmCostProfitReconciliationDetailsOfExpensesNotConsidered
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        ' Any failure is only logged. The user sees no message, and the grid and lblFillFrom are
+        ' Any failure is logged and the user is told. The grid and lblFillFrom are
         ' left as they were.
         On Error GoTo L1
         'Called to Delete All Records of Form
@@ -43,6 +43,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmCostProfitReconciliationDetailsOfExpensesNotConsidered - btnDelete_Click")
+        MsgBox("Data not Deleted", MsgBoxStyle.Critical)
         Resume L0
     End Sub
 
@@ -55,11 +56,11 @@ L1:
         ' Saves under the year shown in cboFY, not always strFY.
         SaveHoriZontalSpreadDetailsWithHeader(sprDetailsOfExpensesNotConsideredInCostAccounts_Sheet1, cboFY.Text, "[Cost - ProfitReconciliationDetailsOfExpensesNotConsideredDetails]", -1)
 
-        ' The flag is cleared whether or not blnSaved is set, so closing afterwards won't prompt
+        ' The flag is cleared only when blnSaved is set, so closing afterwards won't prompt
         ' again.
-        blnDataChange = False
 
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
             Exit Sub
         Else
@@ -137,6 +138,7 @@ L1:
 
         grpDetailsOfExpensesNotConsideredInCostAccounts.Visible = True
         grpDetailsOfExpensesNotConsideredInCostAccounts.BringToFront()
+        DiscloserFY = cboFY.Text
         grpDetailsOfExpensesNotConsideredInCostAccounts.Text = "Details Of Expenses Not Considered In Cost Accounts For FY : " + DiscloserFY
 
         ' The group is 260 less than the main form's height, e.g. 900 gives 640.
