@@ -11,7 +11,7 @@ Imports System.Data.Sql
 ''' </summary>
 Public Class frmCostProfitReconciliationDetailsOfIncomesNotConsidered
     ''' <summary>
-    ''' Set by both EditChange and Change, and cleared only by btnSave_Click. FormClosing reads it
+    ''' Set by EditChange, Change and row removal, and cleared only by btnSave_Click. FormClosing reads it
     ''' to decide whether to offer a save.
     ''' </summary>
     Dim blnDataChange As Boolean
@@ -44,7 +44,7 @@ Public Class frmCostProfitReconciliationDetailsOfIncomesNotConsidered
         ' The message below depends on blnSaved as it stands after this call. An error skips the
         ' message entirely and is only logged.
         SaveHoriZontalSpreadDetailsWithHeader(SprProfitReconciliationIncomeNotConsider_Sheet1, DiscloserFY, "[Cost - ProfitReconciliationDetailsOfIncomesNotConsidered]", -1)
-        blnDataChange = False
+        If blnSaved Then blnDataChange = False
         If blnSaved Then
             MsgBox("Saved Successfully", MsgBoxStyle.OkOnly)
         Else
@@ -154,7 +154,7 @@ L1:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(Me.SprProfitReconciliationIncomeNotConsider, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(Me.SprProfitReconciliationIncomeNotConsider, Me.Text & "For F.Y." & DiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
@@ -163,7 +163,7 @@ L1:
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
         ' The element name is the Tag of column 0 in the active row, not of the clicked cell.
-        lblElementName.Text = SprProfitReconciliationIncomeNotConsider_Sheet1.Cells(SprProfitReconciliationIncomeNotConsider_Sheet1.ActiveRowIndex, 0).Tag.trim
+        lblElementName.Text = Convert.ToString(SprProfitReconciliationIncomeNotConsider_Sheet1.Cells(SprProfitReconciliationIncomeNotConsider_Sheet1.ActiveRowIndex, 0).Tag).Trim
         If SprProfitReconciliationIncomeNotConsider_Sheet1.ActiveColumnIndex = 1 Then
             lblFootNoteFY.Text = strFY
         End If
@@ -209,8 +209,13 @@ L1:
     End Sub
 
     Private Sub CboFY_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboFY.SelectedIndexChanged
-        ' Each change of year replaces the sheet with the stored rows for that year. blnDataChange
-        ' is not consulted here.
+        ' Each change of year replaces the sheet with the stored rows for that year. Pending
+        ' changes are offered for saving to the previous year first.
+        If blnDataChange AndAlso btnSave.Enabled Then
+            If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                btnSave_Click(sender, e)
+            End If
+        End If
         DiscloserFY = CboFY.Text
 
         ClearSpread1(SprProfitReconciliationIncomeNotConsider.ActiveSheet)
@@ -338,6 +343,7 @@ L1:
         ' raises again.
         If Me.ActiveControl.Equals(Me.SprProfitReconciliationIncomeNotConsider) Then
             SprProfitReconciliationIncomeNotConsider_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 
