@@ -5,7 +5,7 @@
 Public Class frmCostQuantitativeInformation
 
     ''' <summary>
-    ''' Assigned only in sprQuantitativeInformationofProduct_ButtonClicked. Load puts it into the
+    ''' Assigned in Load and in sprQuantitativeInformationofProduct_ButtonClicked. Load puts it into the
     ''' group caption.
     ''' </summary>
     Dim DiscloserFY As String
@@ -197,6 +197,7 @@ ErrHandle:
         cboFY.SelectedIndex = 0
         grpProductOrActivityGroup.Visible = True
         grpProductOrActivityGroup.BringToFront()
+        DiscloserFY = strFY
         grpProductOrActivityGroup.Text = "Quantitative Information Of Product Or Activity Group  For FY : " & DiscloserFY
         ' Heights follow the main form, leaving room for the header controls.
         grpProductOrActivityGroup.Height = frmMainForm.Height - 180
@@ -336,9 +337,10 @@ ErrHandle:
         Dim Row, column As Integer
         Dim chk As Integer = 0
 
-        ' chk is not reset between columns. Once it reaches NonEmptyRowCount the loop stops and
-        ' the "no data" message is shown.
+        ' chk counts the empty cells of one column. Once it reaches NonEmptyRowCount the loop
+        ' stops and the "no data" message is shown.
         For column = 1 To sprProductOrActivityGroup_Sheet1.NonEmptyColumnCount - 1
+            chk = 0
             For Row = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
                 If sprProductOrActivityGroup_Sheet1.Cells(Row, column).Text = "" Or sprProductOrActivityGroup_Sheet1.Cells(Row, column).Text = "0.000" Then
                     chk = chk + 1
@@ -373,6 +375,8 @@ ErrHandle:
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "This Table is mandatory in case Yes is selected in 'WhetherProductOrActivityGroupCoveredUnderCostAudit' in any member in '[100320] Product or activity group'."
                 frmValidation.sprvalidation_Sheet1.Rows(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows(ValidationRow).GetPreferredHeight
                 ValidationRow = ValidationRow + 1
+                frmValidation.Show()
+                frmValidation.BringToFront()
             Else
                 frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
                 frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width = frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width - frmValidation.sprvalidation_Sheet1.Columns.Get(2).Width
