@@ -43,10 +43,10 @@ Public Class frmCostQuantitativeInformationService
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         XBRLCostAudit.SaveVerticleSpreadSubTableDetail(sprProductOrActivityGroup_Sheet1, strFY, cboFY.Text, "Cost - QuantitativeInformationofServiceDetails2015", 1)
-        blnDataChange = False
         ' The outcome is read from blnSaved, not from a return value. Any error instead goes to
         ' the log and shows no message.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -202,8 +202,8 @@ L1:
         '*************************************************
         grpProductOrActivityGroup.Visible = True
         grpProductOrActivityGroup.BringToFront()
-        ' DiscloserFY is set only in sprQuantitativeInformationofProduct_ButtonClicked. Until that
-        ' runs it is Nothing, and the title ends after "FY : ".
+        ' The title shows the year loaded below, strFY.
+        DiscloserFY = strFY
         grpProductOrActivityGroup.Text = "Quantitative Information Of Product Or Activity Group  For FY : " & DiscloserFY
         ' For example, a main form 900 high gives a group 720 high and a grid 640 high.
         grpProductOrActivityGroup.Height = frmMainForm.Height - 180
@@ -335,9 +335,10 @@ L1:
         Dim count As Integer = 0 ''Count for Repeating Missing Values 
 
 
-        ' count is not reset between columns. With 26 non-empty rows and column 1 entirely "" or
+        ' count is reset for each column. With 26 non-empty rows and column 1 entirely "" or
         ' "0.000", count reaches 26 and the loop stops.
         For Col = 1 To sprProductOrActivityGroup_Sheet1.NonEmptyColumnCount - 1
+            count = 0
             For row = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
                 If sprProductOrActivityGroup_Sheet1.Cells(row, Col).Text = "" Or _
                             sprProductOrActivityGroup_Sheet1.Cells(row, Col).Text = "0.000" Then
@@ -378,6 +379,8 @@ L1:
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "This Table is mandatory in case Yes is selected in 'WhetherProductOrActivityGroupCoveredUnderCostAudit' in any member in '[100320] Product or activity group'."
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
             Exit Sub
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
