@@ -42,9 +42,9 @@ L1:     LogError(Err.Description, "frmCostReconciliationOfIndirectaxes - btnDele
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadSubTableDetail(sprTypeOfIndirectTaxesOfCompany_Sheet1, strFY, strFY, "Cost - ReconciliationOfIndirectTaxesDetails", 1)
-        ' The change flag is cleared whether or not blnSaved reports success.
-        blnDataChange = False
+        ' The change flag is cleared only when blnSaved reports success.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
