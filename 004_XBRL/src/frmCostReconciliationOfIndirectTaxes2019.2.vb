@@ -61,10 +61,10 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         XBRLCostAudit.SaveVerticleSpreadSubTableDetail(sprTypeOfIndirectTaxesOfCompany_Sheet1, strFY, strFY, "Cost - ReconciliationOfIndirectTaxesDetails2019", 1)
-        ' Clearing the flag here stops FormClosing from asking again after a save.
-        blnDataChange = False
         ' blnSaved is not set in this form, and its value after the save call decides the message.
         If blnSaved = True Then
+            ' Clearing the flag here stops FormClosing from asking again after a save.
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
