@@ -25,8 +25,8 @@ Public Class frmCostValueAdditionAndDistributionOfEarnings
         On Error GoTo L1
 
         SaveVerticleSpreadDetails(sprValueAddition_Sheet1, "[Cost - ValueAdditionandDistributionofEarnings]")
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
