@@ -283,9 +283,9 @@ L1:
     ''' table.
     ''' </summary>
     Private Sub btn_ExportToExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ExportToExcel.Click
-        ' Every step continues past errors, so the closing message appears whether or not the file
+        ' Any failure jumps to the handler, so the closing message appears only when the file
         ' was written.
-        On Error Resume Next
+        On Error GoTo L1
         Dim objSheet As New FarPoint.Win.Spread.SheetView
         Dim objGrid As New FarPoint.Win.Spread.SheetView
         Dim objSpread As FarPoint.Win.Spread.FpSpread
@@ -299,9 +299,9 @@ L1:
         lstrFilePath = SaveFile.FileName
         If Trim(lstrFilePath) <> "" Then
             lstrFileName = My.Computer.FileSystem.GetName(lstrFilePath)
-            ' Only the text before the first dot is kept. For example, "Report.2016.xls" becomes
-            ' "Report", so the file is written as Report.xls in the chosen folder.
-            lstrFileName = Split(lstrFileName, ".")(0)
+            ' Only the last extension is dropped. For example, "Report.2016.xls" becomes
+            ' "Report.2016", so the file is written as Report.2016.xls in the chosen folder.
+            lstrFileName = System.IO.Path.GetFileNameWithoutExtension(lstrFileName)
         Else
             lstrFileName = lstrFilePath
         End If
@@ -318,6 +318,9 @@ L1:
         ' remains.
         Rename(My.Computer.FileSystem.GetParentPath(SaveFile.FileName) & "\" & lstrFileName & ".html", My.Computer.FileSystem.GetParentPath(SaveFile.FileName) & "\" & lstrFileName & ".xls")
         MsgBox("Report Successfully exported on " & My.Computer.FileSystem.GetParentPath(SaveFile.FileName) & "\" & lstrFileName & ".xls", MsgBoxStyle.Information)
+        Exit Sub
+L1:
+        MsgBox("Error at frmDeletedElementTaxonomy2016 - ExportToExcel " & Err.Description)
 
     End Sub
 
