@@ -299,13 +299,14 @@ Partial Public Class FrmDisclosuresDirectorsReport
     ''' example, ColumnCount = 4 gives three database rows.
     ''' </summary>
     Private Sub btnSaveShareholdingPattern_Click(sender As Object, e As EventArgs) Handles btnSaveShareholdingPattern.Click
-        ' On any error the handler logs it and exits silently, without any message box.
+        ' On any error the handler logs it, rolls back the delete and reports that the data was not saved.
         On Error GoTo L1
         Dim dbAdapt As SqlClient.SqlDataAdapter
         Dim dsInstance As New DataSet
         Dim dtInstance As New DataTable
         Dim drInstance As DataRow
         Dim lngRow, lngCol As Integer
+        Dim tran As SqlClient.SqlTransaction = Nothing
         ' This handler shows its own success message, and nothing after this line sets blnSaved to
         ' True.
         blnSaved = False
@@ -318,7 +319,8 @@ Partial Public Class FrmDisclosuresDirectorsReport
         ' Existing rows for this company, year detail, FY and report type are removed first, so a
         ' save replaces the set instead of adding to it.
         StrSql = "Delete From [DisclosuresDirectorReport-DetailsOfShareholdingPattern] Where CompanyID =@CompanyID And YearDetail =@YearDetail And FY =@FY And ReportType = @ReportType"
-        Dim cmd As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        tran = cnDraleTix.BeginTransaction()
+        Dim cmd As New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@YearDetail", DiscloserFY)
         cmd.Parameters.AddWithValue("@FY", strFY)
@@ -328,6 +330,7 @@ Partial Public Class FrmDisclosuresDirectorsReport
         ' NewRow needs that schema, and so does the command builder when it generates the INSERT.
         StrSql = "Select * From [DisclosuresDirectorReport-DetailsOfShareholdingPattern] Where CompanyID =@CompanyID And YearDetail =@YearDetail And FY =@FY And ReportType = @ReportType"
         dbAdapt = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        dbAdapt.SelectCommand.Transaction = tran
         dbAdapt.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         dbAdapt.SelectCommand.Parameters.AddWithValue("@YearDetail", DiscloserFY)
         dbAdapt.SelectCommand.Parameters.AddWithValue("@FY", strFY)
@@ -355,13 +358,18 @@ Partial Public Class FrmDisclosuresDirectorsReport
         ' The builder generates the INSERT command from the adapter's select, and Update uses it
         ' for the rows added above.
         cmdBuilder = New SqlClient.SqlCommandBuilder(dbAdapt)
+        dbAdapt.InsertCommand = cmdBuilder.GetInsertCommand()
+        dbAdapt.InsertCommand.Transaction = tran
         dbAdapt.Update(dtInstance)
+        tran.Commit()
         MsgBox("Data Saved Successfully")
 L0:
         Exit Sub
 L1:
 
         LogError(Err.Description, "frmDisclosuresDirectorsReport-btnSaveShareholdingPattern_Click")
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
+        MsgBox("Data Not Saved")
         ' Resume L0 clears the error state and leaves the sub through Exit Sub.
         Resume L0
 
