@@ -88,14 +88,15 @@ ErrorHandler:
             ' already cleared above.
             Select Case CmbForms.Text
                 Case "[100100] Balance Sheet"
-                    Me.SplitContainer1.Panel1.Controls.Add(frmBalanceSheet)
-                    frmBalanceSheet.Show()
-                    frmBalanceSheet.BringToFront()
-                    ' Only this case skips Close on the previous form, because frmFormNameActive
-                    ' is still Nothing the first time. Every other case below calls Close on it,
+                    ' Only this case tests frmFormNameActive before Close, because it is still
+                    ' Nothing the first time. Every other case below calls Close on it,
                     ' so it must already hold a form. Load guarantees this: checking
                     ' ChkBalanceSheetAndPL selects index 0, which is this entry, before any other
                     ' selection can run.
+                    If frmFormNameActive IsNot Nothing Then frmFormNameActive.Close()
+                    Me.SplitContainer1.Panel1.Controls.Add(frmBalanceSheet)
+                    frmBalanceSheet.Show()
+                    frmBalanceSheet.BringToFront()
                     frmFormNameActive = frmBalanceSheet
 
                 Case "[100200] Statement Of Profit And Loss"
@@ -570,10 +571,10 @@ ErrorHandler:
         CmbForms.Text = ""
         CmbForms.Select()
         ' Setting Checked here raises ChkBalanceSheetAndPL.CheckedChanged, which runs
-        ' ChkBalanceSheetAndPL_Click synchronously before this line returns. The two handlers
-        ' re-enter each other through these assignments.
-        ChkBalanceSheetAndPL.Checked = False
+        ' ChkBalanceSheetAndPL_Click synchronously before this line returns. Each handler clears
+        ' the other box only when its own box is checked.
         If chkCostAuditAndCR.Checked = True Then
+            ChkBalanceSheetAndPL.Checked = False
             ' CellFill is set to True only when this group is chosen. FormClosing resets
             ' XBRLCostAudit.CellFill to False.
             CellFill = True
@@ -626,10 +627,9 @@ ErrorHandler:
         CmbForms.Select()
         ' Setting Checked here raises chkCostAuditAndCR.CheckedChanged, which runs
         ' chkCostAuditAndCR_Click synchronously before this line returns. That handler clears
-        ' CmbForms and assigns ChkBalanceSheetAndPL.Checked in turn, so the two handlers re-enter
-        ' each other through these assignments.
-        chkCostAuditAndCR.Checked = False
+        ' CmbForms but leaves ChkBalanceSheetAndPL alone, since its own box is then unchecked.
         If ChkBalanceSheetAndPL.Checked = True Then
+            chkCostAuditAndCR.Checked = False
             ' CellFill is set to True only when this group is chosen. FormClosing resets
             ' XBRLCostAudit.CellFill to False.
             CellFill = True
