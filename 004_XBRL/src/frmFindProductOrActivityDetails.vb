@@ -56,7 +56,7 @@ L1:
         On Error GoTo L1
         ' The True argument clears values only, so the borders and colours set in the designer
         ' stay.
-        sprProductOrActivityAnnexure_Sheet1.ClearRange(0, 0, sprProductOrActivityAnnexure_Sheet1.RowCount, 3, True)
+        sprProductOrActivityAnnexure_Sheet1.ClearRange(0, 0, sprProductOrActivityAnnexure_Sheet1.RowCount, 4, True)
         Dim DS As New DataSet, DT As New DataTable
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New System.Data.SqlClient.SqlConnection(strRegConnectionString)
@@ -65,7 +65,7 @@ L1:
         ' Numeric input is matched as a prefix of GroupCode and other text as a prefix of
         ' NameOfProduct. For example, "12" finds every code starting with 12.
         If IsNumeric(txtCodeORName.Text) Then
-            If txtCodeORName.Text = IsNumeric(txtCodeORName.Text) Then
+            If IsNumeric(txtCodeORName.Text) Then
                 StrSql = "Select Sector,GroupCode,NameOfProduct,CETA From [Cost - ProductOrActivityGroupFindAnnexure2015] Where GroupCode Like @CodeOrName + '%'"
             End If
         Else
@@ -109,7 +109,7 @@ L1:
     ''' </summary>
     Private Sub cboNameOfProduct_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboNameOfProduct.SelectedIndexChanged
         On Error GoTo L1
-        sprProductOrActivityAnnexure_Sheet1.ClearRange(0, 0, sprProductOrActivityAnnexure_Sheet1.RowCount, 3, True)
+        sprProductOrActivityAnnexure_Sheet1.ClearRange(0, 0, sprProductOrActivityAnnexure_Sheet1.RowCount, 4, True)
         Dim DS As New DataSet, DT As New DataTable
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New System.Data.SqlClient.SqlConnection(strRegConnectionString)
