@@ -32,6 +32,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim strPrefix As String
         Dim strMemberName As String = ""
         Dim blnWrite As Boolean
+        Dim blnElementOpen As Boolean = False
 
 
         lblStatus2.Text = ""
@@ -276,6 +277,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         lnTAG += 1
 
                                         textWriter.WriteStartElement(strPrefix & ":" & strCurrentElementName)
+                                        blnElementOpen = True
                                         lblStatus2.Text = "Writing Taxonomy Element : " & strCurrentElementName
                                         ' DoEvents lets the status label repaint during long
                                         ' tables.
@@ -362,7 +364,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                             Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
 
-                                                Dim objBrowser As New WebBrowser
+                                                Dim objBrowser As WebBrowser
 
                                                 ' Text starting with "{\" is loaded as RTF, and
                                                 ' anything else as plain text.
@@ -390,6 +392,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         ' lnDisclosure makes each temp file name distinct
                                                         ' within the run.
                                                         IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
+                                                        objBrowser = New WebBrowser
                                                         objBrowser.Visible = False
                                                         objBrowser.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
 
@@ -423,6 +426,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                         textWriter.WriteEndElement()
 
+                                        blnElementOpen = False
                                         objDataRow = dtElementTaging.NewRow()
                                         objDataRow.Item("ElementName") = strCurrentElementName
                                         objDataRow.Item("TAGName") = "TAG" & lnTAG.ToString
@@ -450,8 +454,10 @@ L0:
 
 L1:
 
-        ' This closes the innermost open element so that later writing stays balanced.
-        textWriter.WriteEndElement()
+        ' This closes the fact element left open, if any, so that later writing stays balanced.
+        If blnElementOpen Then
+            textWriter.WriteEndElement()
+        End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)
 
         ' Resume clears the error and leaves through L0.
