@@ -394,7 +394,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                 Case "AmountOfOtherPrivatePlacementIssueDuringPeriod", "NumberOfSharesIssuedInOtherPrivatePlacement"
                                                     If dtTP.Select("ElementName='NumberOfSharesIssuedInOtherPrivatePlacement'").Length > 0 Then
-                                                        If Val(VB.IIf(IsDBNull(dtTP.Select("ElementName='AmountOfOtherPrivatePlacementIssueDuringPeriod'")(0).Item(strRowProp)), 0, dtTP.Select("ElementName='AmountOfOtherPrivatePlacementIssueDuringPeriod'")(0).Item(strRowProp))) > 0 Then
+                                                        If Val(VB.IIf(IsDBNull(dtTP.Select("ElementName='NumberOfSharesIssuedInOtherPrivatePlacement'")(0).Item(strRowProp)), 0, dtTP.Select("ElementName='NumberOfSharesIssuedInOtherPrivatePlacement'")(0).Item(strRowProp))) > 0 Then
                                                             blnMandatoryItems = True
                                                         Else
                                                             blnMandatoryItems = False
@@ -625,6 +625,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 Else
                                                     lnTAG = lnTAG + 1
                                                     textWriter.WriteStartElement(strRowElementPrefix & ":" & strLastColumn)
+                                                    lblnstartwrting = True
                                                     lblStatus2.Text = "Writing Taxonomy Element : " & strLastColumn
                                                     ' DoEvents lets the status label repaint during a
                                                     ' long run.
@@ -639,7 +640,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                             textWriter.WriteAttributeString("decimals", strDecimals)
                                                         Case "num:percentItemType", "num:percentitemtype"
                                                             textWriter.WriteAttributeString("decimals", "4")
-                                                        Case "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:pureItemType"
+                                                        Case "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                             textWriter.WriteAttributeString("decimals", "2")
                                                         Case "num:perShareItemType", "num:pershareitemtype"
                                                             textWriter.WriteAttributeString("decimals", "INF")
@@ -743,6 +744,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strValue), rDisclosure.Text, strValue).ToString)
                                                                 End If
                                                             End If
+                                                            wbTPDocumnet.Dispose()
 
                                                         Case Else
                                                             ' All other types are written as trimmed text after
@@ -751,6 +753,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     End Select
 
                                                     textWriter.WriteEndElement()
+                                                    lblnstartwrting = False
 
                                                     ' The fact is recorded after its end tag so the same
                                                     ' element and context are not written again by a
