@@ -94,7 +94,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim blnGrid As Boolean
         Dim dcCummulative As Double
 
-        blnElementExist = True
+        blnElementExist = False
 
         For ElementRowIndex As Integer = 0 To dtTableEligibility.Rows.Count - 1
 
@@ -419,7 +419,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             bMandatory = True
                                         ElseIf strSummationMember = "ShareCapitalMember" Then
                                             If dtTableEligibility.Select("ElementName='TypeOfShare *'").Length > 0 Then
-                                                If dtTableEligibility.Select("ElementName='TypeOfShare *'")(0).Item("PreferenceShares1Member") <> "" Then
+                                                If dtTableEligibility.Select("ElementName='TypeOfShare *'")(0).Item("PreferenceShares1Member").ToString <> "" Then
                                                     bMandatory = True
                                                 End If
                                             End If
@@ -432,7 +432,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             bMandatory = True
                                         ElseIf strSummationMember = "ShareCapitalMember" Then
                                             If dtTableEligibility.Select("ElementName='TypeOfShare *'").Length > 0 Then
-                                                If dtTableEligibility.Select("ElementName='TypeOfShare *'")(0).Item("PreferenceShares1Member") <> "" Then
+                                                If dtTableEligibility.Select("ElementName='TypeOfShare *'")(0).Item("PreferenceShares1Member").ToString <> "" Then
                                                     bMandatory = True
                                                 End If
                                             End If
@@ -520,6 +520,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         ' id unique within the document.
                                         lnTAG = lnTAG + 1
                                         textWriter.WriteStartElement(strPrefix & ":" & strMemberName)
+                                        blnElementExist = True
                                         lblStatus2.Text = "Writing Taxonomy Element : " & strMemberName
                                         ' Lets the form repaint the status label during a long
                                         ' write.
@@ -661,7 +662,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 lnvalues = dcPYCYInfinity * 0.01
                                                 textWriter.WriteString(lnvalues)
 
-                                            Case "xbrli:pureItemType"
+                                            Case "xbrli:pureItemType", "xbrli:pureitemtype"
                                                 textWriter.WriteAttributeString("unitRef", "Pure")
                                                 Select Case strSummationMember
                                                     Case "EquitySharesMember"
@@ -736,6 +737,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End Select
 
                                         textWriter.WriteEndElement()
+                                        blnElementExist = False
 
                                         ' The duplicate check above relies on this record, for
                                         ' later rows and for later calls.
@@ -760,8 +762,8 @@ Partial Public Class frmGenerateInstanceDocument
 ExitHere:
         Exit Sub
 ErrHandler:
-        ' blnElementExist is True for the whole loop, so an error anywhere in it closes one
-        ' element on the writer before the message is shown.
+        ' blnElementExist is True only while a fact element is open, so an error then closes
+        ' that element on the writer before the message is shown.
         If blnElementExist = True Then
             textWriter.WriteEndElement()
         End If
