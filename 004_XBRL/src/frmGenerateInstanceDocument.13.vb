@@ -80,6 +80,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         Dim strPrefix As String
         Dim strMemberElementName As String
+        Dim intOpenElements As Integer = 0
 
         ' A closed or broken shared connection is replaced before the query runs.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -115,6 +116,7 @@ Partial Public Class frmGenerateInstanceDocument
                     ' Each qualifying row becomes one member element wrapping all of its column
                     ' facts. It is closed after the column loop.
                     textWriter.WriteStartElement(dtTaxonomy.Select("ElementName='" & strMemberElementName & "'")(0)("Prefix") + ":" + strMemberElementName)
+                    intOpenElements = intOpenElements + 1
 
                     'Write All Columns of Main Row
                     For intColumnLoop = 0 To dtMain.Columns.Count - 1
@@ -185,6 +187,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     End If
 
                                     textWriter.WriteStartElement(strPrefix & ":" & strColumnElementName)
+                                    intOpenElements = intOpenElements + 1
 
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strColumnElementName
                                     ' This lets the status label repaint while a long table is
@@ -262,7 +265,6 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
                                             textWriter.WriteString(strTextValue)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim wbMySite As New WebBrowser
 
                                             ' Values beginning with "{\" are treated as RTF.
                                             ' Anything else is loaded as plain text, so both end
@@ -281,6 +283,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' hidden WebBrowser. lnDisclosure is incremented so
                                                 ' each disclosure gets its own file name.
                                                 If strHTML = "" Then
+                                                    Dim wbMySite As New WebBrowser
 
                                                     Dim rtfChkHTML As New RTFtoHTML
                                                     rtfChkHTML.rtf = rDisclosure.Rtf
@@ -315,6 +318,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     End Select
 
                                     textWriter.WriteEndElement()
+                                    intOpenElements = intOpenElements - 1
 
                                     'Logic to store this element in dtElementTagging
                                     drNew = dtElementTaging.NewRow
@@ -330,6 +334,7 @@ Partial Public Class frmGenerateInstanceDocument
                     Next
 
                     textWriter.WriteEndElement()
+                    intOpenElements = intOpenElements - 1
                 End If
             End If
         Next
@@ -337,9 +342,12 @@ Partial Public Class frmGenerateInstanceDocument
 L0:
         Exit Sub
 ' Any runtime error, including a member or column element missing from dtTaxonomy, lands here. The
-' innermost open element is closed, a message is shown, and the rest of this table is abandoned.
+' elements this routine left open are closed, a message is shown, and the rest of this table is abandoned.
 L1:
-        textWriter.WriteEndElement()
+        Do While intOpenElements > 0
+            textWriter.WriteEndElement()
+            intOpenElements = intOpenElements - 1
+        Loop
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)
         Resume L0
 
