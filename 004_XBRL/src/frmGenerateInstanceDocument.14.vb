@@ -279,6 +279,7 @@ Continue_For:
                                             ' every table written into this document.
                                             lnTAG = lnTAG + 1
                                             textWriter.WriteStartElement(strTaxonomyPrefix + ":" + strElementCategory)
+                                            bIsElementStarted = True
                                             lblStatus2.Text = "Writing Taxonomy Element : " & strElementCategory
                                             ' Lets the status label repaint while facts are being
                                             ' written.
@@ -383,12 +384,14 @@ Continue_For:
                                                             textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTMLString), rDisclosure.Text, strHTMLString).ToString)
                                                         End If
                                                     End If
+                                                    RTFBrowser.Dispose()
                                                 Case Else
                                                     ' Other types are trimmed and passed through
                                                     ' ReplaceSpecialCharacter before writing.
                                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(rdrDataTable.Rows(inMemberRowIndex).Item(strColumnName)), "", rdrDataTable.Rows(inMemberRowIndex).Item(strColumnName))).Trim))
                                             End Select
                                             textWriter.WriteEndElement()
+                                            bIsElementStarted = False
                                             ' Recording the written tag here is what lets later
                                             ' rows and later calls detect duplicates above.
                                             Dim rowAdd As DataRow
