@@ -143,8 +143,8 @@ Partial Public Class frmGenerateInstanceDocument
                 ElseIf strTableName = "DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany" Then
                     If strConitionElement <> "" Then
                         If strTableName = "DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany" Then
-                            If Val(IIf(IsDBNull(dt.Rows(i)("PrincipalAmount-Opening")), 0, dt.Rows(i)("PrincipalAmount-Closing"))) = 0 And _
-                                Val(IIf(IsDBNull(dt.Rows(i)("Indebtedness-Opening")), 0, dt.Rows(i)("Indebtedness-Closing"))) = 0 Then
+                            If Val(IIf(IsDBNull(dt.Rows(i)("PrincipalAmount-Closing")), 0, dt.Rows(i)("PrincipalAmount-Closing"))) = 0 And _
+                                Val(IIf(IsDBNull(dt.Rows(i)("Indebtedness-Closing")), 0, dt.Rows(i)("Indebtedness-Closing"))) = 0 Then
                             End If
                         Else
                             If Val(IIf(IsDBNull(dt.Rows(i)(strConitionElement)), 0, dt.Rows(i)(strConitionElement))) = 0 Then
@@ -542,6 +542,7 @@ Notagging:
                                                 ' is stored in the tag record below.
                                                 lnTAG = lnTAG + 1
                                                 textWriter.WriteStartElement(strPrefix & ":" & strElementName)
+                                                blnHaveAxis = True
                                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                                 ' DoEvents lets the status label repaint during long
                                                 ' schedules.
@@ -623,7 +624,7 @@ Notagging:
                                                         ' lnDisclosure gives each temp file its own name.
                                                         ' WriteString escapes the markup, so the HTML is
                                                         ' stored as escaped text inside the element.
-                                                        Dim wbDisclosure As New WebBrowser
+                                                        Dim wbDisclosure As WebBrowser = Nothing
                                                         If IIf(IsDBNull(dt.Rows(i)(strContextReffence)), "", dt.Rows(i)(strContextReffence)).ToString.StartsWith("{\") Then
                                                             rDisclosure.Rtf = IIf(IsDBNull(dt.Rows(i)(strContextReffence)), "", dt.Rows(i)(strContextReffence))
                                                         Else
@@ -635,6 +636,7 @@ Notagging:
                                                                 Dim rtfToHTML As New RTFtoHTML()
                                                                 rtfToHTML.rtf = rDisclosure.Rtf
                                                                 File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", rtfToHTML.html)
+                                                                wbDisclosure = New WebBrowser
                                                                 wbDisclosure.Visible = False
                                                                 wbDisclosure.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                                 While wbDisclosure.ReadyState <> WebBrowserReadyState.Complete
@@ -657,6 +659,7 @@ Notagging:
                                                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)(strContextReffence)), "", dt.Rows(i)(strContextReffence))).Trim))
                                                 End Select
                                                 textWriter.WriteEndElement()
+                                                blnHaveAxis = False
 
                                                 ' The pair is recorded so that later columns, later
                                                 ' schedules and the previous-year pass can see that
