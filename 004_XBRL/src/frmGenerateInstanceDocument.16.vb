@@ -360,7 +360,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
 
-                                                    Dim myBrowser As New WebBrowser
+                                                    Dim myBrowser As WebBrowser = Nothing
                                                     ' A value starting with "{\" is loaded as RTF.
                                                     ' Anything else is loaded as plain text.
                                                     If IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, "", dtData.Rows(lnRow).Item(strColumnName)).ToString.StartsWith("{\") Then
@@ -383,6 +383,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                             ' its own file.
                                                             System.IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", rtbTemp.html)
 
+                                                            myBrowser = New WebBrowser
                                                             myBrowser.Visible = False
 
 
