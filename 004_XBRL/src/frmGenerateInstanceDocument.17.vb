@@ -235,6 +235,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     ' contextRef, unitRef) before any content, so the WriteString
                                     ' calls must stay after every WriteAttributeString.
                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
+                                    lnCheckDeclarationID = True
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                                     ' The type names must match exactly, including case. Types not
                                     ' listed get no decimals attribute.
@@ -271,7 +272,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     ' 380. If that twin column is missing, Item throws
                                                     ' and the error handler ends the table.
                                                     stramount1 = Val(IIf(IsDBNull(dt.Rows(lnRow).Item(strContextColumn)), 0, dt.Rows(lnRow).Item(strContextColumn)))
-                                                    strAmount2 = Val(IIf(IsDBNull(dt.Rows(lnRow).Item(strContextColumn.Replace("Gross", "Depletion"))), 0, dt.Rows(lnRow).Item(strContextColumn.Replace("Gross", "Depletion"))))
+                                                    If strContextColumn.Contains("Gross") Then strAmount2 = Val(IIf(IsDBNull(dt.Rows(lnRow).Item(strContextColumn.Replace("Gross", "Depletion"))), 0, dt.Rows(lnRow).Item(strContextColumn.Replace("Gross", "Depletion")))) Else strAmount2 = "0"
                                                     ' Only monetary values pass through
                                                     ' ConvertToActualAmount with the company's rounding
                                                     ' level. The other numeric types below write the
@@ -428,6 +429,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(lnRow).Item(strContextColumn)), "", dt.Rows(lnRow).Item(strContextColumn))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
+                                    lnCheckDeclarationID = False
                                     ' One tagging row is stored for every fact written, linking
                                     ' the element, its tag id, its context and its source table.
                                     drTag = dtElementTaging.NewRow
