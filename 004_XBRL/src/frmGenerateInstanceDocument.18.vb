@@ -568,6 +568,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' across schedules and stay unique in the document.
                         lnTAG += 1
                         textWriter.WriteStartElement(strPrefix & ":" & strElementP)
+                        blnDumyContext = True
                         lblStatus2.Text = "Writing Taxonomy Element : " & strElementP
                         ' DoEvents lets the status label repaint during long runs.
                         Application.DoEvents()
@@ -794,6 +795,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         textWriter.WriteString(IIf(String.IsNullOrEmpty(str), rDisclosure.Text, str).ToString)
                                     End If
                                 End If
+                                wbAssumption.Dispose()
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtData.Rows(intR)(strMemberNamePPa)), "", dtData.Rows(intR)(strMemberNamePPa))).Trim))
                         End Select
@@ -804,6 +806,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' The element is closed before the fact is registered. The registered row
                         ' is what the duplicate check and the previous-year checks read.
                         textWriter.WriteEndElement()
+                        blnDumyContext = False
                         dtrFields = dtElementTaging.NewRow
                         dtrFields("ElementName") = strElementP
                         dtrFields("TAGName") = "TAG" & lnTAG.ToString
