@@ -535,6 +535,7 @@ WriteMember:
                                                 ' from here.
                                                 lnTAG = lnTAG + 1
                                                 textWriter.WriteStartElement(strElePrefix & ":" & strElement)
+                                                blnEndBalanceMember = True
                                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElement
                                                 ' This lets the status label repaint during long
                                                 ' schedules. It also lets other form events run
@@ -727,7 +728,6 @@ WriteMember:
                                                         End Select
                                                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                                                         'Textbox used to convert RTF to Html
-                                                        Dim wb4 As New WebBrowser
                                                         ' Values beginning with "{\" are loaded as RTF, and
                                                         ' anything else as plain text. Either way, the HTML
                                                         ' conversion below reads back rDisclosure.Rtf.
@@ -739,6 +739,7 @@ WriteMember:
                                                         If rDisclosure.Text.Trim <> "" Then
                                                             Dim strHTMLDiscloser As String = ConvertToHTML.ConvertToHTMLFile(rDisclosure.Rtf.Trim, chkIncludeBorder.Checked, chkWriteDisclosureWithoutMSWord.Checked).Trim
                                                             If (strHTMLDiscloser = "") Then
+                                                                Dim wb4 As New WebBrowser
                                                                 Dim rtfToHtml As New RTFtoHTML
                                                                 rtfToHtml.rtf = rDisclosure.Rtf
                                                                 ' The fallback path goes through a file under
@@ -783,6 +784,7 @@ WriteMember:
                                                 ' This record is what 83-93 and 361 look up later in
                                                 ' the run.
                                                 textWriter.WriteEndElement()
+                                                blnEndBalanceMember = False
                                                 drTag = dtElementTaging.NewRow
                                                 drTag("ElementName") = strElement
                                                 drTag("TAGName") = "TAG" & lnTAG.ToString
