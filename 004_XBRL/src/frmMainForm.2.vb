@@ -297,6 +297,8 @@ ErrLabel:
             System.Net.ServicePointManager.SecurityProtocol = 3072
             Dim reader = New StreamReader(client.OpenRead("https://updates.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=Update"))
             Dim apiResponse = reader.ReadToEnd()
+            reader.Close()
+            client.Dispose()
             Dim objProductDetails As DownloadProductLink = Nothing
             Dim objUpdateDetsils As UpdateDetsils = Nothing
             response = JsonConvert.DeserializeObject(Of APIResp)(apiResponse)
