@@ -13,9 +13,9 @@ Public Class frmComplianceGeneralInfo
 
         On Error GoTo L1
         SaveVerticleSpreadDetailsGeneralInfo(sprGeneralInfo_Sheet1, "[Cost - ComplianceGeneralInfo]")
-        blnDataChange = False
 
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

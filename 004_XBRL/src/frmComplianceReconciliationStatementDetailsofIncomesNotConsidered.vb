@@ -88,10 +88,10 @@ L1:
         On Error GoTo L1
 
         Call SaveHoriZontalSpreadDetailsWithHeader(sprReconciliationStatementDetails_Sheet1, strFY, "[Compliance - ReconciliationStatementDetailsofIncomeNotConsidered]", -1)
-        ' The change flag is cleared even when the save fails, so closing afterwards will not ask
-        ' to save again.
-        blnDataChange = False
+        ' The change flag is cleared only when the save succeeds, so closing afterwards will not
+        ' ask to save again.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")

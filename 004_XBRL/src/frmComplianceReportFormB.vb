@@ -134,9 +134,9 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprComplianceReport_Sheet1, "[Compliance - ComplianceReportFormB]")
-        blnDataChange = False
         ' The message shown depends on blnSaved, which is read after the save call.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")

@@ -8,10 +8,10 @@ Public Class frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpen
         ' rows will not reload.
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, _
                                     "[Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015]", 0)
-        ' The flag is cleared whatever blnSaved reports, so closing the form does not ask again
-        ' after this save attempt.
-        blnDataChange = False
+        ' The flag is cleared only when blnSaved reports success, so closing the form does not
+        ' ask again after a save.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else : MsgBox("Data not Saved")
         End If

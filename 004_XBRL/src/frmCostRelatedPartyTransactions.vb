@@ -76,8 +76,8 @@ L1:     Errors.LogError(Err.Description, "frmCostRelatedPartyTransactions_Load")
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
         On Error GoTo L1
         Dim blnAllSaved As Boolean = SaveScheduleGrids(cboFY.Text, Grids, Tables)
-        blnDataChange = False
         If blnAllSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

@@ -74,10 +74,10 @@ Public Class frmIncomeStatementMain
         On Error GoTo Err_Handler
         ' blnSaved is read only after the shared save routine returns.
         SaveVerticleSpreadDetails(sprIncomeStatement_Sheet1, "IncomeStatementMain")
-        ' The flag is cleared before the outcome is checked, so closing after a "Data Not Saved"
-        ' message does not prompt again.
-        blnDataChange = False
+        ' The flag is cleared only on success, so closing after a "Data Not Saved" message
+        ' prompts again.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -109,7 +109,7 @@ Err_Handler:
 
 
     Private Sub frmIncomeStatementMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange Then
+        If blnDataChange And btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The FormClosing arguments are passed through as plain EventArgs, and the save
                 ' runs the same way as a button click.

@@ -43,10 +43,10 @@ Partial Public Class frmStmtOfCashFlowDirectMethod
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprStmtOfCashFlowDirtMethod_Sheet1, "CashFlowDirectMethod")
-        ' Cleared before blnSaved is checked, so closing after an unsuccessful save does not
-        ' prompt again.
-        blnDataChange = False
+        ' Cleared only when blnSaved is True, so closing after an unsuccessful save prompts
+        ' again.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -75,7 +75,7 @@ L1:
     End Sub
 
     Private Sub frmStmtOfCashFlowDirectMethod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange And btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
