@@ -33,6 +33,8 @@ Partial Public Class frmImportFromExcellNew
             DRALETIX.cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
             DRALETIX.cnDraleTix.Open()
         End If
+        Dim tx As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Try
 
         Label2.Text = "Importing Data " & strTableName & ".........."
 
@@ -40,7 +42,7 @@ Partial Public Class frmImportFromExcellNew
         ' import replaces the data instead of adding to it. The table name sits in brackets
         ' because several names contain spaces and hyphens.
         DRALETIX.StrSql = "Delete From [" & strTableName & "] Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
-        Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tx)
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' A Nothing year is sent as an empty string. YearDetail and FY both take strFY.
         cmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
@@ -145,6 +147,7 @@ Partial Public Class frmImportFromExcellNew
         ' Same filter as the delete, so this normally returns no rows. The fill supplies the
         ' column schema that k indexes and the select the command builder works from.
         adp = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        adp.SelectCommand.Transaction = tx
         adp.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         adp.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -173,8 +176,8 @@ Partial Public Class frmImportFromExcellNew
             ' Text is the cell's displayed, formatted value, not the underlying value.
             strCellText = Trim(DirectCast(Sheet.Cells(Lrowindex, intHeaderCol), Excel.Range).Text.ToString)
             ' Single quotes are doubled so the label can sit inside the quoted DataTable.Select
-            ' filter. When no label matches, this doubled form is what ends up in strElementName,
-            ' e.g. O'Neil becomes O''Neil.
+            ' filter. They are undoubled again wherever the label text itself becomes
+            ' strElementName.
             strCellText = Replace(strCellText, "'", "''")
             ' The first blank label cell ends the import. Rows below it are never read, even if
             ' intLastRow is larger.
@@ -184,7 +187,7 @@ Partial Public Class frmImportFromExcellNew
                 If DRALETIX.dtLabelDefination.Select("StandardLabel ='" & strCellText.Trim & "'").Length > 0 Then
                     strElementName = DRALETIX.dtLabelDefination.Select("StandardLabel ='" & strCellText.Trim & "'")(0).Item("ElementName")
                 Else
-                    strElementName = strCellText.Trim
+                    strElementName = Replace(strCellText, "''", "'").Trim
                 End If
                 If UCase(Microsoft.VisualBasic.Right(strElementName, 8)) <> "ABSTRACT" Or UCase(Microsoft.VisualBasic.Right(strElementName, 9)) <> "TEXTBLOCK" Then
                     'Abstract match
@@ -347,7 +350,7 @@ Partial Public Class frmImportFromExcellNew
                         If Sheet.Name = "DisclOfClassesOfShareCapital" Then
                             If UCase(Microsoft.VisualBasic.Right(strCellText, 1)) = "*" Then
                                 If UCase(Microsoft.VisualBasic.Right(strElementName, 7)) = "OPENING" Or UCase(Microsoft.VisualBasic.Right(strElementName, 7)) = "CLOSING" Then
-                                    strElementName = strCellText
+                                    strElementName = Replace(strCellText, "''", "'")
                                 Else
                                     strElementName = strElementName & " *"
                                 End If
@@ -440,10 +443,15 @@ Partial Public Class frmImportFromExcellNew
         ' needs the select to read from a single table.
         Dim cb1 As SqlClient.SqlCommandBuilder = New SqlClient.SqlCommandBuilder(adp)
 
-        ' All rows are new, so this issues one INSERT per row. The delete above has already run
-        ' and neither command has a transaction. An exception here therefore leaves the old rows
-        ' gone and only the rows inserted before the failure saved.
+        ' All rows are new, so this issues one INSERT per row. The delete above and these
+        ' inserts share one transaction, so an exception anywhere before the commit rolls back
+        ' and the old rows remain.
         adp.Update(dtDetail)
+        tx.Commit()
+        Catch
+            tx.Rollback()
+            Throw
+        End Try
         ' Set only when the update returned without an exception.
         blnUploadStatus = True
 

@@ -360,10 +360,11 @@ Err_Handler:
         Dim cmd As New SqlClient.SqlCommand
         'Validation
         'Cash And Cash Equivalents Balance Notes to Account-CashAndBankBalances
-        StrSql = "select * from CashFlowIndirectMethod where CompanyID = @CompanyID and FY = @FY and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
+        StrSql = "select * from CashFlowIndirectMethod where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
         cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         Dim fetchvalue As SqlClient.SqlDataReader
         fetchvalue = cmd.ExecuteReader
         Dim BSCashFlowCYAmount As Double
@@ -377,10 +378,11 @@ Err_Handler:
         ' only one open reader.
         fetchvalue.Close()
 
-        StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = @CompanyID and FY = @FY and ElementName = 'CashAndCashEquivalents'"
+        StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalents'"
         cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         fetchvalue = cmd.ExecuteReader
         Dim NCFCYAmount As Double
         Dim NCFPYAmount As Double
@@ -390,10 +392,11 @@ Err_Handler:
         End If
         fetchvalue.Close()
 
-        StrSql = "select * from NotesSubclassificationFY12 where CompanyID = @CompanyID and FY = @FY and ElementName = 'CashAndBankBalances'"
+        StrSql = "select * from NotesSubclassificationFY12 where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndBankBalances'"
         cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         fetchvalue = cmd.ExecuteReader
         Dim NotesCYAmount As Double
         Dim NotesPYAmount As Double
