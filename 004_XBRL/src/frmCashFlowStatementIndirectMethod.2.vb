@@ -23,9 +23,10 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         Dim dblPYBankBalance As Double
         Dim blnNotesDiffer As Boolean = False
 
-        StrSql = "select * from CashFlowIndirectMethod where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
+        StrSql = "select * from CashFlowIndirectMethod where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
         sqlcmdCondition = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         sqlcmdCondition.Parameters.AddWithValue("@FY", If(strFY, ""))
+        sqlcmdCondition.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlrd = sqlcmdCondition.ExecuteReader
 
         ' With no matching row, both amounts stay 0, so a missing record counts as zero in the
@@ -39,9 +40,10 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         ' only one open reader per connection.
         sqlrd.Close()
 
-        StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndCashEquivalents'"
+        StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalents'"
         sqlcmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         sqlcmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        sqlcmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlrd = sqlcmd.ExecuteReader
 
         If sqlrd.Read Then
@@ -50,9 +52,10 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         End If
         sqlrd.Close()
 
-        StrSql = "select * from NotesSubclassificationFY12 where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndBankBalances'"
+        StrSql = "select * from NotesSubclassificationFY12 where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndBankBalances'"
         sqlcmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         sqlcmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        sqlcmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlrd = sqlcmd.ExecuteReader
 
         If sqlrd.Read Then
