@@ -48,7 +48,8 @@ L1:     LogError(Err.Description, "frmComplianceGeneralInfo _ btnSave_Click")
         ' All existing rows for this company, year and report type are removed first. The rebuilt
         ' set is then inserted in full rather than updated row by row.
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim SQLCommDel As New SqlCommand(StrSql, cnDraleTix)
+        Dim tr As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim SQLCommDel As New SqlCommand(StrSql, cnDraleTix, tr)
         ' If strFY is Nothing, an empty string is passed so the @FY parameter always has a value.
         SQLCommDel.Parameters.AddWithValue("@FY", If(strFY, ""))
         SQLCommDel.ExecuteNonQuery()
@@ -59,6 +60,7 @@ L1:     LogError(Err.Description, "frmComplianceGeneralInfo _ btnSave_Click")
         StrSql = "Select * From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         DA = New SqlDataAdapter(StrSql, cnDraleTix)
         DA.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        DA.SelectCommand.Transaction = tr
         DA.Fill(DS, TableNameToSave)
         DTable = DS.Tables(TableNameToSave)
 
@@ -93,11 +95,15 @@ L1:     LogError(Err.Description, "frmComplianceGeneralInfo _ btnSave_Click")
         ' Builds the insert command that DA.Update uses for the added rows. It must exist before
         ' Update is called.
         Dim objcmd As New SqlCommandBuilder(DA)
+        DA.InsertCommand = objcmd.GetInsertCommand()
+        DA.InsertCommand.Transaction = tr
         DA.Update(DTable)
+        tr.Commit()
 
         blnSaved = True
 L0:     Exit Sub
 L1:     LogError(Err.Description, "SaveVerticleSpreadDetails")
+        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
         Resume L0
     End Sub
     ''' <summary>

@@ -88,8 +88,8 @@ L1:
         On Error GoTo L1
 
         Call SaveHoriZontalSpreadDetailsWithHeader(sprReconciliationStatementDetails_Sheet1, strFY, "[Compliance - ReconciliationStatementDetailsofIncomeNotConsidered]", -1)
-        ' The change flag is cleared only when the save succeeds, so closing afterwards will not
-        ' ask to save again.
+        ' The change flag is cleared only when the save succeeds, so after a failed save closing
+        ' asks to save again.
         If blnSaved Then
             blnDataChange = False
             MsgBox("Saved Successfully")
@@ -147,6 +147,7 @@ L1:
 
     Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteRowToolStripMenuItem.Click
         sprReconciliationStatementDetails_Sheet1.ActiveRow.Remove()
+        blnDataChange = True
     End Sub
 
     Private Sub sprReconciliationStatementDetails_CellDoubleClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprReconciliationStatementDetails.CellDoubleClick

@@ -8,8 +8,8 @@ Public Class frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpen
         ' rows will not reload.
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, _
                                     "[Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015]", 0)
-        ' The flag is cleared only when blnSaved reports success, so closing the form does not
-        ' ask again after a save.
+        ' The flag is cleared only when blnSaved reports success, so closing the form asks again
+        ' after a failed save.
         If blnSaved = True Then
             blnDataChange = False
             MsgBox("Saved Successfully")
@@ -56,7 +56,7 @@ ErrHandler:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprAbridgedCost, Me.Text + "For F.Y." + strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprAbridgedCost, Me.Text + "For F.Y." + cboFY.Text, "GalreRen XBRL")
 
     End Sub
 
@@ -207,6 +207,7 @@ ErrHandler:
         If ActiveControl.Equals(sprAbridgedCost) = True Then
 
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 
