@@ -196,6 +196,7 @@ ErrHandler:
 
     Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteRowToolStripMenuItem.Click
         sprQuantitativeInformation_Sheet1.ActiveRow.Remove()
+        blnDataChange = True
     End Sub
 
     Private Sub sprQuantitativeInformation_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles sprQuantitativeInformation_Sheet1.CellChanged

@@ -48,7 +48,7 @@ L1:
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
 
-        PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
@@ -198,6 +198,7 @@ L1:
         ' control.
         If ActiveControl.Equals(Me.sprAbridgedCost) Then
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 

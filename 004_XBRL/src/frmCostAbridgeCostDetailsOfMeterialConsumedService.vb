@@ -40,7 +40,7 @@ L1:     LogError(Err.Description, "frmCostAbridgeCostDetaildOfMaterialConsumed -
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
@@ -177,6 +177,7 @@ L1:     LogError(Err.Description, "frmCostAbridgeCostDetaildOfMaterialConsumed_L
         ' Delete Row acts only while the grid has focus, and removes the active row.
         If Me.ActiveControl.Equals(sprAbridgedCost) Then
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 

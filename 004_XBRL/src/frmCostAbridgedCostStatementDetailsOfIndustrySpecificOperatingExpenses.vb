@@ -57,7 +57,7 @@ ErrHandler:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        DRALETIX.PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
+        DRALETIX.PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpenses_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -203,6 +203,7 @@ ErrHandler:
         ' control.
         If Me.ActiveControl.Equals(sprAbridgedCost) Then
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 

@@ -182,6 +182,7 @@ ErrHandler:
         ' control is active.
         If Me.ActiveControl.Equals(sprAbridgedCost) = True Then
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 

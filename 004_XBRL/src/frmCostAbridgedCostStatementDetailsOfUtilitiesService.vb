@@ -187,6 +187,7 @@ L1:
         ' elsewhere.
         If Me.ActiveControl.Equals(sprAbridgedCost) Then
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 
