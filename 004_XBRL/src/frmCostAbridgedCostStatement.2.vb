@@ -47,7 +47,7 @@ L1:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprTypeOfIndirectTaxesOfCompany, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprTypeOfIndirectTaxesOfCompany, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click

@@ -48,7 +48,7 @@ L1:
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
         ' The title has no space before "For", so "Sheet" with year "2015-16" prints as "SheetFor
         ' F.Y.2015-16".
-        PrintSpreadSheet(sprTypeOfIndirectTaxesOfCompany, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprTypeOfIndirectTaxesOfCompany, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
