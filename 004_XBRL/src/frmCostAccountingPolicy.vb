@@ -181,7 +181,7 @@ ErrHandler:
         blnDataChange = True
     End Sub
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprCostAccountingPolicy_Sheet1.Cells(sprCostAccountingPolicy_Sheet1.ActiveRowIndex, sprCostAccountingPolicy_Sheet1.ActiveColumnIndex).Note = ""
+        sprCostAccountingPolicy_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

@@ -463,12 +463,9 @@ L1:
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, 0).Tag.trim
-            ' Column 1 shows the current year and column 2 the previous year. For columns beyond
-            ' 2, the year label keeps its earlier text.
-            If sprCostAuditor_Sheet1.ActiveColumnIndex = 1 Then
+            ' Every auditor column belongs to the same year, so each maps to strFY.
+            If sprCostAuditor_Sheet1.ActiveColumnIndex >= 1 Then
                 lblFootNoteFY.Text = strFY
-            ElseIf sprCostAuditor_Sheet1.ActiveColumnIndex = 2 Then
-                lblFootNoteFY.Text = strPreviousYear
             End If
             txtFootNote.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, sprCostAuditor_Sheet1.ActiveColumnIndex).Note
         End If
