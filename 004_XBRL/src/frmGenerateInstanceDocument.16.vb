@@ -287,6 +287,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
 
                                             textWriter.WriteStartElement(strPrefix & ":" & strElementNameVal)
+                                            blnDimensionWrite = True
 
                                             lblStatus2.Text = "Writing Taxonomy Element : " & strElementNameVal
                                             ' Lets the status label repaint during a long write.
@@ -418,6 +419,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, "", dtData.Rows(lnRow).Item(strColumnName))).Trim))
                                             End Select
                                             textWriter.WriteEndElement()
+                                            blnDimensionWrite = False
 
                                             ' Each written fact is logged with the same TAG id and
                                             ' context id it carries in the document.
