@@ -80,8 +80,8 @@ ErrorHandler:
 
         html = Replace(html, "<?xml version=""1.0"" encoding=""UTF-8"" ?>", "")
         html = Replace(html, "Untitled document ", "")
-        html = Regex.Replace([html], "<?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
-        html = Regex.Replace([html], "<?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<\?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<\?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
 
 
         ' Tag names are matched as prefixes because nothing ends the name. "b", "u", "i" and "a"
