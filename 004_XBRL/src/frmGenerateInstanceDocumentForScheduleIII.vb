@@ -195,7 +195,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 textWriter.WriteAttributeString("decimals", strDecimals)
                             Case "num:percentItemType", "num:percentitemtype"
                                 textWriter.WriteAttributeString("decimals", "4")
-                            Case "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:pureItemType"
+                            Case "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:pureItemType", "xbrli:pureitemtype"
                                 textWriter.WriteAttributeString("decimals", "2")
                             Case "num:perShareItemType", "num:pershareitemtype"
                                 textWriter.WriteAttributeString("decimals", "INF")
