@@ -96,7 +96,7 @@ ErrorHandler:
     End Sub
 
     Private Sub FrmDisclosuresAuditorsReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Yes saves through the normal Save button path. No closes the form and discards the
             ' changes.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle)) = MsgBoxResult.Yes Then btnSave_Click(sender, e)

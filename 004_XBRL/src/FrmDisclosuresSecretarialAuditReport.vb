@@ -25,10 +25,9 @@ Public Class FrmDisclosuresSecretarialAuditReport
         DRALETIX.SaveVerticleSpreadDetails(sprSecretarialAuditReport_Sheet1, "SecretarialAuditReport")
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprCSDetails_Sheet1, DRALETIX.strFY, "[SecretarialAuditReport-SignatoriesOfSecretarialAuditReport]", -1)
 
-        blnDataChange = False
-
         ' blnSaved is read only after both save calls have run.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

@@ -35,7 +35,7 @@ CheckError:
     End Sub
 
     Private Sub FrmNotesCashFlowStatementAndBalances_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

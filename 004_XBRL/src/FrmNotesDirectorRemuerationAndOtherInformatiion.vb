@@ -80,11 +80,10 @@ Public Class FrmNotesDirectorRemuerationAndOtherInformatiion
         Call DAnotesdirectorsremunerationandotherinformation.Update(DTNotesDirectorsRemunerationAndOtherInformationupd)
 
 
-        ' The flag is cleared before the grid is saved. If the grid save fails, closing will not
-        ' prompt again.
-        blnDataChange = False
         Call SaveHoriZontalSpreadDetailsWithHeader(SprDetailsOfDirector_Sheet1, strFY, "[NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector2015]", -1)
+        ' Cleared only when the grid save succeeds, so closing after a failure prompts again.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

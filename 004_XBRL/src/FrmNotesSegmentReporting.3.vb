@@ -176,7 +176,7 @@ L1:
     End Sub
 
     Private Sub FrmNotesSegmentReporting_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             ' The user is asked only when something has changed, and the save runs before the form
             ' status is released.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then

@@ -361,8 +361,8 @@ Public Class frmAdditionalDetIncomeTaxStmt
         On Error GoTo ERR1
         ' SaveVerticleSpreadDetails reports its outcome through blnSaved, which is read below.
         SaveVerticleSpreadDetails(sprIncomeStatement_Sheet1, "AdditionalDetailsIncomeStatement")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -397,7 +397,7 @@ ERR1:
     ''' the form-status record.
     ''' </summary>
     Private Sub frmAdditionalDetIncomeTaxStmt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + vbYesNo) = vbYes Then
                 btnSave_Click(sender, e)
             End If
@@ -497,8 +497,8 @@ ERR1:     LogError(Err.Description, Me.Name & "_" & "_Load")
         On Error GoTo ERR1
         ' The plain save matches the plain load used for goods purchased in row 40.
         SaveHoriZontalSpreadDetails(sprGoods_Sheet1, DiscloserFY, "NotesAdditionalInformationDetailsOfGoodsPurchasedFY12")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -523,8 +523,8 @@ ERR1:    MsgBox(Err.Description)
     Private Sub btnSaveDetailsOfRawMaterial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDetailsOfRawMaterial.Click
         On Error GoTo ERR1
         SaveHoriZontalSpreadDetailsWithHeader(sprRawMaterial_Sheet1, DiscloserFY, "NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12", -1)
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -756,8 +756,8 @@ ERR1:     LogError(Err.Description, Me.Name & " - " & "btnDelete_Click")
     Private Sub btnSaveWorkInProgress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveWorkInProgress.Click
         On Error GoTo ERR1
         SaveHoriZontalSpreadDetailsWithHeader(sprWorkInProgress_Sheet1, DiscloserFY, "NotesAdditionalInformationDetailsOfWorkInProgressFY12", -1)
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -791,8 +791,8 @@ ERR1:    MsgBox(Err.Description)
         Else
             SaveHoriZontalSpreadDetailsWithHeader(sprGoodsTraded_Sheet1, DiscloserFY, "NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12", -1)
         End If
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

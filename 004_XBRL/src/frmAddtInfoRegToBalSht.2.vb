@@ -116,10 +116,9 @@ Partial Public Class frmAddtInfoRegToBalSht
         ' The message depends on blnSaved after the save. An error skips both messages and is only
         ' logged.
         SaveVerticleSpreadDetails(sprAdditionalInfoRelBaSheet1_Sheet1, "[AdditionalDetailsBalanceSheet]")
-        ' The changed flag is reset whether or not the save succeeded.
-        blnDataChange = False
-
+        ' The changed flag is reset only when the save succeeded.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -147,7 +146,7 @@ ErrHandler:
     End Sub
 
     Private Sub frmAddtInfoRegToBalSht_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' The close always proceeds, whether the user answers No or the save fails.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then btnSave_Click(sender, e)
         End If

@@ -68,7 +68,7 @@ L1:     LogError(Err.Description, "frmBalanceSheet _ btnSave_Click")
     End Sub
 
     Private Sub frmBalanceSheet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             ' Only Yes or No is offered, so closing cannot be cancelled here. No discards unsaved
             ' edits.
             If MsgBox("Do you want to Save the Changes Made in " + Text + "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then

@@ -30,7 +30,7 @@ ErrHandler:
         Resume L0
     End Sub
     Private Sub frmComplianceQuantitativeInformation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The form closes whatever the answer, because the prompt offers only Yes or No.
                 Call btnSave_Click(sender, e)

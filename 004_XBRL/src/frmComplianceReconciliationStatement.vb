@@ -39,7 +39,7 @@ L1:
 
     Private Sub frmComplianceReconciliationStatement_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing goes ahead unless the user chose to save and the save did not succeed.
-        If blnDataChange = True Then 'checks change in data
+        If blnDataChange = True AndAlso btnSave.Enabled Then 'checks change in data
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbYes Then
                 btnSave_Click(sender, e) 'Calls function to save the data in the database
                 If blnDataChange = True Then

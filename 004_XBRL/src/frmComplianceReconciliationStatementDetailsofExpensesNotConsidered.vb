@@ -14,11 +14,11 @@ Public Class frmComplianceReconciliationStatementDetailsofExpensesNotConsidered
     End Sub
 
     ''' <summary>
-    ''' Any unsaved edit triggers a save prompt. The form's open status is then released on every
-    ''' close, whatever the answer.
+    ''' Any unsaved edit triggers a save prompt, unless the form was opened read-only. The form's
+    ''' open status is then released on every close, whatever the answer.
     ''' </summary>
     Private Sub frmComplianceReconciliationStatementDetailsofExpensesNotConsidered_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -22,7 +22,7 @@ Public Class frmComplianceReconciliationStatementDetailsofIncomesNotConsidered
     End Sub
 
     Private Sub frmComplianceReconciliationStatementDetailsofIncomesNotConsidered_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The FormClosingEventArgs is passed on as plain EventArgs. Answering No only
                 ' skips the save and does not cancel the close.

@@ -26,7 +26,7 @@ Public Class frmComplianceReportFormB
     End Sub
 
     Private Sub frmComplianceReportFormB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -57,8 +57,8 @@ L1:
         With Me
             ' blnSaved is set by this call, and the message below depends on it.
             SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, "[Cost - AbridgedCostStatementDetailsOfMaterialConsumed2015]", 0)
-            blnDataChange = False
             If blnSaved = True Then
+                blnDataChange = False
                 MsgBox("Saved Successfully", MsgBoxStyle.OkOnly)
             Else
                 MsgBox("Data not Saved", MsgBoxStyle.OkOnly)
@@ -73,7 +73,7 @@ L1:
     End Sub
 
     Private Sub frmCostAbridgeCostDetaildOfMeterialConsumed_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The prompt reuses the Save handler, so closing saves to the year shown in cboFY.
                 btnSave_Click(sender, e)

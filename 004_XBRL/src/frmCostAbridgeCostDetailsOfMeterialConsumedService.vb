@@ -48,9 +48,9 @@ L1:     LogError(Err.Description, "frmCostAbridgeCostDetaildOfMaterialConsumed -
         ' Saves under the year chosen in cboFY, so switching to the previous year saves that
         ' year's rows.
         SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, Me.cboFY.Text, "[Cost - AbridgedCostStatementDetailsOfMaterialConsumedService2015]", 0)
-        blnDataChange = False
         ' blnSaved is only read here, after the helper returns, to pick the message.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -64,7 +64,7 @@ L1:     LogError(Err.Description, "frmCostAbridgeCostDetaildOfMaterialConsumed_ 
     ''' After the optional save, the form status is always released, whether or not the user saved.
     ''' </summary>
     Private Sub frmCostAbridgeCostDetailsOfMeterialConsumedService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If (MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
                 btnSave_Click(sender, e)
             End If

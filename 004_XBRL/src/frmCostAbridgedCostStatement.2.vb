@@ -72,7 +72,7 @@ L1:
     End Sub
 
     Private Sub frmCostAbridgedCostStatement_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' A failed save leaves blnDataChange set, and the close is then cancelled so the
                 ' changes stay on screen.

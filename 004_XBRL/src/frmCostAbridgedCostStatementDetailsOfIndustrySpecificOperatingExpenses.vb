@@ -61,7 +61,7 @@ ErrHandler:
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpenses_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

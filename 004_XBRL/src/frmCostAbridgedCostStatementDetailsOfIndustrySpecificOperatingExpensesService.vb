@@ -62,7 +62,7 @@ ErrHandler:
 
     Private Sub frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -65,7 +65,7 @@ ErrHandler:
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfUtilities_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The form closes whatever the answer; there is no way to cancel here.
                 Call btnSave_Click(sender, e)

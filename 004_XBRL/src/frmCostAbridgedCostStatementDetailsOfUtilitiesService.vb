@@ -65,7 +65,7 @@ L1:
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfUtilitiesService_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The save handler traps its own errors; closing is cancelled if saving fails.
                 btnSave_Click(sender, e)

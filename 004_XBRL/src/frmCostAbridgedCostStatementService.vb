@@ -70,7 +70,7 @@ L1:
     End Sub
 
     Private Sub frmCostAbridgedCostStatementService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The save runs inside FormClosing, and closing always goes ahead whatever the
                 ' answer or the save result.

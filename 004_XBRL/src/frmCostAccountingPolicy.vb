@@ -12,7 +12,7 @@ Public Class frmCostAccountingPolicy
         Me.MdiParent = frmMainForm
     End Sub
     Private Sub frmCostAccountingPolicy_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = _
                        MsgBoxResult.Yes Then
                 Call btnSave_Click(sender, e)

@@ -4,7 +4,7 @@ Public Class frmCostGeneralInformation
 
     'Close Form
     Private Sub frmCostGeneralInformation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The form closes whether or not the save succeeds.
                 btnSave_Click(sender, e)

@@ -35,7 +35,7 @@ Public Class frmCostGeneralInformationBeforeApril2014
     ''' cell is enough to trigger the prompt. deleteFormStatus runs whether or not the user saves.
     ''' </summary>
     Private Sub frmCostGeneralInformationBeforeApril2014_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 Call btnSave_Click(sender, e)
             End If
@@ -340,11 +340,11 @@ L1:
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
         On Error GoTo L1
-        ' blnDataChange is cleared whether or not the save succeeded, so closing afterwards does
-        ' not prompt again.
+        ' blnDataChange is cleared only when the save succeeded, so closing after a failed save
+        ' prompts again.
         SaveVerticleSpreadSubTableDetail(sprCostAuditor_Sheet1, strFY, strFY, "Cost - CostAuditReportBeforeApril2014", 1)
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")

@@ -12,7 +12,7 @@ Public Class frmCostProductActivityGroup
     End Sub
     Private Sub frmCostProductActivityGroup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' If the user answers Yes, the normal save runs, including its messages and error
             ' logging.
             Dim iMsg As MsgBoxResult = MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
@@ -29,10 +29,10 @@ Public Class frmCostProductActivityGroup
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprProductActivityMain_Sheet1, "[Cost - ProductOrActivityGroup]")
         SaveHoriZontalSpreadDetailsWithHeader(sprDetailsProductORActivity_Sheet1, strFY, "[Cost - ProductOrActivityGroupDetails2015]", -1)
-        blnDataChange = False
         ' blnSaved is not set in this method. The message depends on its value after both save
         ' calls.
         If blnSaved = True Then
+            blnDataChange = False
 
             MsgBox("Saved Successfully")
 

@@ -54,9 +54,9 @@ Public Class frmCostQuantitativeInformation
         ' Saves the whole sheet under the year shown in cboFY.
         SaveVerticleSpreadSubTableDetail(sprProductOrActivityGroup_Sheet1, strFY, cboFY.Text, "Cost - QuantitativeInformationofProductOrActivityGroupDetails2015", 1)
 
-        blnDataChange = False
         ' blnSaved is read right after the save call to choose the message.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -108,7 +108,7 @@ ErrHandle:
     ''' Load claims with setFormStatus.
     ''' </summary>
     Private Sub frmCostQuantitativeInformation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

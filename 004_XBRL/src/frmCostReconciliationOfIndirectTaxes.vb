@@ -57,7 +57,7 @@ L1:     LogError(Err.Description, "frmCostReconciliationOfIndirectaxes_ btnSave_
 
     Private Sub frmCostReconciliationOfIndirectTaxes_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Answering Yes saves before closing. The close itself is never cancelled.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then btnSave_Click(sender, e)
         End If
         deleteFormStatus(Me.Name)

@@ -79,7 +79,7 @@ L1:
 
     Private Sub frmCostReconciliationOfIndirectTaxes2019_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Choosing No closes the form without saving, and the close is never cancelled.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + vbYesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

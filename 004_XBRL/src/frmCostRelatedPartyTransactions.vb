@@ -147,7 +147,7 @@ L1:     Errors.LogError(Err.Description, "frmCostRelatedPartyTransactions - btnS
     End Sub
 
     Private Sub frmCostRelatedPartyTransactions_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -37,7 +37,7 @@ L1:     LogError(Err.Description, "frmValueAdditionAndDistributionOfEarnings_btn
     End Sub
 
     Private Sub frmValueAdditionAndDistributionOfEarnings_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The save runs before deleteFormStatus, so the form is still registered while it
                 ' saves.

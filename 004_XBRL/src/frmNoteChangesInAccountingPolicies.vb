@@ -11,8 +11,8 @@ Public Class frmNoteChangesInAccountingPolicies
         ' from closing.
         On Error GoTo L1
         DRALETIX.SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesChangesInAccountingPolicies")
-        ' The flag is cleared whatever the save result, so a later close does not ask again.
-        blnDataChange = False
+        ' The flag is cleared only when the save succeeded, so a close after a failure asks again.
+        If DRALETIX.blnSaved = True Then blnDataChange = False
         If DRALETIX.blnSaved = True Then MsgBox("Saved Successfully") Else MsgBox("Data Not Saved")
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteChangesInAccountingPolicies btnSave_Click")
@@ -31,7 +31,7 @@ L1:     LogError(Err.Description, "frmNoteChangesInAccountingPolicies _ LoadChan
         Resume L0
     End Sub
     Private Sub frmNoteChangesInAccountingPolicies_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

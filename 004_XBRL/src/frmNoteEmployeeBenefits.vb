@@ -9,8 +9,8 @@ Partial Public Class frmNoteEmployeeBenefits
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesEmployeeBenefits")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -36,7 +36,7 @@ L1:     LogError(Err.Description, "frmNoteEmployeeBenefits _ LoadEmployeeBenefit
     End Sub
 
     Private Sub frmNoteEmployeeBenefits_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' Saving through the button handler also clears blnDataChange.
                 btnSave_Click(sender, e)

@@ -17,8 +17,8 @@ Public Class frmNoteEventsOccuringAfterBalanceSheetDate
         ' that failed. The result message then depends only on blnSaved.
         On Error GoTo Err_Handler
         DRALETIX.SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesEventsOccuringAfterBalanceSheetDate")
-        blnDataChange = False
         If DRALETIX.blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -54,7 +54,7 @@ Err_Handler:
     Private Sub frmNoteEventsOccuringAfterBalanceSheetDate_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This flag is set by cell edits, by footnote Ok/Clear and by Assign Changes. The user is
         ' asked about saving only when it is set. The form closes whether the answer is Yes or No.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

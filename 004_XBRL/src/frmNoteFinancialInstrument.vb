@@ -20,8 +20,8 @@ Public Class frmNoteFinancialInstrument
         On Error GoTo L1
         ' The table name must match the one used in Load and Delete.
         DRALETIX.SaveVerticleSpreadDetails(sprFinancialinstruments_Sheet1, "NotesFinancialinstrumentsFY12")
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -35,7 +35,7 @@ L1:
     End Sub
 
     Private Sub frmNoteFinancialInstrument_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The form closes whatever the answer, because e.Cancel is never set.
                 btnSave_Click(sender, e)

@@ -34,9 +34,9 @@ Public Class frmNoteForeignExchangeTransaction
         On Error GoTo L1
 
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesForeignExchangeTransactions")
-        blnDataChange = False
         ' blnSaved is read after the save call to report the result.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -61,7 +61,7 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction _ LoadForei
     End Sub
 
     Private Sub frmNoteForeignExchangeTransaction_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Closing always continues after this prompt. There is no way to cancel it.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)

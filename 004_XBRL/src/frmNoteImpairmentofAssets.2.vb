@@ -48,7 +48,7 @@ Error_Renamed:
     Private Sub frmNoteImpairmentofAssets_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The save prompt appears only after an edit or footnote change. deleteFormStatus runs
         ' whether or not the user saves.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' Closing reuses the Save button handler, so the same success or failure message
                 ' appears.

@@ -23,11 +23,10 @@ Partial Public Class frmNoteIntangibleAssets
         ' Success is read afterwards from DRALETIX.blnSaved, not from a return value, so this call
         ' must finish before that flag is checked.
         DRALETIX.SaveVerticleSpreadDetails(sprIntangibleAssets_Sheet1, "NotesIntangibleAssets")
-        ' Cleared whatever blnSaved reports, so after a "Data Not Saved" message, closing the form
-        ' will not ask again. If the save call raises, this line is skipped and the flag stays
-        ' set.
-        blnDataChange = False
+        ' Cleared only when blnSaved reports success, so after a "Data Not Saved" message, closing
+        ' the form asks again.
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
             Exit Sub
         Else
@@ -57,7 +56,7 @@ ErrGrid:
     End Sub
 
     Private Sub frmNoteIntangibleAssets_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Answering No discards the changes, and the close is never cancelled.
             Dim msg As MsgBoxResult = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo)
             If msg = vbYes Then

@@ -74,8 +74,8 @@ L1:     Errors.LogError(Err.Description, "frmNoteInvestmentsinAssociates_Load")
         On Error GoTo L1
         Dim blnAllSaved As Boolean = SaveScheduleGrids(strFY, Grids, Tables)
         If blnAllSaved Then SaveWhetherInvested()
-        blnDataChange = False
         If blnAllSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -189,7 +189,7 @@ L1:     Errors.LogError(Err.Description, "frmNoteInvestmentsinAssociates - LoadW
     End Sub
 
     Private Sub frmNoteInvestmentsinAssociates_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -13,8 +13,8 @@ Partial Public Class frmNoteLeases
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrHandler
         DRALETIX.SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesLeases")
-        blnDataChange = False
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -41,7 +41,7 @@ ErrHandler:
         Resume ExitHere
     End Sub
     Private Sub frmNoteLeases_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             Dim intAns As Integer = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             If intAns = MsgBoxResult.Yes Then
                 ' Saving runs before the form status is removed below.

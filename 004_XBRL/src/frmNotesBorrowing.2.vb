@@ -8,10 +8,10 @@ Partial Public Class frmNotesBorrowing
         On Error GoTo ErrPart
         ' The outcome is read from the shared blnSaved flag.
         SaveVerticleSpreadDetails(sprBorrowing_Sheet1, "NotesBorrowingFY12")
-        ' A thrown error skips this line, so the form still counts as changed and closing asks
-        ' again.
-        blnDataChange = False
+        ' The flag is cleared only on success, so after a failure or a thrown error the form
+        ' still counts as changed and closing asks again.
         If blnSaved Then
+            blnDataChange = False
             ' During an automatic save both message boxes are suppressed.
             If blnAutoSave Then Exit Sub
             MsgBox("Saved Successfully")
@@ -180,7 +180,7 @@ ErrPart:
     End Sub
 
     Private Sub frmNotesBorrowing_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

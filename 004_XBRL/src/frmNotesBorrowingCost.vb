@@ -14,8 +14,8 @@ Public Class frmNotesBorrowingCost
         ' further.
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesBorrowingCostFY12")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -38,7 +38,7 @@ L1:     LogError(Err.Description, "frmBorrowingCost _ LoadBorrowingCost")
     End Sub
 
     Private Sub frmNotesGovernmentGrantsAndSubsidies_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The form closes whatever the answer; Yes only runs the save first.
                 btnSave_Click(sender, e)

@@ -70,8 +70,8 @@ L1:     Errors.LogError(Err.Description, "frmNotesConsolidateFinancialStatement_
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
         On Error GoTo L1
         Dim blnAllSaved As Boolean = SaveScheduleGrids(strFY, Grids, Tables)
-        blnDataChange = False
         If blnAllSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -141,7 +141,7 @@ L1:     Errors.LogError(Err.Description, "frmNotesConsolidateFinancialStatement 
     End Sub
 
     Private Sub frmNotesConsolidateFinancialStatement_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

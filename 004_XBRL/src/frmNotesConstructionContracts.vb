@@ -8,7 +8,7 @@ Public Class frmNotesConstructionContracts
     ''' The save prompt runs before the form's status record is removed.
     ''' </summary>
     Private Sub frmNotesConstructionContracts_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -20,8 +20,8 @@ Public Class frmNotesConstructionContracts
         ' The message shown depends on blnSaved, which is read after this call. If an error is
         ' raised, no message appears and the error is logged.
         SaveVerticleSpreadDetails(sprConstruction_Sheet1, "NotesConstructionContractsFY12")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

@@ -16,10 +16,10 @@ Partial Public Class frmNotesCurrentInvestment
         On Error GoTo L1
         DRALETIX.SaveVerticleSpreadDetails(sprCurrentInvestment_Sheet1, "NotesCurrentInvestmentFY12")
 
-        ' The change flag is cleared whatever blnSaved reports, so closing afterwards does not
-        ' prompt again.
-        blnDataChange = False
+        ' The change flag is cleared only when blnSaved reports success, so closing after a
+        ' failed save prompts again.
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -385,7 +385,7 @@ L1:
     End Sub
 
     Private Sub frmNotesCurrentInvestment_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Text + "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' Runs the normal save, including its message boxes, before the form closes.
                 btnSave_Click(sender, e)

@@ -34,7 +34,7 @@ Err_Handler:
     Private Sub frmNotesDisclosurespertainingtorealestate_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only a flagged change triggers the prompt. Answering No discards the edits, and closing
         ' is never cancelled.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -14,8 +14,8 @@ Partial Public Class frmNotesDiscontinuingOperations
         ' Errors are only logged, and no message is shown to the user.
         On Error GoTo ErrHand
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesDiscontinuingOperations")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -28,7 +28,7 @@ ErrHand:
     End Sub
 
     Private Sub frmNotesDiscontinuingOperations_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
                 ' The close goes ahead even if the save fails, because e.Cancel is never set.
                 btnSave_Click(sender, e)

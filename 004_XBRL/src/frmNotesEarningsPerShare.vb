@@ -15,9 +15,9 @@ Public Class frmNotesEarningsPerShare
         On Error GoTo ErrorHandler
         frmMainForm.pnlMain.Visible = True
         SaveVerticleSpreadDetails(Me.sprNotes_Sheet1, "NotesEarningPerShare")
-        blnDataChange = False
         ' The message depends on blnSaved as left by the save call.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -47,7 +47,7 @@ ErrorHandler:
     End Sub
 
     Private Sub frmNotesEarningsPerShare_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' Saving on close reuses the Save button handler.
                 Call btnSave_Click(sender, e)

@@ -14,8 +14,8 @@ Partial Public Class frmNotesEmployeeShare
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesEmployeeSharebasedPaymentsFY12")
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -26,7 +26,7 @@ L1:     LogError(Err.Description, "frmNotesEmployeeShare_btnSave_Click")
     End Sub
 
     Private Sub frmNotesEmployeeShare_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' A Yes answer saves through the normal Save handler, so the same messages and
                 ' logging apply.

@@ -15,10 +15,10 @@ Public Class frmNotesGovernmentGrantsAndSubsidies
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         On Error GoTo L1
         DRALETIX.SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesGovernmentGrantAndSubsidies")
-        ' This is reached only when the save call raised no error. A raised error jumps to L1 and
-        ' leaves the flag set, so closing will prompt again.
-        blnDataChange = False
+        ' The flag is cleared only when the save succeeded. After a failure, closing will prompt
+        ' again.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -42,7 +42,7 @@ L1:     Errors.LogError(Err.Description, "frmNotesGovernmentGrantsAndSubsidies _
     End Sub
     Private Sub frmNotesGovernmentGrantsAndSubsidies_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         'save the data ...
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -28,10 +28,10 @@ Public Class frmNotesIncomeTax
 
         ' The table name must match the one used by the load and by btnDelete_Click.
         DRALETIX.SaveVerticleSpreadDetails(sprProvisionsAndContingencies_Sheet1, "NotesProvisionsAndContingencies")
-        blnDataChange = False
         ' Success is reported through DRALETIX.blnSaved, not by an error. Errors are logged and
         ' hidden from the user.
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -56,7 +56,7 @@ L1: LogError(Err.Description, "frmNoteProvisionsAndContingencies _ LoadProvision
     Private Sub frmNoteProvisionsAndContingencies_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'CHECK FOR DATA MODIFICATION IN FORM BEFORE CLOSING
 
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
 
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' Closing goes ahead whatever the save result is.

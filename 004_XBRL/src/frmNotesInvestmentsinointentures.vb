@@ -72,8 +72,8 @@ L1:     Errors.LogError(Err.Description, "frmNotesInvestmentsinointentures_Load"
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
         On Error GoTo L1
         Dim blnAllSaved As Boolean = SaveScheduleGrids(strFY, Grids, Tables)
-        blnDataChange = False
         If blnAllSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -143,7 +143,7 @@ L1:     Errors.LogError(Err.Description, "frmNotesInvestmentsinointentures - btn
     End Sub
 
     Private Sub frmNotesInvestmentsinointentures_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

@@ -5,10 +5,9 @@ Partial Public Class frmNotesNonCurrentInvestment
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo Err_Handler
         DRALETIX.SaveVerticleSpreadDetails(sprNonCurrentInvestment_Sheet1, "NotesNonCurrentInvestmentFY12")
-        ' Cleared even when blnSaved reports failure, so a failed save is not offered again on
-        ' close. It stays set only if the save call raises.
-        blnDataChange = False
+        ' Cleared only when blnSaved reports success, so a failed save is offered again on close.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -358,7 +357,7 @@ Err_Handler:
     ''' The close goes ahead either way.
     ''' </summary>
     Private Sub frmNotesNonCurrentInvestment_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

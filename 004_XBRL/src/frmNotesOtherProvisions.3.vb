@@ -27,7 +27,7 @@ Partial Public Class frmNotesOtherProvisions
     ''' closing too.
     ''' </summary>
     Private Sub frmNotesOtherProvisions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             ' The prompt never sets e.Cancel, so the window closes whatever the answer. Yes runs
             ' the save handler to completion first, and No discards the pending changes.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then btnSave_Click(sender, e)

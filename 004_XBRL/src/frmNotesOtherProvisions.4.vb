@@ -359,10 +359,9 @@ L1:
         On Error GoTo L1
 
         SaveVerticleSpreadDetails(sprOtherProvisions_Sheet1, "NotesOtherProvisionsContingentLiabilitiesandContingentAssetsFY12")
-        ' The change flag is reset whatever the save outcome.
-        blnDataChange = False
-        ' The message depends only on the shared blnSaved flag.
+        ' Both the flag reset and the message depend on the shared blnSaved flag.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

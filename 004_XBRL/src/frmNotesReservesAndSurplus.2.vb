@@ -5,7 +5,7 @@ Partial Public Class frmNotesReservesAndSurplus
     Private Sub frmReservesAndSurplus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The save prompt comes before the form status is released. FormClosingEventArgs derives
         ' from EventArgs, so it can be passed to btnSave_Click.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -100,9 +100,9 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprReservesAndSurplus_Sheet1, "ReservsAndSurplus")
-        ' The flag is cleared whatever blnSaved reports, so closing will not ask again.
-        blnDataChange = False
+        ' The flag is cleared only when blnSaved reports success, so closing asks again otherwise.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")

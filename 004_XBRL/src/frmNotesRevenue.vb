@@ -11,7 +11,7 @@ Public Class frmNotesRevenue
     End Sub
 
     Private Sub frmNotesRevenue_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -23,9 +23,9 @@ Public Class frmNotesRevenue
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo Err_Renamed
         SaveVerticleSpreadDetails(sprRevenue_Sheet1, "NotesRevenueFY12")
-        blnDataChange = False
         ' blnSaved is set by SaveVerticleSpreadDetails.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

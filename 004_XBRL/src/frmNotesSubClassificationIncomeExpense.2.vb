@@ -16,9 +16,9 @@ Partial Public Class frmNotesSubClassificationIncomeExpense
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo Err_Handler
         Call SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesSubclassificationAndNotesOnIncomeAndExpensesFY12")
-        ' The change flag is cleared whether or not blnSaved reports success; an error jumps past
+        ' The change flag is cleared only when blnSaved reports success; an error jumps past
         ' this line and leaves the flag set.
-        blnDataChange = False
+        If blnSaved Then blnDataChange = False
         If blnSaved Then MsgBox("Saved Successfully") Else MsgBox("Data Not Saved")
 Exit_Handler:
         Exit Sub
@@ -28,7 +28,7 @@ Err_Handler:
     End Sub
 
     Private Sub frmNotesSubClassificationIncomeExpense_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             Dim intCancel As Integer = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
             If intCancel = vbYes Then
                 ' The form closes whatever the save result, and the status entry is removed even

@@ -8,10 +8,10 @@ Partial Public Class frmNotesSubclassification
         ' This writes to the same table that the Delete button clears first,
         ' NotesSubclassificationFY12.
         DRALETIX.SaveVerticleSpreadDetails(sprNotesSubclassification_Sheet1, "NotesSubclassificationFY12")
-        ' The flag is cleared before blnSaved is checked, so it is False after a failed save too.
-        ' If the call raises an error, this line is skipped and the flag keeps its value.
-        blnDataChange = False
+        ' The flag is cleared only when blnSaved reports success, so it stays set after a failed
+        ' save.
         If DRALETIX.blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")

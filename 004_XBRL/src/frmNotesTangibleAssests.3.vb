@@ -81,10 +81,10 @@ ErrHand:
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrHand
         SaveVerticleSpreadDetails(sprNotes_Sheet1, "NotesTangibleAssetsFY12")
-        ' Cleared whatever blnSaved says. A save that fails will not cause a prompt again on
-        ' close.
-        blnDataChange = False
+        ' Cleared only when blnSaved says the save succeeded. A save that fails causes a prompt
+        ' again on close.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -110,7 +110,7 @@ ErrHand:
         Resume Check
     End Sub
     Private Sub frmTangibleAssets_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Call btnSave_Click(sender, e)
             End If

@@ -163,7 +163,7 @@ Partial Public Class frmShareCapital
     ''' visible, not the main sheet. deleteFormStatus runs whatever the answer is.
     ''' </summary>
     Private Sub frmShareCapital_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -263,10 +263,10 @@ Err_Handler:
             btnSaveShareHolding_Click(sender, e)
         Else
             SaveVerticleSpreadDetails(sprShareCapital_Sheet1, "[Share Capital]")
-            ' The change flag is cleared before blnSaved is checked, so a close after a failed
-            ' save does not prompt again.
-            blnDataChange = False
+            ' The change flag is cleared only when blnSaved is True, so a close after a failed
+            ' save prompts again.
             If blnSaved = True Then
+                blnDataChange = False
                 MsgBox("Saved Successfully")
             Else
                 MsgBox("Data not Saved")
