@@ -63,4 +63,30 @@ Public Class DirectorsReportTests
         Assert.That(g.SprDirecorReport_Sheet1.Cells(0, 4).Text, Iz.EqualTo("01234567"))
         g.Close()
     End Sub
+
+    ' Auto-fill for all rows looks each row's DIN up on the registry's site in turn; with no answer
+    ' from it (none can be had here) it returns and leaves the names empty. Its wait loop swallows
+    ' the timeout's abort under Mono, so a timer still waiting after 10 s takes the browser to
+    ' the blank page the loop waits for, and the test fails instead of hanging the run.
+    <Test, Timeout(30000)>
+    Public Sub AutoFillFromDinForAllRowsReturns()
+        Dim f = Open()
+        Details(f, 131)
+        f.SprDirecorReport_Sheet1.Cells(0, 4).Text = "01234567"
+        f.SprDirecorReport_Sheet1.Cells(1, 4).Text = "07654321"
+        f.ActiveControl = f.SprDirecorReport
+        Dim hung = False
+        Dim guard As New Timer With {.Interval = 10000}
+        AddHandler guard.Tick, Sub()
+                                   guard.Stop()
+                                   hung = True
+                                   f.WebBrowser1.Navigate("http://mca.gov.in/mcafoportal/showVerifyDIN.do")
+                               End Sub
+        guard.Start()
+        Assert.That(AnswerDialogs(Sub() f.AutoFillDirectorDetailsFromDINForAllRowsToolStripMenuItem.PerformClick()), Iz.Empty)
+        guard.Stop()
+        Assert.That(hung, Iz.False, "still waiting for the lookup after 10 s")
+        Assert.That({f.SprDirecorReport_Sheet1.Cells(0, 0).Text, f.SprDirecorReport_Sheet1.Cells(1, 0).Text}, Iz.EqualTo({"", ""}))
+        AnswerDialogs(Sub() f.Close(), "No")
+    End Sub
 End Class

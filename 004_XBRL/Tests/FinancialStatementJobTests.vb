@@ -264,6 +264,23 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 
+    ' Compliance reconciliation, previous year: the profit as per financial accounts is the cost
+    ' accounts' profit plus incomes not considered, less expenses not considered, plus the stock
+    ' valuation difference, as in the current-year column; Save stores it.
+    <Test>
+    Public Sub ComplianceReconciliationPreviousYearTotalIsSaved()
+        Dim f = Opened(Of frmComplianceReconciliationStatement)()
+        Dim s = f.sprReconciliationStatement_Sheet1
+        s.Cells(2, 2).Value = 1000
+        s.Cells(7, 2).Value = 100
+        s.Cells(8, 2).Value = 50
+        Assert.That(Val(s.Cells(9, 2).Text), Iz.EqualTo(950), "1000 - 100 + 50")
+        Assert.That(AnswerDialogs(Sub() Click(f.btnSave)), Iz.EqualTo({"Saved Successfully"}))
+        Dim saved = Exec("SELECT PYAmount FROM [Compliance - ReconciliationStatement] WHERE CompanyID = @p0 AND ElementName = 'ProfitLossAsPerFinancialAccounts'", Company)
+        Assert.That(Val(saved), Iz.EqualTo(950))
+        AnswerDialogs(Sub() f.Close(), "No")
+    End Sub
+
     ' The generate dialog lists another PC's open form of the company; Delete Log removes that
     ' lock and keeps this PC's own.
     <Test>

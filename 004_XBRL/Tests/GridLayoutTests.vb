@@ -127,6 +127,23 @@ Public Class GridLayoutTests
         f.Close()
     End Sub
 
+    ' The auditors' report's details of auditors: an auditor typed into a row the grid grew by
+    ' (as its Advance grows it past the sixth), saved, comes back when the panel is opened again.
+    <Test>
+    Public Sub AuditorPastTheSixthRowComesBack()
+        Dim f = Open(Of FrmDisclosuresAuditorsReport)()
+        ClickButtonCell(f, "SprDisclosuresAuditorReport_ButtonClicked", f.sprDisclosure, 8, 1)
+        f.SprDetailsAuditor_Sheet1.RowCount = 7
+        f.SprDetailsAuditor_Sheet1.Cells(6, 1).Text = "Rao Associates"
+        f.SprDetailsAuditor_Sheet1.Cells(6, 2).Text = "Asha Rao"
+        Assert.That(AnswerDialogs(Sub() Click(f.BtnDetailSave)), Iz.EqualTo({"Saved Successfully"}))
+        f.Close()
+        Dim g = Open(Of FrmDisclosuresAuditorsReport)()
+        Assert.That(AnswerDialogs(Sub() ClickButtonCell(g, "SprDisclosuresAuditorReport_ButtonClicked", g.sprDisclosure, 8, 1)), Iz.Empty)
+        Assert.That({g.SprDetailsAuditor_Sheet1.Cells(6, 1).Text, g.SprDetailsAuditor_Sheet1.Cells(6, 2).Text}, Iz.EqualTo({"Rao Associates", "Asha Rao"}))
+        g.Close()
+    End Sub
+
     <Test>
     Public Sub CostProductDetailsComeBack()
         Dim g = SaveAndReopen(Of frmCostProductActivityGroup)(Function(f) f.sprDetailsProductORActivity_Sheet1, Function(f) f.btnSave, {(0, 2, "7214"), (0, 9, "1200")})

@@ -59,5 +59,8 @@ Public Class SharedFormsTests
         Assert.That(html, Does.Contain("<td class=""bordered"">"))
         Assert.That(html, Does.Contain("Alpha").And.Contain("Beta").And.Contain("Lease terms"))
         Assert.That(html, Does.Not.Contain("<body"))
+        ' Markup characters in the text are escaped once.
+        html = ConvertToHTML.ConvertToHTMLFile("{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 a < b & c\par}", True, True)
+        Assert.That(html, Does.Contain("a &lt; b &amp; c").And.Not.Contain("&amp;lt;"))
     End Sub
 End Class
