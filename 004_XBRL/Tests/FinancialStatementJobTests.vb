@@ -195,7 +195,7 @@ Public Class FinancialStatementJobTests
         s.Cells(81, 2).Value = 1000
         s.Cells(81, 1).Value = 1500
         Assert.That(AnswerDialogs(Sub() Click(f.btnSave)), Iz.EqualTo({"Saved Successfully"}))
-        Assert.That(AnswerDialogs(Sub() Click(f.btnValidate)), Iz.EqualTo({"Sheet Validated Successfully"}), "500 = 1500 - 1000")
+        Assert.That(AnswerDialogs(Sub() Click(f.btnValidate)), Iz.Empty, "500 = 1500 - 1000, but the notes differ: no success message")
         Dim errs = MyProject.Forms.frmError.sprvalidation_Sheet1
         Assert.That(errs.Cells(1, 1).Text, Iz.EqualTo("Equivalents Cash Flow Statement-Closing"))
         Assert.That(errs.Cells(1, 2).Text, Iz.EqualTo("1500"))
@@ -261,6 +261,23 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() Click(f.btnValidateData))
         Assert.That(Listed(0), Iz.Empty, "1000 + 500 = 1500")
         MyProject.Forms.frmValidation.Close()
+        AnswerDialogs(Sub() f.Close(), "No")
+    End Sub
+
+    ' Compliance reconciliation, previous year: the profit as per financial accounts is the cost
+    ' accounts' profit plus incomes not considered, less expenses not considered, plus the stock
+    ' valuation difference, as in the current-year column; Save stores it.
+    <Test>
+    Public Sub ComplianceReconciliationPreviousYearTotalIsSaved()
+        Dim f = Opened(Of frmComplianceReconciliationStatement)()
+        Dim s = f.sprReconciliationStatement_Sheet1
+        s.Cells(2, 2).Value = 1000
+        s.Cells(7, 2).Value = 100
+        s.Cells(8, 2).Value = 50
+        Assert.That(Val(s.Cells(9, 2).Text), Iz.EqualTo(950), "1000 - 100 + 50")
+        Assert.That(AnswerDialogs(Sub() Click(f.btnSave)), Iz.EqualTo({"Saved Successfully"}))
+        Dim saved = Exec("SELECT PYAmount FROM [Compliance - ReconciliationStatement] WHERE CompanyID = @p0 AND ElementName = 'ProfitLossAsPerFinancialAccounts'", Company)
+        Assert.That(Val(saved), Iz.EqualTo(950))
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 

@@ -73,15 +73,15 @@ ErrorHandler:
             Case "Crores"
                 Return Math.Round(dblAmount / 10000000, 2)
             Case "Billions"
-                Return Math.Round(dblAmount / 100000000, 2)
+                Return Math.Round(dblAmount / 1000000000, 2)
         End Select
     End Function
     Public Function CleanHtml(ByVal [html] As String, ByVal blnIncludeBorder As Boolean) As String
 
         html = Replace(html, "<?xml version=""1.0"" encoding=""UTF-8"" ?>", "")
         html = Replace(html, "Untitled document ", "")
-        html = Regex.Replace([html], "<?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
-        html = Regex.Replace([html], "<?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<\?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<\?(xml)[^>]*?>", "", RegexOptions.IgnoreCase)
 
 
         ' Tag names are matched as prefixes because nothing ends the name. "b", "u", "i" and "a"
@@ -102,8 +102,8 @@ ErrorHandler:
         html = Regex.Replace([html], "<(p)[^>]*?>", "<p>", RegexOptions.IgnoreCase)
         html = Regex.Replace([html], "<({*})[^>]*?>", "", RegexOptions.IgnoreCase)
         html = Regex.Replace([html], "<({*})[^>]*?>", "", RegexOptions.IgnoreCase)
-        html = Regex.Replace([html], "<?(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
-        html = Regex.Replace([html], "<?(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
+        html = Regex.Replace([html], "<(!../*)[^>]*?>", "", RegexOptions.IgnoreCase)
         ' The replacement keeps the attribute name in $2 and drops $3, so <div align="left" id=x>
         ' becomes <div align>. The Replace calls below then remove the leftover " align>", "
         ' valign>" and " halign>".

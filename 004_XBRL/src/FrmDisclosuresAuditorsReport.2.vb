@@ -78,10 +78,10 @@ Partial Public Class FrmDisclosuresAuditorsReport
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrorHandler
         SaveVerticleSpreadDetails(sprDisclosure_Sheet1, "[DisclosuresAuditorsReport]")
-        ' Resets the change flag, which stops the close prompt from asking again.
-        blnDataChange = False
         ' blnSaved is set by the shared save routine, so the message reflects its result.
         If blnSaved = True Then
+            ' Resets the change flag, which stops the close prompt from asking again.
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -96,7 +96,7 @@ ErrorHandler:
     End Sub
 
     Private Sub FrmDisclosuresAuditorsReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Yes saves through the normal Save button path. No closes the form and discards the
             ' changes.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle)) = MsgBoxResult.Yes Then btnSave_Click(sender, e)

@@ -25,10 +25,9 @@ Public Class FrmDisclosuresSecretarialAuditReport
         DRALETIX.SaveVerticleSpreadDetails(sprSecretarialAuditReport_Sheet1, "SecretarialAuditReport")
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprCSDetails_Sheet1, DRALETIX.strFY, "[SecretarialAuditReport-SignatoriesOfSecretarialAuditReport]", -1)
 
-        blnDataChange = False
-
         ' blnSaved is read only after both save calls have run.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data Not Saved")
@@ -54,7 +53,7 @@ L1:
     End Sub
 
     Private Sub FrmDisclosuresSecretarialAuditReport_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Reuses the Save handler, so its messages and error logging also apply on close.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = vbYes Then
                 btnSave_Click(sender, e)

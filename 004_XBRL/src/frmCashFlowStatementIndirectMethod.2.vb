@@ -21,10 +21,12 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         Dim dblPYAmountCashFlowCash As Double
         Dim dblPYAmountNote As Double
         Dim dblPYBankBalance As Double
+        Dim blnNotesDiffer As Boolean = False
 
-        StrSql = "select * from CashFlowIndirectMethod where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
+        StrSql = "select * from CashFlowIndirectMethod where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
         sqlcmdCondition = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         sqlcmdCondition.Parameters.AddWithValue("@FY", If(strFY, ""))
+        sqlcmdCondition.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlrd = sqlcmdCondition.ExecuteReader
 
         ' With no matching row, both amounts stay 0, so a missing record counts as zero in the
@@ -38,9 +40,10 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         ' only one open reader per connection.
         sqlrd.Close()
 
-        StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndCashEquivalents'"
+        StrSql = "select * from NotesCashFlowStatementAndBalance where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalents'"
         sqlcmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         sqlcmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        sqlcmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlrd = sqlcmd.ExecuteReader
 
         If sqlrd.Read Then
@@ -49,9 +52,10 @@ Partial Public Class frmCashFlowStatementIndirectMethod
         End If
         sqlrd.Close()
 
-        StrSql = "select * from NotesSubclassificationFY12 where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ElementName = 'CashAndBankBalances'"
+        StrSql = "select * from NotesSubclassificationFY12 where CompanyID = " & intCompanyID.ToString & " and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndBankBalances'"
         sqlcmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
         sqlcmd.Parameters.AddWithValue("@FY", If(strFY, ""))
+        sqlcmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlrd = sqlcmd.ExecuteReader
 
         If sqlrd.Read Then
@@ -83,6 +87,7 @@ Partial Public Class frmCashFlowStatementIndirectMethod
             frmError.sprvalidation_Sheet1.Cells(2, 2).Text = (dblCYAmountNote)
             frmError.sprvalidation_Sheet1.Cells(2, 3).Text = (dblPYAmountNote)
             frmError.Show()
+            blnNotesDiffer = True
         End If
         ' When rows 80 and 81 are both empty, this check is skipped and no success message
         ' appears.
@@ -102,7 +107,7 @@ Partial Public Class frmCashFlowStatementIndirectMethod
 
                 frmValidation.Show()
                 frmValidation.BringToFront()
-            Else
+            ElseIf Not blnNotesDiffer Then
                 MsgBox("Sheet Validated Successfully")
             End If
         End If

@@ -17,7 +17,7 @@ Public Class frmComplianceQuantitativeInformation
         ' The element sheet is saved first, then the detail rows.
         SaveVerticleSpreadDetails(sprProductActivityMain_Sheet1, "[Compliance - QuantitativeInformation]")
         SaveHoriZontalSpreadDetailsWithHeader(sprQuantitativeInformation_Sheet1, strFY, "[Compliance - QuantitativeInformationDetails]", -1)
-        blnDataChange = False
+        If blnSaved Then blnDataChange = False
         If blnSaved Then
             MsgBox("Saved Successfully")
         Else
@@ -30,7 +30,7 @@ ErrHandler:
         Resume L0
     End Sub
     Private Sub frmComplianceQuantitativeInformation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The form closes whatever the answer, because the prompt offers only Yes or No.
                 Call btnSave_Click(sender, e)
@@ -196,6 +196,7 @@ ErrHandler:
 
     Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteRowToolStripMenuItem.Click
         sprQuantitativeInformation_Sheet1.ActiveRow.Remove()
+        blnDataChange = True
     End Sub
 
     Private Sub sprQuantitativeInformation_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles sprQuantitativeInformation_Sheet1.CellChanged
@@ -211,6 +212,7 @@ ErrHandler:
                 intTotal += Val(sprQuantitativeInformation_Sheet1.Cells(intK, 5).Value)
             Next
             txtTotal.Text = intTotal
+            sprProductActivityMain_Sheet1.Cells(5, 1).Value = intTotal
         End If
     End Sub
 

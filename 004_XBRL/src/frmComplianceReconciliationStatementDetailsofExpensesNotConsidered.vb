@@ -14,11 +14,11 @@ Public Class frmComplianceReconciliationStatementDetailsofExpensesNotConsidered
     End Sub
 
     ''' <summary>
-    ''' Any unsaved edit triggers a save prompt. The form's open status is then released on every
-    ''' close, whatever the answer.
+    ''' Any unsaved edit triggers a save prompt, unless the form was opened read-only. The form's
+    ''' open status is then released on every close, whatever the answer.
     ''' </summary>
     Private Sub frmComplianceReconciliationStatementDetailsofExpensesNotConsidered_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -89,10 +89,10 @@ L1:
         objSheet = Me.sprReconciliationStatementDetails_Sheet1
         SaveHoriZontalSpreadDetailsWithHeader(objSheet, strFY, "[Compliance - ReconciliationStatementDetailsofExpencesNotConsidered]", -1)
         Me.sprReconciliationStatementDetails_Sheet1 = objSheet
-        ' The change flag is cleared before the result is checked. The message depends on
+        ' The change flag is cleared only when the save succeeds. The message depends on
         ' blnSaved, which the save helper sets.
-        blnDataChange = False
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -154,6 +154,7 @@ L1:
 
     Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteRowToolStripMenuItem.Click
         Me.sprReconciliationStatementDetails_Sheet1.ActiveRow.Remove()
+        blnDataChange = True
     End Sub
 
     Private Sub sprReconciliationStatementDetails_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprReconciliationStatementDetails.Advance

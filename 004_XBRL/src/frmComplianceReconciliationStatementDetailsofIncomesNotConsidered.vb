@@ -22,7 +22,7 @@ Public Class frmComplianceReconciliationStatementDetailsofIncomesNotConsidered
     End Sub
 
     Private Sub frmComplianceReconciliationStatementDetailsofIncomesNotConsidered_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The FormClosingEventArgs is passed on as plain EventArgs. Answering No only
                 ' skips the save and does not cancel the close.
@@ -88,10 +88,10 @@ L1:
         On Error GoTo L1
 
         Call SaveHoriZontalSpreadDetailsWithHeader(sprReconciliationStatementDetails_Sheet1, strFY, "[Compliance - ReconciliationStatementDetailsofIncomeNotConsidered]", -1)
-        ' The change flag is cleared even when the save fails, so closing afterwards will not ask
-        ' to save again.
-        blnDataChange = False
+        ' The change flag is cleared only when the save succeeds, so after a failed save closing
+        ' asks to save again.
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -147,6 +147,7 @@ L1:
 
     Private Sub DeleteRowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteRowToolStripMenuItem.Click
         sprReconciliationStatementDetails_Sheet1.ActiveRow.Remove()
+        blnDataChange = True
     End Sub
 
     Private Sub sprReconciliationStatementDetails_CellDoubleClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprReconciliationStatementDetails.CellDoubleClick

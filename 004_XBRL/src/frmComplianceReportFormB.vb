@@ -26,7 +26,7 @@ Public Class frmComplianceReportFormB
     End Sub
 
     Private Sub frmComplianceReportFormB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -134,9 +134,9 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         SaveVerticleSpreadDetails(sprComplianceReport_Sheet1, "[Compliance - ComplianceReportFormB]")
-        blnDataChange = False
         ' The message shown depends on blnSaved, which is read after the save call.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")

@@ -7,10 +7,10 @@ Public Class frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpen
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo ErrHandler
-        ' The dirty flag is cleared whether or not blnSaved comes back True.
+        ' The dirty flag is cleared only when blnSaved comes back True.
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, "[Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetails2015]", 0)
-        blnDataChange = False
         If (DRALETIX.blnSaved) Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -57,11 +57,11 @@ ErrHandler:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        DRALETIX.PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
+        DRALETIX.PrintSpreadSheet(sprAbridgedCost, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpenses_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -203,6 +203,7 @@ ErrHandler:
         ' control.
         If Me.ActiveControl.Equals(sprAbridgedCost) Then
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 

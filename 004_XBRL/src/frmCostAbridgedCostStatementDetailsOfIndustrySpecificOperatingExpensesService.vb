@@ -8,10 +8,10 @@ Public Class frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpen
         ' rows will not reload.
         DRALETIX.SaveHoriZontalSpreadDetailsWithHeader(sprAbridgedCost_Sheet1, cboFY.Text, _
                                     "[Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015]", 0)
-        ' The flag is cleared whatever blnSaved reports, so closing the form does not ask again
-        ' after this save attempt.
-        blnDataChange = False
+        ' The flag is cleared only when blnSaved reports success, so closing the form asks again
+        ' after a failed save.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else : MsgBox("Data not Saved")
         End If
@@ -56,13 +56,13 @@ ErrHandler:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprAbridgedCost, Me.Text + "For F.Y." + strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprAbridgedCost, Me.Text + "For F.Y." + cboFY.Text, "GalreRen XBRL")
 
     End Sub
 
     Private Sub frmCostAbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " + Me.Text + "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -207,6 +207,7 @@ ErrHandler:
         If ActiveControl.Equals(sprAbridgedCost) = True Then
 
             sprAbridgedCost_Sheet1.ActiveRow.Remove()
+            blnDataChange = True
         End If
     End Sub
 

@@ -37,26 +37,27 @@ Partial Public Class frmCostAbridgedCostStatementService
         End If
 L0:
         Exit Sub
-' Errors are logged and the routine exits without a message, so a failed delete or save shows
-' nothing on screen.
+' Errors are logged and shown to the user before the routine exits, so a failed delete is
+' reported on screen.
 L1:
         LogError(Err.Description, "frmCostAbridgedCostStatementService - btnDelete_Click")
+        MsgBox("Data not Deleted: " & Err.Description, MsgBoxStyle.Critical)
         Resume L0
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
         ' The title has no space before "For", so "Sheet" with year "2015-16" prints as "SheetFor
         ' F.Y.2015-16".
-        PrintSpreadSheet(sprTypeOfIndirectTaxesOfCompany, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprTypeOfIndirectTaxesOfCompany, Me.Text & "For F.Y." & cboFY.Text, "GalreRen XBRL")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         XBRLCostAudit.SaveVerticleSpreadSubTableDetail(sprTypeOfIndirectTaxesOfCompany_Sheet1, strFY, cboFY.Text, "Cost - AbridgedCostStatementOfProductOrServiceGroupDetails2015", 1)
-        ' The unsaved-changes flag is cleared here, so closing afterwards does not prompt.
-        blnDataChange = False
         ' Success is read from the shared blnSaved flag rather than from a return value.
         If blnSaved = True Then
+            ' The unsaved-changes flag is cleared only on success, so closing afterwards does not prompt.
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -69,7 +70,7 @@ L1:
     End Sub
 
     Private Sub frmCostAbridgedCostStatementService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' The save runs inside FormClosing, and closing always goes ahead whatever the
                 ' answer or the save result.

@@ -29,7 +29,7 @@ Public Class frmCostAuditReportFormII
     ''' is enough to trigger the prompt.
     ''' </summary>
     Private Sub frmCostAuditReportFormII_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -356,6 +356,8 @@ L1:
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule("DetailsOfCostAuditorTable", True, "")
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
             ' Column 2 is made visible again and its width taken from column 1, reversing the
@@ -379,10 +381,10 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
 
-        ' The helper sets blnSaved. The change flag is cleared whatever the result.
+        ' The helper sets blnSaved. The change flag is cleared only when the save succeeds.
         SaveVerticleSpreadSubTableDetail(sprCostAuditor_Sheet1, strFY, strFY, "Cost - CostAuditReport2015", 1)
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -461,12 +463,9 @@ L1:
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, 0).Tag.trim
-            ' Column 1 shows the current year and column 2 the previous year. For columns beyond
-            ' 2, the year label keeps its earlier text.
-            If sprCostAuditor_Sheet1.ActiveColumnIndex = 1 Then
+            ' Every auditor column belongs to the same year, so each maps to strFY.
+            If sprCostAuditor_Sheet1.ActiveColumnIndex >= 1 Then
                 lblFootNoteFY.Text = strFY
-            ElseIf sprCostAuditor_Sheet1.ActiveColumnIndex = 2 Then
-                lblFootNoteFY.Text = strPreviousYear
             End If
             txtFootNote.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, sprCostAuditor_Sheet1.ActiveColumnIndex).Note
         End If

@@ -12,7 +12,7 @@ Public Class frmCostFinancialPositionAndRatioAnalysis
     Private Sub frmFinancialPositionAndRatioAnalysis_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'unlock the form
-        If blnDataChange Then
+        If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If
@@ -23,13 +23,13 @@ Public Class frmCostFinancialPositionAndRatioAnalysis
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Errors are logged and no message is shown to the user.
+        ' Errors are logged and reported to the user.
         On Error GoTo err_Handler
         '------ Code for Saving Lines ----'
         SaveVerticleSpreadDetails(sprFinancialPositionandRatioAnalysis_Sheet1, "[Cost - FinancialPositionandRatioAnalysis]")
-        ' The change flag is cleared whenever the save call returns without raising an error.
-        blnDataChange = False
+        ' The change flag is cleared only when the save reports success.
         If blnSaved = True Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -38,6 +38,7 @@ ExitHandler:
         Exit Sub
 err_Handler:
         Call LogError(Err.Description, "frmCostFinancialPositionAndRatioAnalysis_btnSave_Click")
+        MsgBox("Data not Saved")
         Resume ExitHandler
     End Sub
 

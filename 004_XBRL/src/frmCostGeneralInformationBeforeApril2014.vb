@@ -35,7 +35,7 @@ Public Class frmCostGeneralInformationBeforeApril2014
     ''' cell is enough to trigger the prompt. deleteFormStatus runs whether or not the user saves.
     ''' </summary>
     Private Sub frmCostGeneralInformationBeforeApril2014_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 Call btnSave_Click(sender, e)
             End If
@@ -324,6 +324,8 @@ L1:
 
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+            frmValidation.Show()
+            frmValidation.BringToFront()
         Else
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
             frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width = frmValidation.sprvalidation_Sheet1.Columns.Get(1).Width - frmValidation.sprvalidation_Sheet1.Columns.Get(2).Width
@@ -338,11 +340,11 @@ L1:
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
         On Error GoTo L1
-        ' blnDataChange is cleared whether or not the save succeeded, so closing afterwards does
-        ' not prompt again.
+        ' blnDataChange is cleared only when the save succeeded, so closing after a failed save
+        ' prompts again.
         SaveVerticleSpreadSubTableDetail(sprCostAuditor_Sheet1, strFY, strFY, "Cost - CostAuditReportBeforeApril2014", 1)
-        blnDataChange = False
         If blnSaved Then
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -431,12 +433,9 @@ L1:
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, 0).Tag.trim
-            ' Column 1 maps to strFY and column 2 to strPreviousYear. For any other column,
-            ' lblFootNoteFY keeps its previous text.
-            If sprCostAuditor_Sheet1.ActiveColumnIndex = 1 Then
+            ' Every auditor column belongs to the same year, so each maps to strFY.
+            If sprCostAuditor_Sheet1.ActiveColumnIndex >= 1 Then
                 lblFootNoteFY.Text = strFY
-            ElseIf sprCostAuditor_Sheet1.ActiveColumnIndex = 2 Then
-                lblFootNoteFY.Text = strPreviousYear
             End If
             txtFootNote.Text = sprCostAuditor_Sheet1.Cells(sprCostAuditor_Sheet1.ActiveRowIndex, sprCostAuditor_Sheet1.ActiveColumnIndex).Note
         End If

@@ -61,10 +61,10 @@ L1:
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L1
         XBRLCostAudit.SaveVerticleSpreadSubTableDetail(sprTypeOfIndirectTaxesOfCompany_Sheet1, strFY, strFY, "Cost - ReconciliationOfIndirectTaxesDetails2019", 1)
-        ' Clearing the flag here stops FormClosing from asking again after a save.
-        blnDataChange = False
         ' blnSaved is not set in this form, and its value after the save call decides the message.
         If blnSaved = True Then
+            ' Clearing the flag here stops FormClosing from asking again after a save.
+            blnDataChange = False
             MsgBox("Saved Successfully")
         Else
             MsgBox("Data not Saved")
@@ -79,7 +79,7 @@ L1:
 
     Private Sub frmCostReconciliationOfIndirectTaxes2019_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Choosing No closes the form without saving, and the close is never cancelled.
-        If blnDataChange = True Then
+        If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + vbYesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
             End If

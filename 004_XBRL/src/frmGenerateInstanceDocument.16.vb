@@ -287,6 +287,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
 
                                             textWriter.WriteStartElement(strPrefix & ":" & strElementNameVal)
+                                            blnDimensionWrite = True
 
                                             lblStatus2.Text = "Writing Taxonomy Element : " & strElementNameVal
                                             ' Lets the status label repaint during a long write.
@@ -360,7 +361,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
 
-                                                    Dim myBrowser As New WebBrowser
+                                                    Dim myBrowser As WebBrowser = Nothing
                                                     ' A value starting with "{\" is loaded as RTF.
                                                     ' Anything else is loaded as plain text.
                                                     If IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, "", dtData.Rows(lnRow).Item(strColumnName)).ToString.StartsWith("{\") Then
@@ -383,6 +384,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                             ' its own file.
                                                             System.IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", rtbTemp.html)
 
+                                                            myBrowser = New WebBrowser
                                                             myBrowser.Visible = False
 
 
@@ -417,6 +419,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, "", dtData.Rows(lnRow).Item(strColumnName))).Trim))
                                             End Select
                                             textWriter.WriteEndElement()
+                                            blnDimensionWrite = False
 
                                             ' Each written fact is logged with the same TAG id and
                                             ' context id it carries in the document.
