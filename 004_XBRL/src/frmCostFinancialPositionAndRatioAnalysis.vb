@@ -15,6 +15,10 @@ Public Class frmCostFinancialPositionAndRatioAnalysis
         If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Release the form lock only after the optional save, so the save still runs while this
