@@ -136,6 +136,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strPrefix & ":" & strTaxonomyElement)
+                                    blnStartElement = True
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strTaxonomyElement
                                     ' Lets the status label repaint while a long document is being
                                     ' written.
@@ -201,7 +202,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
                                             textWriter.WriteString(strElementValue1)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim x As New WebBrowser
+                                            Dim x As WebBrowser = Nothing
                                             Dim html1 As String
                                             ' Text starting with "{\" is loaded as RTF, and
                                             ' anything else as plain text. An empty disclosure
@@ -222,6 +223,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' The Temp folder must exist under the startup path,
                                                 ' or the write throws into ErrLine.
                                                 If html1 = "" Then
+                                                    x = New WebBrowser
                                                     Dim r As New RTFtoHTML()
                                                     r.rtf = rDisclosure.Rtf
                                                     File.WriteAllText(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", r.html)
@@ -249,6 +251,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(ReplaceSpecialCharacter(CStr(Microsoft.VisualBasic.IIf(IsDBNull(dt.Rows(LabelIndex)(strElementName)), "", dt.Rows(LabelIndex)(strElementName))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
+                                    blnStartElement = False
                                     '================================================================================
                                     ' Add Tagged Element to table
                                     '================================================================================
