@@ -124,7 +124,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 If bolWriteElement = False Then
                                     If IIf(IsDBNull(dtTable.Rows(intRowCount)(strAttribute)), "", dtTable.Rows(intRowCount)(strAttribute)) <> "" Then
                                         Select Case DRALETIX.dtTaxonomy.Select("ElementName='" + strColumnName + "'")(0)("DataType")
-                                            Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                            Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                 ' Numeric values of zero are not written unless the
                                                 ' element is mandatory. Text that Val cannot read
                                                 ' also gives 0 and is skipped.
@@ -313,6 +313,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                 End If
                                             End If
+                                            rtfTemp.Dispose()
                                         Case Else
                                             textWriter.WriteString(DRALETIX.ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRowCount)(strAttribute)), "", dtTable.Rows(intRowCount)(strAttribute))).Trim))
                                     End Select
