@@ -106,9 +106,10 @@ Partial Public Class frmGenerateInstanceDocument
                     Else
                         strElementName = strColumnName
                     End If
+                    strColumnName = dtExcel.Columns(lnColumn).ColumnName
                     ' In the first year of filing, opening values for the current year are not
                     ' written.
-                    If strColumnName.EndsWith("-Opening") And strYearDetail = strFY And chkFirstYearOfFiling.Checked Then
+                    If strColumnName.Replace("*", "").Trim.EndsWith("-Opening") And strYearDetail = strFY And chkFirstYearOfFiling.Checked Then
                         'Skip Opening data
                     Else
                         ' Column names that are not taxonomy elements are skipped, and abstract
@@ -172,7 +173,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         ' text, so the subtraction relies on implicit conversion,
                                         ' and a non-numeric tail raises an error that ends the
                                         ' schedule at ErrProc.
-                                        If strColumnName.EndsWith("-Opening") Or strColumnName.EndsWith("-Brought Forward") Then
+                                        If strColumnName.Replace("*", "").Trim.EndsWith("-Opening") Or strColumnName.Replace("*", "").Trim.EndsWith("-Brought Forward") Then
                                             If strTotalMember = "CompanyTotalIntangibleAssetsMember" Then
                                                 CreateContextReferenceNew("I", Val(Microsoft.VisualBasic.Right(strYearDetail, 4) - 1).ToString, strTableName, strIndexContext, textWriter, strRowName, strAxisPrefix, strMemberElementName, strMemberElementValue, "", "", "", "", "", "", False, "Intangible")
                                                 strContext = "I" & Val(Microsoft.VisualBasic.Right(strYearDetail, 4) - 1).ToString & "-" & strIndexContext
@@ -198,6 +199,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContext & "'").Length <= 0 Then
                                         lnTAG = lnTAG + 1
                                         textWriter.WriteStartElement(strPrefix & ":" & strElementName)
+                                        blnColumn = True
                                         lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                         ' DoEvents lets the status label repaint during a long
                                         ' write, and it also lets other form events run in the
@@ -310,6 +312,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         textWriter.WriteString(IIf(String.IsNullOrEmpty(HTMLData), rDisclosure.Text, HTMLData).ToString)
                                                     End If
                                                 End If
+                                                webBrowserPrint.Dispose()
 
                                             Case Else
                                                 ' Remaining types are written as trimmed text passed
@@ -317,6 +320,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
+                                        blnColumn = False
                                         ' Recording the element, context, table and company lets
                                         ' later rows and schedules detect a repeat.
                                         drTaging = dtElementTaging.NewRow
