@@ -176,6 +176,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' If PeriodType is neither duration nor instant, strContextRef stays
                             ' "" and no contextRef attribute is written.
                             textWriter.WriteStartElement(strRowref & ":" & strElementToSearch)
+                            Elng = True
                             lblStatus2.Text = "Writing Taxonomy Element : " & strElementToSearch
                             ' DoEvents lets the status label repaint during long runs. It also
                             ' lets other UI events run in the middle of writing.
@@ -281,12 +282,14 @@ Partial Public Class frmGenerateInstanceDocument
                                         textWriter.WriteString(IIf(String.IsNullOrEmpty(strText), rDisclosure.Text, strText).ToString())
                                     End If
                                 End If
+                                wbTemp.Dispose()
                             Else
                                 ' All other types are written trimmed, after
                                 ' ReplaceSpecialCharacter.
                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement))).Trim))
                             End If
                             textWriter.WriteEndElement()
+                            Elng = False
 
                             ' Each written fact is logged with its TAG ID and context, so
                             ' dtElementTaging must already have these columns.
