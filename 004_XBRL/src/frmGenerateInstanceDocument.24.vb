@@ -216,7 +216,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
                                             textWriter.WriteString(strData)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim webDocument As New WebBrowser
+                                            Dim webDocument As WebBrowser
 
                                             ' A value starting with "{\" is loaded as RTF.
                                             ' Anything else is loaded as plain text.
@@ -232,6 +232,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 Dim str As String = ConvertToHTML.ConvertToHTMLFile(rDisclosure.Rtf.Trim, chkIncludeBorder.Checked, chkWriteDisclosureWithoutMSWord.Checked).Trim
                                                 If str = "" Then
                                                     Dim objRtf As New RTFtoHTML
+                                                    webDocument = New WebBrowser
 
                                                     objRtf.rtf = rDisclosure.Rtf
                                                     ' lnDisclosure numbers the temporary file, so each
