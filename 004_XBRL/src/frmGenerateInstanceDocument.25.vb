@@ -357,6 +357,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(IIf(String.IsNullOrEmpty(res), rDisclosure.Text, res).ToString)
                                         End If
                                     End If
+                                    wbRTF.Dispose()
 
                                 Case Else
                                     ' This element is written trimmed but without
