@@ -272,7 +272,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                                     Dim strValueFromDB As String
                                     Dim strValueFromHTML As String
-                                    Dim brDisc As New WebBrowser
+                                    Dim brDisc As WebBrowser
 
                                     ' Values starting with "{\" are loaded as RTF, and anything
                                     ' else as plain text. Either way rDisclosure.Rtf then holds
@@ -293,6 +293,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             Dim objRHTML As New RTFtoHTML
                                             objRHTML.rtf = rDisclosure.Rtf
                                             IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRHTML.html)
+                                            brDisc = New WebBrowser
                                             brDisc.Visible = False
                                             brDisc.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                             ' Blocks, while pumping messages, until the page has
