@@ -111,7 +111,7 @@ Partial Public Class frmGenerateInstanceDocument
                 If blnMandetoryFlagFound = False Then
                     If IIf(IsDBNull(dt.Rows(intRow).Item(strColumnName)), "", dt.Rows(intRow).Item(strColumnName)) <> "" Then
                         Select Case dtTaxonomy.Select("ElementName='" & strElementName1 & "'")(0)("DataType")
-                            Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:pureItemType"
+                            Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:pureItemType", "xbrli:pureitemtype"
                                 If Val(IIf(IsDBNull(dt.Rows(intRow).Item(strColumnName)), "", dt.Rows(intRow).Item(strColumnName))) <> 0 Then
                                     blnMandetoryFlagFound = True
                                 End If
@@ -137,7 +137,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' Opening and brought-forward balances belong to the prior year-end, so
                         ' the year is the last four characters of YearDetail minus one. For
                         ' example, "2024" gives 2022+1, that is 2023.
-                        CreateContextReferenceNew("I", Val(Microsoft.VisualBasic.Right(strYearDetail, 4) - 1), strTableName, sContextID, textWriter, strMemberName, strPrefix, sElementMemberCon, strMemberName, strAxis2, sElementMemnerID, "", "", "", "", False, "")
+                        CreateContextReferenceNew("I", Val(Microsoft.VisualBasic.Right(strYearDetail, 4) - 1), strTableName, sContextID, textWriter, strMemberName, strPrefix, strAxis1, sElementMemberCon, strAxis2, sElementMemnerID, "", "", "", "", False, "")
                         ' If no dimensional context ID comes back, the fact falls back to the
                         ' plain year context, for example "I2023" rather than "I2023-<id>".
                         If sContextID = "" Then
@@ -161,6 +161,7 @@ Partial Public Class frmGenerateInstanceDocument
                 End If
 
                 textWriter.WriteStartElement(strElementPrefix & ":" & strElementName1)
+                isFirstElement = True
                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName1
                 ' DoEvents keeps the status label and form responsive while facts are written.
                 Application.DoEvents()
@@ -230,7 +231,7 @@ Partial Public Class frmGenerateInstanceDocument
                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
 
 
-                        Dim wbTB As New WebBrowser
+                        Dim wbTB As WebBrowser
                         ' A value starting with "{\" is loaded as RTF, and anything else as plain
                         ' text. Either way the converter receives rDisclosure.Rtf.
                         If IIf(IsDBNull(dt.Rows(intRow)(strColumnName)) = True, "", dt.Rows(intRow)(strColumnName)).ToString.StartsWith("{\") = True Then
@@ -246,6 +247,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' temp file and loaded in a hidden browser. The browser's DocumentText
                             ' is then written. lnDisclosure keeps the temp file names distinct.
                             If strhtm = "" Then
+                                wbTB = New WebBrowser
                                 Dim ObjRTFtoHTML As New RTFtoHTML
                                 ObjRTFtoHTML.rtf = rDisclosure.Rtf
 
@@ -275,6 +277,7 @@ Partial Public Class frmGenerateInstanceDocument
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(intRow)(strColumnName)) = True, "", dt.Rows(intRow)(strColumnName))).Trim))
                 End Select
                 textWriter.WriteEndElement()
+                isFirstElement = False
 
                 ' Every written fact is recorded with its tag id, context and table for later
                 ' lookup.
