@@ -179,6 +179,7 @@ Partial Public Class frmGenerateInstanceDocument
                     End If
 
                     textWriter.WriteStartElement(strElementPrefix & ":" & strElementName)
+                    bolStartElement = True
                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                     Application.DoEvents()
 
@@ -297,6 +298,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTMLText1), rDisclosure.Text, strHTMLText1).ToString)
                             End If
                         End If
+                        wbrDisclosure.Dispose()
                     Else
                         ' All other types are written as trimmed text passed through
                         ' ReplaceSpecialCharacter.
@@ -304,6 +306,7 @@ Partial Public Class frmGenerateInstanceDocument
                     End If
 
                     textWriter.WriteEndElement()
+                    bolStartElement = False
                     ' Records where each element was tagged: its TAG id, context, source table and
                     ' company.
                     drowDisclosure = dtElementTaging.NewRow
