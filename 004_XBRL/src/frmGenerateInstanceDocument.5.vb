@@ -214,11 +214,13 @@ Partial Public Class frmGenerateInstanceDocument
 
 
         ' The axis must exist in dtTaxonomy with a non-empty Prefix, because the prefix forms the
-        ' dimension name written in the scenario. The message box only shows the axis name and
-        ' does not return.
+        ' dimension name written in the scenario. The message box shows the axis name, and an
+        ' axis missing from dtTaxonomy then returns without writing a context.
         If strAxis1 <> "" Then
             If dtTaxonomy.Select("ElementName='" & strAxis1 & "'").Length = 0 Then
                 MsgBox(strAxis1)
+                strInstanceDurationName = strMemberName & strRowNumber
+                Exit Sub
             End If
 
             If dtTaxonomy.Select("ElementName='" & strAxis1 & "'")(0)("Prefix").ToString() = "" Then
