@@ -68,6 +68,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         For iCategory = 0 To dtShareCapital.Rows.Count - 1
             Dim obj As Object = dtShareCapital.Rows(iCategory).Item("ScheduleName")
+            strTable = ""
             ' Each schedule is recognised either by its bracketed numbered title or by its bare
             ' name. The first matching branch sets the table to read.
             If obj = "[100100] Balance sheet" OrElse obj = "BalanceSheet" Then
