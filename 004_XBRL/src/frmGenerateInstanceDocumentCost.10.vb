@@ -248,6 +248,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                         ' element and context. A repeat is dropped silently, so
                                         ' the first value written wins.
                                         textWriter.WriteStartElement(strElementPrefix & ":" & strColumnName)
+                                        blnStartBusinessTag = True
                                         textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString())
                                         ' Precision depends on the data type: percent 4, decimal
                                         ' and pure 3, per-share INF. Monetary, integer and share
@@ -325,8 +326,6 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                             Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
 
-                                                Dim myBrowser As New WebBrowser ' Declare the webbrowser component
-
                                                 'Add Code to Write Disclosure
                                                 If IIf(IsDBNull(dt.Rows(i).Item(strtaxonomyElement)), "", dt.Rows(i).Item(strtaxonomyElement)).ToString.StartsWith("{\") Then
                                                     rDisclosure.Rtf = IIf(IsDBNull(dt.Rows(i).Item(strtaxonomyElement)), "", dt.Rows(i).Item(strtaxonomyElement))
@@ -345,6 +344,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     ' Temp folder must already exist.
                                                     Dim CleanHtml1 As String = ConvertToHTML.ConvertToHTMLFile(rDisclosure.Rtf.Trim, chkIncludeBorder.Checked, chkWriteDisclosureWithoutMSWord.Checked).Trim
                                                     If CleanHtml1 = "" Then
+                                                        Dim myBrowser As New WebBrowser ' Declare the webbrowser component
                                                         Dim objrtf2html As New RTFtoHTML
                                                         objrtf2html.rtf = rDisclosure.Rtf
                                                         System.IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objrtf2html.html)
@@ -375,6 +375,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i).Item(strtaxonomyElement)), "", dt.Rows(i).Item(strtaxonomyElement))).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
+                                        blnStartBusinessTag = False
                                         ' Recording the fact lets later calls skip the same
                                         ' element in the same context.
                                         drnewrowTagging = dtElementTaging.NewRow
