@@ -64,8 +64,12 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Next
 
         ' Each Select takes row (0), so a row must exist for every element name read here. Without
-        ' one, the indexing fails and the field keeps its value from an earlier click. A DBNull
+        ' one, the indexing fails and the field stays empty. A DBNull
         ' amount becomes an empty string.
+        strCYStartDate = ""
+        strCYEndDate = ""
+        strPYStartDate = ""
+        strPYEndDate = ""
         If dtGeneralInfoCost.Rows.Count > 0 Then
 
             strCYStartDate = IIf(IsDBNull(dtGeneralInfoCost.Select("ElementName='DateOfStartOfReportingPeriod'")(0).Item("CYAmount")), "", dtGeneralInfoCost.Select("ElementName='DateOfStartOfReportingPeriod'")(0).Item("CYAmount"))
@@ -260,9 +264,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
         If IsDate(strCYStartDate) Then
 
             ' The two date checks are exclusive: a valid start date writes exactly one of the
-            ' auditor schedules, and an unparseable or empty date writes neither. CDate reads the
-            ' cutoff literal with the current culture's date format.
-            If CDate(strCYStartDate) >= CDate("01/04/2014") Then
+            ' auditor schedules, and an unparseable or empty date writes neither. The cutoff is
+            ' 1 April 2014 in any culture.
+            If CDate(strCYStartDate) >= New Date(2014, 4, 1) Then
                 lblStatus.Text = "Please wait checking and writing [100300] General details of cost auditor"
                 WriteScheduleDetailsWithoutMember("Cost - CostAuditReport2015", "GeneralDetailsOfCostAuditorAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfCostAuditorTable", strFY, 0)
             End If
@@ -272,7 +276,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
         ''FY Date Condition 
         If IsDate(strCYStartDate) Then
 
-            If CDate(strCYStartDate) < CDate("01/04/2014") Then
+            If CDate(strCYStartDate) < New Date(2014, 4, 1) Then
                 lblStatus.Text = "Please wait checking and writing [100300a]General details of cost auditor for period prior to 01-APR-2014"
                 WriteScheduleDetailsWithoutMember("Cost - CostAuditReportBeforeApril2014", "GeneralDetailsOfCostAuditorAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfCostAuditorTable", strFY, 0)
             End If
