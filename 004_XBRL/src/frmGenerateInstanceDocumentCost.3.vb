@@ -355,7 +355,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         End If
                         textWriter.WriteString(strBooleanValue)
                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                        Dim wbDisclosure As New System.Windows.Forms.WebBrowser
+                        Dim wbDisclosure As System.Windows.Forms.WebBrowser
 
                         ' Values starting with "{\" are loaded as RTF and others as plain text.
                         ' Either way, the HTML below is built from rDisclosure.Rtf.
@@ -380,6 +380,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                 ' disclosure gets its own file name.
                                 System.IO.File.WriteAllText(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRtfPipeFile.html)
 
+                                wbDisclosure = New System.Windows.Forms.WebBrowser
                                 wbDisclosure.Visible = False
                                 wbDisclosure.Navigate(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                 ' Messages are pumped until the page reports Complete. This call
