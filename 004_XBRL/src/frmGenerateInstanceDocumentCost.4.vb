@@ -377,6 +377,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                     End If
                                 End If
+                                objWebBrowser.Dispose()
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))))
                         End Select
@@ -403,7 +404,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             If chkFirstYearOfFiling.Checked Then Continue For
-                            CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                            CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
                             lnContextref = "I" & Strings.Right(strPreviousYear, 4)
                         ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
@@ -1063,6 +1064,8 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
 ' Both GoTo SkipThisElement and Continue For move on to the next row.
 SkipThisElement:
+            If rt IsNot Nothing Then rt.Dispose()
+            If rtPY IsNot Nothing Then rtPY.Dispose()
 
         Next
 
