@@ -191,14 +191,14 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                         If strAxis1 = "IdentificationOfManufacturedProductOrServiceAxis" And strTableName <> "Cost - RelatedPartyTransactions2015" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ManufacturedProductOrServiceDomain", "")
-                        ElseIf strAxis1 = "IdentificationDetailsForProductOrServiceAxis" And strTableName = "Cost - RelatedPartyTransactions2015" Then
+                        ElseIf strAxis1 = "IdentificationOfManufacturedProductOrServiceAxis" And strTableName = "Cost - RelatedPartyTransactions2015" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ProductOrServiceCodeDomain", "")
                         End If
 
-                        If strAxis2 = "IdentificationDetailsForProductOrActivityAxis" Then
+                        If strAxis1 = "IdentificationDetailsForProductOrActivityAxis" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ProductOrActivityEightDigitCodeDomain", "")
                         End If
-                        If strAxis2 = "IdentificationDetailsForProductOrServiceAxis" Then
+                        If strAxis1 = "IdentificationDetailsForProductOrServiceAxis" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ProductOrServiceCodeDomain", "")
                         End If
 
@@ -400,9 +400,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         ElseIf strAxis2 = "IdentificationOfProductOrActivityGroupAxis" And strTableName = "Cost - RelatedPartyTransactions" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ProductOrActivityEightDigitCodeDomain", "")
                         End If
-                        If strAxis2 = "IdentificationOfManufacturedProductOrServiceAxis" And strTableName <> "Cost - RelatedPartyTransactions" Then
+                        If strAxis2 = "IdentificationOfManufacturedProductOrServiceAxis" And strTableName <> "Cost - RelatedPartyTransactions2015" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ManufacturedProductOrServiceDomain", "")
-                        ElseIf strAxis2 = "IdentificationOfManufacturedProductOrServiceAxis" And strTableName = "Cost - RelatedPartyTransactions" Then
+                        ElseIf strAxis2 = "IdentificationOfManufacturedProductOrServiceAxis" And strTableName = "Cost - RelatedPartyTransactions2015" Then
                             textWriter.WriteStartElement(strPrefix + "-par:ProductOrServiceCodeDomain", "")
                         End If
 
