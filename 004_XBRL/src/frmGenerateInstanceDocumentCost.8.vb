@@ -349,6 +349,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                     myDr = dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextId & "'")
                                     If myDr.Length <= 0 Then
                                         textWriter.WriteStartElement(strPrefix & ":" & strElementName)
+                                        blnIsStartElement = True
                                         textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                                         ' Types not listed here get no decimals attribute.
                                         ' Monetary, integer and shares facts take the caller's
@@ -469,6 +470,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     End If
 
                                                 End If
+                                                brwDesc.Dispose()
 
                                             Case Else
                                                 ' Strings and any other type are trimmed and passed
@@ -477,6 +479,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dtMainType.Rows(intRow).Item(strRefName)), "", dtMainType.Rows(intRow).Item(strRefName)).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
+                                        blnIsStartElement = False
                                         ' Every written fact is recorded with its context so that
                                         ' later rows and schedules skip the same element and
                                         ' context pair. The record must be added only after
