@@ -204,6 +204,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                   If dtElementTaging.Select("ElementName ='" & strCurrentElement & "' And ContextRefence ='" & strContextReference & "'").Length > 0 Then GoTo NextFld
 
                   textWriter.WriteStartElement(strElement & ":" & strCurrentElement)
+                  blnFlag = True
                   textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
 
                   ' Types not listed here, such as date, text and boolean, get no decimals
@@ -309,10 +310,12 @@ Partial Public Class frmGenerateInstanceDocumentCost
                               textWriter.WriteString(IIf(String.IsNullOrEmpty(strTemp1), rDisclosure.Text(), strTemp1).ToString)
                            End If
                         End If
+                        browser.Dispose()
                      Case Else
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)(strColumnName)), "", dt.Rows(i)(strColumnName))).Trim))
                   End Select
                   textWriter.WriteEndElement()
+                  blnFlag = False
                   ' Records the fact so a later write of the same element and context is skipped.
                   dtr = dtElementTaging.NewRow
                   dtr("ElementName") = strCurrentElement
