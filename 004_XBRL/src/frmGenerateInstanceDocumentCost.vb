@@ -104,6 +104,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         Else
                             strElementName = strElementNameFromDT
                         End If
+                        strElementName = strElementName.Replace("'", "''")
 
 
                         ' The year a footnote attaches to depends on the original suffix. If strFY
@@ -246,6 +247,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         Else
                             strElementName = strElementNameFromDT
                         End If
+                        strElementName = strElementName.Replace("'", "''")
 
 
                         If strElementNameFromDT.EndsWith("-Opening") Then
@@ -381,6 +383,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 L0:
         Exit Sub
 L1:
+        ErrorString = Err.Description
         MsgBox(ErrorString, MsgBoxStyle.Critical)
         LogError(Err.Description, "")
         Resume L0
