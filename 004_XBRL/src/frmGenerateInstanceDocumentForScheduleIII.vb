@@ -128,7 +128,7 @@ Partial Public Class frmGenerateInstanceDocument
                     If blnFlag = False Then
                         If IIf(IsDBNull(dtData.Rows(rowCount)(strFieldName)), "", dtData.Rows(rowCount)(strFieldName)) <> "" Then
                             Select Case dtTaxonomy.Select("ElementName='" & strElementName & "'")(0)("DataType")
-                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                     ' Val returns 0 for non-numeric text, so such values count as
                                     ' zero here.
                                     If Val(IIf(IsDBNull(dtData.Rows(rowCount)(strFieldName)), "", dtData.Rows(rowCount)(strFieldName))) <> 0 Then
@@ -187,6 +187,7 @@ Partial Public Class frmGenerateInstanceDocument
                             End If
                         End If
                         textWriter.WriteStartElement(strNamespace & ":" & strElementName)
+                        blnAttributeWritten = True
                         textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                         ' Monetary and share facts take the caller's decimals. Percentages use 4,
                         ' decimal and pure use 2, and per-share uses INF.
@@ -286,12 +287,14 @@ Partial Public Class frmGenerateInstanceDocument
                                         textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTML), rDisclosure.Text, strHTML).ToString)
                                     End If
                                 End If
+                                bwebHeader.Dispose()
                             Case Else
                                 ' Other types are written as trimmed text after special-character
                                 ' replacement.
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dtData.Rows(rowCount)(strFieldName)), "", dtData.Rows(rowCount)(strFieldName)).Trim))
                         End Select
                         textWriter.WriteEndElement()
+                        blnAttributeWritten = False
                         ' Each fact is logged with its element, tag id, context, table and
                         ' company.
                         drElementTaging = dtElementTaging.NewRow
