@@ -27,10 +27,12 @@ Partial Public Class frmImportFromExcellNew
 
         ' The delete and the select below share one filter, so the select always returns an empty
         ' table. It is run only to get the column schema for NewRow and to give the command
-        ' builder an insert statement. The delete is its own command, so if da.Update fails later,
-        ' the old rows for this company, year and report type are already gone.
+        ' builder an insert statement. The delete runs in the same transaction as da.Update, so if
+        ' anything fails before the commit, the old rows for this company, year and report type are kept.
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [NotesSegmentReportingDetailsOfPrimarySegment] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmd As New SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -44,6 +46,7 @@ Partial Public Class frmImportFromExcellNew
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
 
+        da.SelectCommand.Transaction = tran
         da.Fill(ds, "NotesSegmentReportingDetailsOfPrimarySegment")
         dt = ds.Tables("NotesSegmentReportingDetailsOfPrimarySegment")
 
@@ -99,8 +102,15 @@ Partial Public Class frmImportFromExcellNew
         ' before Update is called. The builder created on this line is replaced by the next one.
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
 
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
         ' This is set only after Update succeeds. An exception earlier leaves blnUploadStatus at
         ' whatever value it had before; it is not reset to False here.
         blnUploadStatus = True
