@@ -37,11 +37,13 @@ Partial Public Class frmImportFromExcellNew
             DRALETIX.cnDraleTix.Open()
         End If
 
-        ' This delete runs on its own, outside any transaction. If a later step throws, the
-        ' period's old rows are already gone and nothing is inserted in their place.
+        ' The delete, select and update run in one transaction. If a later step throws, the
+        ' transaction is rolled back and the period's old rows are kept.
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Try
         DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID = @CompanyID" & _
                              " And FY = @FY And ReportType = @ReportType"
-        Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' A Nothing year is sent as an empty string, so the delete and select match rows whose FY
         ' is '' rather than none at all.
@@ -58,6 +60,7 @@ Partial Public Class frmImportFromExcellNew
         SqlDA.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         SqlDA.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         SqlDA.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
+        SqlDA.SelectCommand.Transaction = trn
         SqlDA.Fill(ds, "DetailsOfGeneralInformation")
         DtDetailOfGeneralInformation = ds.Tables("DetailsOfGeneralInformation")
 
@@ -109,8 +112,13 @@ Partial Public Class frmImportFromExcellNew
         ' Every row in the table was added in the loop, so Update issues only INSERTs. If no rows
         ' were added, nothing is written.
         SqlDA.Update(DtDetailOfGeneralInformation)
+        trn.Commit()
         ' This is set only after Update returns. An exception anywhere above leaves it unchanged.
         blnUploadStatus = True
+        Catch
+            trn.Rollback()
+            Throw
+        End Try
 
     End Sub
 
@@ -208,11 +216,13 @@ Partial Public Class frmImportFromExcellNew
         End If
 
         DRALETIX.StrSql = "Delete From [DetailsOfSignatoriesDirector] Where CompanyID = @CompanyID" & _
-                             " And FY = @FY And ReportType = @ReportType"
+                             " And FY = @FY And ReportType = @ReportType" & _
+                             " And YearDetail = @YearDetail"
         Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         cmd.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
+        cmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
         cmd.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [DetailsOfSignatoriesDirector] Where CompanyID = @CompanyID" & _
@@ -286,11 +296,13 @@ Partial Public Class frmImportFromExcellNew
         End If
 
         DRALETIX.StrSql = "Delete From [DetailsOfSignatoriesDirector] Where CompanyID = @CompanyID" & _
-                             " And FY = @FY And ReportType = @ReportType"
+                             " And FY = @FY And ReportType = @ReportType" & _
+                             " And YearDetail = @YearDetail"
         Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
-        cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strPreviousYear, ""))
+        cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         cmd.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
+        cmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         cmd.ExecuteNonQuery()
 
         ' YearDetail is part of the filter here, unlike the current-year director select.
