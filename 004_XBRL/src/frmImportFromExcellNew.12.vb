@@ -12,14 +12,17 @@ Partial Public Class frmImportFromExcellNew
         End If
         '______Delete if old value exisit Disclosuredirectorreport___________
 
+        Dim trDisclosureDirectorReport As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [DisclosuresDirectorReport] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & ""
-        Dim cmdDisclosuredirectorReport As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim cmdDisclosuredirectorReport As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix, trDisclosureDirectorReport)
         cmdDisclosuredirectorReport.Parameters.AddWithValue("@FY", strFY)
         cmdDisclosuredirectorReport.ExecuteNonQuery()
         '______Fill Disclosuredirectorreport table variable_____________
         StrSql = "Select * From [DisclosuresDirectorReport] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & ""
         DaDisclosureDirectorReport = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         DaDisclosureDirectorReport.SelectCommand.Parameters.AddWithValue("@FY", strFY)
+        DaDisclosureDirectorReport.SelectCommand.Transaction = trDisclosureDirectorReport
         ' After the delete this select returns no rows, but Fill still loads the table's columns,
         ' so NewRow and the command builder have a schema to work from.
         DaDisclosureDirectorReport.Fill(DsDisclosureDirectorReport, "DisclosuresDirectorReport")
@@ -66,7 +69,14 @@ Partial Public Class frmImportFromExcellNew
         '_______________________________________________________________________________
         Dim cbDisclosureDirectorReport As SqlClient.SqlCommandBuilder = New SqlClient.SqlCommandBuilder
         cbDisclosureDirectorReport = New SqlClient.SqlCommandBuilder(DaDisclosureDirectorReport)
+        DaDisclosureDirectorReport.InsertCommand = cbDisclosureDirectorReport.GetInsertCommand()
+        DaDisclosureDirectorReport.InsertCommand.Transaction = trDisclosureDirectorReport
         DaDisclosureDirectorReport.Update(DtDisclosureDirectorReport)
+        trDisclosureDirectorReport.Commit()
+        Catch
+        trDisclosureDirectorReport.Rollback()
+        Throw
+        End Try
         ' Only reached when every row is inserted, so an exception leaves the flag unchanged.
         blnUploadStatus = True
     End Sub
