@@ -26,7 +26,10 @@ Partial Public Class frmImportFromExcellNew
 
         ' Each click starts its own Excel instance. Anything that leaves the method after this
         ' point has to quit it, or the process stays running.
+        wb = Nothing
+        Sheet = Nothing
         excel = New Excel.Application
+        Try
         wb = excel.Workbooks.Open(txtPath.Text)
         ' Application.Sheets refers to the active workbook. Activating wb makes the count check
         ' and every Sheets.Item call below read this file.
@@ -808,6 +811,17 @@ Partial Public Class frmImportFromExcellNew
         releaseObject(excel)
         releaseObject(wb)
         releaseObject(Sheet)
+        Catch
+            If wb IsNot Nothing Then
+                wb.Saved = True
+                wb.Close()
+            End If
+            excel.Quit()
+            releaseObject(excel)
+            If wb IsNot Nothing Then releaseObject(wb)
+            If Sheet IsNot Nothing Then releaseObject(Sheet)
+            Throw
+        End Try
     End Sub
 
 End Class
