@@ -15,16 +15,19 @@ Partial Public Class frmImportFromExcellNew
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' Closing brackets are doubled so the table name stays one bracketed identifier. The
-        ' delete commits on its own, so an error later in this method leaves no rows for this
-        ' company, year and report type.
+        ' delete runs in a transaction that is committed only after Update, so an error later in
+        ' this method keeps the existing rows for this company, year and report type.
+        Dim trnImport As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType =" & intNatureOfReport.ToString
-        Dim cmdTable As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdTable As New SqlCommand(StrSql, cnDraleTix, trnImport)
         cmdTable.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdTable.ExecuteNonQuery()
         ' This runs after the delete, so the table comes back empty and Update only inserts the
         ' sheet rows. Select * also gives the command builder the columns and key it needs.
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType =" & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trnImport
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.Fill(ds, strTableName)
         dtPayment = ds.Tables(strTableName)
@@ -51,6 +54,11 @@ Partial Public Class frmImportFromExcellNew
         ' added rows.
         cmdPayment = New SqlCommandBuilder(adp)
         adp.Update(dtPayment)
+        trnImport.Commit()
+        Catch
+            trnImport.Rollback()
+            Throw
+        End Try
         ' Set only after Update succeeds. Any earlier exception leaves it unchanged.
         blnUploadStatus = True
     End Sub
