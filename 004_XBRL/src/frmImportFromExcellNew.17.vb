@@ -36,12 +36,14 @@ Partial Public Class frmImportFromExcellNew
 
         Me.Label2.Text = "Importing Data " & strTableName & ".........."
 
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         ' The delete runs before the select. The select therefore returns no rows and only
-        ' supplies the schema, and every row added below is an insert. Nothing wraps these steps
-        ' in a transaction. If anything fails before the final Update, the old entries are already
-        ' gone and nothing new is stored.
+        ' supplies the schema, and every row added below is an insert. A transaction wraps these
+        ' steps, so if anything fails before the final Update, the delete is rolled back.
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         cmd = New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         ' For the current year, YearDetail and FY both take strFY. A Nothing year is sent as an
         ' empty string.
         cmd.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
@@ -87,17 +89,17 @@ Partial Public Class frmImportFromExcellNew
         da = New SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
+        da.SelectCommand.Transaction = tran
 
         da.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
         Dim RowCount As Integer = 0
 
-        ' With intLastRow left at 0, every row of the worksheet is scanned, not just the used
-        ' range.
+        ' With intLastRow left at 0, rows are scanned up to the last row of the used range.
         If intLastRow > 0 Then
             RowCount = intLastRow
         Else
-            RowCount = Sheet.Rows.Count
+            RowCount = Sheet.UsedRange.Row + Sheet.UsedRange.Rows.Count - 1
         End If
 
         Dim colCount As Integer = intLastCol
@@ -203,10 +205,17 @@ Partial Public Class frmImportFromExcellNew
         ' The builder attached to da generates the INSERT used by Update. All rows were added
         ' after an empty fill, so Update issues only inserts.
         Dim Xmlda As New SqlCommandBuilder(da)
+        da.InsertCommand = Xmlda.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
 
         da.Update(dt)
+        tran.Commit()
         ' This is set only when Update completes. An exception leaves the flag unchanged.
         blnUploadStatus = True
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
     End Sub
 
 
@@ -237,10 +246,13 @@ Partial Public Class frmImportFromExcellNew
 
         Me.Label2.Text = "Importing Data " & strTableName & ".........."
 
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         ' The delete clears only the prior-year slice (YearDetail = strPreviousYear) under the
         ' current FY.
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         cmd = New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         cmd.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         cmd.ExecuteNonQuery()
@@ -249,6 +261,7 @@ Partial Public Class frmImportFromExcellNew
         da = New SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        da.SelectCommand.Transaction = tran
 
         da.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
@@ -340,9 +353,16 @@ Partial Public Class frmImportFromExcellNew
 
         Dim XMlbuilder As New SqlCommandBuilder
         Dim Xmlda As New SqlCommandBuilder(da)
+        da.InsertCommand = Xmlda.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
 
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
 
     End Sub
 #End Region
@@ -374,7 +394,7 @@ Partial Public Class frmImportFromExcellNew
 
         Dim dr As DataRow
         Dim intRowCounter, intColCounter As Integer
-        Dim strMaterialIndividualIntangibleAssetsMember As String
+        Dim strMaterialIndividualIntangibleAssetsMember As String = String.Empty
 
         Dim regularExpressionMatch As Regex = New Regex("\s")
         Dim regularExpressionMatch1 As Regex = New Regex(" ")
@@ -386,8 +406,7 @@ Partial Public Class frmImportFromExcellNew
             dr("ReportType") = intNatureOfReport
 
             ' A blank column 2 reuses the member from the row above, so merged or grouped cells
-            ' repeat down the block. If the first row's column 2 is blank, the value is Nothing
-            ' and the Replace below throws.
+            ' repeat down the block. If the first row's column 2 is blank, the member is empty.
             If Sheet.Cells(intRowCounter, 2).Text.ToString <> "" Then
                 strMaterialIndividualIntangibleAssetsMember = Sheet.Cells(intRowCounter, 2).Text.ToString
             End If
@@ -442,7 +461,7 @@ Partial Public Class frmImportFromExcellNew
 
         Dim dr As DataRow
         Dim intRowCounter, intColCounter As Integer
-        Dim strMaterialIndividualIntangibleAssetsMember As String
+        Dim strMaterialIndividualIntangibleAssetsMember As String = String.Empty
 
         Dim regularExpressionMatch As Regex = New Regex("\s")
         Dim regularExpressionMatch1 As Regex = New Regex(" ")

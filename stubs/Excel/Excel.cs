@@ -277,6 +277,8 @@ namespace Microsoft.Office.Interop.Excel
         object this[object RowIndex, object ColumnIndex] { get; set; }
         Range Range(object Cell1, object Cell2 = null);
         Range Rows { get; }
+        /// <summary>Row number of the range's top-left cell, 1-based.</summary>
+        int Row { get; }
         /// <summary>Number of rows for a Rows range, number of cells otherwise.</summary>
         int Count { get; }
         /// <summary>Raw value of the top-left cell; dates come back as Date.</summary>
@@ -341,6 +343,8 @@ namespace Microsoft.Office.Interop.Excel
         }
 
         public Range Rows => new CellRange(Sheet, Row1, Col1, Row2, Col2, true);
+
+        public int Row => Row1;
 
         public int Count
         {
