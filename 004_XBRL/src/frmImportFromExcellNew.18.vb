@@ -16,10 +16,13 @@ Partial Public Class frmImportFromExcellNew
         Dim dt As New DataTable
         Dim cmd As New SqlClient.SqlCommand
         Label2.Text = "Importing Data " + strTableName + ".........."
+        Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         ' Rows are keyed by FY and YearDetail together. This import uses strPreviousYear as
         ' YearDetail, so it does not delete the current-year rows of the same FY.
         strSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         cmd = New SqlClient.SqlCommand(strSql, cnDraleTix)
+        cmd.Transaction = tran
         ' A Nothing value would leave the parameter unsupplied and the command would fail. An
         ' empty string keeps the command valid.
         cmd.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
@@ -29,6 +32,7 @@ Partial Public Class frmImportFromExcellNew
         ' supplies only the schema. Every row added below is new, so Update issues inserts only.
         strSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlClient.SqlDataAdapter(strSql, cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         da.Fill(ds, "InTangible")
@@ -80,7 +84,14 @@ Partial Public Class frmImportFromExcellNew
         ' Update is called.
         Dim Sqlcmd As New SqlClient.SqlCommandBuilder
         Sqlcmd = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = Sqlcmd.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
     End Sub
     ''' <summary>
     ''' Imports current-year tangible asset additional information. YearDetail is strFY here, so
@@ -263,7 +274,7 @@ Partial Public Class frmImportFromExcellNew
             End If
             ' Removes all whitespace, not only at the ends, so "Plant and Machinery" becomes
             ' "PlantandMachinery".
-            ClassesOfTangibleAssetsAxis = rgx.Replace(ClassesOfTangibleAssetsAxis, String.Empty)
+            ClassesOfTangibleAssetsAxis = rgx.Replace(If(ClassesOfTangibleAssetsAxis, String.Empty), String.Empty)
             ClassesOfTangibleAssetsAxis = rgx1.Replace(ClassesOfTangibleAssetsAxis, String.Empty)
             ClassesOfTangibleAssetsAxis = ClassesOfTangibleAssetsAxis.Trim
             ' Only sheets named exactly TangibleAssets or IntangibleAssets fill the label columns.
