@@ -47,7 +47,7 @@ Partial Public Class frmImportFromExcellNew
                     " AdditionalDepreciationOnRevaluedAmountOfTangibleAssetsDisclosedSeparatelyIfMaterial, TangibleAssetsCarryingAmountOfAssetsRetiredFromActiveUse, " &
                     " AmountOfReductionOrIncreaseToTangibleAssetsDueToRevaluationOfAssetsOrReductionOfCapitalAsApplicableExplanatoryTextBlock, DateOfSuchReductionOrIncreaseToTangibleAssetsExplanatoryTextBlock, " &
                     " DescriptionOfExistenceOfRestrictionsOnTitleTangibleAssets, TangibleAssetsPurchasedOnHirePurchase, TangibleAssetsJointlyOwnedByEnterpriseAndAccountedForOnProRataBasis, " &
-                    " ExpenditureIncurredOnAccountOfTangibleAssetsInCourseOfConstructionOrAcquisition From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @FY"
+                    " ExpenditureIncurredOnAccountOfTangibleAssetsInCourseOfConstructionOrAcquisition From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         Else
             StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         End If
@@ -58,7 +58,7 @@ Partial Public Class frmImportFromExcellNew
         dt = ds.Tables("Tangible")
         Dim intMemberCount As Integer
         intMemberCount = 1
-        Dim strNewMemberName, strNewSubMember As String
+        Dim strNewMemberName As String = String.Empty, strNewSubMember As String
         Dim rgx As New Regex("\s")
         Dim rgx1 As New Regex(" ")
         For RowNo = intRowIndex To intLastRow
