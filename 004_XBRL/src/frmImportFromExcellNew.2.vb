@@ -125,9 +125,12 @@ Partial Public Class frmImportFromExcellNew
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' Existing rows for this company and FY are deleted first, so a re-import replaces the
         ' products instead of appending duplicates.
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         Dim cmd As SqlCommand
         cmd = New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         ' A Nothing FY is sent as an empty string, so the parameter always has a value.
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.ExecuteNonQuery()
@@ -135,6 +138,7 @@ Partial Public Class frmImportFromExcellNew
         ' below is therefore sent as an INSERT.
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         DadEntity = New SqlDataAdapter(StrSql, cnDraleTix)
+        DadEntity.SelectCommand.Transaction = tran
         DadEntity.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         DadEntity.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
@@ -156,10 +160,10 @@ Partial Public Class frmImportFromExcellNew
                     dr("ITCNumberOfProduct") = Trim(Sheet.Cells(rowIndex, 1).value)
                     dr("DescriptionOfProductOrServices") = Trim(Sheet.Cells(rowIndex, 2).value)
                     dr("UnitOfMeasurementOfPrincipalProductOrServices") = Trim(Sheet.Cells(rowIndex, 3).value)
-                    ' Val reads only the leading number, e.g. "1,200" gives 1, "12abc" gives 12
-                    ' and "abc" gives 0.
-                    dr("TurnoverOfPrincipalProductOrServices") = Val(Trim(Sheet.Cells(rowIndex, 4).value))
-                    dr("QuantityOfPrincipalProductOrServices") = Val(Trim(Sheet.Cells(rowIndex, 5).value))
+                    ' Thousands separators are removed first, then Val reads only the leading
+                    ' number, e.g. "1,200" gives 1200, "12abc" gives 12 and "abc" gives 0.
+                    dr("TurnoverOfPrincipalProductOrServices") = Val(Replace(Trim(Sheet.Cells(rowIndex, 4).value), ",", ""))
+                    dr("QuantityOfPrincipalProductOrServices") = Val(Replace(Trim(Sheet.Cells(rowIndex, 5).value), ",", ""))
                     ' ReportType takes the current intNatureOfReport, which ImportDocumentInfo
                     ' sets. If products are imported first, the previous value is used.
                     dr("ReportType") = intNatureOfReport
@@ -173,6 +177,11 @@ Partial Public Class frmImportFromExcellNew
         Dim cmdBld As New SqlCommandBuilder
         cmdBld = New SqlCommandBuilder(DadEntity)
         DadEntity.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
         blnUploadStatus = True
     End Sub
 
@@ -185,13 +194,17 @@ Partial Public Class frmImportFromExcellNew
             cnDraleTix.Open()
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         Dim cmd As SqlCommand
         cmd = New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.ExecuteNonQuery()
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         DadEntity = New SqlDataAdapter(StrSql, cnDraleTix)
+        DadEntity.SelectCommand.Transaction = tran
         DadEntity.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         DadEntity.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
@@ -276,6 +289,11 @@ Partial Public Class frmImportFromExcellNew
         Dim cmdBld As New SqlCommandBuilder
         cmdBld = New SqlCommandBuilder(DadEntity)
         DadEntity.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
         blnUploadStatus = True
     End Sub
 
