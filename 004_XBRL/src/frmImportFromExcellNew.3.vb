@@ -27,10 +27,12 @@ Partial Public Class frmImportFromExcellNew
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' The table name is bracketed with "]" doubled so it stays a single identifier. The key
-        ' values go in as parameters. This delete runs at once and separately from the Update at
-        ' the end of the method.
+        ' values go in as parameters. This delete runs in a transaction that is committed only
+        ' after the Update at the end of the method.
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim objCommand As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim objTrans As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
+        Dim objCommand As New SqlClient.SqlCommand(StrSql, cnDraleTix, objTrans)
         objCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         objCommand.Parameters.AddWithValue("@FY", strFY)
         objCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -40,6 +42,7 @@ Partial Public Class frmImportFromExcellNew
         ' for NewRow and the statement the command builder derives the insert from.
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         Objad = New SqlDataAdapter(StrSql, cnDraleTix)
+        Objad.SelectCommand.Transaction = objTrans
         Objad.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         Objad.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         Objad.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -115,7 +118,9 @@ Partial Public Class frmImportFromExcellNew
                 If strElementname = "" Then
                     Exit While
                 Else
-                    If UCase(Strings.Right(strElementname, 8)) <> "ABSTRACT" Or UCase(Strings.Right(strElementname, 9)) <> "TEXTBLOCK" Then
+                    ' Abstract rows are headings and are skipped. TextBlock rows carry the note's text
+                    ' and are stored like any other value row.
+                    If UCase(Strings.Right(strElementname, 8)) <> "ABSTRACT" Then
                         Objdr = Objdt.NewRow()
 
                         Objdr("CompanyID") = intCompanyID
@@ -241,7 +246,7 @@ Partial Public Class frmImportFromExcellNew
                                 Objdr("PYAmount") = IIf(CType(Sheet.Cells(intCount, 4), Microsoft.Office.Interop.Excel.Range).Value = Nothing, "", CType(Sheet.Cells(intCount, 4), Microsoft.Office.Interop.Excel.Range).Value)
                             End If
                         End If
-                        If Sheet.Name = "Earnings Per Share" And strElementname = "ProfitLossForPeriod-Total" Then
+                        If Sheet.Name = "Earnings Per Share" And strElementname = "ProfitLossForPeriodTotal" Then
                             If IIf(CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Value = Nothing, "", CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Value).ToString() <> "" Then
                                 Objdr("CYAmount") = IIf(CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Value = Nothing, "", CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Value)
 
@@ -271,14 +276,14 @@ Partial Public Class frmImportFromExcellNew
                         ' A cell comment on column B becomes FootNotesCY, and one on column C
                         ' becomes FootNotesPY.
                         If CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Comment IsNot Nothing Then
-                            If CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Comment.ToString() <> "System.__ComObject" Then
-                                Objdr("FootNotesCY") = CStr(IIf(CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Comment))
+                            If CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Comment.Text() <> "" Then
+                                Objdr("FootNotesCY") = CType(Sheet.Cells(intCount, 2), Microsoft.Office.Interop.Excel.Range).Comment.Text()
                             End If
 
                         End If
                         If CType(Sheet.Cells(intCount, 3), Microsoft.Office.Interop.Excel.Range).Comment IsNot Nothing Then
-                            If CType(Sheet.Cells(intCount, 3), Microsoft.Office.Interop.Excel.Range).Comment.ToString() <> "System.__ComObject" Then
-                                Objdr("FootNotesPY") = CStr(IIf(CType(Sheet.Cells(intCount, 3), Microsoft.Office.Interop.Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(intCount, 3), Microsoft.Office.Interop.Excel.Range).Comment))
+                            If CType(Sheet.Cells(intCount, 3), Microsoft.Office.Interop.Excel.Range).Comment.Text() <> "" Then
+                                Objdr("FootNotesPY") = CType(Sheet.Cells(intCount, 3), Microsoft.Office.Interop.Excel.Range).Comment.Text()
                             End If
                         End If
 
@@ -356,8 +361,8 @@ Partial Public Class frmImportFromExcellNew
                             Objdr("ReportType") = intNatureOfReport
                             ' Footnotes are always assigned, with an empty string when the cell
                             ' has no comment.
-                            Objdr("FootNotesCY") = CStr(IIf(CType(Sheet.Cells(intCount, 5), Microsoft.Office.Interop.Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(intCount, 5), Microsoft.Office.Interop.Excel.Range).Comment))
-                            Objdr("FootNotesPY") = CStr(IIf(CType(Sheet.Cells(intCount, 6), Microsoft.Office.Interop.Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(intCount, 6), Microsoft.Office.Interop.Excel.Range).Comment))
+                            Objdr("FootNotesCY") = If(CType(Sheet.Cells(intCount, 5), Microsoft.Office.Interop.Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(intCount, 5), Microsoft.Office.Interop.Excel.Range).Comment.Text())
+                            Objdr("FootNotesPY") = If(CType(Sheet.Cells(intCount, 6), Microsoft.Office.Interop.Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(intCount, 6), Microsoft.Office.Interop.Excel.Range).Comment.Text())
 
                             Objdt.Rows.Add(Objdr)
 
@@ -374,9 +379,16 @@ Partial Public Class frmImportFromExcellNew
         ' Every row is in the Added state, so Update issues only inserts. The builder derives them
         ' from the adapter's select.
         Dim cmdbd2 As New SqlCommandBuilder(Objad)
+        Objad.InsertCommand = cmdbd2.GetInsertCommand()
+        Objad.InsertCommand.Transaction = objTrans
         Objad.Update(Objdt)
+        objTrans.Commit()
         ' This flag is reached only if Update returns without throwing.
         blnUploadStatus = True
+        Catch
+            objTrans.Rollback()
+            Throw
+        End Try
 
     End Sub
 End Class

@@ -498,6 +498,9 @@ namespace Microsoft.Office.Interop.Excel
 
         public override string ToString() => _text;
 
+        /// <summary>The note's text.</summary>
+        public string Text() => _text;
+
         // CStr(comment) goes through IConvertible in the VB runtime.
         TypeCode IConvertible.GetTypeCode() => TypeCode.String;
         string IConvertible.ToString(IFormatProvider provider) => _text;
