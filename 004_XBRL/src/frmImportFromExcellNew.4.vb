@@ -30,11 +30,13 @@ Inherits System.Windows.Forms.Form
             cnDraleTix.Open()
         End If
 
-        ' The delete runs before any cell is read, and no transaction joins it to the later
-        ' insert. If reading or saving the sheet throws, the old rows are gone and none of the new
-        ' rows are written.
+        Dim trnCYDebunture As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
+        ' The delete runs before any cell is read, and one transaction joins it to the later
+        ' insert. If reading or saving the sheet throws, the transaction is rolled back and the
+        ' old rows stay.
         StrSql = "Delete From [DetailsOfEveryClassOfDebenture] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        Dim cmdCYDeleteDebunture As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdCYDeleteDebunture As SqlCommand = New SqlCommand(StrSql, cnDraleTix, trnCYDebunture)
         cmdCYDeleteDebunture.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdCYDeleteDebunture.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdCYDeleteDebunture.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -50,6 +52,7 @@ Inherits System.Windows.Forms.Form
         daCYDetailsOfEveryClassOfDebunture.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daCYDetailsOfEveryClassOfDebunture.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         daCYDetailsOfEveryClassOfDebunture.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        daCYDetailsOfEveryClassOfDebunture.SelectCommand.Transaction = trnCYDebunture
         daCYDetailsOfEveryClassOfDebunture.Fill(dsCYDetailsOfEveryClassOfDebunture, "DetailsOfEveryClassOfDebenture")
         tbCYDetailsOfEveryClassOfDebunture = dsCYDetailsOfEveryClassOfDebunture.Tables("DetailsOfEveryClassOfDebenture")
 
@@ -106,6 +109,11 @@ Inherits System.Windows.Forms.Form
         cmdCYDebunture = New SqlCommandBuilder(daCYDetailsOfEveryClassOfDebunture)
         ' Every row in the table was added in the loop, so Update issues only inserts.
         daCYDetailsOfEveryClassOfDebunture.Update(tbCYDetailsOfEveryClassOfDebunture)
+        trnCYDebunture.Commit()
+        Catch
+            trnCYDebunture.Rollback()
+            Throw
+        End Try
 
         ' Set only when Update returns without an exception. A failure leaves the flag as it was.
         blnUploadStatus = True
@@ -219,7 +227,7 @@ Inherits System.Windows.Forms.Form
         End If
 
 
-        ' As with debentures, the delete commits before any row is read. A failure later in the
+        ' As with previous-year debentures, the delete commits before any row is read. A failure later in the
         ' method leaves no rows for this key.
         StrSql = "Delete From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         Dim cmdCYDeleteClassOfShareCapital As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
