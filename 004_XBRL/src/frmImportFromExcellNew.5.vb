@@ -20,10 +20,13 @@ Partial Public Class frmImportFromExcellNew
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
-        ' The delete runs before the sheet is read. If any later step throws, the stored rows for
-        ' this company, year and report type are already gone and nothing replaces them.
+        Dim trnDetailsCapital As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
+        ' The delete runs before the sheet is read. If any later step throws, the transaction is
+        ' rolled back and the stored rows for this company, year and report type are kept.
         StrSql = "Delete From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         Dim SqlCmDelDetailsCapital As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        SqlCmDelDetailsCapital.Transaction = trnDetailsCapital
         SqlCmDelDetailsCapital.Parameters.AddWithValue("@FY", If(strFY, ""))
         SqlCmDelDetailsCapital.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
         SqlCmDelDetailsCapital.ExecuteNonQuery()
@@ -34,6 +37,7 @@ Partial Public Class frmImportFromExcellNew
         SqlDaDetailsCapital = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         SqlDaDetailsCapital.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         SqlDaDetailsCapital.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+        SqlDaDetailsCapital.SelectCommand.Transaction = trnDetailsCapital
         SqlDaDetailsCapital.Fill(DsDetailsOfCapital, "DetailsOfEveryClassOfShareCapitalAddBalanceSheet")
         DtDetailsOfCapital = DsDetailsOfCapital.Tables("DetailsOfEveryClassOfShareCapitalAddBalanceSheet")
 
@@ -94,7 +98,14 @@ Partial Public Class frmImportFromExcellNew
         ' The builder must be attached to the adapter before Update runs, because it derives the
         ' INSERT statement from the Select's columns.
         sqlCmDetailsCapitalBuilder = New SqlClient.SqlCommandBuilder(SqlDaDetailsCapital)
+        SqlDaDetailsCapital.InsertCommand = sqlCmDetailsCapitalBuilder.GetInsertCommand()
+        SqlDaDetailsCapital.InsertCommand.Transaction = trnDetailsCapital
         SqlDaDetailsCapital.Update(DtDetailsOfCapital)
+        trnDetailsCapital.Commit()
+        Catch
+            trnDetailsCapital.Rollback()
+            Throw
+        End Try
         ' Set only after Update returns. An exception anywhere earlier leaves the flag unchanged.
         blnUploadStatus = True
     End Sub
