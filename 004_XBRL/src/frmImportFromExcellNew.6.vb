@@ -25,10 +25,12 @@ Partial Public Class frmImportFromExcellNew
 			cnDraleTix.Open()
 		End If
 
+		Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+		Try
 		'Delete old Details of Raw Material of Company for PY
 		StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
 
-		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
 		cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
 		' If(..., String.Empty) keeps a Nothing year from reaching AddWithValue, which would leave
 		' the parameter without a value.
@@ -45,6 +47,7 @@ Partial Public Class frmImportFromExcellNew
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+		sqlAdptr.SelectCommand.Transaction = tran
 		sqlAdptr.Fill(ds, "DetailsOfRawMaterialConsumed")
 		dt = ds.Tables("DetailsOfRawMaterialConsumed")
 		Dim intTotalrecord, i As Integer, drNewRow As DataRow
@@ -85,6 +88,11 @@ Partial Public Class frmImportFromExcellNew
 		' stay a single-table query that returns the columns assigned in the loop.
 		cb = New SqlClient.SqlCommandBuilder(sqlAdptr)
 		sqlAdptr.Update(dt)
+		tran.Commit()
+		Catch
+			tran.Rollback()
+			Throw
+		End Try
 		' This is set only after Update returns. Nothing here sets it back to False, so an
 		' exception leaves the earlier value.
 		blnUploadStatus = True
@@ -110,9 +118,11 @@ Partial Public Class frmImportFromExcellNew
 			cnDraleTix.Open()
 		End If
 
+		Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+		Try
 		'Delete old Details of Amalgamation of Company
 		StrSql = "Delete From [Notes DetailsOfAmalgamation] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
 		cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
 		cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
 		cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -125,6 +135,7 @@ Partial Public Class frmImportFromExcellNew
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+		sqlAdptr.SelectCommand.Transaction = tran
 		sqlAdptr.Fill(ds, "Notes DetailsOfAmalgamation")
 		dt = ds.Tables("Notes DetailsOfAmalgamation")
 
@@ -167,6 +178,11 @@ Partial Public Class frmImportFromExcellNew
 		Dim cb As New SqlClient.SqlCommandBuilder
 		cb = New SqlClient.SqlCommandBuilder(sqlAdptr)
 		sqlAdptr.Update(dt)
+		tran.Commit()
+		Catch
+			tran.Rollback()
+			Throw
+		End Try
 		blnUploadStatus = True
 
 		blnUploadStatus = True
@@ -190,12 +206,14 @@ Partial Public Class frmImportFromExcellNew
 			cnDraleTix.Open()
 		End If
 
+		Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+		Try
 		'Delete Existing data of company for same corporate identity for current year
 		StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
 		' Current-year and previous-year related-party rows share one table and are told apart
 		' only by YearDetail. It is strFY here and strPreviousYear in the previous-year import, so
 		' deleting by YearDetail leaves the other year's rows in place.
-		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
 		cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
 		cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
 		cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -210,6 +228,7 @@ Partial Public Class frmImportFromExcellNew
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
 		' "DetailsOfRelatedParty" is only the DataSet table name. Update writes to the table named
 		' in the select.
+		sqlAdptr.SelectCommand.Transaction = tran
 		sqlAdptr.Fill(ds, "DetailsOfRelatedParty")
 		dt = ds.Tables("DetailsOfRelatedParty")
 
@@ -251,6 +270,11 @@ Partial Public Class frmImportFromExcellNew
 		Dim cb As New SqlClient.SqlCommandBuilder
 		cb = New SqlClient.SqlCommandBuilder(sqlAdptr)
 		sqlAdptr.Update(dt)
+		tran.Commit()
+		Catch
+			tran.Rollback()
+			Throw
+		End Try
 		blnUploadStatus = True
 	End Sub
 #End Region
@@ -270,9 +294,11 @@ Partial Public Class frmImportFromExcellNew
 			cnDraleTix.Open()
 		End If
 
+		Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+		Try
 		'Delete old Details of Related Party
 		StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+		Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
 		cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
 		cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
 		cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -286,6 +312,7 @@ Partial Public Class frmImportFromExcellNew
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
 		sqlAdptr.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+		sqlAdptr.SelectCommand.Transaction = tran
 		sqlAdptr.Fill(ds, "DetailsOfRelatedParty")
 		dt = ds.Tables("DetailsOfRelatedParty")
 
@@ -327,6 +354,11 @@ Partial Public Class frmImportFromExcellNew
 		Dim cb As New SqlClient.SqlCommandBuilder
 		cb = New SqlClient.SqlCommandBuilder(sqlAdptr)
 		sqlAdptr.Update(dt)
+		tran.Commit()
+		Catch
+			tran.Rollback()
+			Throw
+		End Try
 		blnUploadStatus = True
 	End Sub
 #End Region
