@@ -7,7 +7,7 @@ Partial Public Class frmImportFromExcellNew
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' This replaces the company's subsidiary rows for strFY with the rows of the active sheet.
+    ''' This replaces the company's subsidiary rows for strFY and this report type with the rows of the active sheet.
     ''' Sheet, intCompanyID, strFY, intNatureOfReport and dtLabelDefination must be set before it is
     ''' called.
     ''' </summary>
@@ -27,16 +27,16 @@ Partial Public Class frmImportFromExcellNew
             cnDraleTix.Open()
         End If
 
-        ' This delete filters on company and year only, so rows of every report type for that year
-        ' are removed, while the associate and joint venture imports also filter on ReportType.
-        StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
+        ' This delete filters on company, year and ReportType, like the associate and joint venture
+        ' imports.
+        StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim SqlCmd As New SqlCommand(StrSql, cnDraleTix)
         SqlCmd.Parameters.AddWithValue("@FY", strFY)
         SqlCmd.ExecuteNonQuery()
 
         ' This runs right after the delete, so it normally returns no rows. It is needed for the
         ' table schema used by NewRow and for the command builder.
-        StrSql = "Select * From [NoteSubsidiaryInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
+        StrSql = "Select * From [NoteSubsidiaryInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         cmdExcel = New SqlDataAdapter(StrSql, cnDraleTix)
         cmdExcel.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         cmdExcel.Fill(ds, "SubsidiaryInformation")
