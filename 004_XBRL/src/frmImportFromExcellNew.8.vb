@@ -29,6 +29,8 @@ Partial Public Class frmImportFromExcellNew
         End If
 
         'Cash Flow and BalanceSheet Statement - Detail of Balances With Foreign Banks  
+        Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail =@YearDetail"
         ' The delete runs first, so the select below returns no rows. Every row added afterwards
         ' is then inserted as new, rather than added on top of an earlier upload.
@@ -39,6 +41,7 @@ Partial Public Class frmImportFromExcellNew
         ' Current-year rows carry the financial year itself in YearDetail. The PY import puts the
         ' previous year here, so neither import deletes the other's rows.
         cmd.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        cmd.Transaction = tran
         cmd.ExecuteNonQuery()
 
         StrSql = "Select * From [NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail =@YearDetail"
@@ -46,6 +49,7 @@ Partial Public Class frmImportFromExcellNew
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        da.SelectCommand.Transaction = tran
         ' Filling after the delete yields an empty table whose only use is to supply the column
         ' schema for NewRow.
         da.Fill(ds, "NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank")
@@ -93,7 +97,14 @@ Partial Public Class frmImportFromExcellNew
         ' The builder bound to da generates the INSERT command that Update uses for the rows added
         ' in the loop.
         builder = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = builder.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
 
         ' Set only when every step above has completed. An exception leaves the flag as it was.
         blnUploadStatus = True
