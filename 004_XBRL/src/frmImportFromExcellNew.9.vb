@@ -30,9 +30,11 @@ Partial Public Class frmImportFromExcellNew
 
         ' Clearing the period first means the Select below returns no rows, so the filled table
         ' serves only as the column schema and every row added here is inserted as new. The delete
-        ' runs on its own, so if the load below fails, the period is left with no rows.
+        ' runs in one transaction with the load, so if the load below fails, the period keeps its rows.
+        Dim trnXBRL As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        Dim cmdTmpXBRL As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim cmdTmpXBRL As New SqlClient.SqlCommand(StrSql, cnDraleTix, trnXBRL)
         cmdTmpXBRL.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' A parameter whose value is Nothing is treated by SqlClient as not supplied and makes the
         ' command fail, so a missing year is sent as an empty string.
@@ -43,6 +45,7 @@ Partial Public Class frmImportFromExcellNew
 
         StrSql = "Select * From [NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         dtaCYDetailsOfNotesOtherDisclosures = New SqlDataAdapter(StrSql, cnDraleTix)
+        dtaCYDetailsOfNotesOtherDisclosures.SelectCommand.Transaction = trnXBRL
         dtaCYDetailsOfNotesOtherDisclosures.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         dtaCYDetailsOfNotesOtherDisclosures.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         dtaCYDetailsOfNotesOtherDisclosures.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -91,7 +94,14 @@ Partial Public Class frmImportFromExcellNew
         ' The builder bound to the adapter supplies the InsertCommand that Update needs for the
         ' added rows. Without it, Update throws on the first added row.
         cb = New SqlCommandBuilder(dtaCYDetailsOfNotesOtherDisclosures)
+        dtaCYDetailsOfNotesOtherDisclosures.InsertCommand = cb.GetInsertCommand()
+        dtaCYDetailsOfNotesOtherDisclosures.InsertCommand.Transaction = trnXBRL
         dtaCYDetailsOfNotesOtherDisclosures.Update(dtCYDetailsOfNotesOtherDisclosures)
+        trnXBRL.Commit()
+        Catch
+            trnXBRL.Rollback()
+            Throw
+        End Try
 
         ' This is reached only if the delete, fill and update all completed without throwing.
         blnUploadStatus = True
