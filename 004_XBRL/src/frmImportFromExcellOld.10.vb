@@ -21,10 +21,11 @@ Partial Public Class frmImportFromExcellOld
         End If
 
         ' The delete runs before the select, so the select returns no rows and Update inserts only
-        ' what the sheet holds. The delete takes effect at once and is not undone if a later step
-        ' fails.
+        ' what the sheet holds. The delete and the inserts share one transaction, which is rolled
+        ' back if a later step fails.
+        Dim tran As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
         DRALETIX.StrSql = "Delete From [NotesSegmentReportingDetailsOfPrimarySegment] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        Dim CmdDelete As New System.Data.SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim CmdDelete As New System.Data.SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         CmdDelete.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         CmdDelete.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         CmdDelete.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -37,6 +38,7 @@ Partial Public Class frmImportFromExcellOld
         Da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         Da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
+        Da.SelectCommand.Transaction = tran
         Da.Fill(Ds, "NotesSegmentReportingDetailsOfPrimarySegment")
         DtExcelTable = Ds.Tables("NotesSegmentReportingDetailsOfPrimarySegment")
         For intRow = 4 To Sheet.Rows.Count
@@ -75,10 +77,12 @@ Partial Public Class frmImportFromExcellOld
         Dim cb As New System.Data.SqlClient.SqlCommandBuilder
         cb = New System.Data.SqlClient.SqlCommandBuilder(Da)
         Da.Update(DtExcelTable)
+        tran.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         Errors.LogError(Err.Description, "PanelSegment_BtnPrimarySave_Click")
         Resume Exit_Handler
     End Sub
