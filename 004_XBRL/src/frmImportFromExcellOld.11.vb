@@ -16,14 +16,17 @@ Partial Public Class frmImportFromExcellOld
 
         Dim dtNotesSegmentReportingDetailsOfSecondarySegment As New DataTable, DrNoteDetails As DataRow
         Dim daNotesSegmentReportingDetailsOfSecondarySegment As SqlClient.SqlDataAdapter, dsNotes As New DataSet()
+        Dim trnImport As SqlClient.SqlTransaction = Nothing
 
         ' The shared connection is replaced only when Closed or Broken. In any other state it is
         ' reused as it is.
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then DRALETIX.cnDraleTix = New SqlClient.SqlConnection(DRALETIX.strRegConnectionString) : DRALETIX.cnDraleTix.Open()
-        ' The delete runs and commits on its own before any sheet row is read. If a later step
-        ' raises an error, the handler only logs and exits, so the key is left with no rows.
+        ' The delete runs inside a transaction that commits only after Update. If a later step
+        ' raises an error, the handler logs and rolls it back, so the earlier rows are kept.
+        trnImport = DRALETIX.cnDraleTix.BeginTransaction()
         DRALETIX.StrSql = "Delete From [NotesSegmentReportingDetailsOfSecondarySegment] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString() & " And YearDetail = @YearDetail"
         Dim cmdSegmentDetail As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        cmdSegmentDetail.Transaction = trnImport
         ' If() sends an empty string when the year is Nothing, so the parameter always carries a
         ' value.
         cmdSegmentDetail.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, "")) : cmdSegmentDetail.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
@@ -33,6 +36,7 @@ Partial Public Class frmImportFromExcellOld
         ' schema that NewRow and the command builder need.
         DRALETIX.StrSql = "Select * From [NotesSegmentReportingDetailsOfSecondarySegment] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString() & " And YearDetail = @YearDetail"
         daNotesSegmentReportingDetailsOfSecondarySegment = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        daNotesSegmentReportingDetailsOfSecondarySegment.SelectCommand.Transaction = trnImport
         daNotesSegmentReportingDetailsOfSecondarySegment.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, "")) : daNotesSegmentReportingDetailsOfSecondarySegment.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         daNotesSegmentReportingDetailsOfSecondarySegment.Fill(dsNotes, "NotesSegmentReportingDetailsOfSecondarySegment")
         dtNotesSegmentReportingDetailsOfSecondarySegment = dsNotes.Tables("NotesSegmentReportingDetailsOfSecondarySegment")
@@ -74,7 +78,10 @@ Partial Public Class frmImportFromExcellOld
         ' select. With the select empty, every row in the table is newly added and Update issues
         ' inserts only.
         cb = New SqlClient.SqlCommandBuilder(daNotesSegmentReportingDetailsOfSecondarySegment)
+        daNotesSegmentReportingDetailsOfSecondarySegment.InsertCommand = cb.GetInsertCommand()
+        daNotesSegmentReportingDetailsOfSecondarySegment.InsertCommand.Transaction = trnImport
         daNotesSegmentReportingDetailsOfSecondarySegment.Update(dtNotesSegmentReportingDetailsOfSecondarySegment)
+        trnImport.Commit()
         blnUploadStatus = True
 
 Exit_Handler:
@@ -82,6 +89,7 @@ Exit_Handler:
 Err_Handler:
         ' The label logged is the save button's name, not this method's.
         Call LogError(Err.Description, "PanelSegment2_BtnSecondarySave_Click")
+        If Not trnImport Is Nothing AndAlso Not trnImport.Connection Is Nothing Then trnImport.Rollback()
         Resume Exit_Handler
     End Sub
 
