@@ -27,22 +27,24 @@ Partial Public Class frmImportFromExcellOld
 
         ''''' For Importing Previous Year Data
         StrSql = "Delete From [DetailsOfSignatoriesDirector] Where CompanyID = @CompanyID And FY = @FY" & _
-                    " And ReportType = @ReportType"
-        Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+                    " And ReportType = @ReportType And YearDetail = @YearDetail"
+        Dim trnImport As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmd As New SqlCommand(StrSql, cnDraleTix, trnImport)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' AddWithValue with Nothing would leave the parameter without a value and the command
         ' would fail. An empty string is passed instead, which matches no rows.
-        cmd.Parameters.AddWithValue("@FY", If(strPreviousYear, ""))
+        cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-        ' The delete runs on its own command, before any insert and outside any transaction. If a
-        ' later step fails, the handler only logs the error, so the old rows stay deleted and no
-        ' new rows are written.
+        cmd.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+        ' The delete runs before any insert, inside the same transaction as the inserts. If a
+        ' later step fails, the handler rolls the transaction back, so the old rows stay in place.
         cmd.ExecuteNonQuery()
         StrSql = "Select * From [DetailsOfSignatoriesDirector] Where CompanyID = @CompanyID And FY = @FY" & _
                 " And ReportType = @ReportType And YearDetail = @YearDetail"
         daDetailsOfSignaturies = New SqlDataAdapter(StrSql, cnDraleTix)
         daDetailsOfSignaturies.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
-        daDetailsOfSignaturies.SelectCommand.Parameters.AddWithValue("@FY", If(strPreviousYear, ""))
+        daDetailsOfSignaturies.SelectCommand.Transaction = trnImport
+        daDetailsOfSignaturies.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daDetailsOfSignaturies.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         daDetailsOfSignaturies.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
         ' The filter covers only rows the delete has just removed, so this returns no rows. The
@@ -88,14 +90,18 @@ Partial Public Class frmImportFromExcellOld
         ' The builder attaches itself to the adapter and must exist before Update. Update then
         ' sends one INSERT for each row added in the loop.
         cb = New SqlCommandBuilder(daDetailsOfSignaturies)
+        cb.GetInsertCommand().Transaction = trnImport
         daDetailsOfSignaturies.Update(dtDetailsOfSignaturies)
-        ' This is reached only when the update succeeds. Any error skips it, and nothing in this
-        ' method resets the flag to False.
+        trnImport.Commit()
+        ' This is reached only when the update succeeds. Any error skips it, and the handler
+        ' resets the flag to False.
         blnUploadStatus = True
 Err_Exit:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "PanelSignatoriesDisclosures_BtnDetailSave_Click")
+        blnUploadStatus = False
+        If Not trnImport Is Nothing AndAlso Not trnImport.Connection Is Nothing Then trnImport.Rollback()
         Resume Err_Exit
     End Sub
 
@@ -257,7 +263,8 @@ Err_Handler:
         ' All rows for this company, year and report type are replaced by the sheet's contents.
         StrSql = "Delete From [DisclosuresAuditorsReport] Where CompanyID = @CompanyID And FY = @FY" & _
                     " And ReportType = @ReportType"
-        Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        Dim trnImport As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmd As New SqlCommand(StrSql, cnDraleTix, trnImport)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -268,6 +275,7 @@ Err_Handler:
         daAuditorsReport.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         daAuditorsReport.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daAuditorsReport.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+        daAuditorsReport.SelectCommand.Transaction = trnImport
         daAuditorsReport.Fill(dsAuditorsReport, "DisclosuresAuditorsReport")
         'Add Details mannually
         dtAuditorsReport = dsAuditorsReport.Tables("DisclosuresAuditorsReport")
@@ -287,11 +295,11 @@ Err_Handler:
                 drAuditorsReport("CompanyID") = intCompanyID
                 drAuditorsReport("FY") = strFY
                 drAuditorsReport("ElementName") = strElementNameForImportFY
-                ' This lookup assumes every non-abstract element has a business rule row. If none
-                ' exists, (0) raises an error and the handler ends the import with nothing saved,
-                ' after the delete has already run.
-                If dtBusinessRule.Select("ElementName ='" & strElementNameForImportFY.Replace("'", "''") & "'")(0)("DataType") = "decimal" _
-                            Or dtBusinessRule.Select("ElementName ='" & strElementNameForImportFY.Replace("'", "''") & "'")(0)("DataType") = "monetary" Then
+                ' This looks up the element's business rule row. If none exists, the value is
+                ' stored as for a non-numeric element.
+                Dim drRule() As DataRow = dtBusinessRule.Select("ElementName ='" & strElementNameForImportFY.Replace("'", "''") & "'")
+                If drRule.Length > 0 AndAlso (drRule(0)("DataType") = "decimal" _
+                            Or drRule(0)("DataType") = "monetary") Then
                     ' Value2 returns the underlying cell value without Excel's display formatting.
                     ' For decimal and monetary elements, thousands separators are removed, so
                     ' "1,25,000" becomes "125000".
@@ -309,12 +317,16 @@ Err_Handler:
 
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(daAuditorsReport)
+        cb.GetInsertCommand().Transaction = trnImport
         daAuditorsReport.Update(dtAuditorsReport)
+        trnImport.Commit()
         blnUploadStatus = True
 Err_Exit:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "FrmDisclosuresAuditorsReport_btnSave_Click")
+        blnUploadStatus = False
+        If Not trnImport Is Nothing AndAlso Not trnImport.Connection Is Nothing Then trnImport.Rollback()
         Resume Err_Exit
 
     End Sub
@@ -368,9 +380,10 @@ Err_Handler:
                 drDirectorsReport("FY") = strFY
                 drDirectorsReport("ElementName") = strElementNameForImportFY
                 ' This follows the same business rule lookup as the auditors' report. An element
-                ' missing from dtBusinessRule stops the import after the delete.
-                If dtBusinessRule.Select("ElementName='" & strElementNameForImportFY.Replace("'", "''") & "'")(0)("DataType") = "decimal" _
-                            Or dtBusinessRule.Select("ElementName='" & strElementNameForImportFY.Replace("'", "''") & "'")(0)("DataType") = "monetary" Then
+                ' missing from dtBusinessRule is stored as for a non-numeric element.
+                Dim drRule() As DataRow = dtBusinessRule.Select("ElementName='" & strElementNameForImportFY.Replace("'", "''") & "'")
+                If drRule.Length > 0 AndAlso (drRule(0)("DataType") = "decimal" _
+                            Or drRule(0)("DataType") = "monetary") Then
                     drDirectorsReport("CYAmount") = Replace(Trim(CType(Sheet.Cells(ir, 2), Microsoft.Office.Interop.Excel.Range).Value2), ",", "")
                 Else
                     drDirectorsReport("CYAmount") = Trim(CType(Sheet.Cells(ir, 2), Microsoft.Office.Interop.Excel.Range).Value2)
