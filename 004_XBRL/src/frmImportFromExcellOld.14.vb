@@ -8,12 +8,13 @@ Partial Public Class frmImportFromExcellOld
     Inherits System.Windows.Forms.Form
 
     Private Sub ImportDirector(ByVal strTableName As String, ByVal intIndex As Int16)
-        ' Any failure is logged and the sub returns without setting blnUploadStatus. Rows already
-        ' deleted stay deleted, because the delete and the insert share no transaction.
+        ' Any failure is logged and the sub returns without setting blnUploadStatus. The delete and
+        ' the insert share one transaction, so a failure leaves the existing rows in place.
         On Error GoTo err_Renamed
         Dim objDataSet As New DataSet
         Dim objDataTable As New DataTable
         Dim objSqlDataAdapter As SqlDataAdapter
+        Dim trans As SqlTransaction = Nothing
         ' A closed or broken shared connection is replaced with a new one from
         ' strRegConnectionString before use.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -23,7 +24,8 @@ Partial Public Class frmImportFromExcellOld
 
         Label2.Text = "Importing Data " + strTableName + ".........."
         StrSql = "Delete From [" + strTableName + "] Where CompanyID =" + intCompanyID.ToString + " And FY = @FY And ReportType =" + intNatureOfReport.ToString
-        Dim cmdCommandforDelete As New SqlCommand(StrSql, cnDraleTix)
+        trans = cnDraleTix.BeginTransaction()
+        Dim cmdCommandforDelete As New SqlCommand(StrSql, cnDraleTix, trans)
         ' A Nothing FY is sent as an empty string, because a parameter whose value is Nothing is
         ' not sent and the command then fails.
         cmdCommandforDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
@@ -34,6 +36,7 @@ Partial Public Class frmImportFromExcellOld
         StrSql = "Select * From [" + strTableName + "] Where CompanyID =" + intCompanyID.ToString + " And FY = @FY And ReportType =" + intNatureOfReport.ToString
         objSqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
         objSqlDataAdapter.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        objSqlDataAdapter.SelectCommand.Transaction = trans
 
         objSqlDataAdapter.Fill(objDataSet, strTableName)
         objDataTable = objDataSet.Tables(strTableName)
@@ -61,12 +64,15 @@ Partial Public Class frmImportFromExcellOld
         ' Binding the builder to the adapter generates the INSERT that Update uses. Every row here
         ' is in the Added state, so Update inserts each one.
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSqlDataAdapter)
+        builder1.GetInsertCommand().Transaction = trans
         objSqlDataAdapter.Update(objDataTable)
+        trans.Commit()
         blnUploadStatus = True
 nextstep:
         Exit Sub
 err_Renamed:
         LogError(Err.Description, "frmImportFromExcel _ ImportDirector")
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Resume nextstep
     End Sub
     Private Sub ImportManager(ByVal strTableName As String, ByVal intIndex As Int16)
