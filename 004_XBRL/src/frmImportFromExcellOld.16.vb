@@ -28,6 +28,7 @@ Partial Public Class frmImportFromExcellOld
         Dim strFieldName As String
 
         Dim blnContinue As Boolean
+        Dim trn As SqlTransaction = Nothing
 
         ' A closed or broken shared connection is replaced with a new one, not reopened in place.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -35,13 +36,15 @@ Partial Public Class frmImportFromExcellOld
             cnDraleTix.Open()
         End If
 
+        trn = cnDraleTix.BeginTransaction()
+
         Label2.Text = "Importing Data " & strTableName & ".........."
 
         ' Clears this company's rows for the previous year, FY and report type before reloading.
         ' The table name is bracketed and any "]" is doubled so the name stays one identifier.
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
 
-        Cmd1 = New SqlCommand(StrSql, cnDraleTix)
+        Cmd1 = New SqlCommand(StrSql, cnDraleTix, trn)
         Cmd1.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' A missing year or FY is matched as an empty string rather than passed as Nothing.
         Cmd1.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
@@ -56,6 +59,7 @@ Partial Public Class frmImportFromExcellOld
 
 
         Da = New SqlDataAdapter(StrSql, cnDraleTix)
+        Da.SelectCommand.Transaction = trn
         Da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         Da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         Da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -120,8 +124,8 @@ Partial Public Class frmImportFromExcellOld
                 If blnContinue = False Then
                     Dataro = Dt.NewRow
                     Dataro("CompanyID") = intCompanyID
-                    Dataro("FY") = strFY
-                    Dataro("YearDetail") = strPreviousYear
+                    Dataro("FY") = If(strFY, "")
+                    Dataro("YearDetail") = If(strPreviousYear, "")
                     Dataro("ReportType") = intNatureOfReport
 
                     rowHeading = intRowHeader
@@ -236,12 +240,12 @@ Partial Public Class frmImportFromExcellOld
                     Next
                 End If
                 ' On the share capital sheet, a label ending in "*" keeps the marker. Opening or
-                ' closing rows store the label as typed, with apostrophes still doubled; others
+                ' closing rows store the label as typed; others
                 ' get " *" appended, e.g. "Equityshares *".
                 If Sheet.Name = "DisclOfClassesOfShareCapital" Then
                     If UCase(Microsoft.VisualBasic.Right(strFlow, 1)) = "*" Then
                         If UCase(Microsoft.VisualBasic.Right(strField, 7)) = "OPENING" Or UCase(Microsoft.VisualBasic.Right(strField, 7)) = "CLOSING" Then
-                            strField = strFlow
+                            strField = Replace(strFlow, "''", "'")
                         Else
                             strField = strField & " *"
                         End If
@@ -328,15 +332,19 @@ Partial Public Class frmImportFromExcellOld
         ' The builder derives the INSERT from the adapter's select. Every row here was added, so
         ' Update only inserts.
         Cmdbuilder = New SqlCommandBuilder(Da)
+        Da.InsertCommand = Cmdbuilder.GetInsertCommand()
+        Da.InsertCommand.Transaction = trn
         Da.Update(Dt)
+        trn.Commit()
         ' Set only after a successful Update. An error leaves blnUploadStatus as it was.
         blnUploadStatus = True
 
 L0:
         Exit Sub
-' Any error lands here after the delete may already have run. Update is skipped, so this year's
-' rows for the table stay removed until a later import succeeds.
+' Any error lands here after the delete may already have run. The transaction is rolled back, so
+' this year's rows for the table are kept as they were.
 L1:
+        If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         ' Shows the loop bounds lRow and lCol, not the cell being read when the error occurred.
         MessageBox.Show("row " & lRow & " col " & lCol)
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
