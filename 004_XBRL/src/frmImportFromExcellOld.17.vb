@@ -39,13 +39,16 @@ Partial Public Class frmImportFromExcellOld
             cnDraleTix.Open()
         End If
 
+        Dim trnImport As SqlTransaction = Nothing
+
         Label2.Text = "Importing Data " & strTableName & ".........."
 
         ' Removing the existing rows first means a re-import replaces the year instead of adding
         ' duplicates. @FY is bound to both YearDetail and FY, so only rows where both equal strFY
         ' are removed.
         StrSql = "Delete From [" & strTableName & "] Where CompanyID = @CompanyID And YearDetail = @FY And FY = @FY And ReportType = @ReportType"
-        Dim cmDel As New SqlCommand(StrSql, cnDraleTix)
+        trnImport = cnDraleTix.BeginTransaction()
+        Dim cmDel As New SqlCommand(StrSql, cnDraleTix, trnImport)
         cmDel.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmDel.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         cmDel.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -56,6 +59,7 @@ Partial Public Class frmImportFromExcellOld
         StrSql = "Select * From [" & strTableName & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @FY"
 
         sqlDaGetAll = New SqlDataAdapter(StrSql, cnDraleTix)
+        sqlDaGetAll.SelectCommand.Transaction = trnImport
         sqlDaGetAll.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         sqlDaGetAll.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         sqlDaGetAll.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -94,7 +98,7 @@ Partial Public Class frmImportFromExcellOld
                     strValue = Regex.Replace(strValue, "[^A-Z^a-z^0-9]", "")
                 End If
 
-                If UCase(Strings.Right(strValue, 8)) <> "ABSTRACT" Or UCase(Strings.Right(strValue, 9)) <> "TEXTBLOCK" Then
+                If UCase(Strings.Right(strValue, 8)) <> "ABSTRACT" And UCase(Strings.Right(strValue, 9)) <> "TEXTBLOCK" Then
                     If NewRow = False Then
                         dRow = dtGetAll.NewRow
                         dRow("CompanyID") = intCompanyID
@@ -228,11 +232,11 @@ Partial Public Class frmImportFromExcellOld
                         If Sheet.Name = "DisclOfClassesOfShareCapital" Then
 
                             ' For labels ending in "*", OPENING and CLOSING rows keep the raw
-                            ' label, with quotes still doubled from the filter escaping. Other
+                            ' label, with the filter escaping of quotes undone. Other
                             ' rows get " *" appended to the element name.
                             If UCase(Strings.Right(strElementValue, 1)) = "*" Then
                                 If UCase(Strings.Right(strValue, 7)) = "OPENING" Or UCase(Strings.Right(strValue, 7)) = "CLOSING" Then
-                                    strValue = strElementValue
+                                    strValue = Replace(strElementValue, "''", "'", 1, -1, CompareMethod.Binary)
                                 Else
                                     strValue = strValue & " *"
                                 End If
@@ -334,7 +338,10 @@ Partial Public Class frmImportFromExcellOld
         ' The builder derives the INSERT from the single-table SELECT. Every row in dtGetAll is
         ' newly added, so Update only inserts.
         cbGetAll = New SqlCommandBuilder(sqlDaGetAll)
+        sqlDaGetAll.InsertCommand = cbGetAll.GetInsertCommand()
+        sqlDaGetAll.InsertCommand.Transaction = trnImport
         sqlDaGetAll.Update(dtGetAll)
+        trnImport.Commit()
         ' Set only when the whole import succeeds. The error path leaves the flag as it was.
         blnUploadStatus = True
 
@@ -342,10 +349,13 @@ L0:
         Exit Sub
 
 L1:
-        ' Shows the scan bounds, not the cell that failed. The delete is not undone, so the year's
-        ' rows stay removed after any later error.
+        ' Shows the scan bounds, not the cell that failed. The delete is rolled back, so the year's
+        ' rows are kept after any later error.
         MessageBox.Show("row " & intLastRowIndex & " col " & LastColNo)
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        If Not trnImport Is Nothing Then
+            If Not trnImport.Connection Is Nothing Then trnImport.Rollback()
+        End If
         Resume L0
     End Sub
 
