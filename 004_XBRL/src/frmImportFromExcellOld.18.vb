@@ -21,6 +21,7 @@ Partial Public Class frmImportFromExcellOld
         Dim strCellValue As String
         Dim strFieldName As String
         Dim strActualFieldName As String
+        Dim trnTaxData As SqlTransaction = Nothing
 
         ' A broken connection cannot be reopened, so a new connection object replaces it. An open
         ' connection is reused as it is.
@@ -29,10 +30,11 @@ Partial Public Class frmImportFromExcellOld
             cnDraleTix.Open()
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
-        ' This delete runs and commits before any cell is read. If a later step fails, the handler
-        ' only logs, so the old rows stay deleted and no new rows are saved.
+        trnTaxData = cnDraleTix.BeginTransaction()
+        ' This delete runs inside a transaction before any cell is read. If a later step fails, the
+        ' handler rolls it back and logs, so the old rows are kept.
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix)
+        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix, trnTaxData)
         ' For the current year, YearDetail and FY both take strFY. A Nothing year becomes an empty
         ' string, so only rows with an empty year are matched.
         Cmd1.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
@@ -42,6 +44,7 @@ Partial Public Class frmImportFromExcellOld
         ' the source from which the command builder derives the INSERT.
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTaxData = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTaxData.SelectCommand.Transaction = trnTaxData
         daTaxData.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         daTaxData.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
         daTaxData.Fill(DsTaxData, strTableName)
@@ -52,9 +55,8 @@ Partial Public Class frmImportFromExcellOld
         If intLastRow > 0 Then
             intLastRowIndex = intLastRow
         Else
-            ' With no last row given, the loop runs to the worksheet's full row count. Once
-            ' positions pass the table's last column, Columns.Item raises an error. Control then
-            ' jumps to L1 and Update is skipped.
+            ' With no last row given, the loop runs toward the worksheet's full row count and
+            ' stops once positions pass the table's last column.
             intLastRowIndex = Sheet.Rows.Count()
 
         End If
@@ -73,8 +75,8 @@ Partial Public Class frmImportFromExcellOld
             intTempRowIndex = 5
             For i = intRowIndex To intLastRowIndex
                 Dim blnEmptyRowData As Boolean = False
-                ' Range.Text is the cell's displayed text, so values are stored as formatted,
-                ' including thousands separators or "#" fill when the column is too narrow.
+                ' Range.Text is the cell's displayed text. It is used here for the label; the
+                ' stored values below are read from the cell's value, not its formatted text.
                 strCellValue = Trim(CType(Sheet.Cells(i, 1), Excel.Range).Text.ToString)
                 ' Single quotes are doubled so a label with an apostrophe stays valid inside the
                 ' DataTable.Select filter string.
@@ -112,11 +114,12 @@ Partial Public Class frmImportFromExcellOld
                         ' whatever the label says. A label that differs from that column's name
                         ' does not redirect it, so the table's column order must follow the
                         ' sheet's row order.
+                        If intLastRow <= 0 AndAlso intTempRowIndex >= dtTaxData.Columns.Count Then Exit For
                         strActualFieldName = dtTaxData.Columns.Item(intTempRowIndex).ColumnName
                         If strFieldName = strActualFieldName Then
-                            drTaxData.Item(strFieldName) = CType(Sheet.Cells(i, j), Excel.Range).Text.ToString
+                            drTaxData.Item(strFieldName) = Convert.ToString(CType(Sheet.Cells(i, j), Excel.Range).Value)
                         Else
-                            drTaxData.Item(strActualFieldName) = CType(Sheet.Cells(i, j), Excel.Range).Text.ToString
+                            drTaxData.Item(strActualFieldName) = Convert.ToString(CType(Sheet.Cells(i, j), Excel.Range).Value)
                         End If
 
                         intTempRowIndex += 1
@@ -144,7 +147,10 @@ Partial Public Class frmImportFromExcellOld
         ' The builder attached to the adapter supplies the INSERT. Every row here is newly added,
         ' so Update only inserts.
         builderTaxData = New SqlCommandBuilder(daTaxData)
+        daTaxData.InsertCommand = builderTaxData.GetInsertCommand()
+        daTaxData.InsertCommand.Transaction = trnTaxData
         daTaxData.Update(dtTaxData)
+        trnTaxData.Commit()
         ' This is set only after a successful Update and is never cleared here. A failed call
         ' leaves the earlier value in place.
         blnUploadStatus = True
@@ -152,6 +158,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportCYDetailsOfTableRowFieldName")
+        If trnTaxData IsNot Nothing AndAlso trnTaxData.Connection IsNot Nothing Then trnTaxData.Rollback()
         Resume L0
     End Sub
 
@@ -303,15 +310,14 @@ L1:
             drTaxData.Item("YearDetail") = strFY
             drTaxData.Item("ReportType") = intNatureOfReport
             ' Column A carries forward from the last non-blank cell above, so one entry covers the
-            ' rows below it. If the first row's column A is blank, MemberName is Nothing and the
-            ' Regex.Replace call raises an error.
+            ' rows below it. If the first row's column A is blank, an empty name is stored.
             If CType(Sheet.Cells(i, 1), Excel.Range).Text.ToString <> "" Then
                 MemberName = CType(Sheet.Cells(i, 1), Excel.Range).Text.ToString
             End If
 
             ' Unlike the label cleanup above, these replaces are chained, so all whitespace is
             ' removed. No other characters are filtered.
-            MemberName = myWhiteSpace.Replace(MemberName, String.Empty)
+            MemberName = myWhiteSpace.Replace(If(MemberName, String.Empty), String.Empty)
             MemberName = myBlankSpace.Replace(MemberName, String.Empty)
             MemberName = MemberName.Trim
             drTaxData.Item("MaterialIndividualIntangibleAssetsMember") = MemberName
@@ -372,7 +378,7 @@ L1:
                 MemberName = CType(Sheet.Cells(i, 1), Excel.Range).Text.ToString
             End If
 
-            MemberName = myWhiteSpace.Replace(MemberName, String.Empty)
+            MemberName = myWhiteSpace.Replace(If(MemberName, String.Empty), String.Empty)
             MemberName = myBlankSpace.Replace(MemberName, String.Empty)
             MemberName = MemberName.Trim
             drTaxData.Item("MaterialIndividualIntangibleAssetsMember") = MemberName
