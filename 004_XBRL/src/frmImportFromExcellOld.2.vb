@@ -153,7 +153,8 @@ L5:
         ' year's products instead of adding to them.
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY"
 
-        Dim cmdXbrl As New SqlCommand(StrSql, cnDraleTix)
+        Dim trnXbrl As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdXbrl As New SqlCommand(StrSql, cnDraleTix, trnXbrl)
         ' A Nothing year is sent as an empty string so the parameter always has a value.
         cmdXbrl.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdXbrl.ExecuteNonQuery()
@@ -161,6 +162,7 @@ L5:
         ' the command builder.
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY"
         sdaTable = New SqlDataAdapter(StrSql, cnDraleTix)
+        sdaTable.SelectCommand.Transaction = trnXbrl
         sdaTable.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         sdaTable.Fill(dtsTable, strTableName)
         dtbTable = dtsTable.Tables(strTableName)
@@ -198,12 +200,16 @@ L0:
         Dim cmdTable As New SqlCommandBuilder
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
 
+        sdaTable.InsertCommand = cmdTable1.GetInsertCommand()
+        sdaTable.InsertCommand.Transaction = trnXbrl
         sdaTable.Update(dtbTable)
+        trnXbrl.Commit()
         blnUploadStatus = True
 L4:
         Exit Sub
 L1:
         Call LogError(Err.Description, "frmImportFromExcel _ ImportDetailsOfPrincipalProduct")
+        If trnXbrl IsNot Nothing AndAlso trnXbrl.Connection IsNot Nothing Then trnXbrl.Rollback()
         Resume L4
     End Sub
     Private Sub ImportDocumentInfo(ByVal strTableName As String, ByVal intIndex As Int16)
@@ -225,11 +231,13 @@ L1:
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY"
-        Dim cmdXbrl As New SqlCommand(StrSql, cnDraleTix)
+        Dim trnXbrl As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdXbrl As New SqlCommand(StrSql, cnDraleTix, trnXbrl)
         cmdXbrl.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdXbrl.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY"
         sdaTable = New SqlDataAdapter(StrSql, cnDraleTix)
+        sdaTable.SelectCommand.Transaction = trnXbrl
         sdaTable.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         sdaTable.Fill(dtsTable, strTableName)
         dtbTable = dtsTable.Tables(strTableName)
@@ -312,12 +320,16 @@ L25:
         Dim cmdTable As New SqlCommandBuilder
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
 
+        sdaTable.InsertCommand = cmdTable1.GetInsertCommand()
+        sdaTable.InsertCommand.Transaction = trnXbrl
         sdaTable.Update(dtbTable)
+        trnXbrl.Commit()
         blnUploadStatus = True
 L26:
         Exit Sub
 L27:
         Call LogError(Err.Description, "frmImportFromExcel _ ImportDocumentInfo")
+        If trnXbrl IsNot Nothing AndAlso trnXbrl.Connection IsNot Nothing Then trnXbrl.Rollback()
         Resume L26
     End Sub
 End Class
