@@ -133,7 +133,7 @@ Partial Public Class frmImportFromExcellOld
 
                     strcolumnValue = Trim(CType(Sheet.Cells(intRowHeader + 2, intListIdx), Microsoft.Office.Interop.Excel.Range).Text.ToString)
 
-                    strcolumnValue = System.Text.RegularExpressions.Regex.Replace(strcolumnValue, "[^A-Z^a-z^0-9]", "")
+                    strcolumnValue = System.Text.RegularExpressions.Regex.Replace(strcolumnValue, "[^A-Z^a-z^0-9^-]", "")
 
                 End If
 
