@@ -12,12 +12,13 @@ Partial Public Class frmImportFromExcellOld
     ''' </summary>
     Private Sub ImportSchedule(ByVal strTableName As String, ByVal intIndex As Int16)
         ' Any error jumps to L1, is logged, and the method returns without setting
-        ' blnUploadStatus. A delete that has already run stays in place.
+        ' blnUploadStatus. A delete that has already run is rolled back.
         On Error GoTo L1
         Dim daSchedule As SqlDataAdapter
         Dim dsSchedules As New DataSet
         Dim dtSchedules As New DataTable
         Dim drSchedules As DataRow
+        Dim tran As SqlTransaction = Nothing
         ' Reopens the shared connection when it is closed or broken, because the commands below
         ' use it directly.
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
@@ -26,8 +27,9 @@ Partial Public Class frmImportFromExcellOld
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' Doubling "]" keeps the table name inside its brackets.
+        tran = DRALETIX.cnDraleTix.BeginTransaction()
         DRALETIX.StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim DelCmd As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim DelCmd As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         DelCmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         DelCmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         DelCmd.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -36,6 +38,7 @@ Partial Public Class frmImportFromExcellOld
         ' schema and the select that the command builder needs to generate inserts.
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         daSchedule = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        daSchedule.SelectCommand.Transaction = tran
         daSchedule.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         daSchedule.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         daSchedule.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -122,7 +125,7 @@ Partial Public Class frmImportFromExcellOld
                         End If
                         ' These rows always take the raw cell values, whatever their taxonomy
                         ' type.
-                        If Sheet.Name = "Earnings Per Share" And strColumn1 = "ProfitLossForPeriod-Total" Then
+                        If Sheet.Name = "Earnings Per Share" And strColumn1 = "ProfitLossForPeriodTotal" Then
                             If IIf(Sheet.Cells(row, 2).Value = Nothing, "", Sheet.Cells(row, 2).Value).ToString <> "" Then
                                 drSchedules("CYAmount") = IIf(Sheet.Cells(row, 2).Value = Nothing, "", Sheet.Cells(row, 2).Value)
                             End If
@@ -139,8 +142,8 @@ Partial Public Class frmImportFromExcellOld
                             End If
                         End If
                         drSchedules("ReportType") = DRALETIX.intNatureOfReport
-                        drSchedules("FootNotesCY") = CStr(IIf(Sheet.Cells(row, 2).Comment Is Nothing, "", Sheet.Cells(row, 2).Comment))
-                        drSchedules("FootNotesPY") = CStr(IIf(Sheet.Cells(row, 3).Comment Is Nothing, "", Sheet.Cells(row, 3).Comment))
+                        drSchedules("FootNotesCY") = CStr(If(Sheet.Cells(row, 2).Comment Is Nothing, "", Sheet.Cells(row, 2).Comment.Text()))
+                        drSchedules("FootNotesPY") = CStr(If(Sheet.Cells(row, 3).Comment Is Nothing, "", Sheet.Cells(row, 3).Comment.Text()))
                         dtSchedules.Rows.Add(drSchedules)
                     End If
                 End If
@@ -190,8 +193,8 @@ Partial Public Class frmImportFromExcellOld
                                 drSchedules("PYAmount") = Sheet.Cells(row, 6).Value
                             End If
                             drSchedules("ReportType") = DRALETIX.intNatureOfReport
-                            drSchedules("FootNotesCY") = CStr(IIf(Sheet.Cells(row, 5).Comment Is Nothing, "", Sheet.Cells(row, 5).Comment))
-                            drSchedules("FootNotesPY") = CStr(IIf(Sheet.Cells(row, 6).Comment Is Nothing, "", Sheet.Cells(row, 6).Comment))
+                            drSchedules("FootNotesCY") = CStr(If(Sheet.Cells(row, 5).Comment Is Nothing, "", Sheet.Cells(row, 5).Comment.Text()))
+                            drSchedules("FootNotesPY") = CStr(If(Sheet.Cells(row, 6).Comment Is Nothing, "", Sheet.Cells(row, 6).Comment.Text()))
                             dtSchedules.Rows.Add(drSchedules)
                         End If
                     End If
@@ -203,10 +206,18 @@ Partial Public Class frmImportFromExcellOld
         ' Generates the insert command from the select. It must exist before Update, which only
         ' inserts because every row is new.
         Dim cmd As New SqlCommandBuilder(daSchedule)
+        cmd.GetInsertCommand().Transaction = tran
         daSchedule.Update(dtSchedules)
+        tran.Commit()
+        tran = Nothing
 
         blnUploadStatus = True
 L0:
+        If tran IsNot Nothing Then
+            Dim tranPending As SqlTransaction = tran
+            tran = Nothing
+            tranPending.Rollback()
+        End If
         Exit Sub
 L1:
         Errors.LogError(Err.Description, "frmImportFromExcel _ btnSave_Click")
