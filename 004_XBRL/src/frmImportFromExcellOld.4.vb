@@ -25,16 +25,19 @@ Partial Public Class frmImportFromExcellOld
         Dim i As Integer
         Dim strArray1, strArray2 As String
         Dim intNoOfRows As Integer
+        Dim tran As SqlClient.SqlTransaction = Nothing
         ' A Broken connection is replaced with a new one rather than reopened, and an Open
         ' connection is reused as is.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
-        ' The delete runs on its own, outside any transaction. If a later step fails, this
-        ' company, year and report type are left with no debenture rows.
+        ' The delete runs in one transaction with the inserts. If a later step fails, the
+        ' existing rows for this company, year and report type are kept.
+        tran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [DetailsOfEveryClassOfDebenture] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         Dim SqlCmd As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        SqlCmd.Transaction = tran
         SqlCmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' If() turns a Nothing year into "". AddWithValue with a null value leaves the parameter
         ' unsent, and the command would fail.
@@ -46,6 +49,7 @@ Partial Public Class frmImportFromExcellOld
         ' schema and the command builder can derive the insert command from it.
         StrSql = "Select * From [DetailsOfEveryClassOfDebenture] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -78,18 +82,18 @@ Partial Public Class frmImportFromExcellOld
             dr("ReportType") = intNatureOfReport
             dr("ClassOfDebenture") = strArray1
             dr("NominalValuePerDebenture") = Sheet.Cells(i, 2).Text.ToString
-            ' Val reads only the leading number of any text it gets. Text "1,000" becomes 1, and
-            ' text with no leading digits becomes 0.
-            dr("NumberOfDebentures") = Val(Sheet.Cells(i, 3).Value)
-            dr("ValueOfDebenture") = Val(Sheet.Cells(i, 4).Value)
-            dr("RateOfDebenture") = Val(Sheet.Cells(i, 5).Value)
+            ' Text with thousand separators is read whole in the current culture, so "1,000"
+            ' becomes 1000. Other values go through Val, and text with no leading digits becomes 0.
+            dr("NumberOfDebentures") = CellNumber(Sheet.Cells(i, 3).Value)
+            dr("ValueOfDebenture") = CellNumber(Sheet.Cells(i, 4).Value)
+            dr("RateOfDebenture") = CellNumber(Sheet.Cells(i, 5).Value)
             dr("NatureOfAnySecurity") = Sheet.Cells(i, 6).Text.ToString
             dr("TermsOfRedemptionOrConversion") = Sheet.Cells(i, 7).Text.ToString
             ' Text is the cell as displayed, so the date keeps the sheet's format. A column too
             ' narrow to show the value yields "####".
             dr("EarliestDateOfRedemption") = Sheet.Cells(i, 8).Text.ToString
-            dr("NominalAmountOfDebenturesHeldByNomineeOrTrusteeOfCompany") = Val(Sheet.Cells(i, 9).Value)
-            dr("BookValueOfDebenturesHeldByNomineeOrTrusteeOfCompany") = Val(Sheet.Cells(i, 10).Value)
+            dr("NominalAmountOfDebenturesHeldByNomineeOrTrusteeOfCompany") = CellNumber(Sheet.Cells(i, 9).Value)
+            dr("BookValueOfDebenturesHeldByNomineeOrTrusteeOfCompany") = CellNumber(Sheet.Cells(i, 10).Value)
             dt.Rows.Add(dr)
         Next i
 
@@ -97,7 +101,10 @@ Partial Public Class frmImportFromExcellOld
         ' Attaching the builder gives the adapter its InsertCommand. Every row in dt is new, so
         ' Update only inserts.
         Dim cb1 As New SqlCommandBuilder(da)
+        da.InsertCommand = cb1.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
         da.Update(dt)
+        tran.Commit()
         ' This is set only after Update succeeds. Any error jumps to the handler and leaves the
         ' flag as it was.
         blnUploadStatus = True
@@ -105,6 +112,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "frmImportFromExcel _ btnSaveShareDetails")
+        RollbackDebentureImport(tran)
         Resume Exit_Handler
     End Sub
     ''' <summary>
@@ -266,6 +274,20 @@ Exit_Handler:
 Err_Handler:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
         Resume Exit_Handler
+    End Sub
+
+    Private Function CellNumber(ByVal value As Object) As Double
+        Dim d As Double
+        If TypeOf value Is String AndAlso Double.TryParse(CStr(value), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.CurrentCulture, d) Then Return d
+        Return Val(value)
+    End Function
+
+    Private Sub RollbackDebentureImport(ByVal tran As SqlClient.SqlTransaction)
+        If tran Is Nothing Then Exit Sub
+        Try
+            tran.Rollback()
+        Catch ex As Exception
+        End Try
     End Sub
 
 End Class
