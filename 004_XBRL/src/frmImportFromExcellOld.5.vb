@@ -9,7 +9,7 @@ Partial Public Class frmImportFromExcellOld
     ''' </summary>
     Private Sub ImportPYDetailsOfEveryClassOfShareCapital()
         ' Any failure jumps to L1, logs the error and leaves the sub without setting
-        ' blnUploadStatus. The delete has already run by then and is not rolled back here.
+        ' blnUploadStatus. The delete and any inserts are rolled back there.
         On Error GoTo L1
         Dim da As SqlClient.SqlDataAdapter
         Dim ds As New DataSet
@@ -24,8 +24,10 @@ Partial Public Class frmImportFromExcellOld
         ' The delete runs before the Select so that the imported rows replace every existing row
         ' for this company, year, report type and previous-year detail.
         StrSql = "Delete From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
+        Dim trans As SqlTransaction = cnDraleTix.BeginTransaction()
         Dim cmd As SqlCommand
         cmd = New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = trans
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' Nothing is turned into an empty string so the parameter always carries a value. A
         ' parameter whose value is Nothing is treated by SqlClient as not supplied.
@@ -38,6 +40,7 @@ Partial Public Class frmImportFromExcellOld
         ' rows. Update then sends inserts only, one for each row added below.
         StrSql = "Select * From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trans
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -99,11 +102,15 @@ Partial Public Class frmImportFromExcellOld
         Dim objCmdBuilder As New SqlClient.SqlCommandBuilder
         objCmdBuilder = New SqlClient.SqlCommandBuilder(da)
         da.Update(dt)
+        trans.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then
+            trans.Rollback()
+        End If
         Resume L0
     End Sub
     ''' <summary>
@@ -128,6 +135,8 @@ L1:
         ' Current-year rows are keyed with YearDetail equal to FY. The previous-year import uses
         ' strPreviousYear instead.
         cmd.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        Dim trans As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmd.Transaction = trans
         cmd.ExecuteNonQuery()
         StrSql = "Select * From [DetailsOfGoods] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
@@ -135,6 +144,7 @@ L1:
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        da.SelectCommand.Transaction = trans
         da.Fill(ds, "DetailsOfGoods")
         dt = ds.Tables("DetailsOfGoods")
         With Sheet
@@ -178,11 +188,15 @@ L1:
         Dim objCmdBuilder As New SqlClient.SqlCommandBuilder
         objCmdBuilder = New SqlClient.SqlCommandBuilder(da)
         da.Update(dt)
+        trans.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then
+            trans.Rollback()
+        End If
         Resume L0
     End Sub
 
