@@ -23,7 +23,8 @@ Partial Public Class frmImportFromExcellOld
         End If
         'Start Deatils of Raw Material Consumed
         DRALETIX.StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trans As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         ' A null FY is sent as an empty string rather than DBNull.
         DelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         DelScmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
@@ -31,7 +32,7 @@ Partial Public Class frmImportFromExcellOld
         ' The matching rows were just deleted, so this select returns an empty table that still
         ' carries the column schema. Every sheet row then becomes an insert.
         DRALETIX.StrSql = "Select * From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         SelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         SelScmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
         adp = New SqlDataAdapter(SelScmd)
@@ -73,6 +74,7 @@ Partial Public Class frmImportFromExcellOld
         ' the select. It must exist before Update is called.
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt)
+        trans.Commit()
         ' This is set only when the whole import succeeds. On error the handler logs and exits
         ' without touching it.
         blnUploadStatus = True
@@ -81,6 +83,7 @@ ExitHandler:
 ' Any failure, including one in the delete, lands here. The error is logged and the method returns
 ' normally, so callers see no exception.
 ErrHandler:
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
         Resume ExitHandler
     End Sub
@@ -101,14 +104,15 @@ ErrHandler:
             DRALETIX.cnDraleTix.Open()
         End If
         DRALETIX.StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trans As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         DelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         ' Previous-year rows keep the current FY and are told apart only by YearDetail. This
         ' delete therefore leaves the current-year rows of the same FY untouched.
         DelScmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         DelScmd.ExecuteNonQuery()
         DRALETIX.StrSql = "Select * From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         SelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         SelScmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         adp = New SqlDataAdapter(SelScmd)
@@ -139,10 +143,12 @@ ErrHandler:
         Dim cbDelegate As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt)
+        trans.Commit()
         blnUploadStatus = True
 ExitHandler:
         Exit Sub
 ErrHandler:
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
         Resume ExitHandler
     End Sub
@@ -165,11 +171,12 @@ ErrHandler:
         ' These statements have no YearDetail filter, so the delete clears every amalgamation row
         ' for this company, FY and report type.
         DRALETIX.StrSql = "Delete From [Notes DetailsOfAmalgamation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
-        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trans As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         DelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         DelScmd.ExecuteNonQuery()
         DRALETIX.StrSql = "Select * From [Notes DetailsOfAmalgamation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
-        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         SelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         adp = New SqlDataAdapter(SelScmd)
         adp.Fill(ds1, "Notes DetailsOfAmalgamation")
@@ -210,11 +217,13 @@ ErrHandler:
         Dim cbDelegate As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt1)
+        trans.Commit()
         blnUploadStatus = True
         blnUploadStatus = True
 ExitHandler:
         Exit Sub
 ErrHandler:
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Errors.LogError(Err.Description, "frmNoteAmalgamation _ btnSave_Click")
         Resume ExitHandler
     End Sub
@@ -236,12 +245,13 @@ ErrHandler:
         End If
         'Start Deatils of related Part Transactions
         DRALETIX.StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trans As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim DelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         DelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         DelScmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
         DelScmd.ExecuteNonQuery()
         DRALETIX.StrSql = "Select * From [NotesDetailsOfRelatedParty] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim SelScmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trans)
         SelScmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         SelScmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, ""))
         adp = New SqlDataAdapter(SelScmd)
@@ -282,10 +292,12 @@ ErrHandler:
         Dim cbDelegate As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt)
+        trans.Commit()
         blnUploadStatus = True
 ExitHandler:
         Exit Sub
 ErrHandler:
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Errors.LogError(Err.Description, "frm401000 _ btnsubmit")
         Resume ExitHandler
     End Sub
