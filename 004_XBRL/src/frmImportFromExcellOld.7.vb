@@ -19,6 +19,7 @@ Partial Public Class frmImportFromExcellOld
         Dim dr As DataRow
         Dim tRelatedParty As String
         Dim i As Int32
+        Dim tran As SqlTransaction = Nothing
 
         ' Only a Closed or Broken connection is replaced; a connection in any other state is
         ' reused as it is.
@@ -27,8 +28,9 @@ Partial Public Class frmImportFromExcellOld
             cnDraleTix.Open()
         End If
 
+        tran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        Dim cmdRelParty As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdRelParty As New SqlCommand(StrSql, cnDraleTix, tran)
         cmdRelParty.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' Nothing becomes an empty string because a parameter whose value is Nothing is not sent
         ' to the server at all.
@@ -45,6 +47,7 @@ Partial Public Class frmImportFromExcellOld
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        da.SelectCommand.Transaction = tran
         da.Fill(dsDetailsOfRelatedParty, "DetailsOfRelatedParty")
         dt = dsDetailsOfRelatedParty.Tables("DetailsOfRelatedParty")
 
@@ -96,14 +99,18 @@ Partial Public Class frmImportFromExcellOld
 
         Dim cmdb As New SqlCommandBuilder
         cmdb = New SqlCommandBuilder(da)
+        da.InsertCommand = cmdb.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
         ' Only the rows added in the loop are in the Added state, so Update sends one insert per
         ' row and nothing else.
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frm401000 _ btnsubmit")
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         Resume L0
     End Sub
 
@@ -128,12 +135,13 @@ L1:
             cnDraleTix.Open()
         End If
 
-        ' This delete does not filter on ReportType. It clears the year's rows for every report
-        ' type, even though each new row is saved with the current one.
-        StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY"
+        ' This delete filters on ReportType, so only the current report type's rows for the year
+        ' are cleared, matching the report type each new row is saved with.
+        StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         Dim cmdDetailsOfSch3 As New SqlCommand(StrSql, cnDraleTix)
         cmdDetailsOfSch3.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdDetailsOfSch3.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDetailsOfSch3.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmdDetailsOfSch3.ExecuteNonQuery()
         StrSql = "Select * From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
