@@ -19,6 +19,7 @@ Partial Public Class frmImportFromExcellOld
         Dim DA As SqlClient.SqlDataAdapter
         Dim DS As New DataSet
         Dim DT As New DataTable
+        Dim Tran As SqlClient.SqlTransaction = Nothing
 
         ' The shared connection is replaced only when closed or broken; an open connection is
         ' reused as it stands.
@@ -31,16 +32,18 @@ Partial Public Class frmImportFromExcellOld
         ' schema. Every row added below is then an insert, so a re-import replaces the rows rather
         ' than duplicating them.
         StrSql = "Delete From [NotesInvestmentsInJointVentures] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim CmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Tran = cnDraleTix.BeginTransaction()
+        Dim CmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix, Tran)
         CmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
         CmdDelete.Parameters.AddWithValue("@FY", strFY)
         CmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-        ' The delete and the later Update are separate statements. An error between them leaves
-        ' this company, FY and report type with no rows.
+        ' The delete and the later Update share one transaction, so an error between them leaves
+        ' the earlier rows of this company, FY and report type in place.
         CmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [NotesInvestmentsInJointVentures] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         DA = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        DA.SelectCommand.Transaction = Tran
         DA.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         DA.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         DA.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -103,6 +106,7 @@ Partial Public Class frmImportFromExcellOld
         ' Update, which writes only the rows added to DT.
         CB = New SqlClient.SqlCommandBuilder(DA)
         DA.Update(DT)
+        Tran.Commit()
         ' Reached only when every row was written. Nothing in these methods sets the flag back to
         ' False.
         blnUploadStatus = True
@@ -110,6 +114,7 @@ exitsub:
         Exit Sub
 Err_Renamed:
         LogError(Err.Description, "frmDiscontinuingOperations _ btnSave")
+        If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
         Resume exitsub
     End Sub
 #End Region
