@@ -38,9 +38,10 @@ Partial Public Class frmImportFromExcellOld
         StrSql = "Delete From [NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & _
         intNatureOfReport.ToString
         ' No YearDetail filter here, so every director row for this company, FY and report type is
-        ' removed. If a later step fails, these rows are not restored; the error is logged and
+        ' removed. If a later step fails, the delete is rolled back; the error is logged and
         ' blnUploadStatus is left as it was.
-        Dim objCMD As New SqlCommand(StrSql, cnDraleTix)
+        Dim objTrans As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim objCMD As New SqlCommand(StrSql, cnDraleTix, objTrans)
         ' Appending an empty string turns a Nothing into "", so the parameter always carries a
         ' string value.
         objCMD.Parameters.AddWithValue("@FY", strFY & "")
@@ -52,6 +53,7 @@ Partial Public Class frmImportFromExcellOld
         StrSql = "Select * From [NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & _
         intNatureOfReport.ToString
         objDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
+        objDataAdapter.SelectCommand.Transaction = objTrans
         objDataAdapter.SelectCommand.Parameters.AddWithValue("@FY", strFY & "")
         objDataAdapter.Fill(objDataSet, "NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector")
         ' The delete has just run, so this table comes back empty but carries the column schema.
@@ -116,6 +118,7 @@ Partial Public Class frmImportFromExcellOld
         ' Update is called.
         objCMDBuilderOld = New SqlCommandBuilder(objDataAdapter)
         objDataAdapter.Update(dt)
+        objTrans.Commit()
         ' Set only when Update succeeds. It is never reset to False here, so a failed run leaves
         ' the earlier value.
         blnUploadStatus = True
@@ -123,6 +126,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "FrmNotesDirectorRemuerationAndOtherInformatiion_BtnSaveDBWFB")
+        RollbackImport(objTrans)
         Resume Exit_Handler
 
     End Sub
@@ -162,7 +166,8 @@ Err_Handler:
         '***************************************************************************" */
         StrSql = "Delete From [NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & _
        intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim objCMD As New SqlCommand(StrSql, cnDraleTix)
+        Dim objTrans As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim objCMD As New SqlCommand(StrSql, cnDraleTix, objTrans)
         objCMD.Parameters.AddWithValue("@FY", strFY & "")
         objCMD.Parameters.AddWithValue("@YearDetail", strFY & "")
         objCMD.ExecuteNonQuery()
@@ -175,6 +180,7 @@ Err_Handler:
         objDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
         objDataAdapter.SelectCommand.Parameters.AddWithValue("@FY", strFY & "")
         objDataAdapter.SelectCommand.Parameters.AddWithValue("@YearDetail", strFY & "")
+        objDataAdapter.SelectCommand.Transaction = objTrans
         objDataAdapter.Fill(objDataSet, "NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
         dt = objDataSet.Tables("NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
 
@@ -217,11 +223,13 @@ Err_Handler:
         Dim objCMDBuilderOld As New SqlCommandBuilder
         objCMDBuilderOld = New SqlCommandBuilder(objDataAdapter)
         objDataAdapter.Update(dt)
+        objTrans.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
+        RollbackImport(objTrans)
         Resume Exit_Handler
     End Sub
 
@@ -259,7 +267,8 @@ Err_Handler:
         '***************************************************************************" */
         StrSql = "Delete From [NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & _
        intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim objCMD As New SqlCommand(StrSql, cnDraleTix)
+        Dim objTrans As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim objCMD As New SqlCommand(StrSql, cnDraleTix, objTrans)
         objCMD.Parameters.AddWithValue("@FY", strFY & "")
         ' The previous-year slice is keyed by strPreviousYear. Running this import does not touch
         ' the current-year rows.
@@ -274,6 +283,7 @@ Err_Handler:
         objDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
         objDataAdapter.SelectCommand.Parameters.AddWithValue("@FY", strFY & "")
         objDataAdapter.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear & "")
+        objDataAdapter.SelectCommand.Transaction = objTrans
         objDataAdapter.Fill(objDataSet, "NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
         dt = objDataSet.Tables("NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
 
@@ -314,12 +324,22 @@ Err_Handler:
         Dim objCMDBuilderOld As New SqlCommandBuilder
         objCMDBuilderOld = New SqlCommandBuilder(objDataAdapter)
         objDataAdapter.Update(dt)
+        objTrans.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
+        RollbackImport(objTrans)
         Resume Exit_Handler
+    End Sub
+
+    Private Sub RollbackImport(ByVal objTrans As SqlTransaction)
+        If objTrans Is Nothing Then Exit Sub
+        Try
+            objTrans.Rollback()
+        Catch ex As Exception
+        End Try
     End Sub
 
 End Class
