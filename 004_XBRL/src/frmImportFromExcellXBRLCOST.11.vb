@@ -16,26 +16,29 @@ Partial Public Class frmImportFromExcellXBRLCOST
     ''' Panel Signitures and Discl Import
     ''' </summary>
     Private Sub ImportPYDetailsOfSignatoriesDiscOfDirector()
-        ' Any error logs and exits. The delete and the Update share no transaction, so a failure
-        ' after the delete leaves the old rows removed and no new rows added.
+        ' Any error logs and exits. The delete and the Update share one transaction, so a failure
+        ' after the delete rolls back and the old rows are kept.
         On Error GoTo Err_Handler
 
         Dim da As SqlClient.SqlDataAdapter, cb As SqlClient.SqlCommandBuilder, ds As New DataSet, dt As New DataTable, dr As DataRow
         Dim cmDraleTix As SqlClient.SqlCommand
         Dim strFieldName As String, strElementName As String
         Dim i As Integer
+        Dim trDraleTix As SqlClient.SqlTransaction
 
         ' Only a Closed or Broken connection is replaced. Any other state is reused as it is.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
+        trDraleTix = cnDraleTix.BeginTransaction()
 
         'Remove all data for given Company, Previous Year and ReportType
         StrSql = "Delete From [DetailsOfSignatoriesDirector] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         ' The delete runs before the insert, so a repeated import replaces the rows for these keys
         ' instead of adding duplicates.
         cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        cmDraleTix.Transaction = trDraleTix
         cmDraleTix.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmDraleTix.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -47,6 +50,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Fill supplies the column schema that NewRow needs. The command builder derives its
         ' insert command from this same select.
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trDraleTix
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strPreviousYear, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -93,12 +97,16 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder must be attached before Update, because the adapter has no insert command of
         ' its own.
         cb = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trDraleTix
         ' Every row in the table was added in the loop, so Update sends only inserts.
         da.Update(dt)
+        trDraleTix.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        If trDraleTix IsNot Nothing AndAlso trDraleTix.Connection IsNot Nothing Then trDraleTix.Rollback()
         Call LogError(Err.Description, "PanelSignatoriesDisclosures_BtnDetailSave_Click")
         Resume Exit_Handler
     End Sub
@@ -292,7 +300,7 @@ Err_Handler:
             dr("ElementName") = strElementName
             ' Every stored element needs a row in dtBusinessRule. Without one, indexing (0) raises
             ' an error and the handler exits before Update.
-            If dtBusinessRule.Select("ElementName ='" & strElementName & "'")(0).Item("DataType") = "decimal" Or dtBusinessRule.Select("ElementName ='" & strElementName & "'")(0).Item("DataType") = "monetary" Then
+            If dtBusinessRule.Select("ElementName ='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "decimal" Or dtBusinessRule.Select("ElementName ='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "monetary" Then
                 ' Value2 gives the raw cell value, and an empty cell gives "". Commas are stripped
                 ' only for decimal and monetary types. For example, a text cell holding
                 ' "1,250,000" is stored as "1250000".
@@ -362,7 +370,7 @@ Err_Handler:
             dr("CompanyID") = intCompanyID
             dr("FY") = strFY
             dr("ElementName") = strElementName
-            If dtBusinessRule.Select("ElementName='" & strElementName & "'")(0).Item("DataType") = "decimal" Or dtBusinessRule.Select("ElementName='" & strElementName & "'")(0).Item("DataType") = "monetary" Then
+            If dtBusinessRule.Select("ElementName='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "decimal" Or dtBusinessRule.Select("ElementName='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "monetary" Then
                 ' Commas are removed only for decimal and monetary elements. For example,
                 ' "45,300.50" becomes "45300.50".
                 dr("CYAmount") = Replace(Trim(CStr(Sheet.Cells(i, 2).Value2)), ",", "")
