@@ -134,10 +134,9 @@ Partial Public Class frmImportFromExcellXBRLCOST
                     Case "[100360] Profit reconciliation"
                         If sprSchedule_Sheet1.Cells(intReportRowIndex, 0).Value = True Then
                             Sheet = CType(excel.Sheets.Item("100360 Profit Reconciliation"), Microsoft.Office.Interop.Excel.Worksheet)
-                            ' The result is kept only in a local, so blnUploadStatus stays False
-                            ' for this row. A ticked row is therefore marked "Failed" whatever the
-                            ' call returns.
-                            Dim blnTextBlockRow As Boolean = ImportScheduleXBRLCOST("Cost - ProfitReconciliation", 4)
+                            ' The result is stored in blnUploadStatus, so a ticked row is marked
+                            ' by what the call returns.
+                            blnUploadStatus = ImportScheduleXBRLCOST("Cost - ProfitReconciliation", 4)
 
                         End If
                     Case "[100360a] Profit reconciliation-Details of incomes not considered"
@@ -153,16 +152,14 @@ Partial Public Class frmImportFromExcellXBRLCOST
                     Case "[100370] Value addition and distribution of earnings"
                         If sprSchedule_Sheet1.Cells(intReportRowIndex, 0).Value = True Then
                             Sheet = CType(excel.Sheets.Item("100370 Add and Distribu of Earn"), Microsoft.Office.Interop.Excel.Worksheet)
-                            ' The result is kept only in a local, so blnUploadStatus stays False
-                            ' for this row.
-                            Dim blnTextBlockRow As Boolean = ImportScheduleXBRLCOST("Cost - ValueAdditionandDistributionofEarnings", 4)
+                            ' The result is stored in blnUploadStatus for this row.
+                            blnUploadStatus = ImportScheduleXBRLCOST("Cost - ValueAdditionandDistributionofEarnings", 4)
                         End If
                     Case "[100400] Financial position and ratio analysis"
                         If sprSchedule_Sheet1.Cells(intReportRowIndex, 0).Value = True Then
                             Sheet = CType(excel.Sheets.Item("100400 Fin Posi And Ratio Analy"), Microsoft.Office.Interop.Excel.Worksheet)
-                            ' The result is kept only in a local, so blnUploadStatus stays False
-                            ' for this row.
-                            Dim blnTextBlockRow As Boolean = ImportScheduleXBRLCOST("Cost - FinancialPositionandRatioAnalysis", 4)
+                            ' The result is stored in blnUploadStatus for this row.
+                            blnUploadStatus = ImportScheduleXBRLCOST("Cost - FinancialPositionandRatioAnalysis", 4)
                         End If
                     Case "[100410] Related party transactions"
                         If sprSchedule_Sheet1.Cells(intReportRowIndex, 0).Value = True Then
@@ -202,6 +199,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         MsgBox("Import Process Completed", MsgBoxStyle.Information)
 ' This is the shared cleanup for the normal path and for logged errors.
 L47:
+        On Error Resume Next
         wb.Saved = True
         wb.Close()
         excel.Quit()
@@ -210,10 +208,10 @@ L47:
         releaseObject(Sheet)
         Exit Sub
 L48:
-        ' For this one error code, the handler only drops the sheet and Excel references and
-        ' forces a collection. It then leaves the sub without running L47, so nothing is closed or
-        ' quit here.
+        ' For this one error code, the handler closes the workbook, quits Excel, drops the sheet
+        ' and Excel references and forces a collection. It then leaves the sub without running L47.
         If Err.Number = -2146827284 Then
+            CloseWorkbookAndExcel()
             Sheet = Nothing
             excel = Nothing
             System.GC.Collect()
@@ -224,5 +222,17 @@ L48:
             Resume L47
         End If
     End Sub 'btnImportExcel_Click
+
+    Private Sub CloseWorkbookAndExcel()
+        Try
+            wb.Saved = True
+            wb.Close()
+        Catch ex As Exception
+        End Try
+        Try
+            excel.Quit()
+        Catch ex As Exception
+        End Try
+    End Sub
 
 End Class
