@@ -157,7 +157,7 @@ Partial Public Class frmGenerateInstanceDocument
                     textWriter.WriteString(CDate(strCY).ToString("yyyy-MM-dd"))
                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                     'CY
-                    Dim wb As New WebBrowser
+                    Dim wb As WebBrowser
 
                     ' Text starting with {\ is loaded as RTF and anything else as plain text.
                     ' Either way, rDisclosure.Rtf then holds RTF for the converter.
@@ -187,6 +187,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' This needs a Temp folder under the startup path. If the write
                                 ' fails, the handler runs and the element is closed empty.
                                 File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFTOHTML.html)
+                                wb = New WebBrowser
                                 wb.Visible = False
                                 wb.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                 ' The loop pumps messages with DoEvents until the page has loaded,
@@ -316,7 +317,7 @@ Partial Public Class frmGenerateInstanceDocument
                         textWriter.WriteString(CDate(strCY).ToString("yyyy-MM-dd"))
                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                         'CY
-                        Dim wb As New WebBrowser
+                        Dim wb As WebBrowser
 
                         If strCY.ToString.StartsWith("{\") Then
                             'rich text format
@@ -336,6 +337,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     Dim objRTFTOHTML As New RTFtoHTML
                                     objRTFTOHTML.rtf = rDisclosure.Rtf
                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFTOHTML.html)
+                                    wb = New WebBrowser
                                     wb.Visible = False
                                     wb.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                     While (wb.ReadyState <> WebBrowserReadyState.Complete)
@@ -410,6 +412,8 @@ Partial Public Class frmGenerateInstanceDocument
                     blnElementWriting = True
                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                     Select Case dtTaxonomy.Select("ElementName='" & strMasterElementName & "'")(0)("DataType")
+                        Case "xbrli:pureItemType", "xbrli:pureitemtype"
+                            textWriter.WriteAttributeString("decimals", "2")
                         Case "num:perShareItemType", "num:pershareitemtype"
                             textWriter.WriteAttributeString("decimals", "INF")
                         Case "xbrli:sharesItemType", "xbrli:sharesitemtype"
@@ -444,7 +448,7 @@ Partial Public Class frmGenerateInstanceDocument
                             textWriter.WriteString(CDate(strCY).ToString("yyyy-MM-dd"))
                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                             'CY
-                            Dim wb As New WebBrowser
+                            Dim wb As WebBrowser
 
                             If strCY.ToString.StartsWith("{\") Then
                                 'rich text format
@@ -464,6 +468,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         Dim objRTFTOHTML As New RTFtoHTML
                                         objRTFTOHTML.rtf = rDisclosure.Rtf
                                         File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFTOHTML.html)
+                                        wb = New WebBrowser
                                         wb.Visible = False
                                         wb.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                         While (wb.ReadyState <> WebBrowserReadyState.Complete)
@@ -571,7 +576,7 @@ Partial Public Class frmGenerateInstanceDocument
                     textWriter.WriteString(CDate(strPY).ToString("yyyy-MM-dd"))
                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                     'PY
-                    Dim wb As New WebBrowser
+                    Dim wb As WebBrowser
 
                     If strPY.ToString.StartsWith("{\") Then
                         'rich text format
@@ -592,6 +597,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 Dim objRTFTOHTML As New RTFtoHTML
                                 objRTFTOHTML.rtf = rDisclosure.Rtf
                                 File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFTOHTML.html)
+                                wb = New WebBrowser
                                 wb.Visible = False
                                 wb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                 While (wb.ReadyState <> WebBrowserReadyState.Complete)
@@ -702,7 +708,7 @@ Partial Public Class frmGenerateInstanceDocument
                         textWriter.WriteString(CDate(strPY).ToString("yyyy-MM-dd"))
                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                         'PY
-                        Dim wb As New WebBrowser
+                        Dim wb As WebBrowser
                         Dim ss As Boolean = strPY.ToString.StartsWith("{\")
                         If ss.ToString = True Then
                             'rich text format
@@ -722,6 +728,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     Dim objRTFTOHTML As New RTFtoHTML
                                     objRTFTOHTML.rtf = rDisclosure.Rtf
                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFTOHTML.html)
+                                    wb = New WebBrowser
                                     wb.Visible = False
                                     wb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                     While (wb.ReadyState <> WebBrowserReadyState.Complete)
@@ -733,9 +740,9 @@ Partial Public Class frmGenerateInstanceDocument
                                     wb.Dispose()
                                 Else
                                     strHTML = CleanHtml(strHTML, chkIncludeBorder.Checked)
-                                    ' Here an empty CleanHtml result falls back to the raw RTF
-                                    ' rather than the plain text.
-                                    textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTML), rDisclosure.Rtf, strHTML).ToString)
+                                    ' Here an empty CleanHtml result falls back to the plain
+                                    ' text, as in the current year.
+                                    textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTML), rDisclosure.Text, strHTML).ToString)
                                 End If
                             End If
                         End If
@@ -820,7 +827,7 @@ Partial Public Class frmGenerateInstanceDocument
                             textWriter.WriteString(CDate(strPY).ToString("yyyy-MM-dd"))
                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                             'PY
-                            Dim wb As New WebBrowser
+                            Dim wb As WebBrowser
 
                             If strPY.ToString.StartsWith("{\") Then
                                 'rich text format
@@ -841,6 +848,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         Dim objRTFTOHTML As New RTFtoHTML
                                         objRTFTOHTML.rtf = rDisclosure.Rtf
                                         File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFTOHTML.html)
+                                        wb = New WebBrowser
                                         wb.Visible = False
                                         wb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                         While (wb.ReadyState <> WebBrowserReadyState.Complete)
@@ -853,8 +861,8 @@ Partial Public Class frmGenerateInstanceDocument
                                     Else
                                         strHTML = CleanHtml(strHTML, chkIncludeBorder.Checked)
                                         ' As in the other prior-year text branch, an empty
-                                        ' CleanHtml result falls back to the raw RTF.
-                                        textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTML), rDisclosure.Rtf, strHTML).ToString)
+                                        ' CleanHtml result falls back to the plain text.
+                                        textWriter.WriteString(IIf(String.IsNullOrEmpty(strHTML), rDisclosure.Text, strHTML).ToString)
                                     End If
                                 End If
                             End If
