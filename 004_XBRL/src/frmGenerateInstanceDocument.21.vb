@@ -195,6 +195,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strPrefix & ":" & strColumnName)
+                                    bolRecordFound = True
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strColumnName
                                     ' This lets the status label repaint during a long write.
                                     Application.DoEvents()
@@ -318,6 +319,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(DRALETIX.ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRowCount)(strAttribute)), "", dtTable.Rows(intRowCount)(strAttribute))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
+                                    bolRecordFound = False
                                     ' Each written fact is recorded with the same TAG id and
                                     ' context so it can be cross-referenced later. That id must
                                     ' stay equal to the id attribute written above.

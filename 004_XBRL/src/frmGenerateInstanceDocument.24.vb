@@ -152,6 +152,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strELePrifix & ":" & strEleName)
+                                    bIsDuration = True
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                                     Select Case dtTaxonomy.Select("ElementName='" & strEleName & "'")(0)("DataType")
                                         Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
@@ -263,6 +264,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtClass.Rows(intCount)(strELeLabel)), "", dtClass.Rows(intCount)(strELeLabel))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
+                                    bIsDuration = False
                                     ' Every written fact is logged with its element, tag id,
                                     ' context, table and company. dtElementTaging must already
                                     ' have these columns.

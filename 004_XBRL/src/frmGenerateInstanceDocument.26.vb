@@ -202,6 +202,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' strPrefix1 is the element's own prefix. strPrefix belongs to the
                             ' axis and is used only for contexts.
                             textWriter.WriteStartElement(strPrefix1 & ":" & strActualElement)
+                            blnIsAxis = True
                             lblStatus2.Text = "Writing Taxonomy Element : " & strActualElement
                             Application.DoEvents()
                             textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
@@ -318,6 +319,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRow).Item(strColumnName)), "", dtTable.Rows(intRow).Item(strColumnName))).Trim))
                             End Select
                             textWriter.WriteEndElement()
+                            blnIsAxis = False
                             ' Records every written fact with its TAG id and context. The
                             ' duplicate check above reads these records.
                             drElementTaging = dtElementTaging.NewRow()
