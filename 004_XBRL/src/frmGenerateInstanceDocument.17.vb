@@ -371,7 +371,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                                             End Select
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim webD As New WebBrowser
+                                            Dim webD As WebBrowser
 
                                             ' Text that starts with "{\" is loaded as RTF and
                                             ' anything else as plain text. rDisclosure is a form
@@ -397,6 +397,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     rtfObj.rtf = rDisclosure.Rtf
                                                     File.WriteAllText((Application.StartupPath & "\Temp\" & "TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm"), rtfObj.html)
 
+                                                    webD = New WebBrowser
                                                     webD.Visible = False
                                                     webD.Navigate(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
                                                     ' DoEvents keeps the message pump running so

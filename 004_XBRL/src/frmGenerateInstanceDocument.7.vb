@@ -446,7 +446,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         ' rDisclosure is a form-level RichTextBox reused for every
                                         ' disclosure, so each value loaded replaces the one
                                         ' before.
-                                        Dim myWeb As New WebBrowser
+                                        Dim myWeb As WebBrowser
 
 
                                         Dim strExistData As String
@@ -488,6 +488,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     ' TPDisclosureCY1.htm.
                                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", RTFtoHTML1.html)
 
+                                                    myWeb = New WebBrowser
                                                     myWeb.Visible = False
                                                     ' The browser is never shown. It loads the file only
                                                     ' so that its document text can be read back.
@@ -619,7 +620,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                         textWriter.WriteString(strValue)
                                     ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textBlockItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textblockitemtype" Then
-                                        Dim myWeb As New WebBrowser
+                                        Dim myWeb As WebBrowser
                                         Dim strExistData As String
                                         strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
                                         If strExistData.ToString().StartsWith("{\") = True Then
@@ -639,6 +640,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     RTFtoHTML1.rtf = rDisclosure.Rtf
                                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", RTFtoHTML1.html)
 
+                                                    myWeb = New WebBrowser
                                                     myWeb.Visible = False
                                                     myWeb.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
 
@@ -937,7 +939,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         textWriter.WriteString(CDate(CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))).ToString("yyyy-MM-dd"))
                                                     End If
                                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textBlockItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textblockitemtype" Then
-                                                    Dim myWeb As New WebBrowser
+                                                    Dim myWeb As WebBrowser
                                                     Dim strExistData As String
                                                     strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                                                     If strExistData.ToString().StartsWith("{\") = True Then
@@ -960,6 +962,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                                 ' counter with the current-year ones.
                                                                 File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm", RTFtoHTML1.html)
 
+                                                                myWeb = New WebBrowser
                                                                 myWeb.Visible = False
                                                                 myWeb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm")
 
@@ -1105,7 +1108,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     End If
                                                     textWriter.WriteString(strValue)
                                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textBlockItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textblockitemtype" Then
-                                                    Dim myWeb As New WebBrowser
+                                                    Dim myWeb As WebBrowser
 
                                                     Dim strExistData As String
 
@@ -1127,6 +1130,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                                 RTFtoHTML1.rtf = rDisclosure.Rtf
                                                                 File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm", RTFtoHTML1.html)
 
+                                                                myWeb = New WebBrowser
                                                                 myWeb.Visible = False
                                                                 myWeb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm")
 
@@ -1224,7 +1228,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                             textWriter.WriteString(CDate(CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))).ToString("yyyy-MM-dd"))
                                                         End If
                                                     ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textBlockItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textblockitemtype" Then
-                                                        Dim myWeb As New WebBrowser
+                                                        Dim myWeb As WebBrowser
                                                         Dim strExistData As String
                                                         strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                                                         If strExistData.ToString().StartsWith("{\") = True Then
@@ -1244,6 +1248,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                                     RTFtoHTML1.rtf = rDisclosure.Rtf
                                                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm", RTFtoHTML1.html)
 
+                                                                    myWeb = New WebBrowser
                                                                     myWeb.Visible = False
                                                                     myWeb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm")
 
@@ -1385,7 +1390,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         End If
                                                         textWriter.WriteString(strValue)
                                                     ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textBlockItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "nonnum:textblockitemtype" Then
-                                                        Dim myWeb As New WebBrowser
+                                                        Dim myWeb As WebBrowser
 
                                                         Dim strExistData As String
 
@@ -1407,6 +1412,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                                     RTFtoHTML1.rtf = rDisclosure.Rtf
                                                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm", RTFtoHTML1.html)
 
+                                                                    myWeb = New WebBrowser
                                                                     myWeb.Visible = False
                                                                     myWeb.Navigate(Application.StartupPath & "\Temp\TPDisclosurePY" & lnDisclosure.ToString & ".htm")
 
