@@ -793,6 +793,8 @@ Partial Public Class frmGenerateInstanceDocument
                     blnElementWriting = True
                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                     Select Case dtTaxonomy.Select("ElementName='" & strMasterElementName & "'")(0)("DataType")
+                        Case "xbrli:pureItemType", "xbrli:pureitemtype"
+                            textWriter.WriteAttributeString("decimals", "2")
                         Case "num:perShareItemType", "num:pershareitemtype"
                             textWriter.WriteAttributeString("decimals", "INF")
                         Case "xbrli:sharesItemType", "xbrli:sharesitemtype"
