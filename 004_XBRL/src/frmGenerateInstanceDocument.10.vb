@@ -180,7 +180,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         If IIf(IsDBNull(dtTable.Rows(lnTAGRows).Item(strMemberName)), 0, dtTable.Rows(lnTAGRows).Item(strMemberName)).ToString <> "" Then
                                             Select Case dtTaxonomy.Select("ElementName='" & strCurrentElementName & "'")(0).Item("DataType")
 
-                                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                     If Val(IIf(IsDBNull(dtTable.Rows(lnTAGRows).Item(strMemberName)), 0, dtTable.Rows(lnTAGRows).Item(strMemberName))) <> 0 Then
                                                         blnWrite = True
                                                     End If

@@ -169,7 +169,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         datatype = "num:percentitemtype" Or
                                                         datatype = "xbrli:decimalItemType" Or
                                                         datatype = "xbrli:decimalitemtype" Or
-                                                        datatype = "pure" Then
+                                                        datatype = "pure" Or datatype = "xbrli:pureItemType" Or datatype = "xbrli:pureitemtype" Then
 
                                                         If Val(VB.IIf(IsDBNull(dtTP.Rows(lnRowCount).Item(strRowProp)), 0, dtTP.Rows(lnRowCount).Item(strRowProp))) <> 0 Then
                                                             blnMandatoryItems = True

@@ -190,7 +190,7 @@ Continue_For:
                                     If bIsToPopulate = False Then
                                         If (IIf(IsDBNull(rdrDataTable.Rows(inMemberRowIndex).Item(strColumnName)), "", rdrDataTable.Rows(inMemberRowIndex).Item(strColumnName))) <> "" Then
                                             Select Case dtTaxonomy.Select("ElementName='" & strElementCategory & "'")(0).Item("DataType")
-                                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                     If Val(IIf(IsDBNull(rdrDataTable.Rows(inMemberRowIndex).Item(strColumnName)), "", rdrDataTable.Rows(inMemberRowIndex).Item(strColumnName))) <> 0 Then
                                                         bIsToPopulate = True
 

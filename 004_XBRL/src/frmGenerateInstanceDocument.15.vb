@@ -225,7 +225,7 @@ Partial Public Class frmGenerateInstanceDocument
                                               Or strDataType = "xbrli:sharesItemType" Or strDataType = "xbrli:sharesitemtype" _
                                               Or strDataType = "num:percentItemType" Or strDataType = "num:percentitemtype" _
                                               Or strDataType = "xbrli:decimalItemType" Or strDataType = "xbrli:decimalitemtype" _
-                                              Or strDataType = "pure" Then
+                                              Or strDataType = "pure" Or strDataType = "xbrli:pureItemType" Or strDataType = "xbrli:pureitemtype" Then
                                                 If Val(IIf(IsDBNull(dt.Rows(i)(strContextReffence)), "", dt.Rows(i)(strContextReffence))) <> 0 Then
                                                     blnContinue = True
                                                 End If

@@ -222,7 +222,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         If IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, "", dtData.Rows(lnRow).Item(strColumnName)).ToString <> "" Then
 
                                             Select Case dtTaxonomy.Select("ElementName='" & strElementNameVal & "'")(0).Item("DataType")
-                                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                                Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                     If Val(IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, 0, dtData.Rows(lnRow).Item(strColumnName))) <> 0 Then
                                                         blnBlockCheck = True
                                                     End If

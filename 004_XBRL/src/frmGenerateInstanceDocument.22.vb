@@ -132,7 +132,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     If IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName)).ToString <> "" Then
 
                                         Select Case dtTaxonomy.Select("ElementName='" & strElementName & "'")(0)("DataType")
-                                            Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                            Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                 If Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))) <> 0 Then
                                                     isRowMandatory = True
                                                 End If

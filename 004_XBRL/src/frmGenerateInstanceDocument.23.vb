@@ -125,12 +125,10 @@ Partial Public Class frmGenerateInstanceDocument
 
                         ' A non-mandatory numeric cell is written only when Val gives a non-zero
                         ' value. Any other type is written when its text is non-empty.
-                        ' xbrli:pureItemType is not in the numeric list, so a non-empty zero of
-                        ' that type is still written.
                         If blnCheckMandatory = False AndAlso IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement)).ToString <> "" Then
                             strCheckName = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
 
-                            If strCheckName = "xbrli:monetaryItemType" Or strCheckName = "xbrli:monetaryitemtype" Or strCheckName = "num:perShareItemType" Or strCheckName = "num:pershareitemtype" Or strCheckName = "xbrli:sharesItemType" Or strCheckName = "xbrli:sharesitemtype" Or strCheckName = "num:percentItemType" Or strCheckName = "num:percentitemtype" Or strCheckName = "xbrli:decimalItemType" Or strCheckName = "xbrli:decimalitemtype" Or strCheckName = "pure" Then
+                            If strCheckName = "xbrli:monetaryItemType" Or strCheckName = "xbrli:monetaryitemtype" Or strCheckName = "num:perShareItemType" Or strCheckName = "num:pershareitemtype" Or strCheckName = "xbrli:sharesItemType" Or strCheckName = "xbrli:sharesitemtype" Or strCheckName = "num:percentItemType" Or strCheckName = "num:percentitemtype" Or strCheckName = "xbrli:decimalItemType" Or strCheckName = "xbrli:decimalitemtype" Or strCheckName = "pure" Or strCheckName = "xbrli:pureItemType" Or strCheckName = "xbrli:pureitemtype" Then
                                 If Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement))) <> 0 Then
                                     blnCheckMandatory = True
                                 End If

@@ -112,7 +112,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     If IIf(IsDBNull(dtClass.Rows(intCount)(strELeLabel)), "", dtClass.Rows(intCount)(strELeLabel)) <> "" Then
                                         Select Case dtTaxonomy.Select("ElementName='" & strEleName & "'")(0)("DataType")
                                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", _
-                                                 "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                                 "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                 ' A numeric value of zero is not written. Val also
                                                 ' gives 0 for non-numeric text, so such text is
                                                 ' dropped silently.
