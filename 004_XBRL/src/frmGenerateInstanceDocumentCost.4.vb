@@ -529,6 +529,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                     End If
                                 End If
+                                objWebBrowser.Dispose()
 
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))))
@@ -644,6 +645,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strNote), rDisclosure.Text, strNote).ToString())
                                                 End If
                                             End If
+                                            objWebBrowser.Dispose()
                                         Case "xbrli:booleanItemType", "xbrli:booleanitemtype"
                                             Dim strCY As String = UCase(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount")))
                                             ' This branch matches only the four upper-case forms
@@ -931,6 +933,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                     End If
                                 End If
+                                objWebBrowser.Dispose()
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount"))))
 
@@ -1033,6 +1036,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strNote), rDisclosure.Text, strNote).ToString())
                                                 End If
                                             End If
+                                            objWebBrowser.Dispose()
                                         Case "xbrli:booleanItemType", "xbrli:booleanitemtype"
                                             Dim strCY As String = UCase(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount")))
                                             If strCY = "TRUE" Or strCY = "1" Or strCY = "YES" Or strCY = "Y" Then
