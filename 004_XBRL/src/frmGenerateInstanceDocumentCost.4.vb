@@ -115,7 +115,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             End Select
 
             ' An element that is not in the taxonomy table is skipped for both years.
-            If dtTaxonomyCost.Select("ElementName='" & strElementName & "'").Length = 0 Then GoTo SkipThisElement
+            If dtTaxonomyCost.Select("ElementName='" & strElementName.Replace("'", "''") & "'").Length = 0 Then GoTo SkipThisElement
             ' rt and rtPY are filled only for text blocks. Their plain text is checked later to
             ' drop disclosures that have no visible content. A value is treated as RTF only when
             ' it starts with "{\".
