@@ -151,4 +151,35 @@ Public Class DesignerFormTests
         StringAssert.Contains(">Demo Co</in-cost:NameOfCompany>", sw.ToString())
         f.Close()
     End Sub
+
+    ' A fact whose date fails to convert, and a previous-year related-party context, leave no element
+    ' open: the root written around each still closes last.
+    <Test>
+    Public Sub CostGeneratorLeavesNoElementOpen()
+        MakeTable("Cost - MaterialConsumedTest", {"DateOfStartOfReportingPeriod"})
+        TestSupport.Exec("INSERT INTO [Cost - MaterialConsumedTest] (CompanyID, FY, YearDetail, ReportType, MemberName, DateOfStartOfReportingPeriod) VALUES (7, '2024-2025', '2024-2025', 0, 'Coal1Member', 'not a date')")
+        Dim f As New frmGenerateInstanceDocumentCost
+        Open(f)
+        Call New SqlDataAdapter("Select * From ElementTagging", DRALETIX.cnDraleTix).Fill(f.dsElementTaging, "ElementTagging")
+        Call New SqlDataAdapter("Select * From ContextReference", DRALETIX.cnDraleTix).Fill(f.dsContextReference, "ContextReference")
+        f.dtElementTaging = f.dsElementTaging.Tables("ElementTagging")
+        f.dtContextReference = f.dsContextReference.Tables("ContextReference")
+        Const flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        For Each n In {"strCYStartDate", "strCYEndDate"}
+            GetType(frmGenerateInstanceDocumentCost).GetField(n, flags).SetValue(f, "01/04/2024")
+        Next
+        Dim calls As New Dictionary(Of String, Object()) From {
+            {"WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers", New Object() {"Cost - MaterialConsumedTest", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfManufacturedProductAxis", Nothing, 0L, "3", "NameOfManufacturedProduct", "2024-2025", 0, ""}},
+            {"CreateContextReferenceNew", New Object() {"I", "2024", "Cost - RelatedPartyTransactions2015", "", Nothing, "SaleOfGoodsMember", "in-cost", "NameOfRelatedPartyAxis", "", "IdentificationDetailsForProductOrServiceAxis", "", "NatureOfRelatedPartyTransactionsAxis", "SaleOfGoodsMember", "1", "", False, "", "Party A", "Item B"}}}
+        For Each c In calls
+            Dim sw As New IO.StringWriter
+            Dim w As New Xml.XmlTextWriter(sw)
+            w.WriteStartElement("xbrli:xbrl")
+            c.Value(Array.IndexOf(c.Value, Nothing)) = w
+            TestSupport.AnswerDialogs(Sub() GetType(frmGenerateInstanceDocumentCost).GetMethod(c.Key, flags).Invoke(f, c.Value))
+            w.WriteEndElement()
+            StringAssert.EndsWith("</xbrli:xbrl>", sw.ToString(), c.Key)
+        Next
+        f.Close()
+    End Sub
 End Class
