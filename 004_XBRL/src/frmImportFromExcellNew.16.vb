@@ -189,7 +189,7 @@ Partial Public Class frmImportFromExcellNew
                 Else
                     strElementName = Replace(strCellText, "''", "'").Trim
                 End If
-                If UCase(Microsoft.VisualBasic.Right(strElementName, 8)) <> "ABSTRACT" Or UCase(Microsoft.VisualBasic.Right(strElementName, 9)) <> "TEXTBLOCK" Then
+                If UCase(Microsoft.VisualBasic.Right(strElementName, 8)) <> "ABSTRACT" And UCase(Microsoft.VisualBasic.Right(strElementName, 9)) <> "TEXTBLOCK" Then
                     'Abstract match
                     If blnAbstractText = False Then
                         ' One DataRow per non-blank label row. The four key columns are set here,
