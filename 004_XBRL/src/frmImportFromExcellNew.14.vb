@@ -72,12 +72,15 @@ Partial Public Class frmImportFromExcellNew
             cnDraleTix.Open()
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
+        Dim trnImport As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType =" & intNatureOfReport.ToString
-        Dim cmdTable As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdTable As New SqlCommand(StrSql, cnDraleTix, trnImport)
         cmdTable.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdTable.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType =" & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trnImport
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.Fill(ds, strTableName)
         dtPayment = ds.Tables(strTableName)
@@ -114,6 +117,11 @@ Partial Public Class frmImportFromExcellNew
         Dim cmdPayment As New SqlCommandBuilder()
         cmdPayment = New SqlCommandBuilder(adp)
         adp.Update(dtPayment)
+        trnImport.Commit()
+        Catch
+            trnImport.Rollback()
+            Throw
+        End Try
         blnUploadStatus = True
     End Sub
 
@@ -180,12 +188,15 @@ Partial Public Class frmImportFromExcellNew
             cnDraleTix.Open()
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
+        Dim trnImport As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType =" & intNatureOfReport.ToString
-        Dim cmdTable As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdTable As New SqlCommand(StrSql, cnDraleTix, trnImport)
         cmdTable.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdTable.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType =" & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trnImport
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.Fill(ds, strTableName)
         dtPayment = ds.Tables(strTableName)
@@ -222,6 +233,11 @@ Partial Public Class frmImportFromExcellNew
         Dim cmdPayment As New SqlCommandBuilder()
         cmdPayment = New SqlCommandBuilder(adp)
         adp.Update(dtPayment)
+        trnImport.Commit()
+        Catch
+            trnImport.Rollback()
+            Throw
+        End Try
         blnUploadStatus = True
     End Sub
     Private Sub releaseObject(ByVal obj As Object)

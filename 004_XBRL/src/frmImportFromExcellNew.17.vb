@@ -380,7 +380,9 @@ Partial Public Class frmImportFromExcellNew
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmdXML = New SqlCommand(StrSql, cnDraleTix)
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
+        cmdXML = New SqlCommand(StrSql, cnDraleTix, tran)
         cmdXML.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
         cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         cmdXML.ExecuteNonQuery()
@@ -389,6 +391,7 @@ Partial Public Class frmImportFromExcellNew
         da = New SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
+        da.SelectCommand.Transaction = tran
         da.Fill(ds, "InTangible")
         dt = ds.Tables("InTangible")
 
@@ -432,6 +435,11 @@ Partial Public Class frmImportFromExcellNew
         Dim bindXML As New SqlCommandBuilder
         Dim daXML As New SqlCommandBuilder(da)
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
 
     End Sub
 
@@ -447,7 +455,9 @@ Partial Public Class frmImportFromExcellNew
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmdXML = New SqlCommand(StrSql, cnDraleTix)
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
+        cmdXML = New SqlCommand(StrSql, cnDraleTix, tran)
         cmdXML.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         cmdXML.ExecuteNonQuery()
@@ -456,6 +466,7 @@ Partial Public Class frmImportFromExcellNew
         da = New SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        da.SelectCommand.Transaction = tran
         da.Fill(ds, "InTangible")
         dt = ds.Tables("InTangible")
 
@@ -493,6 +504,11 @@ Partial Public Class frmImportFromExcellNew
         Dim bindXML As New SqlCommandBuilder
         Dim daXML As New SqlCommandBuilder(da)
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
 
     End Sub
 

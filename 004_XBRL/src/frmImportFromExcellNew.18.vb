@@ -233,8 +233,11 @@ Partial Public Class frmImportFromExcellNew
         Dim rgx As New Regex("\s")
         Dim rgx1 As New Regex(" ")
         Label2.Text = "Importing Data " + strTableName + ".........."
+        Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         strSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         cmd = New SqlClient.SqlCommand(strSql, cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
         cmd.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         cmd.ExecuteNonQuery()
@@ -255,6 +258,7 @@ Partial Public Class frmImportFromExcellNew
 
         End If
         da = New SqlClient.SqlDataAdapter(strSql, cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
         da.Fill(ds, "Tangible")
@@ -402,5 +406,10 @@ Partial Public Class frmImportFromExcellNew
         Dim Sqlcmd As New SqlClient.SqlCommandBuilder
         Sqlcmd = New SqlClient.SqlCommandBuilder(da)
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
     End Sub
 End Class

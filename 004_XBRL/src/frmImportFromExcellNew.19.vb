@@ -33,8 +33,10 @@ Partial Public Class frmImportFromExcellNew
         ' The delete runs first, so a re-import replaces the earlier rows for this company, year,
         ' FY and report type instead of adding to them. A null year or FY is sent as an empty
         ' string.
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        sqlComm = New SqlCommand(StrSql, cnDraleTix)
+        sqlComm = New SqlCommand(StrSql, cnDraleTix, tran)
         sqlComm.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         sqlComm.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         sqlComm.ExecuteNonQuery()
@@ -52,6 +54,7 @@ Partial Public Class frmImportFromExcellNew
             StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         End If
         da = New SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         da.Fill(ds, "Tangible")
@@ -194,6 +197,11 @@ Partial Public Class frmImportFromExcellNew
         Dim cmd As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(da)
         da.Update(dt)
+        tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
     End Sub
 #End Region
 #Region "Company Secretary"
