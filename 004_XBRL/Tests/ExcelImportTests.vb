@@ -14,7 +14,8 @@ Public Class ExcelImportTests
     <OneTimeSetUp>
     Public Sub FreshDatabase()
         TestSupport.OpenFreshDatabase(DBName,
-            {"CREATE TABLE [BalanceSheetFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
+            {"CREATE TABLE [BalanceSheetFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))",
+             "CREATE TABLE [Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(10), YearDetail nvarchar(10), ReportType bit, CarryingAmountOfMaterialIntangibleAsset nvarchar(max), DescriptionOfMaterialIntangibleAsset nvarchar(max), MaterialIndividualIntangibleAssetsMember nvarchar(max), MemberName nvarchar(max), RemainingAmortizationPeriodOfMaterialIntangibleAsset nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
         DRALETIX.intNatureOfReport = 0
@@ -89,6 +90,34 @@ Public Class ExcelImportTests
         Assert.That(seen(0), Does.Contain("not latest"))
         Assert.That(StoredRows().Rows(0).ItemArray, Iz.EqualTo({"Kept", "1", DBNull.Value}))
         Assert.That(StoredRows().Rows.Count, Iz.EqualTo(1))
+    End Sub
+
+    ' The material intangible assets block of the IntangibleAssets sheet left blank, as in a template
+    ' the user did not fill: both years import (one row per template row) and replace the old rows.
+    <TestCase("ImportCYInformationOnMaterialIndividualIntangibleAssets", 216, 237, "2025-2026")>
+    <TestCase("ImportPYInformationOnMaterialIndividualIntangibleAssets", 243, 264, "2024-2025")>
+    Public Sub BlankMaterialIntangibleAssetsBlockImports(routine As String, firstRow As Integer, lastRow As Integer, yearDetail As String)
+        Const Table As String = "Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets"
+        DRALETIX.strPreviousYear = "2024-2025"
+        TestSupport.Exec("DELETE FROM [" & Table & "]")
+        TestSupport.Exec("INSERT INTO [" & Table & "] (CompanyID, FY, YearDetail, ReportType, MemberName) VALUES (@p0, @p1, @p2, @p3, @p4)", 1, "2025-2026", yearDetail, 0, "Old")
+        Dim wb As New HSSFWorkbook
+        wb.CreateSheet("IntangibleAssets").CreateRow(firstRow - 2).CreateCell(3).SetCellValue("Carrying amount")
+        Dim file = Path.Combine(Path.GetTempPath(), "intangible-" & Guid.NewGuid().ToString("N") & ".xls")
+        Using fs As New FileStream(file, FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Dim xl As New Microsoft.Office.Interop.Excel.Application
+        Dim frm = MyProject.Forms.frmImportFromExcellNew
+        frm.GetType().GetField("Sheet", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, xl.Workbooks.Open(file).Sheets("IntangibleAssets"))
+        Try
+            Dim import = frm.GetType().GetMethod(routine, BindingFlags.NonPublic Or BindingFlags.Instance)
+            Assert.DoesNotThrow(Sub() import.Invoke(frm, {Table, CShort(firstRow), CShort(4), firstRow - 1, 6, lastRow, 2}))
+        Finally
+            xl.Quit()
+        End Try
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [" & Table & "] WHERE YearDetail = @p0", yearDetail), Iz.EqualTo(lastRow - firstRow + 1))
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [" & Table & "] WHERE MemberName = @p0", "Old"), Iz.EqualTo(0))
     End Sub
 
     <Test>
