@@ -15,7 +15,8 @@ Public Class ExcelImportTests
     Public Sub FreshDatabase()
         TestSupport.OpenFreshDatabase(DBName,
             {"CREATE TABLE [BalanceSheetFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))",
-             "CREATE TABLE [Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(10), YearDetail nvarchar(10), ReportType bit, CarryingAmountOfMaterialIntangibleAsset nvarchar(max), DescriptionOfMaterialIntangibleAsset nvarchar(max), MaterialIndividualIntangibleAssetsMember nvarchar(max), MemberName nvarchar(max), RemainingAmortizationPeriodOfMaterialIntangibleAsset nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
+             "CREATE TABLE [Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(10), YearDetail nvarchar(10), ReportType bit, CarryingAmountOfMaterialIntangibleAsset nvarchar(max), DescriptionOfMaterialIntangibleAsset nvarchar(max), MaterialIndividualIntangibleAssetsMember nvarchar(max), MemberName nvarchar(max), RemainingAmortizationPeriodOfMaterialIntangibleAsset nvarchar(max))",
+             "CREATE TABLE [NotesChangesInAccountingPolicies] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
         DRALETIX.intNatureOfReport = 0
@@ -25,7 +26,7 @@ Public Class ExcelImportTests
 
     ' A workbook in the template's shape: 46 sheets, the version in E1 of BalanceSheet, labels in
     ' column A from row 3, current year in C and previous year in D (where the export writes them).
-    Private Function MakeTemplate(version As String) As String
+    Private Function MakeTemplate(version As String, Optional more As Action(Of HSSFWorkbook) = Nothing) As String
         Dim wb As New HSSFWorkbook
         For i = 1 To 46
             wb.CreateSheet(If(i = 7, "BalanceSheet", "Sheet" & i))
@@ -39,6 +40,7 @@ Public Class ExcelImportTests
         r = bs.CreateRow(3)
         r.CreateCell(0).SetCellValue("Other current liabilities")
         r.CreateCell(2).SetCellValue(75)
+        If more IsNot Nothing Then more(wb)
         Dim file = Path.Combine(Path.GetTempPath(), "template-" & Guid.NewGuid().ToString("N") & ".xls")
         Using fs As New FileStream(file, FileMode.Create)
             wb.Write(fs)
@@ -46,22 +48,22 @@ Public Class ExcelImportTests
         Return file
     End Function
 
-    ' Opens the import form as the menu does, ticks only the Balance Sheet row (Select All on and
-    ' off, then its box), and presses Import; answer is the button a question gets.
-    Private Function Import(file As String, Optional answer As String = "") As List(Of String)
+    ' Opens the import form as the menu does, ticks only the Balance Sheet row (or gridRow) (Select
+    ' All on and off, then its box), and presses Import; answer is the button a question gets.
+    Private Function Import(file As String, Optional answer As String = "", Optional gridRow As Integer = 1) As List(Of String)
         Dim frm = MyProject.Forms.frmImportFromExcellNew
         frm.Show()
         frm.BringToFront()
         frm.txtPath.Text = file
         frm.chkSelectAll.Checked = True
         frm.chkSelectAll.Checked = False
-        frm.sprSchedule_Sheet1.Cells(1, 0).Value = True
+        frm.sprSchedule_Sheet1.Cells(gridRow, 0).Value = True
         Return TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportExcel), answer)
     End Function
 
-    Private Function StoredRows() As DataTable
+    Private Function StoredRows(Optional table As String = "BalanceSheetFY12") As DataTable
         Dim dt As New DataTable
-        Using da As New SqlDataAdapter("SELECT ElementName, CYAmount, PYAmount FROM [BalanceSheetFY12] WHERE CompanyID = @C AND FY = @FY AND ReportType = 0 ORDER BY ID", DRALETIX.cnDraleTix)
+        Using da As New SqlDataAdapter("SELECT ElementName, CYAmount, PYAmount FROM [" & table & "] WHERE CompanyID = @C AND FY = @FY AND ReportType = 0 ORDER BY ID", DRALETIX.cnDraleTix)
             da.SelectCommand.Parameters.AddWithValue("@C", 1)
             da.SelectCommand.Parameters.AddWithValue("@FY", "2025-2026")
             da.Fill(dt)
@@ -79,6 +81,26 @@ Public Class ExcelImportTests
         Assert.That(rows.Rows(1)("ElementName"), Iz.EqualTo("OtherCurrentLiabilities"))
         Assert.That(rows.Rows(1)("CYAmount"), Iz.EqualTo("75"))
         Assert.That(MyProject.Forms.frmImportFromExcellNew.sprSchedule_Sheet1.Cells(1, 2).Text, Iz.EqualTo("successfully"))
+    End Sub
+
+    ' The accounting policies note is text blocks under abstract headings: the text blocks are
+    ' stored, the headings are not.
+    <Test>
+    Public Sub AccountingPoliciesKeepTextBlocksAndSkipHeadings()
+        Dim file = MakeTemplate("Version 16.0.0",
+            Sub(wb)
+                wb.SetSheetName(11, "DisclosureOfAccountingPolicies")
+                Dim labels = {"Disclosure of accounting policies explanatory text block", "Description of changes in accounting estimates abstract", "Nature of changes in accounting estimate"}
+                For i = 0 To 2
+                    Dim row = wb.GetSheetAt(11).CreateRow(2 + i)
+                    row.CreateCell(0).SetCellValue(labels(i))
+                    If i <> 1 Then row.CreateCell(2).SetCellValue("Note " & i)
+                Next
+            End Sub)
+        Assert.That(Import(file, gridRow:=12), Iz.EqualTo({"Import Process Completed"}))
+        Dim rows = StoredRows("NotesChangesInAccountingPolicies")
+        Assert.That(rows.Rows.Cast(Of DataRow)().Select(Function(r) r("ElementName")), Iz.EqualTo({"DisclosureOfAccountingPoliciesExplanatoryTextBlock", "NatureOfChangesInAccountingEstimate"}))
+        Assert.That(rows.Rows(0)("CYAmount"), Iz.EqualTo("Note 0"))
     End Sub
 
     <Test>
