@@ -132,6 +132,7 @@ Public Class TaxonomyTests
     ' Cost template: the element itself in column A; C is this year, D the last. The workbook has
     ' the template's number of sheets, the data row at row 4 of the sheet the schedule reads.
     <TestCase("frmImportFromExcellOld", 102, "Balance Sheet", "Trade payables", 1, "[100100] Balance Sheet", "BalanceSheetFY12", "TradePayables")>
+    <TestCase("frmImportFromExcellOld", 102, "Earnings Per Share", "ProfitLossForPeriod-Total", 1, "[300300] Notes - Earnings Per Share", "NotesEarningPerShare", "ProfitLossForPeriodTotal")>
     <TestCase("frmImportFromExcellXBRLCOST", 23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 2, "[100400] Financial position and ratio analysis", "Cost - FinancialPositionandRatioAnalysis", "ShareCapital")>
     Public Sub TemplateStoresEachAmountInItsYear(form As String, sheets As Integer, sheet As String, label As String, cyColumn As Integer, title As String, table As String, element As String)
         Dim wb As New HSSFWorkbook
