@@ -210,16 +210,19 @@ Err_Handler:
         Dim strSubSheet2 As String
         Dim regexpRemoveNewLine As New Regex("\s")
         Dim regexpRemoveSpace As New Regex(" ")
+        Dim tran As SqlTransaction = Nothing
         Label2.Text = "Importing Data " & strTableName & ".........."
 
         DRALETIX.StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        tran = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@YearDetail", strFY)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTangible = New SqlDataAdapter(DRALETIX.StrSql, cnDraleTix)
+        daTangible.SelectCommand.Transaction = tran
         daTangible.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         daTangible.SelectCommand.Parameters.AddWithValue("@YearDetail", strFY)
         daTangible.Fill(dsTangible, "Tangible")
@@ -347,12 +350,16 @@ Err_Handler:
 
         Dim objCmdBuilder As New SqlCommandBuilder
         objCmdBuilder = New SqlCommandBuilder(daTangible)
+        daTangible.InsertCommand = objCmdBuilder.GetInsertCommand()
+        daTangible.InsertCommand.Transaction = tran
         daTangible.Update(dtTangible)
+        tran.Commit()
 
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "frmNotesTangibleAssets-ImportTangibleAssetDetails")
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         Resume Exit_Handler
 
     End Sub
