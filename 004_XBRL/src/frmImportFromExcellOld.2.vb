@@ -181,10 +181,10 @@ L5:
                     dtrTable("ITCNumberOfProduct") = Trim(CType(Sheet.Cells(introwcnt, 1), excel.Range).Value)
                     dtrTable("DescriptionOfProductOrServices") = Trim(CType(Sheet.Cells(introwcnt, 2), excel.Range).Value)
                     dtrTable("UnitOfMeasurementOfPrincipalProductOrServices") = Trim(CType(Sheet.Cells(introwcnt, 3), excel.Range).Value)
-                    ' Val reads only the leading number and gives 0 for non-numeric text, so
-                    ' "12,500" is stored as 12.
-                    dtrTable("TurnoverOfPrincipalProductOrServices") = Val(Trim(CType(Sheet.Cells(introwcnt, 4), excel.Range).Value))
-                    dtrTable("QuantityOfPrincipalProductOrServices") = Val(Trim(CType(Sheet.Cells(introwcnt, 5), excel.Range).Value))
+                    ' Commas are removed before Val, so "12,500" is stored as 12500. Non-numeric
+                    ' text gives 0.
+                    dtrTable("TurnoverOfPrincipalProductOrServices") = Val(Replace(Trim(CType(Sheet.Cells(introwcnt, 4), excel.Range).Value), ",", ""))
+                    dtrTable("QuantityOfPrincipalProductOrServices") = Val(Replace(Trim(CType(Sheet.Cells(introwcnt, 5), excel.Range).Value), ",", ""))
                     ' This value is set when ImportDocumentInfo reads the nature-of-report row.
                     ' Run that import first, or products keep whatever value it held before.
                     dtrTable("ReportType") = intNatureOfReport
