@@ -80,6 +80,7 @@ err_Renamed:
         Dim objDataSet As New DataSet
         Dim objDataTable As New DataTable
         Dim objSQLDataAdapter As SqlDataAdapter
+        Dim trans As SqlTransaction = Nothing
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
@@ -87,13 +88,15 @@ err_Renamed:
 
         Label2.Text = "Importing Data " + strTableName + ".........."
         StrSql = "Delete From [" + strTableName + "] Where CompanyID =" + intCompanyID.ToString + " And FY = @FY And ReportType =" + intNatureOfReport.ToString
-        Dim cmdCommandforDelete As New SqlCommand(StrSql, cnDraleTix)
+        trans = cnDraleTix.BeginTransaction()
+        Dim cmdCommandforDelete As New SqlCommand(StrSql, cnDraleTix, trans)
         cmdCommandforDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdCommandforDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" + strTableName + "] Where CompanyID =" + intCompanyID.ToString + " And FY = @FY And ReportType =" + intNatureOfReport.ToString
         objSQLDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
         objSQLDataAdapter.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        objSQLDataAdapter.SelectCommand.Transaction = trans
 
         objSQLDataAdapter.Fill(objDataSet, strTableName)
         objDataTable = objDataSet.Tables(strTableName)
@@ -138,12 +141,15 @@ err_Renamed:
         Next
         Dim builder As SqlCommandBuilder = New SqlCommandBuilder
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSQLDataAdapter)
+        builder1.GetInsertCommand().Transaction = trans
         objSQLDataAdapter.Update(objDataTable)
+        trans.Commit()
         blnUploadStatus = True
 nextstep:
         Exit Sub
 err_Renamed:
         LogError(Err.Description, "frmImportFromExcel _ ImportManager")
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Resume nextstep
     End Sub
     Private Sub ImportDirectorMaster(ByVal strTableName As String, ByVal intIndex As Int16)
@@ -218,6 +224,7 @@ err_Renamed:
         Dim objDataSet As New DataSet
         Dim objDataTable As New DataTable
         Dim objSqlDataAdapter As SqlDataAdapter
+        Dim trans As SqlTransaction = Nothing
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
@@ -225,13 +232,15 @@ err_Renamed:
 
         Label2.Text = "Importing Data " + strTableName + ".........."
         StrSql = "Delete From [" + strTableName + "] Where CompanyID =" + intCompanyID.ToString + " And FY = @FY And ReportType =" + intNatureOfReport.ToString
-        Dim cmdCommandforDelete As New SqlCommand(StrSql, cnDraleTix)
+        trans = cnDraleTix.BeginTransaction()
+        Dim cmdCommandforDelete As New SqlCommand(StrSql, cnDraleTix, trans)
         cmdCommandforDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdCommandforDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" + strTableName + "] Where CompanyID =" + intCompanyID.ToString + " And FY = @FY And ReportType =" + intNatureOfReport.ToString
         objSqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
         objSqlDataAdapter.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        objSqlDataAdapter.SelectCommand.Transaction = trans
 
         objSqlDataAdapter.Fill(objDataSet, strTableName)
         objDataTable = objDataSet.Tables(strTableName)
@@ -269,12 +278,15 @@ err_Renamed:
         objDataTable.Rows.Add(row)
         Dim builder As SqlCommandBuilder = New SqlCommandBuilder
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSqlDataAdapter)
+        builder1.GetInsertCommand().Transaction = trans
         objSqlDataAdapter.Update(objDataTable)
+        trans.Commit()
         blnUploadStatus = True
 nextstep:
         Exit Sub
 err_Renamed:
         LogError(Err.Description, "frmImportFromExcel _ ImportCompanySecretory")
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Resume nextstep
     End Sub
     Private Sub releaseObject(ByVal obj As [Object])

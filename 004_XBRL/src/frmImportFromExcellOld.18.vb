@@ -174,6 +174,7 @@ L1:
         Dim strCellValue As String
         Dim strFieldName As String
         Dim strActualFieldName As String
+        Dim trnTaxData As SqlTransaction = Nothing
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -181,7 +182,8 @@ L1:
         End If
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix)
+        trnTaxData = cnDraleTix.BeginTransaction()
+        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix, trnTaxData)
         ' For the previous year, YearDetail is strPreviousYear, while FY stays the current year.
         ' Previous-year rows are therefore filed under the current filing year.
         Cmd1.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
@@ -189,6 +191,7 @@ L1:
         Cmd1.ExecuteNonQuery()
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTaxData = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTaxData.SelectCommand.Transaction = trnTaxData
         daTaxData.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         daTaxData.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         daTaxData.Fill(DsTaxData, strTableName)
@@ -263,12 +266,15 @@ L1:
         Next
         builderTaxData = New SqlCommandBuilder()
         builderTaxData = New SqlCommandBuilder(daTaxData)
+        builderTaxData.GetInsertCommand().Transaction = trnTaxData
         daTaxData.Update(dtTaxData)
+        trnTaxData.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        If trnTaxData IsNot Nothing AndAlso trnTaxData.Connection IsNot Nothing Then trnTaxData.Rollback()
         Resume L0
     End Sub
 
@@ -286,14 +292,17 @@ L1:
         Dim cmdTaxData As New SqlCommand
         Dim i, j As Integer
         Dim MemberName As String
+        Dim trnTaxData As SqlTransaction = Nothing
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix)
+        trnTaxData = cnDraleTix.BeginTransaction()
+        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix, trnTaxData)
         Cmd1.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
         Cmd1.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         Cmd1.ExecuteNonQuery()
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTaxData = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTaxData.SelectCommand.Transaction = trnTaxData
         daTaxData.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         daTaxData.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
         ' The DataSet table is named "InTangible" whatever strTableName is. The rows still go to
@@ -335,11 +344,14 @@ L1:
         builderTaxData = New SqlCommandBuilder()
         builderTaxData = New SqlCommandBuilder(daTaxData)
 
+        builderTaxData.GetInsertCommand().Transaction = trnTaxData
         daTaxData.Update(dtTaxData)
+        trnTaxData.Commit()
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNotesInTangibleAssets-ImportInformationOnMeterialIndividualInTangibleAsset")
+        If trnTaxData IsNot Nothing AndAlso trnTaxData.Connection IsNot Nothing Then trnTaxData.Rollback()
         Resume L0
     End Sub
 
@@ -353,14 +365,17 @@ L1:
         Dim cmdTaxData As New SqlCommand
         Dim i, j As Integer
         Dim MemberName As String
+        Dim trnTaxData As SqlTransaction = Nothing
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix)
+        trnTaxData = cnDraleTix.BeginTransaction()
+        Dim Cmd1 As New SqlCommand(StrSql, cnDraleTix, trnTaxData)
         Cmd1.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         Cmd1.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         Cmd1.ExecuteNonQuery()
         StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTaxData = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTaxData.SelectCommand.Transaction = trnTaxData
         daTaxData.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         daTaxData.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         daTaxData.Fill(DsTaxData, "InTangible")
@@ -399,11 +414,14 @@ L1:
         builderTaxData = New SqlCommandBuilder()
         builderTaxData = New SqlCommandBuilder(daTaxData)
 
+        builderTaxData.GetInsertCommand().Transaction = trnTaxData
         daTaxData.Update(dtTaxData)
+        trnTaxData.Commit()
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNotesInTangibleAssets-ImportInformationOnMeterialIndividualInTangibleAsset")
+        If trnTaxData IsNot Nothing AndAlso trnTaxData.Connection IsNot Nothing Then trnTaxData.Rollback()
         Resume L0
     End Sub
 

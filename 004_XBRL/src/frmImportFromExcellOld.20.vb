@@ -21,6 +21,7 @@ Partial Public Class frmImportFromExcellOld
 
         Dim row As DataRow
         Dim comm As New SqlCommand
+        Dim trn As SqlTransaction = Nothing
 
         Dim intStartCol As Integer
         Dim strSubTangibleAssetMemember As String
@@ -37,12 +38,14 @@ Partial Public Class frmImportFromExcellOld
         ' Every imported row is therefore an insert that replaces this company, year and report
         ' type.
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        comm = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        comm = New SqlCommand(StrSql, cnDraleTix, trn)
         comm.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         comm.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         comm.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTangibleAssets = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTangibleAssets.SelectCommand.Transaction = trn
         daTangibleAssets.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         daTangibleAssets.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         daTangibleAssets.Fill(dsTangibleAssets, "Tangible")
@@ -216,12 +219,15 @@ Partial Public Class frmImportFromExcellOld
         ' inserts.
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(daTangibleAssets)
+        cb.GetInsertCommand().Transaction = trn
         daTangibleAssets.Update(dtTangibleAssets)
+        trn.Commit()
 
 Err_Exit:
         Exit Sub
-' Any error is logged and the method returns; rows already deleted are not restored.
+' Any error is logged and the method returns; the delete is rolled back, so stored rows are kept.
 Err_Click:
+        If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         Call LogError(Err.Description, "frmNotesTangibleAssets-ImportTangibleAssetDetails")
         Resume Err_Exit
 

@@ -18,13 +18,13 @@ Partial Public Class frmImportFromExcellXBRLCOST
                                        ByVal intRowHeader As Integer, ByVal intLastCol As Integer, Optional ByVal intLastRow As Integer = 0, _
                                        Optional ByVal intHeaderCol As Integer = 1) As Boolean
 
-        ' The delete runs outside any transaction with the later Update. A failure after it has
-        ' run leaves this company, year and report type with no stored rows, and blnUploadStatus
-        ' is not set.
+        ' The delete runs in one transaction with the later Update. A failure after it has run
+        ' rolls the delete back, and blnUploadStatus is not set.
         On Error GoTo ErrorHandler
         Dim adapter As SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
+        Dim trn As SqlTransaction = Nothing
 
         ' A Broken connection cannot be reopened, so a new one is built from the connection
         ' string.
@@ -41,7 +41,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID" &
                     " And YearDetail = @YearDetail And FY = @FY" _
                     & " And ReportType = @ReportType"
-        Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        Dim cmd As New SqlCommand(StrSql, cnDraleTix, trn)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' For the current year, YearDetail and FY both carry strFY.
         cmd.Parameters.AddWithValue("@YearDetail", strFY)
@@ -55,6 +56,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                         " And FY = @FY And ReportType = @ReportType" &
                         " And YearDetail = @YearDetail"
         adapter = New SqlDataAdapter(StrSql, cnDraleTix)
+        adapter.SelectCommand.Transaction = trn
         adapter.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         adapter.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adapter.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -214,12 +216,15 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' insert command. dt held no filled rows, so only inserts are sent.
         Dim strBuilder As New SqlCommandBuilder()
         strBuilder = New SqlCommandBuilder(adapter)
+        strBuilder.GetInsertCommand().Transaction = trn
         adapter.Update(dt)
+        trn.Commit()
         ' This is set only when Update completes. Any error skips it.
         blnUploadStatus = True
 ExitHandler:
         Return blnUploadStatus
 ErrorHandler:
+        If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         MessageBox.Show("row " & lastRow & " col " & lastCol)
         LogError(Err.Description, "frmImportFromExcell _ " & "ImportPYDetailsOfShareCapital")
         Resume ExitHandler

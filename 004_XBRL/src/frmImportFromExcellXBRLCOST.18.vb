@@ -5,14 +5,15 @@ Partial Public Class frmImportFromExcellXBRLCOST
     Inherits System.Windows.Forms.Form
 
     Private Function ImportScheduleXBRLCOST(ByVal strTableName As String, ByVal intIndex As Int16) As Boolean
-        ' Any error jumps to L1, which logs it and returns with blnUploadStatus unchanged. Rows
-        ' already deleted stay deleted.
+        ' Any error jumps to L1, which rolls back the delete, logs it and returns with
+        ' blnUploadStatus unchanged.
         On Error GoTo L1
 
         Dim daTable As SqlDataAdapter
         Dim ds As New DataSet
         Dim tb As New DataTable
         Dim dr As DataRow
+        Dim trn As SqlTransaction = Nothing
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
@@ -24,11 +25,13 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' supplies the schema, and every row added later is inserted.
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim MycmdDelAllRecords As SqlCommand
-        MycmdDelAllRecords = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        MycmdDelAllRecords = New SqlCommand(StrSql, cnDraleTix, trn)
         MycmdDelAllRecords.Parameters.AddWithValue("@FY", If(strFY, ""))
         MycmdDelAllRecords.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         daTable = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTable.SelectCommand.Transaction = trn
         daTable.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daTable.Fill(ds, strTableName)
         tb = ds.Tables(strTableName)
@@ -148,12 +151,15 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder derives the INSERT from daTable's SELECT, and Update then writes each row
         ' added to tb.
         MyCmdBuilder = New SqlCommandBuilder(daTable)
+        MyCmdBuilder.GetInsertCommand().Transaction = trn
         daTable.Update(tb)
+        trn.Commit()
         blnUploadStatus = True
 
 L0:
         Return blnUploadStatus
 L1:
+        If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         LogError(Err.Description, "frmImportFromExcel _ btnSave_Click")
         Resume L0
     End Function
@@ -168,6 +174,7 @@ L1:
         Dim ds As New DataSet
         Dim tb As New DataTable
         Dim dr As DataRow
+        Dim trn As SqlTransaction = Nothing
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
@@ -178,11 +185,13 @@ L1:
         ' YearDetail and FY are both matched to the same @FY value.
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @FY And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim MycmdDelAllRecords As SqlCommand
-        MycmdDelAllRecords = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        MycmdDelAllRecords = New SqlCommand(StrSql, cnDraleTix, trn)
         MycmdDelAllRecords.Parameters.AddWithValue("@FY", If(strFY, ""))
         MycmdDelAllRecords.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @FY"
         daTable = New SqlDataAdapter(StrSql, cnDraleTix)
+        daTable.SelectCommand.Transaction = trn
         daTable.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daTable.Fill(ds, strTableName)
         tb = ds.Tables(strTableName)
@@ -274,11 +283,14 @@ L1:
         Dim MyCmdBuilder As SqlCommandBuilder
         MyCmdBuilder = New SqlCommandBuilder
         MyCmdBuilder = New SqlCommandBuilder(daTable)
+        MyCmdBuilder.GetInsertCommand().Transaction = trn
         daTable.Update(tb)
+        trn.Commit()
         blnUploadStatus = True
 L0:
         Return blnUploadStatus
 L1:
+        If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
         Resume L0
     End Function
