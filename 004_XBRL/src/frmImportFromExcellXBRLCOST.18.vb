@@ -89,8 +89,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
                         End If
                     End If
                     dr.Item("ReportType") = intNatureOfReport
-                    dr.Item("FootNotesCY") = CStr(IIf(Sheet.Cells(intCounter, 3).Comment() Is Nothing, "", Sheet.Cells(intCounter, 3).Comment()))
-                    dr.Item("FootNotesPY") = CStr(IIf(Sheet.Cells(intCounter, 4).Comment() Is Nothing, "", Sheet.Cells(intCounter, 4).Comment()))
+                    dr.Item("FootNotesCY") = CStr(If(Sheet.Cells(intCounter, 3).Comment() Is Nothing, "", Sheet.Cells(intCounter, 3).Comment().Text()))
+                    dr.Item("FootNotesPY") = CStr(If(Sheet.Cells(intCounter, 4).Comment() Is Nothing, "", Sheet.Cells(intCounter, 4).Comment().Text()))
 
                     tb.Rows.Add(dr)
 
@@ -137,8 +137,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
                         dr.Item("PYAmount") = Sheet.Cells(intCounter, 6).Value()
                     End If
                     dr.Item("ReportType") = intNatureOfReport
-                    dr.Item("FootNotesCY") = CStr(IIf(Sheet.Cells(intCounter, 5).Comment() Is Nothing, "", Sheet.Cells(intCounter, 5).Comment()))
-                    dr.Item("FootNotesPY") = CStr(IIf(Sheet.Cells(intCounter, 6).Comment() Is Nothing, "", Sheet.Cells(intCounter, 6).Comment()))
+                    dr.Item("FootNotesCY") = CStr(If(Sheet.Cells(intCounter, 5).Comment() Is Nothing, "", Sheet.Cells(intCounter, 5).Comment().Text()))
+                    dr.Item("FootNotesPY") = CStr(If(Sheet.Cells(intCounter, 6).Comment() Is Nothing, "", Sheet.Cells(intCounter, 6).Comment().Text()))
 
                     tb.Rows.Add(dr)
 

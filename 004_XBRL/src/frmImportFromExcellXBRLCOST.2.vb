@@ -132,8 +132,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                         rw("ReportType") = DRALETIX.intNatureOfReport
                         ' A cell without a comment stores an empty string.
-                        rw("FootNotesCY") = CStr(IIf(CType(Sheet.Cells(i, 2), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 2), Excel.Range).Comment))
-                        rw("FootNotesPY") = CStr(IIf(CType(Sheet.Cells(i, 3), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 3), Excel.Range).Comment))
+                        rw("FootNotesCY") = CStr(If(CType(Sheet.Cells(i, 2), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 2), Excel.Range).Comment.Text()))
+                        rw("FootNotesPY") = CStr(If(CType(Sheet.Cells(i, 3), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 3), Excel.Range).Comment.Text()))
                         objdt.Rows.Add(rw)
                     End If
                 End If
@@ -181,8 +181,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
                             rw("PYAmount") = CType(Sheet.Cells(i, 6), Excel.Range).Value
                         End If
                         rw("ReportType") = DRALETIX.intNatureOfReport
-                        rw("FootNotesCY") = CStr(IIf(CType(Sheet.Cells(i, 5), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 5), Excel.Range).Comment))
-                        rw("FootNotesPY") = CStr(IIf(CType(Sheet.Cells(i, 6), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 6), Excel.Range).Comment))
+                        rw("FootNotesCY") = CStr(If(CType(Sheet.Cells(i, 5), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 5), Excel.Range).Comment.Text()))
+                        rw("FootNotesPY") = CStr(If(CType(Sheet.Cells(i, 6), Excel.Range).Comment Is Nothing, "", CType(Sheet.Cells(i, 6), Excel.Range).Comment.Text()))
                         objdt.Rows.Add(rw)
                     End If
                 End If
