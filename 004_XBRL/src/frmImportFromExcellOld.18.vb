@@ -240,9 +240,9 @@ L1:
                     If blnEmptyRowData = False Then
                         strActualFieldName = dtTaxData.Columns.Item(intTempRowIndex).ColumnName
                         If strFieldName = strActualFieldName Then
-                            drTaxData.Item(strFieldName) = CType(Sheet.Cells(i, j), Excel.Range).Text.ToString
+                            drTaxData.Item(strFieldName) = Convert.ToString(CType(Sheet.Cells(i, j), Excel.Range).Value)
                         Else
-                            drTaxData.Item(strActualFieldName) = CType(Sheet.Cells(i, j), Excel.Range).Text.ToString
+                            drTaxData.Item(strActualFieldName) = Convert.ToString(CType(Sheet.Cells(i, j), Excel.Range).Value)
                         End If
 
                         intTempRowIndex += 1
