@@ -168,4 +168,38 @@ Public Class TaxonomyTests
         End Using
         Assert.That(dt.Rows.Cast(Of DataRow)().Single().ItemArray, Iz.EqualTo({"1250.75", "980"}))
     End Sub
+
+    ' Old template, a notes table read row by row (director remuneration): a heading row whose label
+    ' ends in "Abstract" is not a data row, so only the director under it is stored.
+    <Test>
+    Public Sub OldTemplateTableLeavesOutAbstractHeadingRows()
+        Dim wb As New HSSFWorkbook
+        For i = 1 To 102
+            wb.CreateSheet(If(i = 5, "DirectorRemunAndOtherInfo", "Sheet" & i))
+        Next
+        Dim sh = wb.GetSheet("DirectorRemunAndOtherInfo")
+        sh.CreateRow(3).CreateCell(0).SetCellValue("Details Of Directors Abstract")
+        sh.CreateRow(4).CreateCell(0).SetCellValue("Ravi Kumar")
+        Dim file = Path.GetTempFileName() & ".xls"
+        Using fs = IO.File.Create(file)
+            wb.Write(fs)
+        End Using
+
+        Dim frm = MyProject.Forms.frmImportFromExcellOld
+        frm.Show()
+        frm.txtPath.Text = file
+        frm.chkSelectAll.Checked = True
+        frm.chkSelectAll.Checked = False
+        Dim list = frm.sprSchedule_Sheet1
+        list.Cells(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 1).Text.Trim() = "[300700] Notes - Director Remuneration And Other Information"), 0).Value = True
+        Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportExcel))
+        frm.Close()
+        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
+
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT AllowancesDirector FROM [NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector] WHERE CompanyID = 1 AND FY = '2025-2026'", DRALETIX.cnDraleTix)
+            da.Fill(dt)
+        End Using
+        Assert.That(dt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))), Iz.EqualTo({"Ravi Kumar"}))
+    End Sub
 End Class
