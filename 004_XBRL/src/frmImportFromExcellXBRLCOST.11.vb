@@ -298,9 +298,9 @@ Err_Handler:
             dr("CompanyID") = intCompanyID
             dr("FY") = strFY
             dr("ElementName") = strElementName
-            ' Every stored element needs a row in dtBusinessRule. Without one, indexing (0) raises
-            ' an error and the handler exits before Update.
-            If dtBusinessRule.Select("ElementName ='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "decimal" Or dtBusinessRule.Select("ElementName ='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "monetary" Then
+            ' An element with no row in dtBusinessRule is stored as for a non-numeric element.
+            Dim drRule() As DataRow = dtBusinessRule.Select("ElementName ='" & strElementName.Replace("'", "''") & "'")
+            If drRule.Length > 0 AndAlso (drRule(0).Item("DataType") = "decimal" Or drRule(0).Item("DataType") = "monetary") Then
                 ' Value2 gives the raw cell value, and an empty cell gives "". Commas are stripped
                 ' only for decimal and monetary types. For example, a text cell holding
                 ' "1,250,000" is stored as "1250000".
@@ -370,7 +370,8 @@ Err_Handler:
             dr("CompanyID") = intCompanyID
             dr("FY") = strFY
             dr("ElementName") = strElementName
-            If dtBusinessRule.Select("ElementName='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "decimal" Or dtBusinessRule.Select("ElementName='" & strElementName.Replace("'", "''") & "'")(0).Item("DataType") = "monetary" Then
+            Dim drRule() As DataRow = dtBusinessRule.Select("ElementName='" & strElementName.Replace("'", "''") & "'")
+            If drRule.Length > 0 AndAlso (drRule(0).Item("DataType") = "decimal" Or drRule(0).Item("DataType") = "monetary") Then
                 ' Commas are removed only for decimal and monetary elements. For example,
                 ' "45,300.50" becomes "45300.50".
                 dr("CYAmount") = Replace(Trim(CStr(Sheet.Cells(i, 2).Value2)), ",", "")
