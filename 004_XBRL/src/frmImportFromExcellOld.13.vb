@@ -601,8 +601,10 @@ Partial Public Class frmImportFromExcellOld
         ' The per-row result is in column 2.
         MsgBox("Import Process Completed", MsgBoxStyle.Information)
 ' This point is reached both after the loop finishes and by Resume from the error handler, so the
-' workbook is closed and Excel is quit on both paths.
+' workbook is closed and Excel is quit on both paths. An error here (no workbook open) is passed
+' over, so it can't send the handler back here again.
 ReleaseExcel:
+        On Error Resume Next
         'release com object.
         wb.Saved = True
         wb.Close()
@@ -616,13 +618,10 @@ ReleaseExcel:
         Exit Sub
 
 UI_ErrorHandler:
-        ' Only this error number takes this branch. It clears the Sheet and excel references and
-        ' forces a collection, writes nothing to the log, does not go through ReleaseExcel, and
-        ' the sub then ends.
+        ' Only this error number takes this branch. It writes nothing to the log and closes the
+        ' workbook and quits Excel through ReleaseExcel.
         If Err.Number = -2146827284 Then
-            Sheet = Nothing
-            excel = Nothing
-            GC.Collect()
+            Resume ReleaseExcel
         Else
             ' Any other error is logged and then handled through ReleaseExcel instead of ending
             ' the sub. The completion message is not shown on this path.
