@@ -112,7 +112,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     If IIf(IsDBNull(dtClass.Rows(intCount)(strELeLabel)), "", dtClass.Rows(intCount)(strELeLabel)) <> "" Then
                                         Select Case dtTaxonomy.Select("ElementName='" & strEleName & "'")(0)("DataType")
                                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", _
-                                                 "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure"
+                                                 "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
                                                 ' A numeric value of zero is not written. Val also
                                                 ' gives 0 for non-numeric text, so such text is
                                                 ' dropped silently.
@@ -152,6 +152,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strELePrifix & ":" & strEleName)
+                                    bIsDuration = True
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                                     Select Case dtTaxonomy.Select("ElementName='" & strEleName & "'")(0)("DataType")
                                         Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
@@ -216,7 +217,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
                                             textWriter.WriteString(strData)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim webDocument As New WebBrowser
+                                            Dim webDocument As WebBrowser
 
                                             ' A value starting with "{\" is loaded as RTF.
                                             ' Anything else is loaded as plain text.
@@ -232,6 +233,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 Dim str As String = ConvertToHTML.ConvertToHTMLFile(rDisclosure.Rtf.Trim, chkIncludeBorder.Checked, chkWriteDisclosureWithoutMSWord.Checked).Trim
                                                 If str = "" Then
                                                     Dim objRtf As New RTFtoHTML
+                                                    webDocument = New WebBrowser
 
                                                     objRtf.rtf = rDisclosure.Rtf
                                                     ' lnDisclosure numbers the temporary file, so each
@@ -262,6 +264,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtClass.Rows(intCount)(strELeLabel)), "", dtClass.Rows(intCount)(strELeLabel))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
+                                    bIsDuration = False
                                     ' Every written fact is logged with its element, tag id,
                                     ' context, table and company. dtElementTaging must already
                                     ' have these columns.

@@ -202,6 +202,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' strPrefix1 is the element's own prefix. strPrefix belongs to the
                             ' axis and is used only for contexts.
                             textWriter.WriteStartElement(strPrefix1 & ":" & strActualElement)
+                            blnIsAxis = True
                             lblStatus2.Text = "Writing Taxonomy Element : " & strActualElement
                             Application.DoEvents()
                             textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
@@ -272,7 +273,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                                     Dim strValueFromDB As String
                                     Dim strValueFromHTML As String
-                                    Dim brDisc As New WebBrowser
+                                    Dim brDisc As WebBrowser
 
                                     ' Values starting with "{\" are loaded as RTF, and anything
                                     ' else as plain text. Either way rDisclosure.Rtf then holds
@@ -293,6 +294,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             Dim objRHTML As New RTFtoHTML
                                             objRHTML.rtf = rDisclosure.Rtf
                                             IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRHTML.html)
+                                            brDisc = New WebBrowser
                                             brDisc.Visible = False
                                             brDisc.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                             ' Blocks, while pumping messages, until the page has
@@ -317,6 +319,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRow).Item(strColumnName)), "", dtTable.Rows(intRow).Item(strColumnName))).Trim))
                             End Select
                             textWriter.WriteEndElement()
+                            blnIsAxis = False
                             ' Records every written fact with its TAG id and context. The
                             ' duplicate check above reads these records.
                             drElementTaging = dtElementTaging.NewRow()

@@ -115,7 +115,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             End Select
 
             ' An element that is not in the taxonomy table is skipped for both years.
-            If dtTaxonomyCost.Select("ElementName='" & strElementName & "'").Length = 0 Then GoTo SkipThisElement
+            If dtTaxonomyCost.Select("ElementName='" & strElementName.Replace("'", "''") & "'").Length = 0 Then GoTo SkipThisElement
             ' rt and rtPY are filled only for text blocks. Their plain text is checked later to
             ' drop disclosures that have no visible content. A value is treated as RTF only when
             ' it starts with "{\".
@@ -377,6 +377,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                     End If
                                 End If
+                                objWebBrowser.Dispose()
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))))
                         End Select
@@ -403,7 +404,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             If chkFirstYearOfFiling.Checked Then Continue For
-                            CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
+                            CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
                             lnContextref = "I" & Strings.Right(strPreviousYear, 4)
                         ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
@@ -528,6 +529,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                     End If
                                 End If
+                                objWebBrowser.Dispose()
 
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))))
@@ -643,6 +645,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strNote), rDisclosure.Text, strNote).ToString())
                                                 End If
                                             End If
+                                            objWebBrowser.Dispose()
                                         Case "xbrli:booleanItemType", "xbrli:booleanitemtype"
                                             Dim strCY As String = UCase(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount")))
                                             ' This branch matches only the four upper-case forms
@@ -930,6 +933,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                     End If
                                 End If
+                                objWebBrowser.Dispose()
                             Case Else
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount"))))
 
@@ -1032,6 +1036,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strNote), rDisclosure.Text, strNote).ToString())
                                                 End If
                                             End If
+                                            objWebBrowser.Dispose()
                                         Case "xbrli:booleanItemType", "xbrli:booleanitemtype"
                                             Dim strCY As String = UCase(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount")))
                                             If strCY = "TRUE" Or strCY = "1" Or strCY = "YES" Or strCY = "Y" Then
@@ -1063,6 +1068,8 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
 ' Both GoTo SkipThisElement and Continue For move on to the next row.
 SkipThisElement:
+            If rt IsNot Nothing Then rt.Dispose()
+            If rtPY IsNot Nothing Then rtPY.Dispose()
 
         Next
 
