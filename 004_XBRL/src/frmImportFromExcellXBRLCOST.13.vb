@@ -33,10 +33,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
                 "Where CompanyID =" & intCompanyID.ToString & _
                 " And FY = @FY" & _
                 " And ReportType =" & intNatureOfReport.ToString
-        ' Old rows for this company, year and report type are deleted and committed on their own
-        ' before anything is read or inserted. If a later step fails, the table is left without
-        ' those rows and the error is only logged.
-        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        ' Old rows for this company, year and report type are deleted inside a transaction that
+        ' also covers the inserts. If a later step fails, the transaction is rolled back and the
+        ' error is logged.
+        Dim trnImport As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix, trnImport)
         ' A Nothing year is sent as an empty string rather than left without a value.
         cmdDeleteOld.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdDeleteOld.ExecuteNonQuery()
@@ -48,6 +49,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                 " And ReportType =" & intNatureOfReport.ToString
         adpDocuType = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         adpDocuType.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        adpDocuType.SelectCommand.Transaction = trnImport
 
         ' The delete above used the same filter, so this fill returns no rows. It loads only the
         ' column schema that NewRow and the command builder need.
@@ -95,7 +97,10 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder attached to the adapter supplies the INSERT that Update runs for each added
         ' row.
         cmdBuilder = New SqlClient.SqlCommandBuilder(adpDocuType)
+        adpDocuType.InsertCommand = cmdBuilder.GetInsertCommand()
+        adpDocuType.InsertCommand.Transaction = trnImport
         adpDocuType.Update(dtDocuType)
+        trnImport.Commit()
         ' This is reached only when every step succeeded. On error the flag keeps whatever value
         ' it had before.
         blnUploadStatus = True
@@ -103,6 +108,7 @@ ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportDirector")
+        RollbackImportTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
@@ -132,7 +138,8 @@ ErrPart:
                 "Where CompanyID =" & intCompanyID.ToString & _
                 " And FY = @FY" & _
                 " And ReportType =" & intNatureOfReport.ToString
-        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim trnImport As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix, trnImport)
         cmdDeleteOld.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdDeleteOld.ExecuteNonQuery()
 
@@ -143,6 +150,7 @@ ErrPart:
                 " And ReportType =" & intNatureOfReport.ToString
         adpDocuType = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         adpDocuType.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        adpDocuType.SelectCommand.Transaction = trnImport
 
         adpDocuType.Fill(dsDocuType, strTableName)
         dtDocuType = dsDocuType.Tables(strTableName)
@@ -183,12 +191,16 @@ ErrPart:
 
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(adpDocuType)
+        adpDocuType.InsertCommand = cmdBuilder.GetInsertCommand()
+        adpDocuType.InsertCommand.Transaction = trnImport
         adpDocuType.Update(dtDocuType)
+        trnImport.Commit()
         blnUploadStatus = True
 ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportManager")
+        RollbackImportTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
@@ -216,13 +228,15 @@ ErrPart:
         'Clear Old Data 
         StrSql = "Delete From [" + Replace(strTableName, "]", "]]") + "] " & _
                 "Where CompanyID =" & intCompanyID.ToString
-        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim trnImport As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix, trnImport)
         cmdDeleteOld.ExecuteNonQuery()
 
         'Read From Database Table
         StrSql = "Select * From [" + Replace(strTableName, "]", "]]") + "] " & _
                 "Where CompanyID =" & intCompanyID.ToString
         adpDocuType = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        adpDocuType.SelectCommand.Transaction = trnImport
 
         adpDocuType.Fill(dsDocuType, strTableName)
         dtDocuType = dsDocuType.Tables(strTableName)
@@ -260,12 +274,16 @@ ErrPart:
 
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(adpDocuType)
+        adpDocuType.InsertCommand = cmdBuilder.GetInsertCommand()
+        adpDocuType.InsertCommand.Transaction = trnImport
         adpDocuType.Update(dtDocuType)
+        trnImport.Commit()
         blnUploadStatus = True
 ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportDirectorMaster")
+        RollbackImportTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
@@ -296,7 +314,8 @@ ErrPart:
                 "Where CompanyID =" & intCompanyID.ToString & _
                 " And FY = @FY" & _
                 " And ReportType =" & intNatureOfReport.ToString
-        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim trnImport As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDeleteOld As New SqlClient.SqlCommand(StrSql, cnDraleTix, trnImport)
         cmdDeleteOld.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdDeleteOld.ExecuteNonQuery()
 
@@ -307,6 +326,7 @@ ErrPart:
                 " And ReportType =" & intNatureOfReport.ToString
         adpDocuType = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         adpDocuType.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        adpDocuType.SelectCommand.Transaction = trnImport
 
         adpDocuType.Fill(dsDocuType, strTableName)
         dtDocuType = dsDocuType.Tables(strTableName)
@@ -356,12 +376,16 @@ ErrPart:
         dtDocuType.Rows.Add(rowDocuType)
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(adpDocuType)
+        adpDocuType.InsertCommand = cmdBuilder.GetInsertCommand()
+        adpDocuType.InsertCommand.Transaction = trnImport
         adpDocuType.Update(dtDocuType)
+        trnImport.Commit()
         blnUploadStatus = True
 ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportCompanySecretory")
+        RollbackImportTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
