@@ -28,11 +28,13 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
         Label2.Text = "Importing Data " & strTableName & ".........."
 
-        ' Doubling "]" keeps the table name inside its brackets. The delete commits at once, and
-        ' nothing here restores it. If a later step fails, the old rows stay deleted and none of
-        ' the new ones are saved.
+        ' Doubling "]" keeps the table name inside its brackets. The delete runs in a transaction
+        ' that is committed only after the new rows are saved. If a later step fails, it is rolled
+        ' back and the old rows stay.
         DRALETIX.StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
         Dim cmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' For the current year YearDetail and FY both take strFY. A null strFY is sent as an empty
         ' string.
@@ -45,6 +47,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' schema is used, and every row added below is an insert.
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -244,8 +247,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder supplies the insert command that Update needs. Its SQL is generated from the
         ' select above.
         Dim cbC As New SqlCommandBuilder(da)
+        da.InsertCommand = cbC.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
         da.Update(dt)
-        ' Only set on success, and never reset to False here.
+        tran.Commit()
+        ' Set True on success and False in the handler below.
         blnUploadStatus = True
 L0:
         Exit Sub
@@ -253,6 +259,8 @@ L1:
         ' Shows the loop's end bounds, not the cell that failed.
         MessageBox.Show("row " & CStr(intRowIndexNew) & " col " & CStr(intLastColNew))
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        RollbackImportTransaction(tran)
+        blnUploadStatus = False
         ' Resuming at L0 leaves the sub without saving any of the rows gathered so far.
         Resume L0
     End Sub
@@ -281,6 +289,8 @@ L1:
 
         DRALETIX.StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
         Dim cmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         cmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strFY, String.Empty))
         cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
@@ -289,6 +299,7 @@ L1:
 
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -306,8 +317,7 @@ L1:
         If intLastRow > 0 Then
             intRowIndexNew = intLastRow
         Else
-            ' This loop has no blank-label stop, so leaving intLastRow at 0 scans every row of the
-            ' sheet.
+            ' With intLastRow at 0 the row loop below stops at the first blank label.
             intRowIndexNew = Sheet.Rows.Count
         End If
 
@@ -339,12 +349,13 @@ L1:
                     Exit For
                 End If
             End If
-            ' Blank label rows are not skipped. Their label reduces to "", which is neither Axis
-            ' nor Abstract, so they still take a table column. The table's column order must
-            ' therefore count blank rows too.
+            ' Up to an explicit intLastRow, blank label rows are not skipped. Their label reduces
+            ' to "", which is neither Axis nor Abstract, so they still take a table column. The
+            ' table's column order must therefore count blank rows too.
             For i = intRowIndex To intRowIndexNew
                 Dim blnReadOnly = False
                 strWCLabel = Trim(Sheet.Cells.Item(i, 1).Text.ToString)
+                If intLastRow = 0 AndAlso strWCLabel = "" Then Exit For
                 strWCLabel = Replace(strWCLabel, "'", "''") 'In case of Don't 
 
                 If dtLabelDefination.Select("StandardLabel ='" & strWCLabel.Trim & "'").Length > 0 Then
@@ -383,13 +394,18 @@ L1:
         Next
         Dim cb As New SqlCommandBuilder
         Dim cbC As New SqlCommandBuilder(da)
+        da.InsertCommand = cbC.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
 
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        RollbackImportTransaction(tran)
+        blnUploadStatus = False
         Resume L0
     End Sub
     ''' <summary>
@@ -417,6 +433,8 @@ L1:
 
         DRALETIX.StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
         Dim cmd As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         cmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, String.Empty))
         cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
@@ -425,6 +443,7 @@ L1:
 
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -474,6 +493,7 @@ L1:
             For i = intRowIndex To intRowIndexNew
                 Dim blnReadOnly = False
                 strWCLabel = Trim(Sheet.Cells.Item(i, 1).Text.ToString)
+                If intLastRow = 0 AndAlso strWCLabel = "" Then Exit For
                 strWCLabel = Replace(strWCLabel, "'", "''") 'In case of Don't 
                 If dtLabelDefination.Select("StandardLabel ='" & strWCLabel.Trim & "'").Length > 0 Then
                     strWCLabel = dtLabelDefination.Select("StandardLabel ='" & strWCLabel.Trim & "'")(0)("ElementName")
@@ -510,14 +530,18 @@ L1:
         Next
         Dim cb As New SqlCommandBuilder
         Dim cbC As New SqlCommandBuilder(da)
+        da.InsertCommand = cbC.GetInsertCommand()
+        da.InsertCommand.Transaction = tran
 
         da.Update(dt)
-
+        tran.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        RollbackImportTransaction(tran)
+        blnUploadStatus = False
         Resume L0
     End Sub
 End Class
