@@ -42,12 +42,15 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' value is Nothing.
         ExecCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         ExecCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
-        ' This delete takes effect at once and is not undone on error. If anything fails before
-        ' daResources.Update, the table keeps no rows for this company, year and report type.
+        ' This delete runs in trans, which is committed after daResources.Update and rolled
+        ' back on error, so the stored rows are kept if anything fails before then.
+        Dim trans As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        ExecCommand.Transaction = trans
         ExecCommand.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @FY"
         daResources = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        daResources.SelectCommand.Transaction = trans
         daResources.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         daResources.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         daResources.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -244,15 +247,19 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Next i
         Dim AdapterCommand As New SqlCommandBuilder
         AdapterCommand = New SqlCommandBuilder(daResources)
+        daResources.InsertCommand = AdapterCommand.GetInsertCommand()
+        daResources.InsertCommand.Transaction = trans
         ' Every row in dt was added in the loop, so Update sends only inserts, built by the
         ' SqlCommandBuilder attached to daResources. Nothing is written to the table before this
         ' call.
         daResources.Update(dt)
+        trans.Commit()
         ' Set only after Update succeeds; the error path leaves it unchanged.
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        RollbackImportTransaction(trans)
         ' Shows the loop bounds, not the cell that failed.
         MessageBox.Show("row " & intTotalRow & " col " & intLastCol1)
         Errors.LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
@@ -284,11 +291,14 @@ Err_Handler:
         ExecCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ExecCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         ExecCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
-        ' As in the CY method, this delete stands even if the import fails later.
+        ' As in the CY method, this delete is rolled back if the import fails later.
+        Dim trans As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        ExecCommand.Transaction = trans
         ExecCommand.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @FY"
         daResources = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        daResources.SelectCommand.Transaction = trans
         daResources.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         daResources.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, String.Empty))
         daResources.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -478,12 +488,16 @@ Err_Handler:
         Next i
         Dim AdapterCommand As New SqlCommandBuilder
         AdapterCommand = New SqlCommandBuilder(daResources)
+        daResources.InsertCommand = AdapterCommand.GetInsertCommand()
+        daResources.InsertCommand.Transaction = trans
         ' Only inserts are sent, and nothing reaches the table before this call.
         daResources.Update(dt)
+        trans.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        RollbackImportTransaction(trans)
         MessageBox.Show("row " & intTotalRow & " col " & intLastCol1)
         Errors.LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
         Resume Exit_Handler
