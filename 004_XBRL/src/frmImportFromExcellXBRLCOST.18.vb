@@ -58,6 +58,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                 Else
                     strCurrentLabelDefinationCheck = strCurrentColTextValue
                 End If
+                strCurrentLabelDefinationCheck = Replace(strCurrentLabelDefinationCheck, "'", "''")
                 If strCurrentColTextValue = "" Then Exit For
                 ' Labels ending in "ABSTRACT", in any case, are headings and produce no row.
                 If UCase(Microsoft.VisualBasic.Right(strCurrentColTextValue, 8)) <> "ABSTRACT" Then
