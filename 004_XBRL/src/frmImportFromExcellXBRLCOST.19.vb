@@ -11,24 +11,28 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim dtData As New DataTable
         Dim drw As DataRow ' Defines a Row that contains columns
         Dim dAdpt As SqlDataAdapter ' Data Adapter
+        Dim trn As SqlTransaction = Nothing
 
         ' A closed or broken connection is replaced before any command runs.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open() ' Open the Connection
         End If
+        trn = cnDraleTix.BeginTransaction()
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' Removing this year's rows first means a re-import replaces them instead of adding
         ' duplicates.
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim cmdtemp = New SqlCommand(StrSql, cnDraleTix)
+        cmdtemp.Transaction = trn
         cmdtemp.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         cmdtemp.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         cmdtemp.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         dAdpt = New SqlDataAdapter(StrSql, cnDraleTix)
+        dAdpt.SelectCommand.Transaction = trn
         dAdpt.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         dAdpt.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
 
@@ -43,8 +47,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
         If intLastRow > 0 Then
             intLastRowIndex = intLastRow
         Else
-            ' With no last row given, this is the worksheet's full row count, not its used range.
-            intLastRowIndex = Sheet.Rows.Count
+            ' With no last row given, this is the last row of the worksheet's used range.
+            intLastRowIndex = Sheet.UsedRange.Row + Sheet.UsedRange.Rows.Count - 1
         End If
 
         Dim intLastColIndex As Integer = intLastCol
@@ -104,15 +108,28 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Next
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(dAdpt)
+        dAdpt.InsertCommand = cb.GetInsertCommand()
+        dAdpt.InsertCommand.Transaction = trn
         dAdpt.Update(dtData)
-        ' Set only when every step succeeded. On error it is left unchanged and the error is
-        ' logged.
+        trn.Commit()
+        ' Set only when every step succeeded. On error it is cleared, the changes are rolled
+        ' back and the error is logged.
         blnUploadStatus = True
 PROC_EXIT:
         Exit Sub
 PROC_ERR:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        RollbackImportTransaction(trn)
+        blnUploadStatus = False
         Resume PROC_EXIT
+    End Sub
+
+    Private Sub RollbackImportTransaction(trn As SqlTransaction)
+        If trn Is Nothing Then Exit Sub
+        Try
+            trn.Rollback()
+        Catch ex As Exception
+        End Try
     End Sub
 
 
