@@ -11,6 +11,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
     ''' </summary>
     Private Sub ImportCYDetailsOfEveryClassOfDebunture()
         On Error GoTo L1
+        Dim tran As SqlClient.SqlTransaction
 
         Dim dscmd As SqlClient.SqlDataAdapter
         Dim dsDetailsOfEveryClassOfDebenture As New DataSet
@@ -26,8 +27,9 @@ Partial Public Class frmImportFromExcellXBRLCOST
         End If
 
         ' The delete runs before the select so that Fill returns no rows, only the table schema.
-        ' The adapter then has only new rows to insert. The delete commits on its own, so a later
-        ' failure leaves the period with no rows.
+        ' The adapter then has only new rows to insert. The delete and the inserts share one
+        ' transaction, so a later failure rolls the delete back.
+        tran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [DetailsOfEveryClassOfDebenture] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
 
         Dim cmd As SqlClient.SqlCommand
@@ -37,6 +39,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@YearDetail", strFY)
+        cmd.Transaction = tran
         rws = cmd.ExecuteNonQuery
 
         StrSql = "Select * From [DetailsOfEveryClassOfDebenture] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
@@ -46,6 +49,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         dscmd.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         dscmd.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         dscmd.SelectCommand.Parameters.AddWithValue("@YearDetail", strFY)
+        dscmd.SelectCommand.Transaction = tran
 
         ' Fill gives NewRow and the command builder the table's column layout.
         dscmd.Fill(dsDetailsOfEveryClassOfDebenture, "DetailsOfEveryClassOfDebenture")
@@ -99,9 +103,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' row added in the loop.
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(dscmd)
+        cmdBuilder.GetInsertCommand().Transaction = tran
 
         Dim Count As Integer
         Count = dscmd.Update(dtDetailsOfEveryClassOfDebenture)
+        tran.Commit()
 
         ' Reached only when every step succeeds. An error jumps to L1 and leaves the flag as it
         ' was, because these subs never set it False.
@@ -113,6 +119,7 @@ L1:
         ' Any error, whether from Excel, the label lookup or SQL, is logged and the sub exits.
         ' Rows built before the error are not saved, because Update was not reached.
         LogError(Err.Description, "frmImportFromExcel _ btnSaveShareDetails")
+        RollbackImportTransaction(tran)
 
         Resume L0
 
@@ -220,6 +227,7 @@ L1:
         Dim dscmd As SqlClient.SqlDataAdapter
         Dim dsDetailsOfEveryClassOfShareCapital As New DataSet
         Dim dtDetailsOfEveryClassOfShareCapital As New DataTable
+        Dim tran As SqlClient.SqlTransaction
         Dim datarws1 As DataRow
         Dim i As Integer
         Dim strElementName As String
@@ -233,6 +241,7 @@ L1:
 
         ' Deleting first leaves Fill with an empty, schema-only table, as in the debenture
         ' imports.
+        tran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
 
         Dim cmd As SqlClient.SqlCommand
@@ -242,6 +251,7 @@ L1:
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@YearDetail", strFY)
+        cmd.Transaction = tran
         rws = cmd.ExecuteNonQuery
 
         StrSql = "Select * From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
@@ -251,6 +261,7 @@ L1:
         dscmd.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         dscmd.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         dscmd.SelectCommand.Parameters.AddWithValue("@YearDetail", strFY)
+        dscmd.SelectCommand.Transaction = tran
         dscmd.Fill(dsDetailsOfEveryClassOfShareCapital, "DetailsOfEveryClassOfShareCapitalAddBalanceSheet")
         dtDetailsOfEveryClassOfShareCapital = dsDetailsOfEveryClassOfShareCapital.Tables("DetailsOfEveryClassOfShareCapitalAddBalanceSheet")
 
@@ -310,15 +321,18 @@ L1:
         End With
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(dscmd)
+        cmdBuilder.GetInsertCommand().Transaction = tran
 
         Dim Count As Integer
         Count = dscmd.Update(dtDetailsOfEveryClassOfShareCapital)
+        tran.Commit()
 
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
+        RollbackImportTransaction(tran)
 
         Resume L0
     End Sub
