@@ -119,7 +119,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
-        Resume Next
+        blnUploadStatus = False
     End Sub
 
     Private Sub ImportCYDetailsOfGoods()
@@ -205,7 +205,7 @@ Errorhandler:
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
-        Resume Next
+        blnUploadStatus = False
     End Sub
 
 
@@ -289,7 +289,7 @@ Errorhandler:
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
-        Resume Next
+        blnUploadStatus = False
     End Sub
 
 End Class
