@@ -20,6 +20,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
     ''' </summary>
     Private Sub ImportCYDetailsOfRawMaterial()
         On Error GoTo err_Renamed
+        Dim trn As SqlTransaction = Nothing
         Dim da As SqlDataAdapter
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
@@ -36,8 +37,9 @@ Partial Public Class frmImportFromExcellXBRLCOST
         End If
 
         ' Current Year Details  - 15600
+        trn = DRALETIX.cnDraleTix.BeginTransaction()
         DRALETIX.StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         ' YearDetail equals FY here, which marks these as current-year rows. The previous-year
         ' import stores its rows under the same FY, with YearDetail set to the previous year.
@@ -48,6 +50,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' columns. Every row added below is new, and Update issues only inserts.
         DRALETIX.StrSql = "Select * From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", DRALETIX.strFY)
         da.Fill(ds, "DetailsOfRawMaterialConsumed")
@@ -90,7 +93,10 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder derives the INSERT command from the select above. It must be attached to the
         ' adapter before Update runs.
         cb = New SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         ' This is reached only when Update completes. An error jumps to the handler and leaves the
         ' flag as it was.
@@ -100,6 +106,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 ' Any error in the method is logged here, and the method returns without raising it to the caller.
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
     End Sub
