@@ -31,10 +31,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
             DRALETIX.cnDraleTix.Open()
         End If
         ' The delete runs first so that a re-import replaces the schedule instead of adding
-        ' duplicates. It commits on its own, so an error later in this method leaves the scope
-        ' empty.
+        ' duplicates. It runs in one transaction with the inserts, so an error later in this
+        ' method rolls it back.
+        Dim tran As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
         DRALETIX.StrSql = "Delete From [NotesInvestmentsInJointVentures] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType"
-        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         Cmds.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' If(...,"") keeps the parameter value from being Nothing when strFY is unset.
         Cmds.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
@@ -46,6 +47,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' INSERT.
         DRALETIX.StrSql = "Select * From [NotesInvestmentsInJointVentures] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType"
         da = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -97,13 +99,16 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Every row in dt is in the Added state, so Update issues one INSERT per row and needs no
         ' key-based UPDATE or DELETE command.
         cmd = New SqlCommandBuilder(da)
+        cmd.GetInsertCommand().Transaction = tran
         da.Update(dt)
+        tran.Commit()
         ' Reached only when the delete, the read and the save all finished without error.
         blnUploadStatus = True
 Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "frmDiscontinuingOperations _ btnSave")
+        Call RollbackImportTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -163,10 +168,10 @@ Err_Renamed:
                 dr("NameOfForeignBank") = strElementName
                 dr("NationalityForeignBank") = CType(Sheet.Cells.Item(rCnt, 2), Excel.Range).Text.ToString()
                 ' Value is the cell's underlying value rather than its display text. Val turns a
-                ' blank cell into 0, and turns text such as "1,250" into 1 because parsing stops
-                ' at the comma.
-                dr("BalanceOutstandingWithForeignBank") = Val(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
-                dr("MaximumBalanceOutstandingDuringYearWithForeignBank") = Val(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
+                ' blank cell into 0, and commas are removed from text such as "1,250" before
+                ' parsing.
+                dr("BalanceOutstandingWithForeignBank") = ValAmount(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
+                dr("MaximumBalanceOutstandingDuringYearWithForeignBank") = ValAmount(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
                 dt.Rows.Add(dr)
             End If
         Next
@@ -391,5 +396,10 @@ Err_Renamed:
         Call LogError(Err.Description, "PanelDetailsOfAmtDueToMicroEnterprises_BtnDetailofADMMSE_Click")
         Resume Exit_Renamed
     End Sub
+    Private Function ValAmount(ByVal objValue As Object) As Double
+        ' Text amounts may carry thousands separators; they are removed before Val.
+        If TypeOf objValue Is String Then Return Val(CStr(objValue).Replace(",", ""))
+        Return Val(objValue)
+    End Function
 #End Region
 End Class
