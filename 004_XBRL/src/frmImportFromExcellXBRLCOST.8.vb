@@ -34,10 +34,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
         End If
 
         ' The delete does not filter on YearDetail, so every earlier row for this company, year
-        ' and report type goes. It runs on its own before Update, so an error later leaves the
-        ' period with no rows.
+        ' and report type goes. It runs in one transaction with Update, so an error later keeps
+        ' the earlier rows.
         StrSql = "Delete From [NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & ""
-        cmdWFB = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim trnWFB As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmdWFB = New SqlClient.SqlCommand(StrSql, cnDraleTix, trnWFB)
         cmdWFB.Parameters.AddWithValue("@FY", strFY)
         cmdWFB.ExecuteNonQuery()
 
@@ -47,6 +48,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         StrSql = "Select * From [NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & ""
         adpWFB = New SqlDataAdapter(StrSql, cnDraleTix)
         adpWFB.SelectCommand.Parameters.AddWithValue("@FY", strFY)
+        adpWFB.SelectCommand.Transaction = trnWFB
         adpWFB.Fill(ds, "NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector")
         dtbWFB = ds.Tables("NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector")
 
@@ -110,14 +112,17 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Builds the INSERT command from the select. It must exist before Update, and every row in
         ' the table is new, so Update only inserts.
         Dim cbSwitchWFB As New SqlCommandBuilder(adpWFB)
+        cbSwitchWFB.GetInsertCommand().Transaction = trnWFB
 
         adpWFB.Update(dtbWFB)
+        trnWFB.Commit()
         ' Reached only when every step succeeds; an error jumps past it.
         blnUploadStatus = True
 Exitsub:
         Exit Sub
 Err:
         LogError(Err.Description, "FrmNotesDirectorRemuerationAndOtherInformatiion_BtnSaveDBWFB")
+        RollbackImportTransaction(trnWFB)
         Resume Exitsub
     End Sub
 
@@ -147,7 +152,8 @@ Err:
         ' Matching YearDetail as well as FY keeps this delete from removing the previous-year rows
         ' stored under the same FY.
         StrSql = "Delete From [NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        cmdAPP = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim trnAPP As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmdAPP = New SqlClient.SqlCommand(StrSql, cnDraleTix, trnAPP)
         cmdAPP.Parameters.AddWithValue("@FY", strFY)
         cmdAPP.Parameters.AddWithValue("@YearDetail", strFY)
         cmdAPP.ExecuteNonQuery()
@@ -156,6 +162,7 @@ Err:
         adpAPP = New SqlDataAdapter(StrSql, cnDraleTix)
         adpAPP.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adpAPP.SelectCommand.Parameters.AddWithValue("@YearDetail", strFY)
+        adpAPP.SelectCommand.Transaction = trnAPP
         adpAPP.Fill(ds, "NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
         dtbAPP = ds.Tables("NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
 
@@ -200,14 +207,17 @@ Err:
 
         Dim daSwitchAPP As New SqlCommandBuilder
         Dim cbSwitchAPP As New SqlCommandBuilder(adpAPP)
+        cbSwitchAPP.GetInsertCommand().Transaction = trnAPP
 
         adpAPP.Update(dtbAPP)
+        trnAPP.Commit()
         blnUploadStatus = True
 
 Exitsub:
         Exit Sub
 Err:
         LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
+        RollbackImportTransaction(trnAPP)
         Resume Exitsub
     End Sub
 
@@ -230,7 +240,8 @@ Err:
         End If
 
         StrSql = "Delete From [NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        cmdAPP = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim trnAPP As SqlTransaction = cnDraleTix.BeginTransaction()
+        cmdAPP = New SqlClient.SqlCommand(StrSql, cnDraleTix, trnAPP)
         cmdAPP.Parameters.AddWithValue("@FY", strFY)
         cmdAPP.Parameters.AddWithValue("@YearDetail", strPreviousYear)
         cmdAPP.ExecuteNonQuery()
@@ -239,6 +250,7 @@ Err:
         adpAPP = New SqlDataAdapter(StrSql, cnDraleTix)
         adpAPP.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adpAPP.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
+        adpAPP.SelectCommand.Transaction = trnAPP
         adpAPP.Fill(ds, "NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
         dtbAPP = ds.Tables("NotesOtherDisclosures - AcquisitionAndDisposalOfInvestments")
 
@@ -281,14 +293,17 @@ Err:
 
         Dim daSwitchAPP As New SqlCommandBuilder
         Dim cbSwitchAPP As New SqlCommandBuilder(adpAPP)
+        cbSwitchAPP.GetInsertCommand().Transaction = trnAPP
 
         adpAPP.Update(dtbAPP)
+        trnAPP.Commit()
         blnUploadStatus = True
 
 Exitsub:
         Exit Sub
 Err:
         LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
+        RollbackImportTransaction(trnAPP)
         Resume Exitsub
     End Sub
 #End Region
