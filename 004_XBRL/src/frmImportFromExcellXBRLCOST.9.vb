@@ -16,6 +16,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
         Dim drnew As DataRow
+        Dim tran As SqlTransaction = Nothing
 
         ' The shared connection is replaced and reopened only when closed or broken; an open
         ' connection is reused as is.
@@ -23,12 +24,14 @@ Partial Public Class frmImportFromExcellXBRLCOST
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
+        tran = cnDraleTix.BeginTransaction()
 
         ' Removing the stored rows first makes the Select below return an empty table, so every
-        ' spreadsheet row becomes an insert. The delete runs on its own, outside any transaction,
-        ' so a failure later in this method leaves the rows for this year deleted.
+        ' spreadsheet row becomes an insert. The delete and the inserts share one transaction,
+        ' so a failure later in this method rolls the delete back.
         StrSql = "Delete From [NotesSegmentReportingDetailsOfPrimarySegment] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail =@YearDetail"
         Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
         cmd.ExecuteNonQuery()
@@ -37,6 +40,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        adp.SelectCommand.Transaction = tran
         adp.Fill(ds, "NotesSegmentReportingDetailsOfPrimarySegment")
         dt = ds.Tables("NotesSegmentReportingDetailsOfPrimarySegment")
 
@@ -92,7 +96,10 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder derives the insert command from the Select on adp, so it must exist before
         ' Update runs.
         cb = New SqlCommandBuilder(adp)
+        adp.InsertCommand = cb.GetInsertCommand()
+        adp.InsertCommand.Transaction = tran
         adp.Update(dt)
+        tran.Commit()
         ' Reached only when Update succeeds; any error jumps to L1 and leaves this flag unchanged.
         blnUploadStatus = True
 
@@ -102,6 +109,7 @@ Exit_Sub:
 ' Errors are logged and the method returns normally, so the caller sees no exception.
 L1:
         Call LogError(Err.Description, "PanelSegment_BtnPrimarySave_Click")
+        RollbackImportTransaction(tran)
         Resume Exit_Sub
 
 
@@ -118,14 +126,17 @@ L1:
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
         Dim drnew As DataRow
+        Dim tran As SqlTransaction = Nothing
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
+        tran = cnDraleTix.BeginTransaction()
 
         StrSql = "Delete From [NotesSegmentReportingDetailsOfPrimarySegment] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail =@YearDetail"
         Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         ' FY stays the current year while YearDetail takes the previous year. These rows sit
         ' beside the current-year rows under the same FY, and this delete does not touch those.
@@ -136,6 +147,7 @@ L1:
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+        adp.SelectCommand.Transaction = tran
         adp.Fill(ds, "NotesSegmentReportingDetailsOfPrimarySegment")
         dt = ds.Tables("NotesSegmentReportingDetailsOfPrimarySegment")
 
@@ -181,7 +193,10 @@ L1:
 
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(adp)
+        adp.InsertCommand = cb.GetInsertCommand()
+        adp.InsertCommand.Transaction = tran
         adp.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 
 
@@ -189,6 +204,7 @@ Exit_Sub:
         Exit Sub
 L1:
         Call LogError(Err.Description, "PanelSegment_BtnPrimarySave_Click")
+        RollbackImportTransaction(tran)
         Resume Exit_Sub
 
 
@@ -205,16 +221,19 @@ L1:
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
         Dim drnew As DataRow
+        Dim tran As SqlTransaction = Nothing
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
+        tran = cnDraleTix.BeginTransaction()
 
         ' Same delete-then-insert as the primary import, keyed on the current year for both FY and
         ' YearDetail.
         StrSql = "Delete From [NotesSegmentReportingDetailsOfSecondarySegment] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail =@YearDetail"
         Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
         cmd.ExecuteNonQuery()
@@ -223,6 +242,7 @@ L1:
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+        adp.SelectCommand.Transaction = tran
         adp.Fill(ds, "NotesSegmentReportingDetailsOfSecondarySegment")
         dt = ds.Tables("NotesSegmentReportingDetailsOfSecondarySegment")
 
@@ -255,7 +275,10 @@ L1:
 
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(adp)
+        adp.InsertCommand = cb.GetInsertCommand()
+        adp.InsertCommand.Transaction = tran
         adp.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 
 
@@ -263,6 +286,7 @@ Exit_Sub:
         Exit Sub
 L1:
         Call LogError(Err.Description, "PanelSegment2_BtnSecondarySave_Click")
+        RollbackImportTransaction(tran)
         Resume Exit_Sub
 
 
