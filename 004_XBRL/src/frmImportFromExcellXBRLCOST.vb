@@ -153,12 +153,16 @@ ErrP:
         Label2.Text = "Importing Data " & strTableName & ".........."
         ' The delete runs before the select, so the adapter starts with an empty table and Update
         ' issues only inserts for this company and year.
+        Dim tr As SqlTransaction = Nothing
+        tr = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         Dim cm As New SqlCommand(StrSql, cnDraleTix)
+        cm.Transaction = tr
         cm.Parameters.AddWithValue("@FY", strFY)
         cm.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         Dim da As New SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = tr
         da.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         da.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
@@ -199,11 +203,14 @@ ErrP:
         Next
         cmSave = New SqlCommandBuilder
         cmSave = New SqlCommandBuilder(da)
+        cmSave.GetInsertCommand().Transaction = tr
         da.Update(dt)
+        tr.Commit()
         blnUploadStatus = True
 ExitP:
         Exit Sub
 ErrP:
+        RollbackImportTransaction(tr)
         LogError(Err.Description, "frmImportFromExcel _ ImportDetailsOfPrincipalProduct")
         Resume ExitP
     End Sub
@@ -224,12 +231,16 @@ ErrP:
 
 
         Label2.Text = "Importing Data " & strTableName & ".........."
+        Dim tr As SqlTransaction = Nothing
+        tr = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         Dim cm As New SqlCommand(StrSql, cnDraleTix)
+        cm.Transaction = tr
         cm.Parameters.AddWithValue("@FY", strFY)
         cm.ExecuteNonQuery()
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY"
         Dim da As New SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = tr
         da.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         da.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
@@ -307,11 +318,14 @@ ErrP:
         End With
         cmSave = New SqlCommandBuilder
         cmSave = New SqlCommandBuilder(da)
+        cmSave.GetInsertCommand().Transaction = tr
         da.Update(dt)
+        tr.Commit()
         blnUploadStatus = True
 ExitP:
         Exit Sub
 ErrP:
+        RollbackImportTransaction(tr)
         LogError(Err.Description, "frmImportFromExcel _ ImportDocumentInfo")
         Resume ExitP
     End Sub
