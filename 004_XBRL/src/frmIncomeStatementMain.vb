@@ -19,6 +19,8 @@ Public Class frmIncomeStatementMain
     ''' form asks to save.
     ''' </summary>
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteCol As Integer
 
     ''' <summary>
     ''' The form opens as a child window of frmMainForm.
@@ -204,6 +206,8 @@ Err_Handler:
         If sprIncomeStatement_Sheet1.ActiveColumnIndex = 0 Then Exit Sub
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
+        intFootNoteRow = sprIncomeStatement_Sheet1.ActiveRowIndex
+        intFootNoteCol = sprIncomeStatement_Sheet1.ActiveColumnIndex
         lblElementName.Text = sprIncomeStatement_Sheet1.Cells(sprIncomeStatement_Sheet1.ActiveRowIndex, 0).Tag.trim
         ' The year shown depends on the column: column 1 is strFY and column 2 is strPreviousYear.
         If sprIncomeStatement_Sheet1.ActiveColumnIndex = 1 Then
@@ -215,16 +219,15 @@ Err_Handler:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note is written to whichever cell is active when Ok is pressed. The panel keeps no
-        ' record of the cell it was opened for.
-        sprIncomeStatement_Sheet1.Cells(sprIncomeStatement_Sheet1.ActiveRowIndex, sprIncomeStatement_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note is written to the cell the panel was opened for.
+        sprIncomeStatement_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         ' Clearing stores an empty note and still counts as a change.
-        sprIncomeStatement_Sheet1.Cells(sprIncomeStatement_Sheet1.ActiveRowIndex, sprIncomeStatement_Sheet1.ActiveColumnIndex).Note = ""
+        sprIncomeStatement_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -453,6 +456,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "frmIncomeStatementMain - btnFillFromSchedules_Click")
+        MsgBox("Data could not be filled from schedules completely.", MsgBoxStyle.Exclamation)
         Resume Exit_Handler
 
     End Sub
