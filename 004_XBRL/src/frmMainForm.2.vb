@@ -291,14 +291,15 @@ ErrLabel:
         Dim strMassage As String = ""
         Dim response As APIResp
         Try
-            Dim client = New System.Net.WebClient
-            ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting applies to the whole
-            ' process, not only to this client.
-            System.Net.ServicePointManager.SecurityProtocol = 3072
-            Dim reader = New StreamReader(client.OpenRead("https://updates.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=Update"))
-            Dim apiResponse = reader.ReadToEnd()
-            reader.Close()
-            client.Dispose()
+            Dim apiResponse As String = ""
+            Using client As New System.Net.WebClient
+                ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting applies to the whole
+                ' process, not only to this client.
+                System.Net.ServicePointManager.SecurityProtocol = 3072
+                Using reader As New StreamReader(client.OpenRead("https://updates.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=Update"))
+                    apiResponse = reader.ReadToEnd()
+                End Using
+            End Using
             Dim objProductDetails As DownloadProductLink = Nothing
             Dim objUpdateDetsils As UpdateDetsils = Nothing
             response = JsonConvert.DeserializeObject(Of APIResp)(apiResponse)
@@ -324,7 +325,7 @@ ErrLabel:
                 End If
                 If Not String.IsNullOrEmpty(objProductDetails.UpdateDetails) Then
                     objUpdateDetsils = JsonConvert.DeserializeObject(Of UpdateDetsils)(objProductDetails.UpdateDetails)
-                    If Val(DRALETIX.strMajor) > Val(strVersion(0)) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) > Val(strVersion(1))) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) = Val(strVersion(1)) And Val(DRALETIX.strRevision) > Val(strVersion(3))) Then
+                    If Val(DRALETIX.strMajor) > Val(strVersion(0)) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) > Val(strVersion(1))) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) = Val(strVersion(1)) And Val(Revision) > Val(strVersion(3))) Then
                         ' The messages here compare against the executing assembly's version, not
                         ' ProductVersion. A higher major means a renewal for the next year, and a
                         ' higher minor or revision means an update.
