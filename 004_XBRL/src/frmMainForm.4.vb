@@ -239,38 +239,41 @@ Partial Public Class frmMainForm
     ''' be open, since this handler never opens it.
     ''' </summary>
     Private Sub ImportMasterFromGalreRenXBRL20102011ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportMasterFromGalreRenXBRL20102011ToolStripMenuItem.Click
-        ' Any failure in the four statements below jumps to L1. L1 shows one fixed message
-        ' whatever the cause, then leaves through L0.
+        ' Any failure in the four statements below jumps to L1. L1 shows the error, undoes the
+        ' statements through the transaction, then leaves through L0.
         On Error GoTo L1
         Dim Cmd As New SqlClient.SqlCommand
+        Dim Tx As SqlClient.SqlTransaction = Nothing
 
         ' Only an explicit Yes continues. No, or closing the box, leaves both tables untouched.
         If MsgBox("This will delete all present Master Index and Import Master from Previous Year XBRL S/w. Make sure previous year data is present." & vbCrLf & "Do you want to continue", MsgBoxStyle.YesNo) <> vbYes Then
             Exit Sub
         End If
-        ' No transaction is opened, so each statement takes effect on its own. The delete runs
-        ' first so the copy does not add to the old rows. If the insert below then fails, for
-        ' example because the previous-year database is absent, CompanyInfo stays empty.
+        ' All four statements run in one transaction, committed only when all succeed. The delete
+        ' runs first so the copy does not add to the old rows. If the insert below then fails, for
+        ' example because the previous-year database is absent, the delete is rolled back.
+        Tx = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [GalreRen XBRL 2012].[dbo].[CompanyInfo]"
-        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix, Tx)
         Cmd.ExecuteNonQuery()
         ' INSERT ... SELECT matches columns by position, not by name. The Nth column in the first
         ' list receives the Nth column in the second, so both lists must be changed together and
         ' kept in the same order.
         StrSql = "INSERT INTO [GalreRen XBRL 2012].[dbo].[CompanyInfo]([CompanyName],[CorporateID],[PAN],[CompanyAddrress] ,[City],[CompanyState],[Pincode],[TypeOfIndustry],[DateOfIncorporation],[EfilingID],[EfilingPassword] ,[CompanyType] ,[EmailID]) Select [CompanyName] ,[CorporateID] ,[PAN] ,[CompanyAddrress] ,[City] ,[CompanyState] ,[Pincode],[TypeOfIndustry],[DateOfIncorporation],[EfilingID],[EfilingPassword] ,[CompanyType] ,[EmailID] From [GalreRen XBRL].[dbo].[CompanyInfo]"
-        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix, Tx)
         Cmd.ExecuteNonQuery()
 
         ' Director rows are cleared only after CompanyInfo has been copied. A failure before this
         ' point leaves Director Details as it was.
         StrSql = "Delete From [GalreRen XBRL 2012].[dbo].[Director Details]"
-        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix, Tx)
         Cmd.ExecuteNonQuery()
         ' Same positional matching as the CompanyInfo copy, with nine columns in each list.
         ' CompanyID is copied exactly as it is stored in the source rows.
         StrSql = "INSERT INTO [GalreRen XBRL 2012].[dbo].[Director Details]([CompanyID],[DIN] ,[FirstName] ,[MiddleName],[LastName] ,[FullName],[Designation],[DOB],[Qualification])Select [CompanyID],[DIN] ,[FirstName] ,[MiddleName] ,[LastName],[FullName] ,[Designation],[DOB],[Qualification] From [GalreRen XBRL].[dbo].[Director Details]"
-        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix, Tx)
         Cmd.ExecuteNonQuery()
+        Tx.Commit()
 
         ' Reached only when all four statements succeed. End stops the process at once without
         ' raising FormClosing or FormClosed on any open form, and the message asks the user to
@@ -281,9 +284,17 @@ L0:
         Exit Sub
 ' Resume L0 clears the error state before Exit Sub, so no error reaches the menu.
 L1:
-        MsgBox("Previous Error data not found", MsgBoxStyle.Information)
+        MsgBox("Import was not completed." & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        RollbackImport(Tx)
         Resume L0
 
+    End Sub
+
+    Private Sub RollbackImport(ByVal Tx As SqlClient.SqlTransaction)
+        Try
+            If Tx IsNot Nothing AndAlso Tx.Connection IsNot Nothing Then Tx.Rollback()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub QuantitativeInformationOfProductOrActivityGroupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuantitativeInformationOfProductOrActivityGroupToolStripMenuItem.Click
