@@ -24,12 +24,12 @@ Partial Public Class frmMainForm
     Private Sub FormAOC4XBRLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormAOC4XBRLToolStripMenuItem.Click
         On Error Resume Next
         ' Errors are ignored, so a missing browser or PDF produces no message.
-        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & Application.StartupPath & "\Form_AOC4-XBRL.pdf", AppWinStyle.MaximizedFocus, False)
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & Chr(34) & Application.StartupPath & "\Form_AOC4-XBRL.pdf" & Chr(34), AppWinStyle.MaximizedFocus, False)
     End Sub
 
     Private Sub FormAOC4XBRLHelpDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormAOC4XBRLHelpDocumentToolStripMenuItem.Click
         On Error Resume Next
-        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & Application.StartupPath & "\Form_AOC-4_XBRL_help.pdf", AppWinStyle.MaximizedFocus, False)
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & Chr(34) & Application.StartupPath & "\Form_AOC-4_XBRL_help.pdf" & Chr(34), AppWinStyle.MaximizedFocus, False)
     End Sub
 
     Private Sub ImportDataFromExcelTemplateNewForFY201415ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportDataFromExcelTemplateNewForFY201415ToolStripMenuItem.Click
@@ -39,7 +39,7 @@ Partial Public Class frmMainForm
 
     Private Sub FormAOC4AdditionalAttachmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormAOC4AdditionalAttachmentToolStripMenuItem.Click
         On Error Resume Next
-        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & Application.StartupPath & "\Addendum Form for AOC-4.pdf", AppWinStyle.MaximizedFocus, False)
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & Chr(34) & Application.StartupPath & "\Addendum Form for AOC-4.pdf" & Chr(34), AppWinStyle.MaximizedFocus, False)
 
     End Sub
 
@@ -113,7 +113,7 @@ Partial Public Class frmMainForm
                 p = Process.GetProcessesByName("XBRLTool")
                 For i = 0 To p.Length - 1
                     p(i).Kill()
-                    Exit For
+                    p(i).WaitForExit()
                 Next
 
                 If System.IO.File.Exists(Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip") = True Then
@@ -146,9 +146,13 @@ Partial Public Class frmMainForm
             Loop Until System.IO.File.Exists(Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip")
 
             MsgBox("XBRL Validation utillitiy Download Successfully. Please Wait until copying files")
-            ' The zip is unpacked into the startup folder. The next line expects it to contain the
+            ' The zip is unpacked into the startup folder. The copy below expects it to contain the
             ' MCA_XBRL_ValidationTool_Version_4.8 folder holding XBRLTool.exe.
             ExtractZip(Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip", Application.StartupPath)
+            Do Until IsFileReady(Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8\XBRLTool.exe")
+                Application.DoEvents()
+                System.Threading.Thread.Sleep(100)
+            Loop
             My.Computer.FileSystem.CopyFile(Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8\XBRLTool.exe", Application.StartupPath & "\XBRLTool.exe")
             Me.Cursor = Cursors.Default
             MsgBox("XBRL validation Utility Updeted Successfully !")
@@ -172,6 +176,15 @@ Partial Public Class frmMainForm
             objShellOutput.MoveHere(Item)
         Next
     End Sub
+    Private Function IsFileReady(ByVal path As String) As Boolean
+        Try
+            Using fs As FileStream = File.Open(path, FileMode.Open, FileAccess.Read, FileShare.None)
+                Return True
+            End Using
+        Catch ex As IOException
+            Return False
+        End Try
+    End Function
     Private Sub ImportCompanyFromBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportCompanyFromBackup.Click
         frmImportDataFromBackup.Show()
         frmImportDataFromBackup.BringToFront()
