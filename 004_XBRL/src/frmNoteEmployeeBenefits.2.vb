@@ -3,6 +3,8 @@ Imports System.Data.SqlClient
 Imports FarPoint.Win.Spread
 Partial Public Class frmNoteEmployeeBenefits
     Inherits System.Windows.Forms.Form
+    Private intFootNoteRow As Integer = -1
+    Private intFootNoteCol As Integer = -1
 
     Private Sub frmNoteEmployeeBenefits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L1
@@ -170,6 +172,8 @@ Partial Public Class frmNoteEmployeeBenefits
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
 
+        intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+        intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
         lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
         If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
             lblFootNoteFY.Text = strFY
@@ -180,15 +184,15 @@ Partial Public Class frmNoteEmployeeBenefits
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active now, so it should still be the cell the
-        ' footnote box was opened from.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell the footnote box was opened from, even if another cell is
+        ' active now.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
