@@ -335,6 +335,8 @@ Partial Class frmNoteEmployeeBenefits
         Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 0).Locked = True
         Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 0).Value = "                        RecognisedLiabilitiesDefinedBenefitPlan"
+        Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 1).BackColor = System.Drawing.Color.White
+        Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 1).Tag = "RecognisedLiabilitiesDefinedBenefitPlan"
         Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 2).BackColor = System.Drawing.Color.White
         Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 2).Tag = "RecognisedLiabilitiesDefinedBenefitPlan"
         Me.sprEmployeeBenefits_Sheet1.Cells.Get(46, 3).BackColor = System.Drawing.Color.White
