@@ -407,6 +407,9 @@ Partial Class frmNoteEmployeeBenefits
         Me.sprEmployeeBenefits_Sheet1.Rows.Get(90).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.sprEmployeeBenefits_Sheet1.Rows.Get(90).Tag = "ActuarialAssumptionOfMedicalCostTrendRates"
         Me.sprEmployeeBenefits_Sheet1.Rows.Get(91).BackColor = System.Drawing.Color.PeachPuff
+        scale_61.MaxLength = 0
+        scale_61.Multiline = True
+        CType(scale_61, FarPoint.Win.Spread.CellType.EditBaseCellType).WordWrap = True
         Me.sprEmployeeBenefits_Sheet1.Rows.Get(91).CellType = scale_61
         Me.sprEmployeeBenefits_Sheet1.Rows.Get(91).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.sprEmployeeBenefits_Sheet1.Rows.Get(91).Tag = "OtherMaterialActuarialAssumptions"
