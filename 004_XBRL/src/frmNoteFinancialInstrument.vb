@@ -28,8 +28,9 @@ Public Class frmNoteFinancialInstrument
         End If
 L0:
         Exit Sub
-' On error the failure is only logged and the user sees no message.
+' On error the failure is reported to the user and logged.
 L1:
+        MsgBox("Data Not Saved" & vbCrLf & Err.Description, MsgBoxStyle.Critical)
         LogError(Err.Description, "frmNoteFinancialInstrument_ btnSave_Click")
         Resume L0
     End Sub
@@ -37,8 +38,12 @@ L1:
     Private Sub frmNoteFinancialInstrument_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                ' The form closes whatever the answer, because e.Cancel is never set.
+                ' The form stays open when the save fails, so the edits are kept.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Runs on every close, whether or not the user chose to save.
