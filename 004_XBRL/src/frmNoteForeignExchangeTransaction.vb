@@ -3,6 +3,8 @@ Imports System.Data.SqlClient
 Public Class frmNoteForeignExchangeTransaction
 
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
 
@@ -162,6 +164,8 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction_Load")
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             ' Column 1 is the current year and column 2 the previous year. Column 3 is hidden.
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
@@ -174,15 +178,14 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction_Load")
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active now. If the active cell changed after the box
-        ' opened, the note lands on that other cell.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the box opened.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
