@@ -10,6 +10,9 @@ Imports System.Xml.XPath
 Partial Public Class frmNoteIntangibleAssets
     Inherits System.Windows.Forms.Form
 
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
+
     Private Sub frmIntangibleAssets_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L1
         frmMainForm.pnlMain.Visible = True
@@ -28,6 +31,7 @@ Partial Public Class frmNoteIntangibleAssets
 
         Dim strJ As String = ""
         Dim updatedRowIndex As Integer = -1
+        Dim blnStatusChecked As Boolean = False
         ' Each non-empty row of column 0 starts out holding an element name indented with spaces.
         ' The loop turns it into a label but keeps the same indentation.
         For introw = 0 To sprIntangibleAssets_Sheet1.NonEmptyRowCount - 1
@@ -73,6 +77,8 @@ Partial Public Class frmNoteIntangibleAssets
         If updatedRowIndex <> -1 Then
             sprIntangibleAssets_Sheet1.SetActiveCell(updatedRowIndex, 1)
         End If
+L2:
+        blnStatusChecked = True
         '-------------------------For Dissable In Multiusermode-----
         If GetFormStatus(Me.Name) = True Then
             btnSave.Enabled = False
@@ -87,10 +93,11 @@ Partial Public Class frmNoteIntangibleAssets
 
 L0:
         Exit Sub
-' Any error in Load is logged and the rest of Load is skipped. The form still opens, possibly
-' without labels or data.
+' Any error in Load is logged and Load continues at the multi-user check. The form still opens,
+' possibly without labels or data.
 L1:
         LogError(Err.Description, "frmIntangibleAssets_Load")
+        If Not blnStatusChecked Then Resume L2
         Resume L0
     End Sub
 
@@ -276,6 +283,8 @@ L1:
             intRow = sprIntangibleAssets_Sheet1.ActiveRowIndex
             intCol = sprIntangibleAssets_Sheet1.ActiveColumnIndex
 
+            intFootNoteRow = intRow
+            intFootNoteCol = intCol
             grpFootNote.BringToFront()
             ' The footnote belongs to the element in the active row. Its year follows the active
             ' column: 1 is current and 2 is previous.
@@ -291,14 +300,14 @@ L1:
     End Sub
 
     ''' <summary>
-    ''' Writes to whichever cell is active now. If the selection changed after the footnote panel
-    ''' opened, the note goes to that other cell.
+    ''' Writes to the cell that was active when the footnote panel opened, even if the selection
+    ''' changed since.
     ''' </summary>
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim intRow As Integer
         Dim intCol As Integer
-        intRow = sprIntangibleAssets_Sheet1.ActiveRowIndex
-        intCol = sprIntangibleAssets_Sheet1.ActiveColumnIndex
+        intRow = intFootNoteRow
+        intCol = intFootNoteCol
         sprIntangibleAssets_Sheet1.Cells(intRow, intCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
@@ -307,8 +316,8 @@ L1:
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         Dim intRow As Integer
         Dim intCol As Integer
-        intRow = sprIntangibleAssets_Sheet1.ActiveRowIndex
-        intCol = sprIntangibleAssets_Sheet1.ActiveColumnIndex
+        intRow = intFootNoteRow
+        intCol = intFootNoteCol
         sprIntangibleAssets_Sheet1.Cells(intRow, intCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
@@ -339,10 +348,11 @@ L1:
 
     ''' <summary>
     ''' The four deletes run one after another on the shared connection for this company, year and
-    ''' report type. If a later one fails, the earlier ones stay done, the grids are not cleared and
-    ''' the error is only logged.
+    ''' report type inside one transaction. If one fails, all are rolled back, the grids are not
+    ''' cleared, the error is logged and the user is told.
     ''' </summary>
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        Dim trans As SqlTransaction = Nothing
         On Error GoTo L1
         If MsgBox("Do you want to delete All Data saved in the " & lblIntangibleAssets.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
@@ -352,11 +362,13 @@ L1:
                 cnDraleTix = New SqlConnection(strRegConnectionString)
                 cnDraleTix.Open()
             End If
+            trans = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [NotesIntangibleAssets] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
             Dim Command1 As New SqlCommand
             Command1.CommandType = System.Data.CommandType.Text
             Command1.CommandText = StrSql
             Command1.Connection = cnDraleTix
+            Command1.Transaction = trans
             Command1.Parameters.AddWithValue("@CompanyID", intCompanyID)
             ' AddWithValue with Nothing leaves the parameter without a value and the command
             ' fails. An empty string is sent instead, which matches no saved year.
@@ -370,6 +382,7 @@ L1:
             Command2.CommandType = System.Data.CommandType.Text
             Command2.CommandText = StrSql
             Command2.Connection = cnDraleTix
+            Command2.Transaction = trans
             Command2.Parameters.AddWithValue("@CompanyID", intCompanyID)
             Command2.Parameters.AddWithValue("@FY", If(strFY, ""))
             Command2.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -380,6 +393,7 @@ L1:
             Command3.CommandType = System.Data.CommandType.Text
             Command3.CommandText = StrSql
             Command3.Connection = cnDraleTix
+            Command3.Transaction = trans
             Command3.Parameters.AddWithValue("@CompanyID", intCompanyID)
             Command3.Parameters.AddWithValue("@FY", If(strFY, ""))
             Command3.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -390,10 +404,13 @@ L1:
             Command4.CommandType = System.Data.CommandType.Text
             Command4.CommandText = StrSql
             Command4.Connection = cnDraleTix
+            Command4.Transaction = trans
             Command4.Parameters.AddWithValue("@CompanyID", intCompanyID)
             Command4.Parameters.AddWithValue("@FY", If(strFY, ""))
             Command4.Parameters.AddWithValue("@ReportType", intNatureOfReport)
             Command4.ExecuteNonQuery()
+            trans.Commit()
+            trans = Nothing
 
 
             ' Clears data from column 1 onward on every row. Column 0 labels and cell formatting
@@ -412,7 +429,18 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNoteIntangibleAssets - btnDelete_Click")
+        RollbackTransaction(trans)
+        trans = Nothing
+        MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
+    End Sub
+
+    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
+        Try
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+        Catch ex As Exception
+            LogError(ex.Message, "frmNoteIntangibleAssets - RollbackTransaction")
+        End Try
     End Sub
     ''' <summary>
     ''' Delete or Escape clears only the active cell, and only when it is selected and not locked.
