@@ -15,6 +15,7 @@ Partial Public Class frmNoteIntangibleAssets
         Dim ColIndex As Integer
         Dim cmdDeleteTangible As New SqlCommand
         Dim cmdTangible As New SqlCommand
+        Dim trnSave As SqlTransaction = Nothing
 
         ' Cleared first so that any error before the update finishes leads to the "Data not Saved"
         ' message.
@@ -24,7 +25,8 @@ Partial Public Class frmNoteIntangibleAssets
            & " Where CompanyID=" & DRALETIX.intCompanyID.ToString & " And FY=@FY" _
             & " And YearDetail =@YearDetail" _
             & " And ReportType =" & DRALETIX.intNatureOfReport.ToString
-        cmdDeleteTangible = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        trnSave = DRALETIX.cnDraleTix.BeginTransaction()
+        cmdDeleteTangible = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trnSave)
         cmdDeleteTangible.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         cmdDeleteTangible.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         ' The delete runs before the select, so the fill below returns no matching rows and every
@@ -39,6 +41,7 @@ Partial Public Class frmNoteIntangibleAssets
         DaFixed = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         DaFixed.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         DaFixed.SelectCommand.Parameters.AddWithValue("@YearDetail", lblFY.Text)
+        DaFixed.SelectCommand.Transaction = trnSave
         ' The fill is needed for the table's columns, which NewRow uses to build each row.
         DaFixed.Fill(DsFixed, "Tangible")
         DtTableFixed = DsFixed.Tables("Tangible")
@@ -101,7 +104,10 @@ Partial Public Class frmNoteIntangibleAssets
         ' was created with only a select.
         Dim cb As New SqlCommandBuilder(DaFixed)
         ' Every grid row was added with NewRow, so Update inserts each one.
+        DaFixed.InsertCommand = cb.GetInsertCommand()
+        DaFixed.InsertCommand.Transaction = trnSave
         DaFixed.Update(DtTableFixed)
+        trnSave.Commit()
         DRALETIX.blnSaved = True
 ' Reached both after a successful update and, through Resume, after an error, so the message
 ' always shows.
@@ -117,6 +123,7 @@ ErrHandler:
 ' Logs the error and resumes at the message instead of raising it to the caller.
 ErrHandler1:
         Call Errors.LogError(Err.Description, "frmNotesIntangibleAssets-SaveAdditionalInformationIntangibleAssets")
+        Call RollbackTransaction(trnSave)
         Resume ErrHandler
     End Sub
 
@@ -133,13 +140,15 @@ ErrHandler1:
         Dim ColIndex As Integer
         Dim cmdDeleteFixed As New SqlCommand
         Dim cmdFixed As New SqlCommand
+        Dim trnSave As SqlTransaction = Nothing
 
         DRALETIX.blnSaved = False
         DRALETIX.StrSql = "Delete From [Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets]" _
            & " Where CompanyID=" & DRALETIX.intCompanyID.ToString & " And FY=@FY" _
             & " And YearDetail =@YearDetail" _
             & " And ReportType =" & DRALETIX.intNatureOfReport.ToString
-        cmdDeleteFixed = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        trnSave = DRALETIX.cnDraleTix.BeginTransaction()
+        cmdDeleteFixed = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trnSave)
         cmdDeleteFixed.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         cmdDeleteFixed.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         cmdDeleteFixed.ExecuteNonQuery()
@@ -152,6 +161,7 @@ ErrHandler1:
         DaFixed = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         DaFixed.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         DaFixed.SelectCommand.Parameters.AddWithValue("@YearDetail", lblFY.Text)
+        DaFixed.SelectCommand.Transaction = trnSave
         ' The delete has already run, so this fill only provides the columns for NewRow.
         DaFixed.Fill(DsFixed, "Intangible")
         DtTableFixed = DsFixed.Tables("Intangible")
@@ -177,7 +187,10 @@ ErrHandler1:
         End With
         Dim cbFixed As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(DaFixed)
+        DaFixed.InsertCommand = cb.GetInsertCommand()
+        DaFixed.InsertCommand.Transaction = trnSave
         DaFixed.Update(DtTableFixed)
+        trnSave.Commit()
         DRALETIX.blnSaved = True
 ErrHandler:
         If (DRALETIX.blnSaved) Then
@@ -189,6 +202,7 @@ ErrHandler:
         Exit Sub
 ErrHandler1:
         Call Errors.LogError(Err.Description, "frmNotesIntangibleAssets-SaveInformationOnMaterialIndividualIntangibleAssetsTable")
+        Call RollbackTransaction(trnSave)
         Resume ErrHandler
     End Sub
 End Class
