@@ -231,12 +231,12 @@ FunErr:
         PrintSpreadSheet(sprInTangibleAssetsDetails, "Disclosure Of InTangible Assets Abstract For F.Y." & strFY, "GalreRen XBRL")
     End Sub
     Private Sub sprInformationOnMaterialIndividualIntangibleAssetsTable_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprInformationOnMaterialIndividualIntangibleAssetsTable.CellDoubleClick
-        If e.Column <> 0 Or Not e.Column = 1 Then
+        If e.Column <> 0 And Not e.Column = 1 Then
             XBRLCostAudit.LoadExcelData(sprInformationOnMaterialIndividualIntangibleAssetsTable_Sheet1, e.Row, e.Column)
         End If
     End Sub
     Private Sub sprAdditionalInformationIntangibleAssets_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprAdditionalInformationIntangibleAssets.CellDoubleClick
-        If e.Column <> 0 Or Not e.Column = 1 Or Not e.Column = 2 Then
+        If e.Column <> 0 And Not e.Column = 1 And Not e.Column = 2 Then
             XBRLCostAudit.LoadExcelData(sprAdditionalInformationIntangibleAssets_Sheet1, e.Row, e.Column)
         End If
     End Sub
