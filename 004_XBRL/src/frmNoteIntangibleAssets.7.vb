@@ -44,9 +44,9 @@ Partial Public Class frmNoteIntangibleAssets
                 Dim dRow As DataRow
 
                 If dt.Rows.Count > 0 Then
-                    ' This expects at least as many prior-year rows as compared sheet rows. A
-                    ' shorter result raises an error and lands in the trap.
-                    For i = 0 To sprInTangibleAssetsDetails_Sheet1.NonEmptyRowCount - 2
+                    ' Only sheet rows that have a matching prior-year row by position are
+                    ' compared.
+                    For i = 0 To Math.Min(sprInTangibleAssetsDetails_Sheet1.NonEmptyRowCount - 2, dt.Rows.Count - 1)
                         dRow = dt.Rows(i)
                         ' A null prior-year closing counts as 0, so a non-empty opening against it
                         ' is marked red.
@@ -82,7 +82,7 @@ Partial Public Class frmNoteIntangibleAssets
 
         ' The list below is driven only by red backgrounds. When the comparison above was skipped,
         ' any colours left from an earlier run are what get listed.
-        If sprInTangibleAssetsDetails_Sheet1.Visible = True Then
+        If sprInTangibleAssetsDetails.Visible = True Then
             ValidateBSDetailTable(sprInTangibleAssetsDetails_Sheet1, DiscloserFY)
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Label = "Member Name"
             frmValidation.sprvalidation_Sheet1.Columns.Get(2).Visible = True
