@@ -8,9 +8,17 @@ Partial Public Class frmNoteLeases
         cmd.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
     End Sub
 
+    Private Sub RollbackSave(ByVal trn As SqlTransaction)
+        If trn Is Nothing Then Return
+        Try
+            trn.Rollback()
+        Catch
+        End Try
+    End Sub
+
     Private Sub btnSaveDetailsOfTransaction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDetailsOfTransaction.Click
-        ' Any error jumps to the log call and skips the success message. If it fails after the
-        ' Delete, the old rows for this key are already gone and the new ones may not be written.
+        ' Any error jumps to the log call and skips the success message. In each branch the
+        ' Delete and inserts share one transaction, so a failure after the Delete keeps the old rows.
         On Error GoTo ErrorHandler
 
         Dim da As SqlDataAdapter
@@ -18,6 +26,7 @@ Partial Public Class frmNoteLeases
         Dim dt As New DataTable
         Dim cmb As New SqlCommandBuilder
         Dim cmdDRALETIX As SqlCommand
+        Dim trn As SqlTransaction = Nothing
         Dim drow As DataRow
         Dim i As Integer
 
@@ -37,9 +46,10 @@ Partial Public Class frmNoteLeases
             ' Saving replaces rather than merges. All rows for this company, FY, YearDetail and
             ' ReportType are deleted first, so the Select below returns none and every row added
             ' afterwards is inserted.
+            trn = cnDRALETIX.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             ' The Delete and the Select must take the same parameters so they match the same rows.
             ' A Nothing year is sent as an empty string.
             AddYearParameters(cmdDRALETIX)
@@ -48,7 +58,7 @@ Partial Public Class frmNoteLeases
 
             StrSql = "Select * From [Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfFinanceLeaseByLesseeFY12")
@@ -72,7 +82,11 @@ Partial Public Class frmNoteLeases
             ' The builder derives the INSERT command from the single-table Select *. Only added
             ' rows exist in the table, so Update runs only inserts.
             cmb = New SqlCommandBuilder(da)
+            da.InsertCommand = cmb.GetInsertCommand()
+            da.InsertCommand.Transaction = trn
             da.Update(dt)
+            trn.Commit()
+            trn = Nothing
             ' The sheet now matches the database, so the unsaved-changes flag is cleared.
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Minimum Operating Lease Payments By Lessee" Then
@@ -81,16 +95,17 @@ Partial Public Class frmNoteLeases
                 cnDRALETIX.Open()
             End If
 
+            trn = cnDRALETIX.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             cmdDRALETIX.ExecuteNonQuery()
 
 
             StrSql = "Select * From [Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfOperatingLeaseByLesseeFY12")
@@ -108,7 +123,11 @@ Partial Public Class frmNoteLeases
                 dt.Rows.Add(drow)
             Next
             cmb = New SqlCommandBuilder(da)
+            da.InsertCommand = cmb.GetInsertCommand()
+            da.InsertCommand.Transaction = trn
             da.Update(dt)
+            trn.Commit()
+            trn = Nothing
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Gross Investment In Lease And Present Value Of Minimum Lease Payments Receivable In Finance Lease By Lessor" Then
             If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
@@ -116,16 +135,17 @@ Partial Public Class frmNoteLeases
                 cnDRALETIX.Open()
             End If
 
+            trn = cnDRALETIX.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             cmdDRALETIX.ExecuteNonQuery()
 
 
             StrSql = "Select * From [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfFinanceLeaseByLessorFY12")
@@ -145,7 +165,11 @@ Partial Public Class frmNoteLeases
                 dt.Rows.Add(drow)
             Next
             cmb = New SqlCommandBuilder(da)
+            da.InsertCommand = cmb.GetInsertCommand()
+            da.InsertCommand.Transaction = trn
             da.Update(dt)
+            trn.Commit()
+            trn = Nothing
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Future Minimum Lease Payments Receivable Under Non Cancellable Operating Leases By Lessor" Then
             If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
@@ -153,16 +177,17 @@ Partial Public Class frmNoteLeases
                 cnDRALETIX.Open()
             End If
 
+            trn = cnDRALETIX.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             cmdDRALETIX.ExecuteNonQuery()
 
 
             StrSql = "Select * From [Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12")
@@ -180,7 +205,11 @@ Partial Public Class frmNoteLeases
                 dt.Rows.Add(drow)
             Next
             cmb = New SqlCommandBuilder(da)
+            da.InsertCommand = cmb.GetInsertCommand()
+            da.InsertCommand.Transaction = trn
             da.Update(dt)
+            trn.Commit()
+            trn = Nothing
             blnDataChange = False
         End If
 
@@ -190,6 +219,8 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         Call LogError(Err.Description, "frmNoteLeases_ btnSaveDetailsOfTransaction_Click")
+        RollbackSave(trn)
+        trn = Nothing
         Resume ExitHandler
     End Sub
     Private Sub sprOfLeasesExplanatory_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprOfLeasesExplanatory.CellDoubleClick
