@@ -116,16 +116,18 @@ ErrPart:
         Dim intcolData As Integer
         Dim strheaderField As String
         Dim sqlBdr As SqlCommandBuilder
+        Dim trnSave As SqlTransaction = Nothing
         blnSaved = False
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
         ' This delete runs before the rows are rebuilt. An error anywhere later in this method
-        ' leaves this company's rows for the year deleted with nothing re-inserted, and blnSaved
+        ' rolls the delete back, so this company's rows for the year are kept, and blnSaved
         ' stays False.
+        trnSave = cnDraleTix.BeginTransaction()
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & " And YearDetail =@YearDetail And FY =@FY And ReportType = " & intNatureOfReport.ToString
-        Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmd As New SqlCommand(StrSql, cnDraleTix, trnSave)
         cmd.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.ExecuteNonQuery()
@@ -134,6 +136,7 @@ ErrPart:
         ' inserts only.
         StrSql = "Select * From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & " And YearDetail =@YearDetail And FY =@FY And ReportType = " & intNatureOfReport.ToString
         daNotesDetail2 = New SqlDataAdapter(StrSql, cnDraleTix)
+        daNotesDetail2.SelectCommand.Transaction = trnSave
         daNotesDetail2.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         daNotesDetail2.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daNotesDetail2.Fill(ds, TableNameToSave)
@@ -168,13 +171,17 @@ ErrPart:
         Next
         sqlBdr = New SqlCommandBuilder
         sqlBdr = New SqlCommandBuilder(daNotesDetail2)
+        daNotesDetail2.InsertCommand = sqlBdr.GetInsertCommand()
+        daNotesDetail2.InsertCommand.Transaction = trnSave
         daNotesDetail2.Update(dtNotesDetail)
+        trnSave.Commit()
         ' This is reached only when no error occurred, so blnSaved is True only after a complete
         ' save.
         blnSaved = True
 ExitPart:
         Exit Sub
 ErrPart:
+        If trnSave IsNot Nothing AndAlso trnSave.Connection IsNot Nothing Then trnSave.Rollback()
         LogError(Err.Description, "SaveHoriZontalSpreadDetails")
         Resume ExitPart
     End Sub
@@ -299,13 +306,13 @@ ErrPart:
         While introwdata <= dtNotesDetail.Rows.Count - 1
             If Not Spread.Cells(introw, 0).BackColor = Color.FromArgb(224, 224, 224) Then
                 dr = dtNotesDetail.Rows(introwdata)
-                If introwdata > Spread.RowCount - 1 Then Spread.RowCount += 1
+                If introw > Spread.RowCount - 1 Then Spread.RowCount = introw + 1
                 For intcolData = 1 To Spread.ColumnCount - 1
                     ' Cells coloured grey or 192,192,255 are never overwritten by loaded data.
                     If Not Spread.Cells(introw, intcolData).BackColor = Color.FromArgb(224, 224, 224) _
                         AndAlso Not Spread.Cells(introw, intcolData).BackColor = Color.FromArgb(192, 192, 255) Then
                         strheaderField = Spread.ColumnHeader.Cells(0, intcolData).Tag
-                        If TypeOf (Spread.Cells(introwdata, intcolData).CellType) Is FarPoint.Win.Spread.CellType.RichTextCellType Then
+                        If TypeOf (Spread.Cells(introw, intcolData).CellType) Is FarPoint.Win.Spread.CellType.RichTextCellType Then
                             Spread.Cells(introw, intcolData).Value = IIf(IsDBNull(dr(strheaderField)), "", dr(strheaderField))
                         Else
                             Spread.Cells(introw, intcolData).Text = IIf(IsDBNull(dr(strheaderField)), "", dr(strheaderField))
@@ -410,7 +417,7 @@ ErrPart:
     Private Sub LoadBorrowing()
         On Error GoTo ErrPart
         ' Clears data only from column 1 on, so row labels and tags in column 0 survive.
-        sprBorrowing_Sheet1.ClearRange(0, 1, sprBorrowing_Sheet1.NonEmptyRowCount - 1, sprBorrowing_Sheet1.ColumnCount - 1, True)
+        sprBorrowing_Sheet1.ClearRange(0, 1, sprBorrowing_Sheet1.NonEmptyRowCount, sprBorrowing_Sheet1.ColumnCount - 1, True)
         LoadVerticleSpreadDetails(sprBorrowing_Sheet1, "NotesBorrowingFY12")
         ' lblFillFrom reflects blnLoadFromSave as left by the load.
         If blnLoadFromSave = True Then
