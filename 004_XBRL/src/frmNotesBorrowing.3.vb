@@ -59,6 +59,7 @@ Partial Public Class frmNotesBorrowing
         If GetFormStatus(Me.Name) = True Then
             btnSave.Enabled = False
             btnDelete.Enabled = False
+            btnDeleteSummary.Enabled = False
             lblstatus.Visible = True
             lblstatus.ForeColor = Color.Red
             lblstatus.Text = "This form is already open in " & UserCompName
