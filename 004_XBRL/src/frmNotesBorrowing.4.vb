@@ -1031,6 +1031,7 @@ PROC_ERR:
         ' The log entry names the form and handler as its location. Resume PROC_EXIT clears the
         ' error and leaves without rethrowing, so the caller never sees an exception.
         Call Errors.LogError(Err.Description, "frmNotesBorrowing-btnBorrowingSummary_Click")
+        If rdoRs IsNot Nothing AndAlso Not rdoRs.IsClosed Then rdoRs.Close()
         Resume PROC_EXIT
     End Sub
 End Class
