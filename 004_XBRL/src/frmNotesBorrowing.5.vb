@@ -4,10 +4,11 @@ Partial Public Class frmNotesBorrowing
     Inherits System.Windows.Forms.Form
 
     Private Sub btnSaveSummary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSummary.Click
-        ' An empty summary grid is never written; the message below then depends only on the
-        ' current value of blnSaved.
+        ' An empty summary grid is never written and is reported as not saved.
         If sprBorrowingSummary_Sheet1.NonEmptyRowCount > 0 Then
             Call SaveHoriZontalSpreadDetailsWithHeader(sprBorrowingSummary_Sheet1, DiscloserFY, "[NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12Summary]", -1)
+        Else
+            blnSaved = False
         End If
 
 
