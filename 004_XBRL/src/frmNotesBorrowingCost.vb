@@ -263,6 +263,7 @@ L1:     LogError(Err.Description, "frmBorrowingCost - btnDelete_Click")
             If sprNotes_Sheet1.IsSelected(intRow, intCol) And Not sprNotes_Sheet1.Cells(intRow, intCol).Locked = True Then
 
                 sprNotes_Sheet1.Cells(intRow, intCol).ResetText()
+                blnDataChange = True
 
             End If
 
