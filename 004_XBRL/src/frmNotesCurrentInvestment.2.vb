@@ -98,7 +98,7 @@ L1:
 
     Private Sub btnSaveCurrentInvestmentFirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveCurrentInvestmentFirm.Click
         SaveDetailsCurrentInvestmentinPartnership(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12")
-        MsgBox("Saved")
+        MsgBox(If(DRALETIX.blnSaved, "Saved", "Data Not Saved"))
     End Sub
 
     Private Sub btnPreviewDetailsCurrentInvestment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewDetailsCurrentInvestment.Click
@@ -164,19 +164,22 @@ L1:
         Dim dsSet As New System.Data.DataSet
         Dim dtTable As New DataTable
         Dim dtRow As DataRow
+        Dim tr As SqlTransaction = Nothing
+        DRALETIX.blnSaved = False
 
         'Open the Connection
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
             DRALETIX.cnDraleTix = New SqlClient.SqlConnection(DRALETIX.strRegConnectionString)
             DRALETIX.cnDraleTix.Open()
         End If
+        tr = DRALETIX.cnDraleTix.BeginTransaction()
 
         'Delete Statement
         DRALETIX.StrSql = "Delete From " & TableNameToSave & " Where CompanyID = @CompanyID And " & _
                     "YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType" & _
                     " And RelatedID = @RelatedID"
 
-        Dim cm1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim cm1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tr)
         cm1.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         cm1.Parameters.AddWithValue("@YearDetail", FY)
         cm1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
@@ -191,6 +194,7 @@ L1:
                     "YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType" & _
                     " And RelatedID = @RelatedID"
         dtAdapter = New System.Data.SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        dtAdapter.SelectCommand.Transaction = tr
         dtAdapter.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         dtAdapter.SelectCommand.Parameters.AddWithValue("@YearDetail", FY)
         dtAdapter.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
@@ -241,11 +245,16 @@ L1:
         ' The builder attached to the adapter supplies the INSERT command that Update uses for the
         ' newly added rows.
         objcmdbuilder = New SqlClient.SqlCommandBuilder(dtAdapter)
+        dtAdapter.InsertCommand = objcmdbuilder.GetInsertCommand()
+        dtAdapter.InsertCommand.Transaction = tr
         dtAdapter.Update(dtTable)
+        tr.Commit()
+        DRALETIX.blnSaved = True
 L0:
         Exit Sub
 L1:
         Errors.LogError(Err.Description, "SaveDetailsCurrentInvestmentinPartnership")
+        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
         Resume L0
     End Sub
 
@@ -480,7 +489,7 @@ L1:
         On Error GoTo L1
         ' Starts at column 1 and passes dataOnly as True. This keeps the column-0 labels and the
         ' cell formatting.
-        sprCurrentInvestment_Sheet1.ClearRange(0, 1, sprCurrentInvestment_Sheet1.NonEmptyRowCount - 1, sprCurrentInvestment_Sheet1.ColumnCount - 1, True)
+        sprCurrentInvestment_Sheet1.ClearRange(0, 1, sprCurrentInvestment_Sheet1.NonEmptyRowCount, sprCurrentInvestment_Sheet1.ColumnCount - 1, True)
         DRALETIX.LoadVerticleSpreadDetails(sprCurrentInvestment_Sheet1, "NotesCurrentInvestmentFY12")
         If blnLoadFromSave = True Then
             lblFillFrom.Visible = True
