@@ -65,7 +65,7 @@ Err1:
     End Sub
 
     Private Sub btnPreviewPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrint.Click
-        PrintSpreadSheet(sprDODiscloser, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprNotes, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
     End Sub
 
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
