@@ -483,7 +483,7 @@ L1:     LogError(Err.Description, "frmNotesDiscontinuingOperations - btnDelete_C
         If sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strPreviousYear
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprNotes_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = (CType(sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Value, String))
         End If
     End Sub
