@@ -6,6 +6,8 @@ Imports System.Drawing.Printing
 
 Public Class frmNotesGovernmentGrantsAndSubsidies
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -141,6 +143,8 @@ L1:     Errors.LogError(Err.Description, "frmNotesGovernmentGrantsAndSubsidies_L
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         ' Column 0 holds labels, so footnotes apply only to the current and previous year columns.
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprNotes_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -155,16 +159,16 @@ L1:     Errors.LogError(Err.Description, "frmNotesGovernmentGrantsAndSubsidies_L
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when Ok is pressed. The footnote box is not
-        ' modal, so moving the selection first moves the target.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the footnote box was opened. The footnote
+        ' box is not modal, so that cell is remembered when the box opens.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
         ' Clearing stores an empty note rather than removing it.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
