@@ -3,6 +3,9 @@ Imports System.Data.SqlClient
 Partial Public Class frmNotesNonCurrentInvestment
     Inherits System.Windows.Forms.Form
 
+    Private intFootNoteRow As Integer
+    Private intFootNoteColumn As Integer
+
     Private Sub sprDetailsOfNonCurrentInvestment_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprDetailsOfNonCurrentInvestment.ButtonClicked
         ' The partnership grid is reloaded only when its group is hidden. Clicking again while it
         ' is open does not reload it or change lblRowId.
@@ -43,8 +46,10 @@ Partial Public Class frmNotesNonCurrentInvestment
         End If
 
         Dim cmd As SqlCommand
+        Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
+        Try
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID = @CompanyID And YearDetail = @YearDetail  And FY = @FY  And ReportType = @ReportType"
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        cmd = New SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@YearDetail", FYDetail)
         cmd.Parameters.AddWithValue("@FY", strFY)
@@ -59,6 +64,7 @@ Partial Public Class frmNotesNonCurrentInvestment
         Sqladp.SelectCommand.Parameters.AddWithValue("@YearDetail", FYDetail)
         Sqladp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         Sqladp.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+        Sqladp.SelectCommand.Transaction = tran
         Sqladp.Fill(ds, TableNameToSave)
         dt = ds.Tables(TableNameToSave)
         ' Rows before introw are not saved, and the loop stops at NonEmptyRowCount, so a blank row
@@ -86,9 +92,16 @@ Partial Public Class frmNotesNonCurrentInvestment
         ' needs the Select above to return the table's key columns.
         Cb = New SqlCommandBuilder
         Cb = New SqlCommandBuilder(Sqladp)
+        Sqladp.InsertCommand = Cb.GetInsertCommand()
+        Sqladp.InsertCommand.Transaction = tran
         Sqladp.Update(dt)
+        tran.Commit()
         ' blnSaved becomes True only when every step above finishes. An exception leaves it False.
         blnSaved = True
+        Catch ex As Exception
+            tran.Rollback()
+            Throw
+        End Try
     End Sub
     Private Sub sprDetailsOfNonCurrentInvestment_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprDetailsOfNonCurrentInvestment.CellClick
 
@@ -120,6 +133,8 @@ Partial Public Class frmNotesNonCurrentInvestment
             ElseIf Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex = 2 Then
                 Me.lblFootNoteFY.Text = strPreviousYear
             End If
+            intFootNoteRow = Me.sprNonCurrentInvestment_Sheet1.ActiveRowIndex
+            intFootNoteColumn = Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex
             Me.txtFootNote.Text = Me.sprNonCurrentInvestment_Sheet1.Cells(Me.sprNonCurrentInvestment_Sheet1.ActiveRowIndex, Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex).Note
         End If
     End Sub
@@ -294,9 +309,9 @@ Err_Handler:
     End Sub
 
     Private Sub btnOk_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The footnote is stored in the cell Note of the active cell. If the active cell changed
-        ' while the panel was open, the note goes to the new cell.
-        Me.sprNonCurrentInvestment_Sheet1.Cells(Me.sprNonCurrentInvestment_Sheet1.ActiveRowIndex, Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex).Note = Me.txtFootNote.Text
+        ' The footnote is stored in the cell Note of the cell that was active when the panel
+        ' was opened.
+        Me.sprNonCurrentInvestment_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = Me.txtFootNote.Text
         Me.grpFootNote.Visible = False
         ' Marks the form as changed so the new or cleared footnote counts as unsaved data.
         blnDataChange = True
@@ -307,7 +322,7 @@ Err_Handler:
     End Sub
 
     Private Sub btnClear_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        Me.sprNonCurrentInvestment_Sheet1.Cells(Me.sprNonCurrentInvestment_Sheet1.ActiveRowIndex, Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex).Note = ""
+        Me.sprNonCurrentInvestment_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         Me.grpFootNote.Visible = False
         blnDataChange = True
     End Sub
