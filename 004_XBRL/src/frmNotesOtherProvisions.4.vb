@@ -92,7 +92,7 @@ L1:
 
         ' Clears from column 1 onward, so the labels and element Tags in column 0 survive the
         ' reload.
-        sprOtherProvisions_Sheet1.ClearRange(0, 1, sprOtherProvisions_Sheet1.NonEmptyRowCount - 1, sprOtherProvisions_Sheet1.ColumnCount - 1, True)
+        sprOtherProvisions_Sheet1.ClearRange(0, 1, sprOtherProvisions_Sheet1.NonEmptyRowCount, sprOtherProvisions_Sheet1.ColumnCount - 1, True)
         LoadVerticleSpreadDetails(sprOtherProvisions_Sheet1, "NotesOtherProvisionsContingentLiabilitiesandContingentAssetsFY12")
 
         If blnLoadFromSave = True Then
@@ -262,6 +262,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "LoadDiscloserDetails")
+        If DbRead IsNot Nothing AndAlso Not DbRead.IsClosed Then DbRead.Close()
         Resume L0
     End Sub
 
