@@ -35,8 +35,8 @@ Partial Public Class frmNotesOtherProvisions
         End If
 
         ' Sheet row n is paired with previous-year row n in ID order. If the previous year has
-        ' fewer rows than the sheet, Rows(intCount) raises, and the handler logs and exits without
-        ' any message.
+        ' fewer rows than the sheet, Rows(intCount) raises, and the handler logs, shows a message
+        ' and exits.
         For intCount = 1 To sprOtherProvisionsDiscloser_Sheet1.NonEmptyRowCount - 1
             drCashFlow = dtCashFlow.Rows(intCount)
 
@@ -68,8 +68,9 @@ Partial Public Class frmNotesOtherProvisions
 
 PROC_EXIT:
         Exit Sub
-' Any error is only logged; the user sees no message box.
+' Any error is logged and the user is told that validation did not complete.
 PROC_ERR:
+        MsgBox("Data Validation could not be completed: " & Err.Description)
         LogError(Err.Description, "frmNotesOtherProvisions-btnValidate_Click")
         Resume PROC_EXIT
     End Sub
