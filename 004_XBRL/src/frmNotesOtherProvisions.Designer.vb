@@ -527,7 +527,7 @@ Partial Class frmNotesOtherProvisions
         Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).Formula = "R[1]C+R[2]C+R[3]C+R[4]C+R[5]C+R[6]C+R[7]C+R[8]C"
         Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).Locked = True
         Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).TabStop = False
-        Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).Tag = "OtherProvisionsClosing"
+        Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).Tag = "ChangesInOtherProvisions"
         Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).Value = 0
         Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 6).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
         Me.sprOtherProvisionsDiscloser_Sheet1.Cells.Get(0, 7).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
