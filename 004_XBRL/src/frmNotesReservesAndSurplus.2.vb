@@ -148,7 +148,7 @@ L1:
         Else
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
-            lblElementName.Text = sprReservesAndSurplus_Sheet1.Cells(sprReservesAndSurplus_Sheet1.ActiveRowIndex, 0).Tag.trim()
+            lblElementName.Text = Convert.ToString(sprReservesAndSurplus_Sheet1.Cells(sprReservesAndSurplus_Sheet1.ActiveRowIndex, 0).Tag).Trim()
 
             If sprReservesAndSurplus_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -293,12 +293,12 @@ L1:
 
 
                 Dim objAlphaPattern As New System.Text.RegularExpressions.Regex(" ")
-                ' The pattern keeps only digits, minus signs and '^' from the note. The note has
-                ' no other digits, so only the amount appended after its colon survives. A note
+                ' The pattern keeps only digits, minus signs, points and '^' from the note. The note has
+                ' no other digits or points, so only the amount appended after its colon survives. A note
                 ' ending ":-1500" becomes "-1500", then "-1500.00".
-                txt = System.Text.RegularExpressions.Regex.Replace(txt, "[^0-9^-]", "")
+                txt = System.Text.RegularExpressions.Regex.Replace(txt, "[^0-9^.-]", "")
 
-                txt = txt & ".00"
+                If Not txt.Contains(".") Then txt = txt & ".00"
                 sprStatemetofChangesInReserves_Sheet1.Cells(e.Row, 1).Text = txt
                 sprStatemetofChangesInReserves_Sheet1.Cells(e.Row, 1).BackColor = System.Drawing.Color.White
                 sprStatemetofChangesInReserves_Sheet1.Cells(e.Row, 1).Note = ""
@@ -349,9 +349,9 @@ L1:
 
 
             If Dt.Rows.Count > 0 Then
-                ' The schedule is compared over a fixed 27 rows, indexes 0 to 26. Dt.Rows(i) is
-                ' read at each index, so the query must return at least that many rows.
-                For i = 0 To 26
+                ' The schedule is compared over at most 27 rows, indexes 0 to 26. Dt.Rows(i) is
+                ' read at each index, so no more rows than the query returned are compared.
+                For i = 0 To Math.Min(26, Dt.Rows.Count - 1)
 
                     Dim objAlphaPattern As New System.Text.RegularExpressions.Regex(" ")
                     CYText = Trim(sprStatemetofChangesInReserves_Sheet1.Cells(i, 0).Text)
@@ -383,7 +383,7 @@ L1:
                             CYText = Trim(sprStatemetofChangesInReserves_Sheet1.Cells(j, 0).Text)
                             CYText = System.Text.RegularExpressions.Regex.Replace(CYText, "[^A-Z^a-z^0-9]", "")
                             If CYText = CYTag Then
-                                If sprStatemetofChangesInReserves_Sheet1.Cells(j, 1).Value <> Math.Round(PYamount, 2) Then
+                                If Math.Round(Val(sprStatemetofChangesInReserves_Sheet1.Cells(j, 1).Value), 2) <> Math.Round(PYamount, 2) Then
 
                                     sprStatemetofChangesInReserves_Sheet1.Cells(j, 1).BackColor = Color.Red
                                     PYamount = Math.Round(PYamount, 2)
@@ -413,8 +413,9 @@ L1:
                     End If
                     frmValidation.sprvalidation_Sheet1.Cells(r, 0).Text = sprStatemetofChangesInReserves_Sheet1.Cells(i, 0).Text
                     frmValidation.sprvalidation_Sheet1.Cells(r, 1).Text = sprStatemetofChangesInReserves_Sheet1.Cells(i, 1).Note
-                    frmValidation.sprvalidation_Sheet1.Cells(r, 2).Text = sprStatemetofChangesInReserves_Sheet1.Columns.Get(i).Label
-                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = i.ToString
+                    frmValidation.sprvalidation_Sheet1.Cells(r, 2).Text = sprStatemetofChangesInReserves_Sheet1.Columns.Get(1).Label
+                    frmValidation.sprvalidation_Sheet1.Cells(r, 4).Text = i.ToString
+                    r = r + 1
                 End If
             Next
 
@@ -438,7 +439,7 @@ L1:
                 frmValidation.sprvalidation_Sheet1.Cells(r, 0).Text = "Profit Loss For Period"
                 frmValidation.sprvalidation_Sheet1.Cells(r, 1).Text = "profit & Loss should be same as ProfitLossForPeriod in schedule 100200 Statment of Profit and Loss "
                 frmValidation.sprvalidation_Sheet1.Cells(r, 2).Text = "2"
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = "0"
+                frmValidation.sprvalidation_Sheet1.Cells(r, 4).Text = "0"
             End If
 
             frmValidation.Show()
