@@ -237,8 +237,8 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 30).Formula = "RC[-29]+RC[-1]"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 30).Tag = "Reserves-Closing"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 30).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 31).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 32).Tag = "DescriptionOfNatureAndPurposeOfOtherReserves"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 31).Tag = "DescriptionOfNatureAndPurposeOfOtherReserves"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 32).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 33).Tag = "DisclosureOfDetailsOfTransferToCapitalRedemptionReserveOnAccountOfCompanyPurchas" &
     "esOfOwnShares"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
@@ -309,7 +309,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 30).Formula = "RC[-29]+RC[-1]"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 30).Tag = "Reserves-Closing"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 30).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 31).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 31).Tag = "DescriptionOfNatureAndPurposeOfOtherReserves"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 32).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 33).Tag = "DisclosureOfDetailsOfTransferToCapitalRedemptionReserveOnAccountOfCompanyPurchas" &
     "esOfOwnShares"
@@ -381,7 +381,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 30).Formula = "RC[-29]+RC[-1]"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 30).Tag = "Reserves-Closing"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 30).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 31).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 31).Tag = "DescriptionOfNatureAndPurposeOfOtherReserves"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 32).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 33).Tag = "DisclosureOfDetailsOfTransferToCapitalRedemptionReserveOnAccountOfCompanyPurchas" &
     "esOfOwnShares"
