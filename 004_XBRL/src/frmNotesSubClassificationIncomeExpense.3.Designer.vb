@@ -832,7 +832,7 @@ Partial Class frmNotesSubClassificationIncomeExpense
         NumberCellType127.MinimumValue = -99999999999.99R
         Me.sprNotes_Sheet1.Cells.Get(84, 1).CellType = NumberCellType127
         Me.sprNotes_Sheet1.Cells.Get(84, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.sprNotes_Sheet1.Cells.Get(84, 1).Formula = "SUM(R[-18]C:R[-4]C)-R[-3]C+R[-2]C+R[-1]C"
+        Me.sprNotes_Sheet1.Cells.Get(84, 1).Formula = "SUM(R[-18]C:R[-4]C)+R[-3]C-R[-2]C+R[-1]C"
         Me.sprNotes_Sheet1.Cells.Get(84, 1).Locked = True
         Me.sprNotes_Sheet1.Cells.Get(84, 1).TabStop = False
         Me.sprNotes_Sheet1.Cells.Get(84, 1).Value = 0.0R
@@ -845,7 +845,7 @@ Partial Class frmNotesSubClassificationIncomeExpense
         NumberCellType128.MinimumValue = -99999999999.99R
         Me.sprNotes_Sheet1.Cells.Get(84, 2).CellType = NumberCellType128
         Me.sprNotes_Sheet1.Cells.Get(84, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.sprNotes_Sheet1.Cells.Get(84, 2).Formula = "SUM(R[-18]C:R[-4]C)-R[-3]C+R[-2]C+R[-1]C"
+        Me.sprNotes_Sheet1.Cells.Get(84, 2).Formula = "SUM(R[-18]C:R[-4]C)+R[-3]C-R[-2]C+R[-1]C"
         Me.sprNotes_Sheet1.Cells.Get(84, 2).Locked = True
         Me.sprNotes_Sheet1.Cells.Get(84, 2).TabStop = False
         Me.sprNotes_Sheet1.Cells.Get(84, 2).Value = 0.0R
