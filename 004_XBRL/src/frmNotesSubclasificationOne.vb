@@ -215,6 +215,7 @@ Partial Public Class frmNotesSubclasificationOne
         Dim dtrInv As DataRow
         Dim dttLedger As DataTable
         Dim iRow As Integer
+        Dim trans As SqlClient.SqlTransaction = Nothing
 
         dtsInv = New DataSet
         dttLedger = New DataTable
@@ -229,6 +230,8 @@ Partial Public Class frmNotesSubclasificationOne
         ' the grid do not survive the save.
         StrSql = "Delete From [NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         Dim sqlComm As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        trans = cnDraleTix.BeginTransaction()
+        sqlComm.Transaction = trans
         ' Nothing is replaced by an empty string so that each parameter always carries a value.
         sqlComm.Parameters.AddWithValue("@FY", If(strFY, ""))
         sqlComm.Parameters.AddWithValue("@YearDetail", If(frmDiscloserFY, ""))
@@ -238,6 +241,7 @@ Partial Public Class frmNotesSubclasificationOne
         ' and SqlCommandBuilder derives the INSERT command from it.
         StrSql = "Select * From [NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         dtaInv = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        dtaInv.SelectCommand.Transaction = trans
         dtaInv.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         dtaInv.SelectCommand.Parameters.AddWithValue("@YearDetail", If(frmDiscloserFY, ""))
         dtaInv.Fill(dtsInv, "[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
@@ -270,24 +274,28 @@ Partial Public Class frmNotesSubclasificationOne
 
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(dtaInv)
+        dtaInv.InsertCommand = cmdBuilder.GetInsertCommand()
+        dtaInv.InsertCommand.Transaction = trans
         ' Only new rows are in the table, so Update issues INSERTs only.
         dtaInv.Update(dttLedger)
+        trans.Commit()
 
         MsgBox("Saved Successfully")
 L0:
         Exit Sub
 
 
-' Any failure is only logged, and the sub exits without telling the user. Rows the delete has
-' already removed stay removed.
+' Any failure is logged, the delete is rolled back and the user is told the data was not saved.
 L1:     LogError(Err.Description, "frmNotesSubclassification _ SaveBreakupOfProvision")
+        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+        MsgBox("Data not Saved")
         Resume L0
 
     End Sub
 
     ''' <summary>
     ''' Fills the long-term and short-term columns from stored rows, matching each grid row to a
-    ''' stored ElementName through the Tag on its column-1 cell. Grid rows with no stored match keep
+    ''' stored ElementName through the Tag on its column-0 cell. Grid rows with no stored match keep
     ''' whatever ClearSpread left in them.
     ''' </summary>
     Private Sub LoadBreakupOfProvision(introw As Integer)
@@ -319,7 +327,7 @@ L1:     LogError(Err.Description, "frmNotesSubclassification _ SaveBreakupOfProv
         For iRow = introw To (sprDisclosureBreakupofProvisionsFirst_Sheet1.NonEmptyRowCount - 1)
 
             If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
-                strTag = CStr(sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).Tag).Trim
+                strTag = CStr(sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 0).Tag).Trim
                 If dttTB.Select("ElementName='" & strTag & "'").Length > 0 Then
                     ' A NULL in the database is shown as an empty cell, not as the text of DBNull.
                     sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).Text = IIf(IsDBNull(dttTB.Select("ElementName='" & strTag & "'")(0).Item("LongTermMember")), "", dttTB.Select("ElementName='" & strTag & "'")(0).Item("LongTermMember"))
