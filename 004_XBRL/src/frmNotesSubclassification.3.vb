@@ -237,8 +237,8 @@ Partial Public Class frmNotesSubclassification
                 If String.IsNullOrEmpty(strOpening) = False Then
                     decOpening = Convert.ToDouble(strOpening)
                 End If
-            Catch
-
+            Catch ex As Exception
+                Errors.LogError(ex.Message, "frmNotesSubclassification_sprNotesSubclassification_EditChange")
             End Try
             ' Val reads only the leading number, so a blank or non-numeric cell counts as 0.
             sprNotesSubclassification_Sheet1.Cells(98, 1).Value = Val(sprNotesSubclassification_Sheet1.Cells(96, 1).Value) + Val(sprNotesSubclassification_Sheet1.Cells(97, 1).Value) + decOpening
@@ -258,8 +258,8 @@ Partial Public Class frmNotesSubclassification
                 If String.IsNullOrEmpty(strOpening) = False Then
                     decOpening = Convert.ToDouble(strOpening)
                 End If
-            Catch
-
+            Catch ex As Exception
+                Errors.LogError(ex.Message, "frmNotesSubclassification_sprNotesSubclassification_EditChange")
             End Try
             sprNotesSubclassification_Sheet1.Cells(98, 2).Value = Val(sprNotesSubclassification_Sheet1.Cells(96, 2).Value) + Val(sprNotesSubclassification_Sheet1.Cells(97, 2).Value) + decOpening
         End If
@@ -451,7 +451,7 @@ ER: Errors.LogError(Err.Description, "frmNotesSubclassification_LoadNotesSubclas
     End Sub
 
     Private Sub btnPreviewPrintDetailProducingProerties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrintDetailProducingProerties.Click
-        PrintSpreadSheet(sprDetailProducingProerties, Me.Text & " Disclosure of details of producing properties For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprDetailProducingProerties, Me.Text & " Disclosure of details of producing properties For F.Y." & DiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub btnSaveDetailProducingProerties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDetailProducingProerties.Click
