@@ -36,7 +36,7 @@ Partial Public Class frmNotesSubclassification
 
         ' NonEmptyRowCount bounds the loop, so rows after the last non-empty row are never read.
         For i = 0 To SprDisclosurePreproducingPropertiesThird_Sheet1.NonEmptyRowCount - 1
-            selectStr = "MemberName='" & SprDisclosurePreproducingPropertiesThird_Sheet1.Cells(i, 0).Text & "' "
+            selectStr = "MemberName='" & SprDisclosurePreproducingPropertiesThird_Sheet1.Cells(i, 0).Text.Replace("'", "''") & "' "
             If dt.Select(selectStr).Length > 0 Then
                 dr1 = dt.Select(selectStr)(0)
                 ' Database nulls are shown as empty cells. Columns 1 to 17 map one to one onto
@@ -88,8 +88,10 @@ Err_Renamed:
         Dim dr1 As DataRow
 
         Dim sqlCmd As New SqlCommand
+        Dim trn As SqlTransaction = Nothing
         DRALETIX.StrSql = "Delete From [" & "NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12] Where CompanyID=" & DRALETIX.intCompanyID.ToString & " And FY=@FY And YearDetail =@YearDetail And ReportType =" & DRALETIX.intNatureOfReport.ToString
-        sqlCmd = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        trn = DRALETIX.cnDraleTix.BeginTransaction()
+        sqlCmd = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         sqlCmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         sqlCmd.Parameters.AddWithValue("@YearDetail", lblFY3.Text)
         sqlCmd.ExecuteNonQuery()
@@ -98,6 +100,7 @@ Err_Renamed:
         ' schema, and the adapter's select text lets the command builder generate the INSERT.
         DRALETIX.StrSql = "Select * From [" & "NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12] Where CompanyID=" & DRALETIX.intCompanyID.ToString & " And FY=@FY And YearDetail =@YearDetail And ReportType =" & DRALETIX.intNatureOfReport.ToString
         cmd = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        cmd.SelectCommand.Transaction = trn
         cmd.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         cmd.SelectCommand.Parameters.AddWithValue("@YearDetail", lblFY3.Text)
         cmd.Fill(ds, "Preproducing")
@@ -140,16 +143,20 @@ Err_Renamed:
         ' so Update issues inserts only.
         Dim cb As New SqlCommandBuilder
         cb = New SqlCommandBuilder(cmd)
+        cmd.InsertCommand = cb.GetInsertCommand()
+        cmd.InsertCommand.Transaction = trn
         cmd.Update(dt)
+        trn.Commit()
         ' This is reached only when every step above succeeded. Any error jumps to the handler and
         ' skips it. The save buttons read this flag to choose their message.
         DRALETIX.blnSaved = True
 
 Exit_Err:
         Exit Sub
-' On failure the delete may already have run while the inserts did not. blnSaved is not set here.
+' On failure the delete and inserts are rolled back together. blnSaved is not set here.
 Err_Renamed:
         LogError(Err.Description, "frmNotesSubclassification-SavePreproducingProperties")
+        If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         Resume Exit_Err
 
     End Sub
