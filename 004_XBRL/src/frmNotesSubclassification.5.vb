@@ -36,9 +36,10 @@ Partial Public Class frmNotesSubclassification
         If dtbGetElementDetails.Rows.Count > 0 Then
             ' Rows are paired by position: sheet row i is compared with the i-th previous-year row
             ' in ID order. The loop stops one short of NonEmptyRowCount, so with 5 non-empty rows
-            ' only rows 0 to 3 are checked. If the previous year has fewer rows than that, Rows(i)
-            ' raises, the error is only logged, and no message box appears.
+            ' only rows 0 to 3 are checked. If the previous year has fewer rows than that, the
+            ' check stops after the last stored row and the result message still appears.
             For intRowCounter = 0 To sprDetailProducingProerties_Sheet1.NonEmptyRowCount - 2
+                If intRowCounter >= dtbGetElementDetails.Rows.Count Then Exit For
                 drowGetElementDetials = dtbGetElementDetails.Rows(intRowCounter)
 
                 dblProducingClosing(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetials("ProducingProperties-Closing")), 0, drowGetElementDetials("ProducingProperties-Closing")))
@@ -96,6 +97,7 @@ Err_Handler:
             ' column 8 with the depletion closing. Rows are paired by position, as in the
             ' producing check.
             For intRowCounter = 0 To SprDisclosurePreproducingPropertiesThird_Sheet1.NonEmptyRowCount - 1
+                If intRowCounter >= dtbGetElementDetails.Rows.Count Then Exit For
                 drowGetElementDetials = dtbGetElementDetails.Rows(intRowCounter)
                 dblPreProducingClosingGross(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetials("GrossPreproducingProperties-Closing")), 0, drowGetElementDetials("GrossPreproducingProperties-Closing")))
                 dblPreProducingClosingDepletion(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetials("DepletionPreproducingProperties-Closing")), 0, drowGetElementDetials("DepletionPreproducingProperties-Closing")))
@@ -155,8 +157,9 @@ Err_Handler:
         If dtbGetElement.Rows.Count > 0 Then
             ' This overwrites column 1 with the previous-year closing for all but the last
             ' non-empty row, pairing rows by position in ID order. A table with fewer rows than
-            ' the sheet raises, and only the error is logged.
+            ' the sheet fills only as many rows as it has.
             For intRow = 0 To sprDetailProducingProerties_Sheet1.NonEmptyRowCount - 2
+                If intRow >= dtbGetElement.Rows.Count Then Exit For
                 drowGetElement = dtbGetElement.Rows(intRow)
 
                 sprDetailProducingProerties_Sheet1.Cells(intRow, 1).Value = Val(IIf(IsDBNull(drowGetElement("ProducingProperties-Closing")), 0, drowGetElement("ProducingProperties-Closing")))
@@ -192,6 +195,7 @@ Err_Handler:
             ' Values are written unrounded: gross closing goes to column 1 and depletion closing
             ' to column 8.
             For intRow = 0 To SprDisclosurePreproducingPropertiesThird_Sheet1.NonEmptyRowCount - 2
+                If intRow >= dtbGetElement.Rows.Count Then Exit For
                 drowGetElement = dtbGetElement.Rows(intRow)
 
                 SprDisclosurePreproducingPropertiesThird_Sheet1.Cells(intRow, 1).Value = Val(IIf(IsDBNull(drowGetElement("GrossPreproducingProperties-Closing")), 0, drowGetElement("GrossPreproducingProperties-Closing")))
@@ -234,6 +238,7 @@ Err_Handler:
         Dim drowSpreadGetElement As DataRow
         Dim ColIndex As Integer
         Dim RowIndex As Integer
+        Dim trnSave As SqlClient.SqlTransaction = Nothing
 
         ' blnSaved is True only when the Update below completes. On any error it stays False.
         blnSaved = False
@@ -247,16 +252,19 @@ Err_Handler:
         ' The Delete runs before the Select with the same filter, so the Select always returns an
         ' empty table that still carries the column schema. Every row added below is therefore an
         ' insert, and the sheet fully replaces what was stored for this company, year and report
-        ' type. If Update fails later, the deleted rows are not restored, the error is only
-        ' logged, and blnSaved stays False.
+        ' type. The Delete and the inserts share one transaction, so if anything fails later the
+        ' deleted rows are restored, the error is only logged, and blnSaved stays False.
         StrSql = "Delete From " + TableNameToSave + " Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
+        trnSave = cnDraleTix.BeginTransaction()
         Dim cmdInsert As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        cmdInsert.Transaction = trnSave
         AddYearFilterParameters(cmdInsert, FY)
         cmdInsert.ExecuteNonQuery()
 
         StrSql = "Select * From " + TableNameToSave + " Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
         adpSpreadGetElement = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         AddYearFilterParameters(adpSpreadGetElement.SelectCommand, FY)
+        adpSpreadGetElement.SelectCommand.Transaction = trnSave
         adpSpreadGetElement.Fill(dstSpreadGetElement, TableNameToSave)
         dtbSpreadGetElement = dstSpreadGetElement.Tables(TableNameToSave)
 
@@ -307,7 +315,10 @@ Err_Handler:
         ' The builder derives the INSERT from the Select *, so every column Tag written into a row
         ' must name a column of that table.
         cmbUpdate = New SqlClient.SqlCommandBuilder(adpSpreadGetElement)
+        adpSpreadGetElement.InsertCommand = cmbUpdate.GetInsertCommand()
+        adpSpreadGetElement.InsertCommand.Transaction = trnSave
         adpSpreadGetElement.Update(dtbSpreadGetElement)
+        trnSave.Commit()
 
         blnSaved = True
 
@@ -316,6 +327,7 @@ Exit_Handler:
 
 Err_Handler:
         Errors.LogError(Err.Description, "SaveHoriZontalSpreadDetailsWithHeader")
+        If trnSave IsNot Nothing AndAlso trnSave.Connection IsNot Nothing Then trnSave.Rollback()
         Resume Exit_Handler
     End Sub
 
