@@ -187,6 +187,7 @@ Partial Class frmNotesTangibleAssests
         sprTangibleAssets_Sheet1.Cells.Get(42, 1).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
         sprTangibleAssets_Sheet1.Cells.Get(42, 2).Value = "AssetsHeldUnderLeaseMember"
         sprTangibleAssets_Sheet1.Cells.Get(42, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        sprTangibleAssets_Sheet1.Cells.Get(42, 3).Locked = True
 
         sprTangibleAssets_Sheet1.Cells.Get(42, 10).Formula = "RC[-2]+RC[-1]"
         sprTangibleAssets_Sheet1.Cells.Get(42, 10).Value = 0
@@ -214,6 +215,7 @@ Partial Class frmNotesTangibleAssests
         sprTangibleAssets_Sheet1.Cells.Get(43, 1).Value = "OfficeEquipmentMember"
         sprTangibleAssets_Sheet1.Cells.Get(43, 2).Value = "AssetsGivenUnderOperatingLeaseMember"
         sprTangibleAssets_Sheet1.Cells.Get(43, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        sprTangibleAssets_Sheet1.Cells.Get(43, 3).Locked = True
 
         sprTangibleAssets_Sheet1.Cells.Get(43, 10).Formula = "RC[-2]+RC[-1]"
         sprTangibleAssets_Sheet1.Cells.Get(43, 10).Value = 0
@@ -241,6 +243,7 @@ Partial Class frmNotesTangibleAssests
         sprTangibleAssets_Sheet1.Cells.Get(44, 1).Value = "OfficeEquipmentMember"
         sprTangibleAssets_Sheet1.Cells.Get(44, 2).Value = "OwnedAssetsMember"
         sprTangibleAssets_Sheet1.Cells.Get(44, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        sprTangibleAssets_Sheet1.Cells.Get(44, 3).Locked = True
 
         sprTangibleAssets_Sheet1.Cells.Get(44, 10).Formula = "RC[-2]+RC[-1]"
         sprTangibleAssets_Sheet1.Cells.Get(44, 10).Value = 0
