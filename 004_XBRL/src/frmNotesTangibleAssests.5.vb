@@ -119,13 +119,16 @@ Err_Trap:
         Dim dt As New DataTable  'This is the TABLE we are playing with.  This name should be from the database
         Dim cmd As New SqlCommand
 
+        Dim trans As SqlTransaction = Nothing
+
         blnSaved = False
 
         ' Every row for this company, year and report type is deleted before the grid is written
-        ' back. An error after this point jumps to Err_Trap without restoring the deleted rows,
+        ' back. An error after this point jumps to Err_Trap, which rolls the delete back,
         ' and the user sees "Data not Saved".
         StrSql = "Delete From [Notes - Tangible assets - DisclosureOfTangibleAssetsFY12] Where CompanyID=" & intCompanyID.ToString & " And FY=@FY And YearDetail =@YearDetail And ReportType =" & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        trans = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, trans)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         cmd.ExecuteNonQuery()
@@ -134,6 +137,7 @@ Err_Trap:
         ' SqlCommandBuilder a single-table select to build the insert from.
         StrSql = "Select * From [Notes - Tangible assets - DisclosureOfTangibleAssetsFY12] Where CompanyID=" & intCompanyID.ToString & " And FY=@FY And YearDetail =@YearDetail And ReportType =" & intNatureOfReport.ToString
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trans
         da.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         da.Fill(ds, "Tangible")
@@ -181,8 +185,12 @@ Err_Trap:
         Dim custCB As New SqlCommandBuilder
 
         custCB = New SqlCommandBuilder(da)
+        da.InsertCommand = custCB.GetInsertCommand()
+        da.InsertCommand.Transaction = trans
         ' Every row added in the loop is new, so Update issues one insert per grid row.
         da.Update(dt)
+        trans.Commit()
+        trans = Nothing
 
         ' This is reached only if every step above succeeded, so the message at Exit_Proc reflects
         ' the whole save.
@@ -197,7 +205,16 @@ Exit_Proc:
         Exit Sub
 Err_Trap:
         LogError(Err.Description, "frmNotesTangibleAssets-SaveTangibleAssetDetails")
+        RollbackTangibleSave(trans)
         Resume Exit_Proc
+    End Sub
+
+    Private Sub RollbackTangibleSave(ByVal trans As SqlTransaction)
+        If trans Is Nothing Then Exit Sub
+        Try
+            trans.Rollback()
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>
