@@ -120,6 +120,7 @@ Partial Public Class frmNotesTangibleAssests
             Next
         End If
 
+        If Not sprTangibleAdditionalInfo.Visible Then
         ' Rows 66 to 68 are checked by fixed index. Any non-empty opening text, including "0",
         ' needs a description in column 3.
         If (Val(sprTangibleAssets_Sheet1.Cells(66, 4).Text) > 0 Or sprTangibleAssets_Sheet1.Cells(66, 4).Text <> "") And sprTangibleAssets_Sheet1.Cells(66, 3).Text = "" Then
@@ -128,7 +129,7 @@ Partial Public Class frmNotesTangibleAssests
             End If
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = Trim(sprTangibleAssets_Sheet1.Cells(66, 0).Text)
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "Specify the naturer of other tangiblein tangible  asset for opening "
-            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = "Tangible Assets-Opening -Accumulated depreciation and impairment [Member]"
+            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = "Tangible Assets-Opening -Gross carrying amount [Member]"
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = "66"
             ' Column 5 holds the sheet column (4) of the flagged cell.
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 5).Text = "4"
@@ -142,7 +143,7 @@ Partial Public Class frmNotesTangibleAssests
             End If
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = Trim(sprTangibleAssets_Sheet1.Cells(67, 0).Text)
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "Specify the naturer of other tangiblein tangible  asset for opening "
-            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = "Tangible Assets-Opening -Accumulated depreciation and impairment [Member]"
+            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = "Tangible Assets-Opening -Gross carrying amount [Member]"
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = "67"
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 5).Text = "4"
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
@@ -154,11 +155,13 @@ Partial Public Class frmNotesTangibleAssests
             End If
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = Trim(sprTangibleAssets_Sheet1.Cells(68, 0).Text)
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "Specify the naturer of other tangiblein tangible  asset for opening "
-            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = "Tangible Assets-Opening -Accumulated depreciation and impairment [Member]"
+            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = "Tangible Assets-Opening -Gross carrying amount [Member]"
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = "68"
             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 5).Text = "4"
             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
             ValidationRow = ValidationRow + 1
+        End If
+
         End If
 
         frmValidation.Show()
