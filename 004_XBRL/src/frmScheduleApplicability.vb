@@ -11,6 +11,7 @@ Public Class frmScheduleApplicability
         Dim oDSScheduleApplicability As New DataSet
         Dim oDTScheduleApplicability As New DataTable
         Dim intRowIndex As Integer
+        Dim oTran As SqlClient.SqlTransaction = Nothing
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -18,14 +19,16 @@ Public Class frmScheduleApplicability
         End If
         ' Saving replaces the whole set for this company, FY and report type: existing rows are
         ' deleted first, then one row per grid row is inserted.
+        oTran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString
-        Dim oCmdDeleteAuditReportDetail As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim oCmdDeleteAuditReportDetail As New SqlClient.SqlCommand(StrSql, cnDraleTix, oTran)
         oCmdDeleteAuditReportDetail.Parameters.AddWithValue("@FY", If(strFY, ""))
         oCmdDeleteAuditReportDetail.ExecuteNonQuery()
         ' This runs after the delete only to get an empty table with the real column schema, which
         ' NewRow and the command builder need.
         StrSql = "Select * From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString
         oDaScheduleApplicability = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        oDaScheduleApplicability.SelectCommand.Transaction = oTran
         oDaScheduleApplicability.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         oDaScheduleApplicability.Fill(oDSScheduleApplicability, "Applicability Of Schedule")
         oDTScheduleApplicability = oDSScheduleApplicability.Tables("Applicability Of Schedule")
@@ -48,13 +51,24 @@ Public Class frmScheduleApplicability
         ' The builder must be bound to the adapter before Update so the INSERT is generated from
         ' the select query.
         oCB = New SqlClient.SqlCommandBuilder(oDaScheduleApplicability)
+        oDaScheduleApplicability.InsertCommand = oCB.GetInsertCommand()
+        oDaScheduleApplicability.InsertCommand.Transaction = oTran
         oDaScheduleApplicability.Update(oDTScheduleApplicability)
+        oTran.Commit()
 
 ExitHere:
         Exit Sub
 ErrorHandler:
         Errors.LogError(Err.Description, "frmScheduleApplicability _ SaveScheduleApplicability")
+        RollbackSave(oTran)
+        MsgBox("The schedule applicability could not be saved.", MsgBoxStyle.Exclamation)
         Resume ExitHere
+    End Sub
+    Private Sub RollbackSave(ByVal oTran As SqlClient.SqlTransaction)
+        Try
+            If Not oTran Is Nothing AndAlso Not oTran.Connection Is Nothing Then oTran.Rollback()
+        Catch
+        End Try
     End Sub
     Private Sub LoadSchedule()
         On Error GoTo ErrorHandler
