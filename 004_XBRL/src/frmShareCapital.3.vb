@@ -175,16 +175,19 @@ ErrHand:
         Dim dsshareCapital As New DataSet
         Dim dtshareCapital As New DataTable
         Dim drShareCapital As DataRow
+        Dim tran As SqlClient.SqlTransaction = Nothing
 
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
             DRALETIX.cnDraleTix = New SqlClient.SqlConnection(DRALETIX.strRegConnectionString)
             DRALETIX.cnDraleTix.Open()
         End If
         ' All rows for this company, year, report type and year detail are removed first, so the
-        ' save always replaces them and never merges. If a later step fails, the handler logs and
-        ' exits and the rows stay deleted.
+        ' save always replaces them and never merges. If a later step fails, the handler rolls the
+        ' delete back, logs and exits.
         DRALETIX.StrSql = "Delete From [DetailsOfClassesOfShareCapitalFY12] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
+        tran = DRALETIX.cnDraleTix.BeginTransaction()
         Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        cmd.Transaction = tran
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         cmd.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -201,6 +204,7 @@ ErrHand:
         dasharecapital.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         dasharecapital.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         dasharecapital.SelectCommand.Parameters.AddWithValue("@YearDetail", lblFY.Text)
+        dasharecapital.SelectCommand.Transaction = tran
         dasharecapital.Fill(dsshareCapital, "DetailsOfClassesOfShareCapitalFY12")
         dtshareCapital = dsshareCapital.Tables("DetailsOfClassesOfShareCapitalFY12")
 
@@ -281,8 +285,11 @@ ErrHand:
         ' The builder creates the insert command for Update. Every row in the table is new, so
         ' Update only inserts.
         Dim daCmd As New SqlClient.SqlCommandBuilder(dasharecapital)
+        dasharecapital.InsertCommand = daCmd.GetInsertCommand()
+        dasharecapital.InsertCommand.Transaction = tran
 
         dasharecapital.Update(dtshareCapital)
+        tran.Commit()
         MsgBox("Saved Successfully")
 
 
@@ -290,7 +297,9 @@ Exithere:
         Exit Sub
 
 ErrHand:
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         LogError(Err.Description, "frmShareCapital _ btnSaveClassShareCapital_Click")
+        MsgBox("Data Not Saved")
         Resume Exithere
 
     End Sub
@@ -401,15 +410,16 @@ ErrHand:
 
     Private Sub sprShareDetails_CellDoubleClick(sender As Object, e As CellClickEventArgs) Handles sprShareDetails.CellDoubleClick
 
-        ' A red cell in row 51 takes its value from its note. Only digits, '-' and '^' are kept,
-        ' then ".00" is added; for example, "Total 1,500" becomes "1500.00". The cell is then
-        ' turned white and the note is cleared.
+        ' A red cell in row 51 takes its value from its note. Only digits, '-', '^' and a decimal
+        ' point followed by a digit are kept, then ".00" is added when no decimal point remains;
+        ' for example, "Total 1,500" becomes "1500.00". The cell is then turned white and the
+        ' note is cleared.
         If sprShareDetails_Sheet1.Cells(51, e.Column).BackColor = Color.Red And e.Row = 51 Then
             Dim str As String
             str = sprShareDetails_Sheet1.Cells(51, e.Column).Note
             Dim str1 As New Regex(" ")
-            str = Regex.Replace(str, "[^0-9^-]", "")
-            str = str & ".00"
+            str = Regex.Replace(str, "[^0-9^.-]|\.(?![0-9])", "")
+            If Not str.Contains(".") Then str = str & ".00"
             sprShareDetails_Sheet1.Cells(51, e.Column).Text = str
             sprShareDetails_Sheet1.Cells(51, e.Column).BackColor = Color.White
             sprShareDetails_Sheet1.Cells(51, e.Column).Note = ""
@@ -422,8 +432,8 @@ ErrHand:
             Dim str As String
             str = sprShareDetails_Sheet1.Cells(27, e.Column).Note
             Dim str1 As New Regex(" ")
-            str = Regex.Replace(str, "[^0-9^-]", "")
-            str = str & ".00"
+            str = Regex.Replace(str, "[^0-9^.-]|\.(?![0-9])", "")
+            If Not str.Contains(".") Then str = str & ".00"
             sprShareDetails_Sheet1.Cells(27, e.Column).Text = str
             sprShareDetails_Sheet1.Cells(27, e.Column).BackColor = Color.White
             sprShareDetails_Sheet1.Cells(27, e.Column).Note = ""
