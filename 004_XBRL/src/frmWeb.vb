@@ -97,6 +97,9 @@ Public Class frmWeb
     ''' </summary>
     Public Sub GetCINDetails()
         Dim _div As HtmlElement = WebBrowser1.Document.GetElementById("resultTab1")
+        If _div Is Nothing OrElse _div.Children.Count = 0 OrElse _div.Children(0).Children.Count < 14 Then
+            Exit Sub
+        End If
         ' Nothing is copied unless the shown CIN equals the typed one, which guards against a
         ' stale or different result.
         If _div.Children(0).Children(0).Children(1).InnerText = Me.txtCIN.Text Then

@@ -116,6 +116,12 @@ Namespace Global.System.Windows.Forms
         Friend Sub New()
         End Sub
 
+        Public ReadOnly Property Count As Integer
+            Get
+                Return lstElements.Count
+            End Get
+        End Property
+
         Default Public ReadOnly Property Item(ByVal index As Integer) As HtmlElement
             Get
                 Return lstElements(index)
