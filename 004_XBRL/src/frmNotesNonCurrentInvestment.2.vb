@@ -123,6 +123,7 @@ Err_Handler:
         Dim daSave As SqlClient.SqlDataAdapter
         Dim dsSave As New DataSet, dtSave As New DataTable, drSave As DataRow
         Dim cmdBuilder As SqlClient.SqlCommandBuilder
+        Dim tranSave As SqlClient.SqlTransaction = Nothing
 
         blnSaved = False
 
@@ -131,11 +132,12 @@ Err_Handler:
             cnDraleTix.Open()
         End If
 
+        tranSave = cnDraleTix.BeginTransaction()
         ' Saving replaces the rows for this company, FY, report type, YearDetail and RelatedID
-        ' rather than adding to them. The delete and the later Update are separate commands, so an
-        ' error between them leaves the set deleted and not rewritten.
+        ' rather than adding to them. The delete and the later Update run in one transaction, so an
+        ' error between them leaves the saved set as it was.
         StrSql = "Delete From " + TableNameToSave + " Where CompanyID =" + intCompanyID.ToString + " And YearDetail =@YearDetail And FY =@FY And ReportType = " + intNatureOfReport.ToString + " And RelatedID =@RelatedID"
-        Dim cmdCompanyID As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim cmdCompanyID As New SqlClient.SqlCommand(StrSql, cnDraleTix, tranSave)
         cmdCompanyID.Parameters.AddWithValue("@YearDetail", If(FY, ""))
         cmdCompanyID.Parameters.AddWithValue("@FY", If(strFY, ""))
         ' lblRowId.Text is the RelatedID for both save and load, so it must hold the intended
@@ -148,6 +150,7 @@ Err_Handler:
         ' from.
         StrSql = "Select * From " + TableNameToSave + " Where CompanyID =" + intCompanyID.ToString + " And YearDetail =@YearDetail And FY =@FY And ReportType = " + intNatureOfReport.ToString + " And RelatedID =@RelatedID"
         daSave = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daSave.SelectCommand.Transaction = tranSave
         daSave.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FY, ""))
         daSave.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         daSave.SelectCommand.Parameters.AddWithValue("@RelatedID", lblRowId.Text)
@@ -188,11 +191,15 @@ Err_Handler:
         ' The builder must be attached to daSave before Update, or the adapter has no INSERT
         ' command for the added rows.
         cmdBuilder = New SqlClient.SqlCommandBuilder(daSave)
+        daSave.InsertCommand = cmdBuilder.GetInsertCommand()
+        daSave.InsertCommand.Transaction = tranSave
         daSave.Update(dtSave)
+        tranSave.Commit()
         blnSaved = True
 Exit_Function:
         Exit Sub
 Err_Handler:
+        If tranSave IsNot Nothing AndAlso tranSave.Connection IsNot Nothing Then tranSave.Rollback()
         LogError(Err.Description, "SaveDetailsNonCurrentInvestmentinPartnership")
         Resume Exit_Function
     End Sub
@@ -325,9 +332,9 @@ Err_Handler:
         If e.Row = -1 Then Exit Sub
         Dim ElementName As String = ""
 
-        ' Tag is set only for rows that were non-empty at load. A row below them has no Tag to
-        ' trim.
-        ElementName = sprNonCurrentInvestment_Sheet1.Cells(e.Row, 0).Tag.Trim
+        ' Tag is set only for rows that were non-empty at load. A row below them has no Tag and
+        ' gives an empty name.
+        ElementName = Trim(sprNonCurrentInvestment_Sheet1.Cells(e.Row, 0).Tag)
 
         If ElementName <> "" Then
 
