@@ -123,9 +123,9 @@ Partial Public Class frmNotesNonCurrentInvestment
         If Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex <> -1 Then
             Me.grpFootNote.Visible = True
             Me.grpFootNote.BringToFront()
-            ' Column 0's Tag of the active row holds the element name. A Tag of Nothing makes Trim
-            ' throw here.
-            Me.lblElementName.Text = Me.sprNonCurrentInvestment_Sheet1.Cells(Me.sprNonCurrentInvestment_Sheet1.ActiveRowIndex, 0).Tag.trim
+            ' Column 0's Tag of the active row holds the element name. A Tag of Nothing gives an
+            ' empty name.
+            Me.lblElementName.Text = Trim(Me.sprNonCurrentInvestment_Sheet1.Cells(Me.sprNonCurrentInvestment_Sheet1.ActiveRowIndex, 0).Tag)
             ' Column 1 holds the current FY and column 2 the previous year. For any other column
             ' the label keeps its earlier text.
             If Me.sprNonCurrentInvestment_Sheet1.ActiveColumnIndex = 1 Then
