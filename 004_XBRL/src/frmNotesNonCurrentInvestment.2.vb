@@ -452,7 +452,7 @@ ErrHandler:
     Private Sub LoadNotesNonCurrentInvestment()
         On Error GoTo Err_Handler
         ' Starts at column 1 so the labels and Tags in column 0 survive a reload.
-        sprNonCurrentInvestment_Sheet1.ClearRange(0, 1, sprNonCurrentInvestment_Sheet1.NonEmptyRowCount - 1, sprNonCurrentInvestment_Sheet1.ColumnCount - 1, True)
+        sprNonCurrentInvestment_Sheet1.ClearRange(0, 1, sprNonCurrentInvestment_Sheet1.NonEmptyRowCount, sprNonCurrentInvestment_Sheet1.ColumnCount - 1, True)
 
         DRALETIX.LoadVerticleSpreadDetails(sprNonCurrentInvestment_Sheet1, "NotesNonCurrentInvestmentFY12")
         If blnLoadFromSave = True Then
