@@ -1,5 +1,6 @@
 Public Class frmNotesRevenue
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer, intFootNoteCol As Integer
 
     Public Sub New()
 
@@ -137,6 +138,8 @@ Err_Renamed: LogError(Err.Description, "frmNotesRevenue_btnDelete_Click")
         ' Column 0 holds labels. Column 1 is the current year (strFY) and column 2 the previous
         ' year.
         If sprRevenue_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = sprRevenue_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprRevenue_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprRevenue_Sheet1.Cells(sprRevenue_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -161,15 +164,14 @@ Err_Renamed: LogError(Err.Description, "frmNotesRevenue_btnDelete_Click")
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Writes to whatever cell is active now. The footnote panel assumes the selection has not
-        ' moved since it was opened.
-        sprRevenue_Sheet1.Cells(sprRevenue_Sheet1.ActiveRowIndex, sprRevenue_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' Writes to the cell that was active when the footnote panel was opened.
+        sprRevenue_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprRevenue_Sheet1.Cells(sprRevenue_Sheet1.ActiveRowIndex, sprRevenue_Sheet1.ActiveColumnIndex).Note = ""
+        sprRevenue_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -184,6 +186,7 @@ Err_Renamed: LogError(Err.Description, "frmNotesRevenue_btnDelete_Click")
             Exit Sub
         End If
         LoadExcelData(sprRevenue_Sheet1, e.Row, e.Column)
+        blnDataChange = True
     End Sub
 
     Private Sub sprRevenue_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprRevenue.EditChange
@@ -197,7 +200,6 @@ Err_Renamed: LogError(Err.Description, "frmNotesRevenue_btnDelete_Click")
     End Sub
 
     Private Sub sprRevenue_EnterCell(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EnterCellEventArgs) Handles sprRevenue.EnterCell
-        blnDataChange = True
         ' Row -1 is skipped because a real row is needed to read the element Tag.
         If e.Row <> -1 Then
             Dim strTag As String = ""
