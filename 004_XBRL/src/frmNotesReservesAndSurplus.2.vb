@@ -2,6 +2,8 @@ Imports System.Data.SqlClient
 Partial Public Class frmNotesReservesAndSurplus
     Inherits System.Windows.Forms.Form
 
+    Private intFootNoteRow As Integer, intFootNoteCol As Integer
+
     Private Sub frmReservesAndSurplus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The save prompt comes before the form status is released. FormClosingEventArgs derives
         ' from EventArgs, so it can be passed to btnSave_Click.
@@ -146,6 +148,8 @@ L1:
         If sprReservesAndSurplus_Sheet1.ActiveColumnIndex = 0 Then
             Exit Sub
         Else
+            intFootNoteRow = sprReservesAndSurplus_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprReservesAndSurplus_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = Convert.ToString(sprReservesAndSurplus_Sheet1.Cells(sprReservesAndSurplus_Sheet1.ActiveRowIndex, 0).Tag).Trim()
@@ -161,15 +165,14 @@ L1:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when OK is pressed. Moving the selection while
-        ' the dialog is open changes the target.
-        sprReservesAndSurplus_Sheet1.Cells(sprReservesAndSurplus_Sheet1.ActiveRowIndex, sprReservesAndSurplus_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the panel was opened.
+        sprReservesAndSurplus_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprReservesAndSurplus_Sheet1.Cells(sprReservesAndSurplus_Sheet1.ActiveRowIndex, sprReservesAndSurplus_Sheet1.ActiveColumnIndex).Note = ""
+        sprReservesAndSurplus_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
