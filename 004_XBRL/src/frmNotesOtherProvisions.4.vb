@@ -5,6 +5,8 @@ Imports FarPoint.Win.Spread
 Partial Public Class frmNotesOtherProvisions
     Inherits System.Windows.Forms.Form
 
+    Private intFootNoteRow As Integer, intFootNoteCol As Integer
+
     Private Sub frmNotesOtherProvisions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
@@ -340,6 +342,8 @@ L1:
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         ' Column 0 holds labels and takes no footnote.
         If sprOtherProvisions_Sheet1.ActiveColumnIndex = 0 Then Exit Sub
+        intFootNoteRow = sprOtherProvisions_Sheet1.ActiveRowIndex
+        intFootNoteCol = sprOtherProvisions_Sheet1.ActiveColumnIndex
         grpFootNote.Visible = True : grpFootNote.BringToFront()
         lblElementName.Text = sprOtherProvisions_Sheet1.Cells(sprOtherProvisions_Sheet1.ActiveRowIndex, 0).Tag.trim
         ' Column 1 is the current year and column 2 the previous year.
@@ -375,16 +379,15 @@ L1:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Writes to whichever cell is active when OK is pressed, so moving the selection while the
-        ' panel is open moves the note.
-        sprOtherProvisions_Sheet1.Cells(sprOtherProvisions_Sheet1.ActiveRowIndex, sprOtherProvisions_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' Writes to the cell that was active when the panel was opened.
+        sprOtherProvisions_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprOtherProvisions_Sheet1.Cells(sprOtherProvisions_Sheet1.ActiveRowIndex, sprOtherProvisions_Sheet1.ActiveColumnIndex).Note = ""
+        sprOtherProvisions_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
