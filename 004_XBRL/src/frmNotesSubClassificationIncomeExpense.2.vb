@@ -4,6 +4,8 @@ Imports System.Data.SqlClient
 Partial Public Class frmNotesSubClassificationIncomeExpense
     Inherits System.Windows.Forms.Form
 
+    Private intFootNoteRow As Integer, intFootNoteCol As Integer
+
     Public Sub New()
 
         ' This call is required by the designer.
@@ -195,6 +197,8 @@ Err_Handler:
 
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim()
@@ -220,15 +224,14 @@ Err_Handler:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Writes to whichever cell is active when OK is clicked, which may differ from the cell
-        ' the footnote was opened for.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' Writes to the cell that was active when the footnote panel was opened.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
