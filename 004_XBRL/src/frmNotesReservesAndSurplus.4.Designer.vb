@@ -104,7 +104,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 30).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 30).Tag = "ReservesOpening"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 30).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 31).Tag = "VenturersShareOfPostAcquisitionReservesOfJointlyControlledEnterprise"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 31).Tag = "DescriptionOfNatureAndPurposeOfOtherReserves"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 32).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 32).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(6, 32).Formula = "R[1]C+R[2]C"
