@@ -170,6 +170,55 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 
+    ' Other non-operating income: liabilities written off 300 add to it, other allowances 100 are
+    ' deducted from it.
+    <Test>
+    Public Sub OtherNonoperatingIncomeAddsLiabilitiesWrittenOffLessAllowances()
+        Dim n = Opened(Of frmNotesSubClassificationIncomeExpense)()
+        Dim s = n.sprNotes_Sheet1
+        s.Cells(70, 1).Value = 1000
+        s.Cells(81, 1).Value = 300
+        s.Cells(82, 1).Value = 100
+        Assert.That(Val(s.Cells(84, 1).Value), Iz.EqualTo(1200), CStr(s.Cells(84, 0).Tag).Trim)
+        AnswerDialogs(Sub() n.Close(), "No")
+    End Sub
+
+    ' A double click on an opening that Validate marked red takes last year's closing quoted in
+    ' its note, decimals included.
+    <Test>
+    Public Sub ReservesDoubleClickTakesLastYearsClosingWithItsDecimals()
+        Dim n = Opened(Of frmNotesReservesAndSurplus)()
+        ClickButtonCell(n, "sprReservesAndSurplus_ButtonClicked", n.sprReservesAndSurplus, 2, 1)
+        Dim s = n.sprStatemetofChangesInReserves_Sheet1
+        s.Cells(1, 1).BackColor = Drawing.Color.Red
+        s.Cells(1, 1).Note = "Previous Year 'Reserves at end of period *' column values are not matching with the Current Year 'Reserves at beginning of period *' Column Values, Please Double Click to Replace content with Correct Value :" & 1000.25
+        Dim e = Activator.CreateInstance(GetType(CellClickEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {1, 1, MouseButtons.Left, False, False}, Nothing)
+        GetType(frmNotesReservesAndSurplus).GetMethod("sprStatemetofChangesInReserves_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(n, {n.sprStatemetofChangesInReserves, e})
+        Assert.That(Val(s.Cells(1, 1).Value), Iz.EqualTo(1000.25))
+        Assert.That(s.Cells(1, 1).BackColor, Iz.EqualTo(Drawing.Color.White))
+        AnswerDialogs(Sub() n.Close(), "No")
+    End Sub
+
+    ' Moving about the revenue note changes nothing, so closing asks nothing; a footnote goes to the
+    ' cell its panel was opened on even when another cell is entered before OK.
+    <Test>
+    Public Sub RevenueFootnoteKeepsItsCellAndMovingIsNoChange()
+        Dim f = Opened(Of frmNotesRevenue)()
+        Dim s = f.sprRevenue_Sheet1
+        s.SetActiveCell(1, 1)
+        PressKey(f.sprRevenue, Keys.Down)
+        Dim closing = GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.That(AnswerDialogs(Sub() closing.Invoke(f, {New FormClosingEventArgs(CloseReason.UserClosing, False)})), Iz.Empty)
+        s.SetActiveCell(1, 1)
+        f.InsertFootNoteForElementToolStripMenuItem.PerformClick()
+        f.txtFootNote.Text = "Sales of goods"
+        PressKey(f.sprRevenue, Keys.Down)
+        Click(f.btnOk)
+        Assert.That(s.Cells(1, 1).Note, Iz.EqualTo("Sales of goods"))
+        Assert.That(s.Cells(2, 1).Note, Iz.Empty)
+        f.Close()
+    End Sub
+
     ' Receipts 1000 less payments 400 give 600 through the direct method's totals.
     <Test>
     Public Sub CashFlowDirectTotalsFollowTheReceiptsAndPayments()
