@@ -9,8 +9,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
     ''' in C.
     ''' </summary>
     Private Sub ImportSchedule(ByVal strTableName As String, ByVal intIndex As Int16)
-        ' Any failure jumps to L1, is logged and swallowed. The delete below is not undone, so
-        ' rows already removed stay removed.
+        ' Any failure jumps to L1, is logged and swallowed. The delete below is rolled back with
+        ' the rest of the import, so rows already removed are restored.
         On Error GoTo L1
         Dim Objadp As SqlDataAdapter
         Dim objDs As New DataSet()
@@ -20,11 +20,13 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim ElementName As String
         Dim StandardLabel As String
         Dim strgElementName As String
+        Dim trn As SqlTransaction = Nothing
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then DRALETIX.cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString) : DRALETIX.cnDraleTix.Open()
+        trn = DRALETIX.cnDraleTix.BeginTransaction()
         Label2.Text = "Importing Data " & strTableName & ".........."
         DRALETIX.StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
 
-        Dim cmdDEL As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim cmdDEL As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         cmdDEL.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         cmdDEL.ExecuteNonQuery()
 
@@ -33,6 +35,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         DRALETIX.StrSql = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
 
         Objadp = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Objadp.SelectCommand.Transaction = trn
         Objadp.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Objadp.Fill(objDs, strTableName)
         objdt = objDs.Tables(strTableName)
@@ -81,7 +84,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                         rw = objdt.NewRow
                         rw("CompanyID") = DRALETIX.intCompanyID
                         rw("FY") = (DRALETIX.strFY)
-                        rw("ElementName") = ElementName
+                        rw("ElementName") = Replace(ElementName, "''", "'")
                         Trim(CStr(CType(Sheet.Cells(i, 2), Excel.Range).Value))
                         ' Elements missing from the taxonomy get no amounts here unless a
                         ' sheet-specific rule below sets them.
@@ -166,7 +169,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                         rw = objdt.NewRow
                         rw("CompanyID") = DRALETIX.intCompanyID
                         rw("FY") = (DRALETIX.strFY)
-                        rw("ElementName") = ElementName
+                        rw("ElementName") = Replace(ElementName, "''", "'")
                         Trim(CStr(CType(Sheet.Cells(i, 5), Excel.Range).Value))
                         If DRALETIX.dtTaxonomy.Select("ElementName ='" & ElementName.Trim & "'").Length > 0 Then
                             If DRALETIX.dtTaxonomy.Select("ElementName ='" & ElementName.Trim & "'")(0)("DataType") = "decimal" Or DRALETIX.dtTaxonomy.Select("ElementName ='" & ElementName.Trim & "'")(0)("DataType") = "monetary" Then
@@ -192,15 +195,19 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Every row is newly added, so Update issues only INSERTs.
         Dim objCB As New SqlCommandBuilder
         objCB = New SqlCommandBuilder(Objadp)
+        objCB.GetInsertCommand().Transaction = trn
 
         'Update the table by calling the update method of the adapter with dataset
         Objadp.Update(objdt)
-        ' Set only on success and never reset to False here.
+        trn.Commit()
+        ' Set on success and reset to False on failure.
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         Errors.LogError(Err.Description, "frmImportFromExcel _ btnSave_Click")
+        blnUploadStatus = False
+        RollbackImportTransaction(trn)
         Resume L0
     End Sub
 
