@@ -144,11 +144,12 @@ L1:
 
         ' Only rows whose YearDetail is the previous year are removed. The current-year rows for
         ' the same FY are kept.
+        Dim tran As SqlClient.SqlTransaction = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [DetailsOfEveryClassOfDebenture] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
 
         Dim cmd As SqlClient.SqlCommand
         Dim rws As Integer
-        cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        cmd = New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -162,6 +163,7 @@ L1:
         dscmd.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         dscmd.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         dscmd.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
+        dscmd.SelectCommand.Transaction = tran
 
         dscmd.Fill(dsDetailsOfEveryClassOfDebenture, "DetailsOfEveryClassOfDebenture")
         dtDetailsOfEveryClassOfDebenture = dsDetailsOfEveryClassOfDebenture.Tables("DetailsOfEveryClassOfDebenture")
@@ -201,9 +203,11 @@ L1:
         End With
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
         cmdBuilder = New SqlClient.SqlCommandBuilder(dscmd)
+        cmdBuilder.GetInsertCommand().Transaction = tran
 
         Dim Count As Integer
         Count = dscmd.Update(dtDetailsOfEveryClassOfDebenture)
+        tran.Commit()
 
         blnUploadStatus = True
 
@@ -211,6 +215,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcel _ btnSaveShareDetails")
+        RollbackImportTransaction(tran)
 
         Resume L0
 

@@ -38,7 +38,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' the import replaces them instead of adding to them.
         StrSql = "Delete From [DetailsOfEveryClassOfShareCapitalAddBalanceSheet] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         SqlString = StrSql
-        sqlCommand = New SqlCommand(SqlString, cnDraleTix)
+        Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
+        sqlCommand = New SqlCommand(SqlString, cnDraleTix, trn)
         AddImportFilterParameters(sqlCommand, strPreviousYear)
         sqlCommand.ExecuteNonQuery()
 
@@ -50,6 +51,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         SqlString = StrSql
 
         DbDataAdapter = New SqlDataAdapter(SqlString, cnDraleTix)
+        DbDataAdapter.SelectCommand.Transaction = trn
         AddImportFilterParameters(DbDataAdapter.SelectCommand, strPreviousYear)
         DbDataAdapter.Fill(DbDataSet, "DetailsOfEveryClassOfShareCapitalAddBalanceSheet")
 
@@ -113,12 +115,15 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Builds the insert command from the adapter's select. It must exist before Update is
         ' called.
         Dim sqlCommand2 As New SqlCommandBuilder(DbDataAdapter)
+        sqlCommand2.GetInsertCommand().Transaction = trn
         ' Every row added in the loop is in the Added state and is sent as an insert.
         DbDataAdapter.Update(dtblData)
+        trn.Commit()
         blnUploadStatus = True
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         blnUploadStatus = False
     End Sub
 
@@ -141,7 +146,8 @@ Errorhandler:
 
         StrSql = "Delete From [DetailsOfGoods] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         SqlString = StrSql
-        sqlCommand = New SqlCommand(SqlString, cnDraleTix)
+        Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
+        sqlCommand = New SqlCommand(SqlString, cnDraleTix, trn)
         AddImportFilterParameters(sqlCommand, strFY)
         sqlCommand.ExecuteNonQuery()
 
@@ -150,6 +156,7 @@ Errorhandler:
         SqlString = StrSql
 
         DbDataAdapter = New SqlDataAdapter(SqlString, cnDraleTix)
+        DbDataAdapter.SelectCommand.Transaction = trn
         AddImportFilterParameters(DbDataAdapter.SelectCommand, strFY)
         DbDataAdapter.Fill(DbDataSet, "DetailsOfGoods")
 
@@ -200,11 +207,14 @@ Errorhandler:
 
         Dim sqlCommand1 As New SqlCommandBuilder
         Dim sqlCommand2 As New SqlCommandBuilder(DbDataAdapter)
+        sqlCommand2.GetInsertCommand().Transaction = trn
         DbDataAdapter.Update(dtblData)
+        trn.Commit()
         blnUploadStatus = True
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         blnUploadStatus = False
     End Sub
 
@@ -228,7 +238,8 @@ Errorhandler:
 
         StrSql = "Delete From [DetailsOfGoods] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         SqlString = StrSql
-        sqlCommand = New SqlCommand(SqlString, cnDraleTix)
+        Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
+        sqlCommand = New SqlCommand(SqlString, cnDraleTix, trn)
         AddImportFilterParameters(sqlCommand, strPreviousYear)
         sqlCommand.ExecuteNonQuery()
 
@@ -237,6 +248,7 @@ Errorhandler:
         SqlString = StrSql
 
         DbDataAdapter = New SqlDataAdapter(SqlString, cnDraleTix)
+        DbDataAdapter.SelectCommand.Transaction = trn
         AddImportFilterParameters(DbDataAdapter.SelectCommand, strPreviousYear)
         DbDataAdapter.Fill(DbDataSet, "DetailsOfGoods")
 
@@ -284,11 +296,14 @@ Errorhandler:
 
         Dim sqlCommand1 As New SqlCommandBuilder
         Dim sqlCommand2 As New SqlCommandBuilder(DbDataAdapter)
+        sqlCommand2.GetInsertCommand().Transaction = trn
         DbDataAdapter.Update(dtblData)
+        trn.Commit()
         blnUploadStatus = True
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         blnUploadStatus = False
     End Sub
 

@@ -132,7 +132,8 @@ ex_Renamed:
 
         ' Previous Year Details  - 15600
         DRALETIX.StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         ' Previous-year rows keep FY as the current filing year and differ only in YearDetail.
         ' This delete therefore clears just the previous-year rows and leaves the current-year
@@ -142,6 +143,7 @@ ex_Renamed:
 
         DRALETIX.StrSql = "Select * From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", DRALETIX.strPreviousYear)
         da.Fill(ds, "DetailsOfRawMaterialConsumed")
@@ -172,13 +174,16 @@ ex_Renamed:
 
         cb = New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        cb.GetInsertCommand().Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
     End Sub
@@ -207,12 +212,14 @@ ex_Renamed:
 
         ' Current Year Details
         DRALETIX.StrSql = "Delete From [Notes DetailsOfAmalgamation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         SQLCmd1.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [Notes DetailsOfAmalgamation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.Fill(ds, "Notes DetailsOfAmalgamation")
         dt = ds.Tables("Notes DetailsOfAmalgamation")
@@ -253,7 +260,9 @@ ex_Renamed:
 
         cb = New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        cb.GetInsertCommand().Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -262,6 +271,7 @@ ex_Renamed:
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmNoteAmalgamation _ btnSave_Click")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
 
@@ -288,13 +298,15 @@ ex_Renamed:
 
         ' Current Year Details  - 15600
         DRALETIX.StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         SQLCmd1.Parameters.AddWithValue("@YearDetail", DRALETIX.strFY)
         SQLCmd1.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [NotesDetailsOfRelatedParty] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", DRALETIX.strFY)
         ' The in-memory table name differs from the database table name. dt is looked up by the
@@ -338,13 +350,16 @@ ex_Renamed:
 
         cb = New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        cb.GetInsertCommand().Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frm401000 _ btnsubmit")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
 

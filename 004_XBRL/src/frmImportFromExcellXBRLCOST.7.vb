@@ -131,7 +131,8 @@ Err_Renamed:
             DRALETIX.cnDraleTix.Open()
         End If
         DRALETIX.StrSql = "Delete From [NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail =@YearDetail"
-        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         Cmds.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         Cmds.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Cmds.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -140,6 +141,7 @@ Err_Renamed:
 
         DRALETIX.StrSql = "Select * From [NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail =@YearDetail"
         da = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -177,12 +179,15 @@ Err_Renamed:
         Next
         cmd = New SqlClient.SqlCommandBuilder
         cmd = New SqlCommandBuilder(da)
+        cmd.GetInsertCommand().Transaction = tran
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "FrmNotesCashFlowStatementAndBalances - BtnSaveDBWFB_Click")
+        Call RollbackImportTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -205,7 +210,8 @@ Err_Renamed:
             DRALETIX.cnDraleTix.Open()
         End If
         DRALETIX.StrSql = "Delete From [NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail =@YearDetail"
-        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         Cmds.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         Cmds.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Cmds.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -214,6 +220,7 @@ Err_Renamed:
 
         DRALETIX.StrSql = "Select * From [NotesCashFlowStatementAndBalance - DetailOfBalanceWithForeignBank] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail =@YearDetail"
         da = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -247,12 +254,15 @@ Err_Renamed:
         Next
         cmd = New SqlClient.SqlCommandBuilder
         cmd = New SqlCommandBuilder(da)
+        cmd.GetInsertCommand().Transaction = tran
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "FrmNotesCashFlowStatementAndBalances - BtnSaveDBWFB_Click")
+        Call RollbackImportTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -275,7 +285,8 @@ Err_Renamed:
             DRALETIX.cnDraleTix.Open()
         End If
         DRALETIX.StrSql = "Delete From [NotesDetailOfAmtDueToMicroMediumSmallEnterprises] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail =@YearDetail"
-        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         Cmds.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         Cmds.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Cmds.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -284,6 +295,7 @@ Err_Renamed:
 
         DRALETIX.StrSql = "Select * From [NotesDetailOfAmtDueToMicroMediumSmallEnterprises] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail =@YearDetail"
         da = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -319,12 +331,15 @@ Err_Renamed:
         Next
         cmd = New SqlClient.SqlCommandBuilder
         cmd = New SqlCommandBuilder(da)
+        cmd.GetInsertCommand().Transaction = tran
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "PanelDetailsOfAmtDueToMicroEnterprises_BtnDetailofADMMSE_Click")
+        Call RollbackImportTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -347,7 +362,8 @@ Err_Renamed:
             DRALETIX.cnDraleTix.Open()
         End If
         DRALETIX.StrSql = "Delete From [NotesDetailOfAmtDueToMicroMediumSmallEnterprises] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail=@YearDetail"
-        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim tran As SqlClient.SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim Cmds As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, tran)
         Cmds.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         Cmds.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         Cmds.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -356,6 +372,7 @@ Err_Renamed:
 
         DRALETIX.StrSql = "Select * From [NotesDetailOfAmtDueToMicroMediumSmallEnterprises] Where CompanyID =@CompanyID And FY =@FY And ReportType = @ReportType And YearDetail=@YearDetail"
         da = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = tran
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
@@ -388,12 +405,15 @@ Err_Renamed:
         Next
         cmd = New SqlClient.SqlCommandBuilder
         cmd = New SqlCommandBuilder(da)
+        cmd.GetInsertCommand().Transaction = tran
         da.Update(dt)
+        tran.Commit()
         blnUploadStatus = True
 Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "PanelDetailsOfAmtDueToMicroEnterprises_BtnDetailofADMMSE_Click")
+        Call RollbackImportTransaction(tran)
         Resume Exit_Renamed
     End Sub
     Private Function ValAmount(ByVal objValue As Object) As Double
