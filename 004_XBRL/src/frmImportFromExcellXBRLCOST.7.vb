@@ -247,8 +247,8 @@ Err_Renamed:
                 dr("ReportType") = intNatureOfReport
                 dr("NameOfForeignBank") = strElementName
                 dr("NationalityForeignBank") = CType(Sheet.Cells.Item(rCnt, 2), Excel.Range).Text.ToString()
-                dr("BalanceOutstandingWithForeignBank") = Val(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
-                dr("MaximumBalanceOutstandingDuringYearWithForeignBank") = Val(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
+                dr("BalanceOutstandingWithForeignBank") = ValAmount(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
+                dr("MaximumBalanceOutstandingDuringYearWithForeignBank") = ValAmount(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
                 dt.Rows.Add(dr)
             End If
         Next
@@ -324,8 +324,8 @@ Err_Renamed:
                 dr("NameCompanyBeingMicroSmallMediumEnterprises") = strElementName
                 dr("CINOfMicroSmallAndMediumEnterprise") = CType(Sheet.Cells.Item(rCnt, 2), Excel.Range).Text.ToString()
                 ' Blank amount cells are stored as 0 through Val, not as NULL.
-                dr("AmountOutstandingfromMicroSmallMediumEnterprises") = Val(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
-                dr("MaximumAmountOutstandingforPeriodfromMicroSmallMediumEnterprises") = Val(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
+                dr("AmountOutstandingfromMicroSmallMediumEnterprises") = ValAmount(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
+                dr("MaximumAmountOutstandingforPeriodfromMicroSmallMediumEnterprises") = ValAmount(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
                 dt.Rows.Add(dr)
             End If
         Next
@@ -398,8 +398,8 @@ Err_Renamed:
                 dr("ReportType") = intNatureOfReport
                 dr("NameCompanyBeingMicroSmallMediumEnterprises") = strElementName
                 dr("CINOfMicroSmallAndMediumEnterprise") = CType(Sheet.Cells.Item(rCnt, 2), Excel.Range).Text.ToString()
-                dr("AmountOutstandingfromMicroSmallMediumEnterprises") = Val(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
-                dr("MaximumAmountOutstandingforPeriodfromMicroSmallMediumEnterprises") = Val(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
+                dr("AmountOutstandingfromMicroSmallMediumEnterprises") = ValAmount(CType(Sheet.Cells.Item(rCnt, 3), Excel.Range).Value())
+                dr("MaximumAmountOutstandingforPeriodfromMicroSmallMediumEnterprises") = ValAmount(CType(Sheet.Cells.Item(rCnt, 4), Excel.Range).Value())
                 dt.Rows.Add(dr)
             End If
         Next
