@@ -148,6 +148,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim oDS As DataSet = New DataSet()
         Dim oDt As DataTable = New DataTable()
         Dim oDR As DataRow
+        Dim oTrn As SqlClient.SqlTransaction = Nothing
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             ' A closed or broken shared connection is replaced with a new one opened from
@@ -161,13 +162,14 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The table name is bracket-quoted with "]" doubled so it stays a single identifier.
         ' Filter values go in as parameters, with Nothing sent as an empty string.
         StrSql = "Delete From [" + Replace(strTableName, "]", "]]") + "] Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
-        oCmd = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        oTrn = cnDraleTix.BeginTransaction()
+        oCmd = New SqlClient.SqlCommand(StrSql, cnDraleTix, oTrn)
         oCmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         oCmd.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
         oCmd.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         oCmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-        ' This delete runs on its own. If a later step fails, the error handler returns with this
-        ' year's old rows already removed.
+        ' This delete runs in oTrn, which is committed after the insert. If a later step fails,
+        ' the error handler rolls it back and this year's old rows stay.
         oCmd.ExecuteNonQuery()
 
         ' Run after the delete, this normally returns no rows. It supplies the schema for NewRow
@@ -175,6 +177,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         StrSql = "Select * From [" + Replace(strTableName, "]", "]]") + "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
 
         oDa = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        oDa.SelectCommand.Transaction = oTrn
         oDa.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         oDa.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
         oDa.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -431,9 +434,12 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
         Dim oCmdBuilder As SqlClient.SqlCommandBuilder = New SqlClient.SqlCommandBuilder
         oCmdBuilder = New SqlClient.SqlCommandBuilder(oDa)
+        oDa.InsertCommand = oCmdBuilder.GetInsertCommand()
+        oDa.InsertCommand.Transaction = oTrn
 
         ' Every row here was added as new, so only the generated INSERT command is used.
         oDa.Update(oDt)
+        oTrn.Commit()
 
         ' This is set only on success. The error path leaves it as it was, so callers should reset
         ' it before calling.
@@ -443,6 +449,7 @@ L0:
         Exit Sub
 L1:
         Call Errors.LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        RollbackImportTransaction(oTrn)
         ' Resume returns normally, so callers see no exception and must check blnUploadStatus.
         Resume L0
     End Sub
