@@ -242,6 +242,7 @@ ErrorHandler:
         Dim adapter As SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
+        Dim trn As SqlTransaction = Nothing
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -254,7 +255,8 @@ ErrorHandler:
         StrSql = "Delete From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID" &
                     " And YearDetail = @YearDetail And FY = @FY" _
                     & " And ReportType = @ReportType"
-        Dim cmd As New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        Dim cmd As New SqlCommand(StrSql, cnDraleTix, trn)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@YearDetail", strPreviousYear)
         cmd.Parameters.AddWithValue("@FY", strFY)
@@ -265,6 +267,7 @@ ErrorHandler:
                         " And FY = @FY And ReportType = @ReportType" &
                         " And YearDetail = @YearDetail"
         adapter = New SqlDataAdapter(StrSql, cnDraleTix)
+        adapter.SelectCommand.Transaction = trn
         adapter.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         adapter.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adapter.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -375,11 +378,14 @@ ErrorHandler:
 
         Dim strBuilder As New SqlCommandBuilder()
         strBuilder = New SqlCommandBuilder(adapter)
+        strBuilder.GetInsertCommand().Transaction = trn
         adapter.Update(dt)
+        trn.Commit()
         blnUploadStatus = True
 ExitHandler:
         Exit Sub
 ErrorHandler:
+        RollbackImportTransaction(trn)
         LogError(Err.Description, "frmImportFromExcell _ " & "ImportPYDetailsOfShareCapital")
         Resume ExitHandler
     End Sub
