@@ -5,8 +5,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
     Private Sub ImportPYDetailsOfNotesSecondarySeg()
         Const ThisProc As String = "PanelSegment2_BtnSecondarySave_Click"
-        ' Any failure logs and leaves the routine. The delete below runs on its own command and is
-        ' not undone, so an error after it leaves the old rows gone and the new ones missing.
+        ' Any failure logs, rolls back the delete below and leaves the routine, so the old rows
+        ' stay.
         On Error GoTo Err_Handler
 
         Dim intSlNo As Integer
@@ -18,6 +18,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
         Dim dtRow As DataRow
         Dim comm As SqlCommandBuilder
+        Dim trn As SqlTransaction = Nothing
 
         Dim ElementName As String
         Dim StandardDesc As String
@@ -34,7 +35,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Both the delete and the select filter on YearDetail. This replaces only the
         ' previous-year rows and keeps the current-year rows that share the same FY.
         StrSql = "Delete From [NotesSegmentReportingDetailsOfSecondarySegment] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        com = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        com = New SqlCommand(StrSql, cnDraleTix, trn)
         com.Parameters.AddWithValue("@FY", strFY)
         com.Parameters.AddWithValue("@YearDetail", strPreviousYear)
         com.ExecuteNonQuery()
@@ -43,6 +45,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' select command from which the command builder derives the INSERT.
         StrSql = "Select * From [NotesSegmentReportingDetailsOfSecondarySegment] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trn
         adp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adp.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
         adp.Fill(ds, "NotesSegmentReportingDetailsOfSecondarySegment")
@@ -87,9 +90,12 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Binding the builder to the adapter supplies the INSERT command. After the delete every
         ' row in dt is in the Added state, so Update only inserts.
         comm = New SqlCommandBuilder(adp)
-        ' Rows are sent one at a time. If one fails, the rows already sent stay in the table and
-        ' the error handler takes over.
+        adp.InsertCommand = comm.GetInsertCommand()
+        adp.InsertCommand.Transaction = trn
+        ' Rows are sent one at a time. If one fails, the error handler rolls back the delete and
+        ' the rows already sent.
         adp.Update(dt)
+        trn.Commit()
 
         ' Reached only when the delete, fill and update all completed.
         blnUploadStatus = True
@@ -101,6 +107,7 @@ Err_Handler:
         ' The routine still returns normally after logging, so blnUploadStatus is the caller's
         ' only sign of failure.
         Call LogError(Err.Description, ThisProc)
+        RollbackImportTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -115,6 +122,7 @@ Err_Handler:
 
         Dim dtRow As DataRow
         Dim comm As SqlCommandBuilder
+        Dim trn As SqlTransaction = Nothing
 
         Dim StandardDesc As String
 
@@ -128,12 +136,14 @@ Err_Handler:
         ' All auditor rows for this company, FY and report type are replaced, with no YearDetail
         ' filter.
         StrSql = "Delete From [DetailsRegardingAuditors] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        com = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        com = New SqlCommand(StrSql, cnDraleTix, trn)
         com.Parameters.AddWithValue("@FY", strFY)
         com.ExecuteNonQuery()
 
         StrSql = "Select * From [DetailsRegardingAuditors] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trn
         adp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adp.Fill(ds, "DetailsRegardingAuditors")
         dt = ds.Tables("DetailsRegardingAuditors")
@@ -168,7 +178,10 @@ Err_Handler:
 
         comm = New SqlCommandBuilder
         comm = New SqlCommandBuilder(adp)
+        adp.InsertCommand = comm.GetInsertCommand()
+        adp.InsertCommand.Transaction = trn
         adp.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -177,6 +190,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
+        RollbackImportTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -191,6 +205,7 @@ Err_Handler:
 
         Dim dtRow As DataRow
         Dim comm As SqlCommandBuilder
+        Dim trn As SqlTransaction = Nothing
 
         Dim StandardDesc As String
 
@@ -203,12 +218,14 @@ Err_Handler:
 
         ' Replaces every director row for this company, FY and report type.
         StrSql = "Delete From [DisclosuresDirectorReport-DetailsOfDirectorsSigningBoardReport] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        com = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        com = New SqlCommand(StrSql, cnDraleTix, trn)
         com.Parameters.AddWithValue("@FY", strFY)
         com.ExecuteNonQuery()
 
         StrSql = "Select * From [DisclosuresDirectorReport-DetailsOfDirectorsSigningBoardReport] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trn
         adp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adp.Fill(ds, "DetailsOfDirectorsSigningBoardReport")
         dt = ds.Tables("DetailsOfDirectorsSigningBoardReport")
@@ -238,7 +255,10 @@ Err_Handler:
 
         comm = New SqlCommandBuilder
         comm = New SqlCommandBuilder(adp)
+        adp.InsertCommand = comm.GetInsertCommand()
+        adp.InsertCommand.Transaction = trn
         adp.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -247,6 +267,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
+        RollbackImportTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -263,6 +284,7 @@ Err_Handler:
 
         Dim dtRow As DataRow
         Dim comm As SqlCommandBuilder
+        Dim trn As SqlTransaction = Nothing
 
         Dim StandardDesc As String
         Dim ElementName As String
@@ -275,12 +297,14 @@ Err_Handler:
         End If
 
         StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        com = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        com = New SqlCommand(StrSql, cnDraleTix, trn)
         com.Parameters.AddWithValue("@FY", strFY)
         com.ExecuteNonQuery()
 
         StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trn
         adp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adp.Fill(ds, "DetailsOfGeneralInformation")
         dt = ds.Tables("DetailsOfGeneralInformation")
@@ -317,7 +341,10 @@ Err_Handler:
 
         comm = New SqlCommandBuilder
         comm = New SqlCommandBuilder(adp)
+        adp.InsertCommand = comm.GetInsertCommand()
+        adp.InsertCommand.Transaction = trn
         adp.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -326,6 +353,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
+        RollbackImportTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -342,6 +370,7 @@ Err_Handler:
 
         Dim dtRow As DataRow
         Dim comm As SqlCommandBuilder
+        Dim trn As SqlTransaction = Nothing
 
         Dim StandardDesc As String
         Dim ElementName As String
@@ -356,12 +385,14 @@ Err_Handler:
         ' Previous-year product rows are keyed by FY set to strPreviousYear, not by YearDetail, so
         ' this clears the rows whose FY is the previous year.
         StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        com = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        com = New SqlCommand(StrSql, cnDraleTix, trn)
         com.Parameters.AddWithValue("@FY", strPreviousYear)
         com.ExecuteNonQuery()
 
         StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trn
         adp.SelectCommand.Parameters.AddWithValue("@FY", strPreviousYear)
         adp.Fill(ds, "DetailsOfGeneralInformation")
         dt = ds.Tables("DetailsOfGeneralInformation")
@@ -396,7 +427,10 @@ Err_Handler:
 
         comm = New SqlCommandBuilder
         comm = New SqlCommandBuilder(adp)
+        adp.InsertCommand = comm.GetInsertCommand()
+        adp.InsertCommand.Transaction = trn
         adp.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -405,6 +439,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
+        RollbackImportTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -421,6 +456,7 @@ Err_Handler:
 
         Dim dtRow As DataRow
         Dim comm As SqlCommandBuilder
+        Dim trn As SqlTransaction = Nothing
 
         Dim StandardDesc As String
         Dim ElementName As String
@@ -434,12 +470,14 @@ Err_Handler:
 
         ' Replaces every signatory row for this company, FY and report type.
         StrSql = "Delete From [DetailsOfSignatoriesDirector] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        com = New SqlCommand(StrSql, cnDraleTix)
+        trn = cnDraleTix.BeginTransaction()
+        com = New SqlCommand(StrSql, cnDraleTix, trn)
         com.Parameters.AddWithValue("@FY", strFY)
         com.ExecuteNonQuery()
 
         StrSql = "Select * From [DetailsOfSignatoriesDirector] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
+        adp.SelectCommand.Transaction = trn
         adp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         adp.Fill(ds, "DetailsOfSignatoriesDirector")
         dt = ds.Tables("DetailsOfSignatoriesDirector")
@@ -477,7 +515,10 @@ Err_Handler:
 
         comm = New SqlCommandBuilder
         comm = New SqlCommandBuilder(adp)
+        adp.InsertCommand = comm.GetInsertCommand()
+        adp.InsertCommand.Transaction = trn
         adp.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -486,6 +527,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
+        RollbackImportTransaction(trn)
         Resume ExitHere
     End Sub
 End Class
