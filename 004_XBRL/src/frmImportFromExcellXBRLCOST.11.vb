@@ -116,6 +116,7 @@ Err_Handler:
 
         Dim da As SqlClient.SqlDataAdapter, cb As SqlClient.SqlCommandBuilder, ds As New DataSet, dt As New DataTable, dr As DataRow
         Dim cmDraleTix As SqlClient.SqlCommand
+        Dim trDraleTix As SqlClient.SqlTransaction = Nothing
         Dim strFieldName As String, strElementName As String
         Dim i As Integer
 
@@ -127,7 +128,8 @@ Err_Handler:
         End If
 
         StrSql = "Delete From [DetailsOfSignatoriesManager] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        trDraleTix = cnDraleTix.BeginTransaction()
+        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix, trDraleTix)
         cmDraleTix.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmDraleTix.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -138,6 +140,7 @@ Err_Handler:
 
         StrSql = "Select * From [DetailsOfSignatoriesManager] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trDraleTix
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -173,12 +176,16 @@ Err_Handler:
         Next
         cb = New SqlClient.SqlCommandBuilder
         cb = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trDraleTix
         da.Update(dt)
+        trDraleTix.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "PanelSignatoriesDisclosures_BtnDetailSave_Click")
+        RollbackImportTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
@@ -187,6 +194,7 @@ Err_Handler:
 
         Dim da As SqlClient.SqlDataAdapter, cb As SqlClient.SqlCommandBuilder, ds As New DataSet, dt As New DataTable, dr As DataRow
         Dim cmDraleTix As SqlClient.SqlCommand
+        Dim trDraleTix As SqlClient.SqlTransaction = Nothing
         Dim strFieldName As String, strElementName As String
         Dim i As Integer
 
@@ -196,7 +204,8 @@ Err_Handler:
         End If
 
         StrSql = "Delete From [DetailsOfSignatoriesManager] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        trDraleTix = cnDraleTix.BeginTransaction()
+        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix, trDraleTix)
         cmDraleTix.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmDraleTix.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -207,6 +216,7 @@ Err_Handler:
 
         StrSql = "Select * From [DetailsOfSignatoriesManager] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trDraleTix
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -240,12 +250,16 @@ Err_Handler:
         Next
         cb = New SqlClient.SqlCommandBuilder
         cb = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trDraleTix
         da.Update(dt)
+        trDraleTix.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "PanelSignatoriesDisclosures_BtnDetailSave_Click")
+        RollbackImportTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
@@ -254,6 +268,7 @@ Err_Handler:
 
         Dim da As SqlClient.SqlDataAdapter, cb As SqlClient.SqlCommandBuilder, ds As New DataSet, dt As New DataTable, dr As DataRow
         Dim cmDraleTix As SqlClient.SqlCommand
+        Dim trDraleTix As SqlClient.SqlTransaction = Nothing
         Dim i As Integer
         Dim strFieldName As String, strElementName As String
 
@@ -265,7 +280,8 @@ Err_Handler:
         ' Unlike the signatory tables, this key has no YearDetail, so all rows for the company, FY
         ' and report type are replaced.
         StrSql = "Delete From [DisclosuresAuditorsReport] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        trDraleTix = cnDraleTix.BeginTransaction()
+        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix, trDraleTix)
         cmDraleTix.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmDraleTix.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -273,6 +289,7 @@ Err_Handler:
 
         StrSql = "Select * From [DisclosuresAuditorsReport] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trDraleTix
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -314,12 +331,16 @@ Err_Handler:
         Next
         cb = New SqlClient.SqlCommandBuilder
         cb = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trDraleTix
         da.Update(dt)
+        trDraleTix.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "FrmDisclosuresAuditorsReport_btnSave_Click")
+        RollbackImportTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
@@ -328,6 +349,7 @@ Err_Handler:
 
         Dim da As SqlClient.SqlDataAdapter, cb As SqlClient.SqlCommandBuilder, ds As New DataSet, dt As New DataTable, dr As DataRow
         Dim cmDraleTix As SqlClient.SqlCommand
+        Dim trDraleTix As SqlClient.SqlTransaction = Nothing
         Dim i As Integer
         Dim strFieldName As String, strElementName As String
 
@@ -338,7 +360,8 @@ Err_Handler:
 
         ' All rows for the company, FY and report type are replaced, with no year split.
         StrSql = "Delete From [DisclosuresDirectorReport] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        trDraleTix = cnDraleTix.BeginTransaction()
+        cmDraleTix = New SqlClient.SqlCommand(StrSql, cnDraleTix, trDraleTix)
         cmDraleTix.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmDraleTix.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -346,6 +369,7 @@ Err_Handler:
 
         StrSql = "Select * From [DisclosuresDirectorReport] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = trDraleTix
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         da.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -383,13 +407,17 @@ Err_Handler:
         Next
         cb = New SqlClient.SqlCommandBuilder
         cb = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trDraleTix
         ' Update inserts the rows built above through the command builder's insert command.
         da.Update(dt)
+        trDraleTix.Commit()
         blnUploadStatus = True
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "FrmDisclosuresDirectorsReport_BtnDDRSave_Click")
+        RollbackImportTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
