@@ -24,13 +24,15 @@ Partial Public Class frmImportFromExcellOld
         Dim intColumnCount As Integer
         Dim intRowCount As Integer
         Dim intCounter As Integer = 1
+        Dim tran As SqlTransaction = Nothing
 
         Label2.Text = "Importing Data " & strTableName & ".........."
 
         ' The old rows are deleted first, so running the import again replaces them instead of
         ' adding duplicates.
         DRALETIX.StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        tran = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@YearDetail", strFY)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.ExecuteNonQuery()
@@ -39,6 +41,7 @@ Partial Public Class frmImportFromExcellOld
         ' the command builder needs it to build the insert.
         DRALETIX.StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTangible = New SqlDataAdapter(DRALETIX.StrSql, cnDraleTix)
+        daTangible.SelectCommand.Transaction = tran
         daTangible.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         daTangible.SelectCommand.Parameters.AddWithValue("@YearDetail", strFY)
         daTangible.Fill(dsTangible, "Tangible")
@@ -97,13 +100,17 @@ Partial Public Class frmImportFromExcellOld
         ' Rows.Add, so Update only inserts.
         Dim objCmdBuilder As New SqlCommandBuilder
         objCmdBuilder = New SqlCommandBuilder(daTangible)
+        daTangible.InsertCommand = objCmdBuilder.GetInsertCommand()
+        daTangible.InsertCommand.Transaction = tran
         daTangible.Update(dtTangible)
+        tran.Commit()
 
 Exit_Handler:
         Exit Sub
-' Any error is logged and the rest of the sub is skipped. Rows already deleted stay deleted.
+' Any error is logged, the delete is rolled back and the rest of the sub is skipped.
 Err_Handler:
         Errors.LogError(Err.Description, "frmNotesTangibleAssets-ImportTangibleAssetAdditionalInfo")
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         Resume Exit_Handler
 
     End Sub
@@ -122,19 +129,22 @@ Err_Handler:
         Dim intColumnCount As Integer
         Dim intRowCount As Integer
         Dim intCounter As Integer = 1
+        Dim tran As SqlTransaction = Nothing
 
         Label2.Text = "Importing Data " & strTableName & ".........."
 
         ' The delete matches the previous-year YearDetail only, so current-year rows under the
         ' same FY are kept.
         DRALETIX.StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmd = New SqlCommand(StrSql, cnDraleTix)
+        tran = cnDraleTix.BeginTransaction()
+        cmd = New SqlCommand(StrSql, cnDraleTix, tran)
         cmd.Parameters.AddWithValue("@YearDetail", strPreviousYear)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         daTangible = New SqlDataAdapter(DRALETIX.StrSql, cnDraleTix)
+        daTangible.SelectCommand.Transaction = tran
         daTangible.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         daTangible.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
         daTangible.Fill(dsTangible, "Tangible")
@@ -179,12 +189,16 @@ Err_Handler:
 
         Dim objCmdBuilder As New SqlCommandBuilder
         objCmdBuilder = New SqlCommandBuilder(daTangible)
+        daTangible.InsertCommand = objCmdBuilder.GetInsertCommand()
+        daTangible.InsertCommand.Transaction = tran
         daTangible.Update(dtTangible)
+        tran.Commit()
 
 Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "frmNotesTangibleAssets-ImportTangibleAssetAdditionalInfo")
+        If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
         Resume Exit_Handler
 
     End Sub
