@@ -130,11 +130,13 @@ Public Class TaxonomyTests
 
     ' Old template: the standard label in column A maps to its element; B is this year, C the last.
     ' Cost template: the element itself in column A; C is this year, D the last. The workbook has
-    ' the template's number of sheets, the data row at row 4 of the sheet the schedule reads.
+    ' the template's number of sheets, the data row at row 4 of the sheet the schedule reads; a
+    ' next row's label with an apostrophe does not stop the schedule.
     <TestCase("frmImportFromExcellOld", 102, "Balance Sheet", "Trade payables", 1, "[100100] Balance Sheet", "BalanceSheetFY12", "TradePayables")>
     <TestCase("frmImportFromExcellOld", 102, "Earnings Per Share", "ProfitLossForPeriod-Total", 1, "[300300] Notes - Earnings Per Share", "NotesEarningPerShare", "ProfitLossForPeriodTotal")>
     <TestCase("frmImportFromExcellXBRLCOST", 23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 2, "[100400] Financial position and ratio analysis", "Cost - FinancialPositionandRatioAnalysis", "ShareCapital")>
-    Public Sub TemplateStoresEachAmountInItsYear(form As String, sheets As Integer, sheet As String, label As String, cyColumn As Integer, title As String, table As String, element As String)
+    <TestCase("frmImportFromExcellXBRLCOST", 23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 2, "[100400] Financial position and ratio analysis", "Cost - FinancialPositionandRatioAnalysis", "ShareCapital", "Auditor's remarks")>
+    Public Sub TemplateStoresEachAmountInItsYear(form As String, sheets As Integer, sheet As String, label As String, cyColumn As Integer, title As String, table As String, element As String, Optional nextLabel As String = "")
         Dim wb As New HSSFWorkbook
         For i = 1 To sheets
             wb.CreateSheet(If(i = 5, sheet, "Sheet" & i))
@@ -143,6 +145,7 @@ Public Class TaxonomyTests
         row.CreateCell(0).SetCellValue(label)
         row.CreateCell(cyColumn).SetCellValue(1250.75)
         row.CreateCell(cyColumn + 1).SetCellValue(980)
+        If nextLabel <> "" Then wb.GetSheet(sheet).CreateRow(4).CreateCell(0).SetCellValue(nextLabel)
         Dim file = Path.GetTempFileName() & ".xls"
         Using fs = IO.File.Create(file)
             wb.Write(fs)
