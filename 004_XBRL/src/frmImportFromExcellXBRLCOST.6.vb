@@ -20,7 +20,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' column schema. Update then only inserts, replacing this company's previous-year rows for
         ' the report type.
         StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
-        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix)
+        Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix, trn)
         cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdDelete.Parameters.AddWithValue("@FY", strFY)
         cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -31,6 +32,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' the delete missed.
         StrSql = "Select * From [NotesDetailsOfRelatedParty] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         sqlAdp = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        sqlAdp.SelectCommand.Transaction = trn
         sqlAdp.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         sqlAdp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         sqlAdp.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -102,16 +104,18 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder must be attached to the adapter before Update so that it can generate the
         ' INSERT from the select's columns.
         objCommandBuilder = New SqlCommandBuilder(sqlAdp)
+        objCommandBuilder.GetInsertCommand().Transaction = trn
         sqlAdp.Update(dtXBRL)
+        trn.Commit()
         ' Set only when the whole import succeeds. It is never reset to False here, so it keeps an
         ' earlier True after a later failure.
         blnUploadStatus = True
 L0:
         Exit Sub
-' When any step fails, the delete has already run and is not undone. The handler logs and exits,
-' and the uploaded rows are not written.
+' When any step fails, the delete and the inserts are rolled back together. The handler logs and exits.
 L1:
         Call LogError(Err.Description, "frm401000 _ btnsubmit")
+        RollbackImportTransaction(trn)
         Resume L0
     End Sub
     Private Sub ImportDetailsOfNotesSubsidiaryInformation()
@@ -128,7 +132,8 @@ L1:
         ' Unlike the other two imports, this clears rows of every ReportType for the company and
         ' year, while new rows carry only the current ReportType.
         StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY"
-        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix)
+        Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix, trn)
         cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdDelete.Parameters.AddWithValue("@FY", strFY)
         cmdDelete.ExecuteNonQuery()
@@ -136,6 +141,7 @@ L1:
         ' Same filter as the delete above, so the filled table starts empty.
         StrSql = "Select * From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY"
         sqlAdp = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        sqlAdp.SelectCommand.Transaction = trn
         sqlAdp.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         sqlAdp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         sqlAdp.Fill(dsXBRL, "SubsidiaryInformation")
@@ -221,12 +227,15 @@ L1:
 
         Dim objCommandBuilder As New SqlCommandBuilder
         objCommandBuilder = New SqlCommandBuilder(sqlAdp)
+        objCommandBuilder.GetInsertCommand().Transaction = trn
         sqlAdp.Update(dtXBRL)
+        trn.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         Call LogError(Err.Description, "frmSubsidiaryInformation _ btnSave")
+        RollbackImportTransaction(trn)
         Resume L0
     End Sub
     Private Sub ImportDetailsOfNotesInvestmentInAssociates()
@@ -243,7 +252,8 @@ L1:
 
         StrSql = "Delete From [NotesInvestmentInAssociates] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
 
-        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix)
+        Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
+        Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix, trn)
         cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdDelete.Parameters.AddWithValue("@FY", strFY)
         cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -252,6 +262,7 @@ L1:
         ' Same filter as the delete above, so the filled table starts empty.
         StrSql = "Select * From [NotesInvestmentInAssociates] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         sqlAdp = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        sqlAdp.SelectCommand.Transaction = trn
         sqlAdp.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         sqlAdp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
         sqlAdp.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -312,12 +323,15 @@ L1:
 
         Dim objCommandBuilder As New SqlCommandBuilder
         objCommandBuilder = New SqlCommandBuilder(sqlAdp)
+        objCommandBuilder.GetInsertCommand().Transaction = trn
         sqlAdp.Update(dtXBRL)
+        trn.Commit()
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         Call LogError(Err.Description, "frmNoteInvestmentsinAssociates.vb _ btnSave_Click")
+        RollbackImportTransaction(trn)
         Resume L0
     End Sub
 End Class
