@@ -261,7 +261,7 @@ Err_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "frmNoteEventsOccuringAfterBalanceSheetDate - btnDelete_Click")
-        Resume Next
+        MsgBox("Data Not Deleted")
     End Sub
     '-----------------------------------------------------------------------------------------
     '   Module Name: sprNotes_CellDoubleClick
