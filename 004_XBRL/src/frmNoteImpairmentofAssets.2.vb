@@ -47,12 +47,16 @@ Error_Renamed:
 
     Private Sub frmNoteImpairmentofAssets_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The save prompt appears only after an edit or footnote change. deleteFormStatus runs
-        ' whether or not the user saves.
+        ' whenever the form actually closes, whether or not the user saves.
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' Closing reuses the Save button handler, so the same success or failure message
                 ' appears.
                 Call btnSave_Click(sender, e)
+                If DRALETIX.blnSaved = False Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         DRALETIX.deleteFormStatus(Me.Name)
