@@ -36,9 +36,10 @@ Partial Public Class frmNoteIntangibleAssets
         End If
 ExitProc:
         Exit Sub
-' Errors are only logged, so the user sees no message.
+' Errors are logged and the user is told the data was not saved.
 ErrGrid:
         Errors.LogError(Err.Description, "frmIntangibleAssets_ btnIntAssetsSave_Click")
+        MsgBox("Data Not Saved")
         Resume ExitProc
     End Sub
     Private Sub LoadIntangibleAssets()
@@ -57,12 +58,16 @@ ErrGrid:
 
     Private Sub frmNoteIntangibleAssets_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
-            ' Answering No discards the changes, and the close is never cancelled.
+            ' Answering No discards the changes; a save that fails keeps the form open.
             Dim msg As MsgBoxResult = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo)
             If msg = vbYes Then
                 ' The save handler uses neither sender nor e, so passing the closing arguments is
                 ' harmless.
                 btnSave_Click(sender, e)
+                If blnDataChange = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Runs on every close, whether or not anything was saved.
