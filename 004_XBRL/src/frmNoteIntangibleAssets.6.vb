@@ -138,14 +138,16 @@ FunErr:
         Dim drTangible As DataRow
         Dim i As Integer
         Dim Command As SqlCommand = New SqlCommand
+        Dim trnSave As SqlTransaction = Nothing
 
         ' blnSaved stays False unless Update returns without error.
         blnSaved = False
         ' Existing rows for this company, year, year detail and report type are deleted before the
-        ' new ones are written, with no transaction around the two steps. If a later step fails,
-        ' the deleted rows stay deleted and the message reports that nothing was saved.
+        ' new ones are written, in one transaction with the inserts. If a later step fails, the
+        ' delete is rolled back and the message reports that nothing was saved.
+        trnSave = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12] Where CompanyID=@CompanyID And FY=@FY And YearDetail=@YearDetail And ReportType=@ReportType"
-        Command = New SqlCommand(StrSql, cnDraleTix)
+        Command = New SqlCommand(StrSql, cnDraleTix, trnSave)
         AddIntangibleFilterParameters(Command)
         Command.ExecuteNonQuery()
 
@@ -155,6 +157,7 @@ FunErr:
         StrSql = "Select * From [Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12] Where CompanyID=@CompanyID And FY=@FY And YearDetail=@YearDetail And ReportType=@ReportType"
         dadpt = New SqlDataAdapter(StrSql, cnDraleTix)
         AddIntangibleFilterParameters(dadpt.SelectCommand)
+        dadpt.SelectCommand.Transaction = trnSave
         dadpt.Fill(ds, "Tangible")
         dt = ds.Tables("Tangible")
 
@@ -211,7 +214,10 @@ FunErr:
         ' The builder must be attached to dadpt before Update, or the adapter has no insert
         ' command for the added rows.
         daCommand = New SqlCommandBuilder(dadpt)
+        dadpt.InsertCommand = daCommand.GetInsertCommand()
+        dadpt.InsertCommand.Transaction = trnSave
         dadpt.Update(dt)
+        trnSave.Commit()
         blnSaved = True
 FunExit:
         ' FunExit is reached on success and after an error, so exactly one of the two messages is
@@ -220,6 +226,7 @@ FunExit:
         Exit Sub
 FunErr:
         LogError(Err.Description, "frmNotesIntangibleAssets-SaveInTangibleAssetsDetails")
+        RollbackTransaction(trnSave)
         Resume FunExit
     End Sub
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
