@@ -2,6 +2,8 @@ Imports System.Data.SqlClient
 
 Public Class frmNoteEventsOccuringAfterBalanceSheetDate
     Dim blnDataChange As Boolean        'To specify the Change of Data in the form
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -164,6 +166,8 @@ Err_Handler:
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -179,8 +183,8 @@ Err_Handler:
     '   To save the Foot Note of the cell.
     '-----------------------------------------------------------------------------------------
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The footnote is stored as the Note of whichever cell is active when Ok is pressed.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The footnote is stored as the Note of the cell the footnote box was opened for.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -190,7 +194,7 @@ Err_Handler:
     '   To clear the Foot Note of the cell.
     '-----------------------------------------------------------------------------------------
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

@@ -10,6 +10,8 @@ Public Class frmNoteFinancialInstrument
     ''' when the form closes.
     ''' </summary>
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -208,6 +210,8 @@ L1:
         If sprFinancialinstruments_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprFinancialinstruments_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprFinancialinstruments_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprFinancialinstruments_Sheet1.Cells(sprFinancialinstruments_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprFinancialinstruments_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -230,14 +234,14 @@ L1:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The footnote goes to whichever cell is active when OK is pressed.
-        sprFinancialinstruments_Sheet1.Cells(sprFinancialinstruments_Sheet1.ActiveRowIndex, sprFinancialinstruments_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The footnote goes to the cell the footnote box was opened for.
+        sprFinancialinstruments_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprFinancialinstruments_Sheet1.Cells(sprFinancialinstruments_Sheet1.ActiveRowIndex, sprFinancialinstruments_Sheet1.ActiveColumnIndex).Note = ""
+        sprFinancialinstruments_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

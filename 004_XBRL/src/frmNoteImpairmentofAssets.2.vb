@@ -1,5 +1,7 @@
 Partial Public Class frmNoteImpairmentofAssets
     Inherits System.Windows.Forms.Form
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -349,6 +351,8 @@ Error_Renamed:
         If sprImpairment_sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprImpairment_sheet1.ActiveRowIndex
+            intFootNoteCol = sprImpairment_sheet1.ActiveColumnIndex
             lblElementName.Text = sprImpairment_sheet1.Cells(sprImpairment_sheet1.ActiveRowIndex, 0).Tag.trim
             If sprImpairment_sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -360,8 +364,8 @@ Error_Renamed:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when OK is pressed.
-        sprImpairment_sheet1.Cells(sprImpairment_sheet1.ActiveRowIndex, sprImpairment_sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell the footnote box was opened for.
+        sprImpairment_sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         ' Footnotes live in the cell Note, so changing one needs a save just like a value edit.
         blnDataChange = True ' Declare at top of the form
@@ -369,7 +373,7 @@ Error_Renamed:
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         ' Clearing sets an empty note, not a removal, and still marks the form dirty.
-        sprImpairment_sheet1.Cells(sprImpairment_sheet1.ActiveRowIndex, sprImpairment_sheet1.ActiveColumnIndex).Note = ""
+        sprImpairment_sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

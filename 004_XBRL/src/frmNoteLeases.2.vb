@@ -1,6 +1,8 @@
 Imports FarPoint.Win.Spread
 Partial Public Class frmNoteLeases
     Inherits System.Windows.Forms.Form
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -140,6 +142,8 @@ ErrHandler:
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = DRALETIX.strFY
@@ -151,15 +155,14 @@ ErrHandler:
     End Sub
 
     Private Sub btnOk_Click(sender As System.Object, e As System.EventArgs) Handles btnOk.Click
-        ' Writes to whichever cell is active when OK is clicked, not necessarily the cell the menu
-        ' was opened on.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' Writes to the cell the menu was opened on, even if another cell is active now.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(sender As System.Object, e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
