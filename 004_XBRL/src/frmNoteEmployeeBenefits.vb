@@ -17,6 +17,7 @@ Partial Public Class frmNoteEmployeeBenefits
         End If
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteEmployeeBenefits_ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume L0
     End Sub
 
@@ -38,8 +39,13 @@ L1:     LogError(Err.Description, "frmNoteEmployeeBenefits _ LoadEmployeeBenefit
     Private Sub frmNoteEmployeeBenefits_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                ' Saving through the button handler also clears blnDataChange.
+                ' Saving through the button handler also clears blnDataChange; a save that fails
+                ' keeps the form open.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' The form status entry is removed whether or not the user chose to save.

@@ -55,10 +55,14 @@ Err_Handler:
     '-----------------------------------------------------------------------------------------
     Private Sub frmNoteEventsOccuringAfterBalanceSheetDate_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This flag is set by cell edits, by footnote Ok/Clear and by Assign Changes. The user is
-        ' asked about saving only when it is set. The form closes whether the answer is Yes or No.
+        ' asked about saving only when it is set. A save that fails keeps the form open.
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' This runs on every close, so the open-form marker for Me.Name is removed.

@@ -45,6 +45,7 @@ Public Class frmNoteForeignExchangeTransaction
         End If
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction_ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume L0
     End Sub
 
@@ -64,9 +65,13 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction _ LoadForei
 
     Private Sub frmNoteForeignExchangeTransaction_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
-            ' Closing always continues after this prompt. There is no way to cancel it.
+            ' A save that fails keeps the form open, so the edits are kept.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         deleteFormStatus(Me.Name)

@@ -11,11 +11,10 @@ Partial Public Class frmNoteImpairmentofAssets
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        ' Any runtime error is logged and the sub exits without a message to the user.
+        ' Any runtime error is logged and the user is told the data was not saved.
         On Error GoTo Error_Renamed
         DRALETIX.SaveVerticleSpreadDetails(sprImpairment_sheet1, "NotesImpairmentAssets")
-        ' blnSaved is the outcome flag set by SaveVerticleSpreadDetails. No message is shown
-        ' unless that call returns normally.
+        ' blnSaved is the outcome flag set by SaveVerticleSpreadDetails.
         If DRALETIX.blnSaved = True Then
             MsgBox("Saved Successfully")
         Else
@@ -25,6 +24,7 @@ Exit_Sub:
         Exit Sub
 Error_Renamed:
         LogError(Err.Description, "frmNoteImpairmentofAssets _ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume Exit_Sub
 
     End Sub

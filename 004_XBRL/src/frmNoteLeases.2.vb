@@ -25,6 +25,7 @@ ExitHere:
         Exit Sub
 ErrHandler:
         LogError(Err.Description, "frmNoteLeases_ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume ExitHere
     End Sub
     Private Sub LoadLeases()
@@ -46,8 +47,13 @@ ErrHandler:
         If blnDataChange = True AndAlso btnSave.Enabled Then
             Dim intAns As Integer = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             If intAns = MsgBoxResult.Yes Then
-                ' Saving runs before the form status is removed below.
+                ' Saving runs before the form status is removed below; a save that fails keeps
+                ' the form open.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         deleteFormStatus(Me.Name)
