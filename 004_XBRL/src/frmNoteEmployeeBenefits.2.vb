@@ -224,6 +224,7 @@ Partial Public Class frmNoteEmployeeBenefits
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        Dim trans As SqlTransaction = Nothing
         On Error GoTo L1
         If MsgBox("Do you want to delete All Data saved in the " & lblEmployeeBenefits.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' A closed or broken shared connection is replaced and reopened before use.
@@ -232,15 +233,18 @@ Partial Public Class frmNoteEmployeeBenefits
                 cnDraleTix.Open()
             End If
             ' Both the note table and the defined benefit table are cleared for the current FY and
-            ' report type only. A null FY is sent as an empty string.
+            ' report type only, in one transaction. A null FY is sent as an empty string.
+            trans = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [NotesEmployeeBenefits] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix)
+            Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix, trans)
             cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdDraleTix.ExecuteNonQuery()
             StrSql = "Delete From [NotesOfDefinedBenefitPlansFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdDraleTix = New SqlCommand(StrSql, cnDraleTix)
+            cmdDraleTix = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdDraleTix.ExecuteNonQuery()
+            trans.Commit()
+            trans = Nothing
             ' Clearing starts at column 1, so the labels in column 0 survive.
             sprNotes_Sheet1.ClearRange(0, 1, sprNotes_Sheet1.RowCount, sprNotes_Sheet1.ColumnCount, True)
             ClearSpread(sprEmployeeBenefits_Sheet1, 0)
@@ -252,7 +256,18 @@ Partial Public Class frmNoteEmployeeBenefits
         Exit Sub
     L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - btnDelete_Click")
+        RollbackTransaction(trans)
+        trans = Nothing
+        MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
+    End Sub
+
+    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
+        Try
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+        Catch ex As Exception
+            LogError(ex.Message, "frmNoteEmployeeBenefits - RollbackTransaction")
+        End Try
     End Sub
 
     Private Sub sprNotes_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprNotes.CellClick

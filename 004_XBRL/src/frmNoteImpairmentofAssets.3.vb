@@ -11,9 +11,9 @@ Partial Public Class frmNoteImpairmentofAssets
 
     Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDelete.Click
 
-        ' Any failure from here on jumps to L1, which logs it and exits. The grids are then not
-        ' cleared and no success message is shown. Deletes that already ran stay done, because
-        ' each one runs as its own command.
+        ' Any failure from here on jumps to L1, which logs it, rolls back the deletes that already
+        ' ran and tells the user. The grids are then not cleared.
+        Dim trans As SqlTransaction = Nothing
         On Error GoTo L1
 
         ' Any answer other than Yes leaves before a connection is opened or anything is deleted.
@@ -29,33 +29,36 @@ Partial Public Class frmNoteImpairmentofAssets
         ' All four tables are keyed the same way, so only rows for the current company, strFY and
         ' report type are removed. This uses strFY, while the per-grid save and delete buttons
         ' pass DiscloserFY.
+        trans = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [NotesImpairmentAssets] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim cmd As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
+        Dim cmd As SqlCommand = New SqlCommand(StrSql, cnDraleTix, trans)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@FY", strFY)
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.ExecuteNonQuery()
 
         StrSql = "Delete From [DetailsOfImpairmentLossAndReversalOfImpairmentLossFY12] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim cmdSpread As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdSpread As SqlCommand = New SqlCommand(StrSql, cnDraleTix, trans)
         cmdSpread.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdSpread.Parameters.AddWithValue("@FY", strFY)
         cmdSpread.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmdSpread.ExecuteNonQuery()
 
         StrSql = "Delete From [DetailsOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatFY12] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim cmdSpread1 As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdSpread1 As SqlCommand = New SqlCommand(StrSql, cnDraleTix, trans)
         cmdSpread1.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdSpread1.Parameters.AddWithValue("@FY", strFY)
         cmdSpread1.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmdSpread1.ExecuteNonQuery()
 
         StrSql = "Delete From [DetailsOfImpairmentLossRecognisedOrReversedFY12] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-        Dim cmdSpread2 As SqlCommand = New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdSpread2 As SqlCommand = New SqlCommand(StrSql, cnDraleTix, trans)
         cmdSpread2.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdSpread2.Parameters.AddWithValue("@FY", strFY)
         cmdSpread2.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmdSpread2.ExecuteNonQuery()
+        trans.Commit()
+        trans = Nothing
 
         ' The grids are cleared only after all four deletes succeed, so the screen never looks
         ' empty while rows are still stored.
@@ -74,8 +77,19 @@ L0:
 ' Resume L0 clears the error state, so the handler exits normally instead of raising the error
 ' again.
 L1:     Call LogError(Err.Description, "frmNoteImpairmentofAssets - btnDelete_Click")
+        RollbackTransaction(trans)
+        trans = Nothing
+        MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
 
+    End Sub
+
+    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
+        Try
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+        Catch ex As Exception
+            LogError(ex.Message, "frmNoteImpairmentofAssets - RollbackTransaction")
+        End Try
     End Sub
 
     Private Sub sprImpairment_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles sprImpairment.KeyDown

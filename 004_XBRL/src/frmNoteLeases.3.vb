@@ -28,8 +28,8 @@ Partial Public Class frmNoteLeases
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        ' Any failure logs the error and exits. Deletes that already ran stay done, because no
-        ' transaction wraps them.
+        ' Any failure logs the error, rolls back the deletes that already ran and tells the user.
+        Dim trans As SqlTransaction = Nothing
         On Error GoTo L1
         If MsgBox("Do you want to delete All Data saved in the " & lblLeases.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' cnDraleTix is shared, so its state is checked before each statement and a new
@@ -40,8 +40,9 @@ Partial Public Class frmNoteLeases
             End If
             ' Company ID and report type are integers joined into the SQL text. FY goes in as a
             ' parameter, and a Nothing year is sent as an empty string.
+            trans = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [NotesLeases] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdCompany = New SqlCommand(StrSql, cnDraleTix)
+            cmdCompany = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdCompany.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdCompany.ExecuteNonQuery()
             '============================
@@ -50,7 +51,7 @@ Partial Public Class frmNoteLeases
                 cnDraleTix.Open()
             End If
             StrSql = "Delete From [Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdCompany = New SqlCommand(StrSql, cnDraleTix)
+            cmdCompany = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdCompany.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdCompany.ExecuteNonQuery()
             '============================
@@ -59,7 +60,7 @@ Partial Public Class frmNoteLeases
                 cnDraleTix.Open()
             End If
             StrSql = "Delete From [Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdCompany = New SqlCommand(StrSql, cnDraleTix)
+            cmdCompany = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdCompany.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdCompany.ExecuteNonQuery()
             '============================
@@ -68,7 +69,7 @@ Partial Public Class frmNoteLeases
                 cnDraleTix.Open()
             End If
             StrSql = "Delete From [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdCompany = New SqlCommand(StrSql, cnDraleTix)
+            cmdCompany = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdCompany.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdCompany.ExecuteNonQuery()
             '============================
@@ -78,9 +79,11 @@ Partial Public Class frmNoteLeases
             End If
             ' The table name must match the database exactly as written.
             StrSql = "Delete From [Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdCompany = New SqlCommand(StrSql, cnDraleTix)
+            cmdCompany = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdCompany.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdCompany.ExecuteNonQuery()
+            trans.Commit()
+            trans = Nothing
             '============================
             ClearSpread(Me.sprNotes_Sheet1)
             ClearSpread(Me.sprOfLeasesExplanatory_Sheet1)
@@ -91,6 +94,9 @@ Partial Public Class frmNoteLeases
         End If
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteLeases - btnDelete_Click")
+        RollbackSave(trans)
+        trans = Nothing
+        MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
     End Sub
 
