@@ -343,8 +343,9 @@ Partial Public Class frmNoteEmployeeBenefits
         Dim dtDraleTix As New DataTable
         Dim drCurrent As DataRow
         Dim i As Integer, j As Integer
-        ' blnSaved stays False unless every step succeeds; any error jumps to L1 and the caller
-        ' then reports "Data Not Saved".
+        Dim trnSave As SqlTransaction = Nothing
+        ' blnSaved stays False unless every step succeeds; any error jumps to L1, which rolls the
+        ' delete back, and the caller then reports "Data Not Saved".
         blnSaved = False
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -352,8 +353,9 @@ Partial Public Class frmNoteEmployeeBenefits
         End If
         ' Existing rows for this company, year detail, FY and report type are deleted first, so
         ' the select below returns an empty table that only supplies the schema for the new rows.
+        trnSave = cnDraleTix.BeginTransaction()
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix, trnSave)
         cmdDraleTix.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdDraleTix.ExecuteNonQuery()
@@ -361,6 +363,7 @@ Partial Public Class frmNoteEmployeeBenefits
         dtAdapDraleTix = New SqlDataAdapter(StrSql, cnDraleTix)
         dtAdapDraleTix.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         dtAdapDraleTix.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        dtAdapDraleTix.SelectCommand.Transaction = trnSave
         dtAdapDraleTix.Fill(dsDraleTix, TableNameToSave)
         dtDraleTix = dsDraleTix.Tables(TableNameToSave)
         ' One database row is built per grid column. Column 1 is the foreign member, 2 domestic
@@ -400,12 +403,16 @@ Nextstep:
         ' The builder supplies the insert command that Update needs for the new rows.
         objCmdBuilder = New SqlClient.SqlCommandBuilder(dtAdapDraleTix)
         ' All rows were added in memory, so they are written to the database in one Update call.
+        dtAdapDraleTix.InsertCommand = objCmdBuilder.GetInsertCommand()
+        dtAdapDraleTix.InsertCommand.Transaction = trnSave
         dtAdapDraleTix.Update(dtDraleTix)
+        trnSave.Commit()
         blnSaved = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - SaveHoriZontalSpreadDetails")
+        RollbackTransaction(trnSave)
         Resume L0
     End Sub
 
