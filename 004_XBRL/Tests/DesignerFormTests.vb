@@ -126,6 +126,27 @@ Public Class DesignerFormTests
         g.Close()
     End Sub
 
+    ' Another cell clicked while the footnote box is open: OK and Clear still act on the cell it was opened for.
+    <Test>
+    Public Sub EmployeeBenefitsFootnoteStaysOnTheCellItWasOpenedFor()
+        Dim f As New frmNoteEmployeeBenefits
+        Open(f)
+        Dim s = f.sprNotes_Sheet1
+        s.SetActiveCell(3, 1)
+        f.InsertFootNoteForElementToolStripMenuItem.PerformClick()
+        f.txtFootNote.Text = "Multiemployer plan note"
+        s.SetActiveCell(5, 1)
+        TestSupport.Click(f.btnOk)
+        Assert.That(s.Cells(3, 1).Note, Iz.EqualTo("Multiemployer plan note"))
+        Assert.That(s.Cells(5, 1).Note, Iz.Null.Or.Empty)
+        s.SetActiveCell(3, 1)
+        f.InsertFootNoteForElementToolStripMenuItem.PerformClick()
+        s.SetActiveCell(5, 1)
+        TestSupport.Click(f.btnClear)
+        Assert.That(s.Cells(3, 1).Note, Iz.Null.Or.Empty)
+        TestSupport.AnswerDialogs(Sub() f.Close(), "No")
+    End Sub
+
     <Test>
     Public Sub CostGeneratorRefusesDemoAndWritesTheCompanysFacts()
         TestSupport.Exec("INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (7, '2024-2025', 'NameOfCompany', 'Demo Co', 0)")
