@@ -30,8 +30,12 @@ ErrHand:
     Private Sub frmNotesDiscontinuingOperations_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
-                ' The close goes ahead even if the save fails, because e.Cancel is never set.
+                ' The close is cancelled if the save fails, so the edits stay on screen.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Releases the open status whatever the answer to the save prompt, so another user can
@@ -119,6 +123,7 @@ ErrHand:
     Private Sub sprNotes_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprNotes.ButtonClicked
         ' Column 1 is the current year and column 2 the previous year. A button in any other
         ' column leaves DiscloserFY unchanged.
+        Dim strShownFY As String = DiscloserFY
         Select Case e.Column
             Case 1
                 DiscloserFY = strFY
@@ -126,19 +131,21 @@ ErrHand:
                 DiscloserFY = strPreviousYear
         End Select
 
-        ' A click while the grid is already shown still sets DiscloserFY, but the grid and its
-        ' title keep the year first loaded.
+        ' A click while the grid is already shown reloads the grid and its title only when the
+        ' other year is chosen.
         If Not grpDiscloser.Visible Then
             grpDiscloser.Visible = True
             grpDiscloser.BringToFront()
             grpDiscloser.Width = frmMainForm.Width - 20
             sprDODiscloser.Width = frmMainForm.Width - 40
-            grpDiscloser.Text = "Discloser of Discontinued Operation For FY : " & DiscloserFY
-            ' The grid is cleared first so rows from an earlier load do not mix with the chosen
-            ' year's rows.
-            ClearSpread(sprDODiscloser_Sheet1)
-            LoadHorizontalSpreadDetailsWithHeader(sprDODiscloser_Sheet1, DiscloserFY, "NotesDODiscloserFY12", -1)
+        ElseIf DiscloserFY = strShownFY Then
+            Exit Sub
         End If
+        grpDiscloser.Text = "Discloser of Discontinued Operation For FY : " & DiscloserFY
+        ' The grid is cleared first so rows from an earlier load do not mix with the chosen
+        ' year's rows.
+        ClearSpread(sprDODiscloser_Sheet1)
+        LoadHorizontalSpreadDetailsWithHeader(sprDODiscloser_Sheet1, DiscloserFY, "NotesDODiscloserFY12", -1)
     End Sub
 
 End Class
