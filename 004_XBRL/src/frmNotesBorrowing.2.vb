@@ -403,10 +403,11 @@ ErrPart:
         Dim row As Integer = sprBorrowing_Sheet1.ActiveRowIndex
         Dim col As Integer = sprBorrowing_Sheet1.ActiveColumnIndex
         If (e.KeyCode = Keys.[Delete]) Or (e.KeyCode = Keys.Escape) Then
-            ' Locked or unselected cells keep their value. Clearing by key does not set
-            ' blnDataChange.
+            ' Locked or unselected cells keep their value. Clearing by key marks the data
+            ' changed.
             If sprBorrowing_Sheet1.IsSelected(row, col) And Not sprBorrowing_Sheet1.Cells(row, col).Locked Then
                 sprBorrowing_Sheet1.Cells(row, col).ResetText()
+                blnDataChange = True
             End If
         End If
 

@@ -539,6 +539,7 @@ L1:
             ' their values.
             If sprCurrentInvestment_Sheet1.IsSelected(intRows, intCols) = True And sprCurrentInvestment_Sheet1.Cells(intRows, intCols).Locked = False Then
                 sprCurrentInvestment_Sheet1.Cells(intRows, intCols).ResetText()
+                blnDataChange = True
             End If
         End If
     End Sub

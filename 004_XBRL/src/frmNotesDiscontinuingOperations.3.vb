@@ -165,6 +165,7 @@ Err1:
         ' Delete or Escape clears a cell only if it is both selected and unlocked.
         If (e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Escape) AndAlso (sprNotes_Sheet1.IsSelected(lngRow, lngCol) = True And sprNotes_Sheet1.Cells(lngRow, lngCol).Locked <> True) Then
             sprNotes_Sheet1.Cells(lngRow, lngCol).ResetText()
+            blnDataChange = True
         End If
     End Sub
 

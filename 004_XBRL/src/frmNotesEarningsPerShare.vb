@@ -244,6 +244,7 @@ ErrorHandler:
             ' cleared with Delete or Escape.
             If Me.sprNotes_Sheet1.IsSelected(intRow, intCol) And Not Me.sprNotes_Sheet1.Cells(intRow, intCol).Locked Then
                 Me.sprNotes_Sheet1.Cells(intRow, intCol).ResetText()
+                blnDataChange = True
             End If
         End If
     End Sub

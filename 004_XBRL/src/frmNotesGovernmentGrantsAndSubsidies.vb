@@ -293,6 +293,7 @@ L1:     Errors.LogError(Err.Description, "frmNotesGovernmentGrantsAndSubsidies -
             ' Column 0 is locked, so Delete or Escape never clears a label.
             If sprNotes_Sheet1.IsSelected(intRow, intCol) And Not sprNotes_Sheet1.Cells(intRow, intCol).Locked Then
                 sprNotes_Sheet1.Cells(intRow, intCol).ResetText()
+                blnDataChange = True
             End If
         End If
     End Sub

@@ -268,6 +268,7 @@ L1:     LogError(Err.Description, "frmNoteProvisionsAndContingencies - btnDelete
             ' Locked cells, meaning labels and totals, keep their text.
             If Me.sprProvisionsAndContingencies_Sheet1.IsSelected(intRow, intColumn) And Me.sprProvisionsAndContingencies_Sheet1.Cells(intRow, intColumn).Locked = False Then
                 Me.sprProvisionsAndContingencies_Sheet1.Cells(intRow, intColumn).ResetText()
+                blnDataChange = True
             End If
 
         End If
