@@ -105,7 +105,7 @@ err_Handler:
         If sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, sprBorrowing_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprBorrowing_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, sprBorrowing_Sheet1.ActiveColumnIndex).Value
         End If
     End Sub

@@ -152,7 +152,7 @@ Err_Handler:
         If sprConstruction_Sheet1.Cells(sprConstruction_Sheet1.ActiveRowIndex, sprConstruction_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprConstruction_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = sprConstruction_Sheet1.Cells(sprConstruction_Sheet1.ActiveRowIndex, sprConstruction_Sheet1.ActiveColumnIndex).Value
         End If
     End Sub

@@ -114,7 +114,7 @@ ErrHandler:
         If sprCurrentInvestment_Sheet1.Cells(sprCurrentInvestment_Sheet1.ActiveRowIndex, sprCurrentInvestment_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprCurrentInvestment_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = CType(sprCurrentInvestment_Sheet1.Cells(sprCurrentInvestment_Sheet1.ActiveRowIndex, sprCurrentInvestment_Sheet1.ActiveColumnIndex).Value, String)
         End If
     End Sub

@@ -224,7 +224,7 @@ Err_Handler:
         End If
         frmDisclosure.Show()
         frmDisclosure.BringToFront()
-        frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " + DRALETIX.strFY
+        frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " + If(sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveColumnIndex = 1, DRALETIX.strFY, DRALETIX.strPreviousYear)
         frmDisclosure.rtxtDisclosure.Rtf = sprNotesDisclosurespertainingtorealestate_Sheet1.Cells(sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveRowIndex, sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveColumnIndex).Value
     End Sub
 

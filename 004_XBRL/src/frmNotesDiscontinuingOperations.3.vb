@@ -108,7 +108,7 @@ Err1:
 
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " + Me.Text & " For F.Y. " + DRALETIX.strPreviousYear
+            frmDisclosure.Text = " Disclosure : " + Me.Text & " For F.Y. " + If(sprNotes_Sheet1.ActiveColumnIndex = 1, DRALETIX.strFY, DRALETIX.strPreviousYear)
             frmDisclosure.rtxtDisclosure.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Text
         End If
     End Sub

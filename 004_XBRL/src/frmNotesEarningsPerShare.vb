@@ -205,7 +205,7 @@ ErrorHandler:
         If Me.sprNotes_Sheet1.ActiveRowIndex <> 0 Or Me.sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).BackColor <> System.Drawing.Color.LightCyan Then Exit Sub
         frmDisclosure.Show()
         frmDisclosure.BringToFront()
-        frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+        frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprNotes_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
         frmDisclosure.rtxtDisclosure.Rtf = Me.sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Value()
     End Sub
 

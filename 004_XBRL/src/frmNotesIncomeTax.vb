@@ -227,7 +227,7 @@ L1:     LogError(Err.Description, "frmNotesIncomeTax_Load") : Resume L0
         If Me.sprProvisionsAndContingencies_Sheet1.Cells(Me.sprProvisionsAndContingencies_Sheet1.ActiveRowIndex, Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = CStr(Me.sprProvisionsAndContingencies_Sheet1.Cells(Me.sprProvisionsAndContingencies_Sheet1.ActiveRowIndex, Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex).Value)
         End If
     End Sub
