@@ -382,9 +382,9 @@ ErrPart:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes on the active cell. Marking the form changed makes closing prompt to save
-        ' it.
-        sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, sprBorrowing_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes on the cell the footnote box was opened for. Marking the form changed makes
+        ' closing prompt to save it.
+        sprBorrowing_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -394,7 +394,7 @@ ErrPart:
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, sprBorrowing_Sheet1.ActiveColumnIndex).Note = ""
+        sprBorrowing_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

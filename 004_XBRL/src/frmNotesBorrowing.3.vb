@@ -88,6 +88,8 @@ err_Handler:
         ' Column 1 maps to the current year and column 2 to the previous year. For column 0, the
         ' label keeps whatever year it last showed.
         If sprBorrowing_Sheet1.ActiveColumnIndex <> -1 Then
+            intFootNoteRow = sprBorrowing_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprBorrowing_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, 0).Tag.trim

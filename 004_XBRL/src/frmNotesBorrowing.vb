@@ -45,6 +45,8 @@ Partial Public Class frmNotesBorrowing
     ''' starts as Nothing rather than an empty string.
     ''' </summary>
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer
+    Private intFootNoteColumn As Integer
     Private DiscloserFY As String
     ''' <summary>
     ''' This is Public, so code outside the form can read and set it.

@@ -1,5 +1,7 @@
 Public Class frmNotesBorrowingCost
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
     Public Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -128,6 +130,8 @@ L1:     LogError(Err.Description, "frmBorrowingCost_Load")
         ' Footnotes apply only to value columns. Column 1 is the current year and column 2 the
         ' previous year.
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprNotes_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -141,14 +145,14 @@ L1:     LogError(Err.Description, "frmBorrowingCost_Load")
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when Ok is pressed.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the footnote box was opened.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

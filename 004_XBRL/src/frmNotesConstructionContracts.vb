@@ -1,5 +1,7 @@
 Public Class frmNotesConstructionContracts
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
     Public Sub New()
         InitializeComponent()
         MdiParent = frmMainForm
@@ -134,6 +136,8 @@ Err_Handler:
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         ' Column 0 holds the element names, which take no footnote.
         If sprConstruction_Sheet1.ActiveColumnIndex <> 0 Then 'If Column Header
+            intFootNoteRow = sprConstruction_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprConstruction_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprConstruction_Sheet1.Cells(sprConstruction_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -157,14 +161,13 @@ Err_Handler:
         End If
     End Sub
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' This writes to whichever cell is active when Ok is clicked, so the active cell must not
-        ' change while the panel is open.
-        sprConstruction_Sheet1.Cells(sprConstruction_Sheet1.ActiveRowIndex, sprConstruction_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' This writes to the cell that was active when the panel was opened.
+        sprConstruction_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprConstruction_Sheet1.Cells(sprConstruction_Sheet1.ActiveRowIndex, sprConstruction_Sheet1.ActiveColumnIndex).Note = ""
+        sprConstruction_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

@@ -506,9 +506,9 @@ L1:
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         With sprCurrentInvestment_Sheet1
-            ' Footnotes are stored as the active cell's Note and marked as a change, so closing
-            ' prompts to save.
-            .Cells(.ActiveRowIndex, .ActiveColumnIndex).Note = txtFootNote.Text
+            ' Footnotes are stored as the Note of the cell the box was opened for and marked as a
+            ' change, so closing prompts to save.
+            .Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
             grpFootNote.Visible = False
             blnDataChange = True
         End With
@@ -518,7 +518,7 @@ L1:
         With sprCurrentInvestment_Sheet1
             ' Cancel removes any existing footnote on the cell rather than just closing the box.
             ' btnClear only hides it.
-            .Cells(.ActiveRowIndex, .ActiveColumnIndex).Note = ""
+            .Cells(intFootNoteRow, intFootNoteColumn).Note = ""
             grpFootNote.Visible = False
             blnDataChange = True
         End With

@@ -92,6 +92,8 @@ ErrHandler:
 
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         If sprCurrentInvestment_Sheet1.ActiveColumnIndex <> -1 Then
+            intFootNoteRow = sprCurrentInvestment_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprCurrentInvestment_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             ' Column 0's Tag holds the element name for the row.

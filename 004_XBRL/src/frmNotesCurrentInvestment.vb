@@ -37,6 +37,8 @@ Partial Public Class frmNotesCurrentInvestment
     ''' assigned.
     ''' </summary>
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
     ''' <summary>
     ''' Private like the field above. It holds Nothing, not an empty string, until it is assigned.
     ''' </summary>

@@ -187,7 +187,7 @@ Err_Handler:
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' The footnote is stored in the cell's Note. Clearing it sets an empty string, which also
         ' counts as a change.
-        sprNotesDisclosurespertainingtorealestate_Sheet1.Cells(sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveRowIndex, sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        sprNotesDisclosurespertainingtorealestate_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -196,7 +196,7 @@ Err_Handler:
         grpFootNote.Visible = False
     End Sub
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotesDisclosurespertainingtorealestate_Sheet1.Cells(sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveRowIndex, sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotesDisclosurespertainingtorealestate_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -205,6 +205,8 @@ Err_Handler:
         ' Column 0 holds labels, so footnotes apply only to value cells. Column 1 is the current
         ' year and column 2 the previous year. Any other column leaves the year label unchanged.
         If sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveColumnIndex = 0 Then Exit Sub
+        intFootNoteRow = sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveRowIndex
+        intFootNoteColumn = sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveColumnIndex
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
         lblElementName.Text = sprNotesDisclosurespertainingtorealestate_Sheet1.Cells(sprNotesDisclosurespertainingtorealestate_Sheet1.ActiveRowIndex, 0).Tag.trim

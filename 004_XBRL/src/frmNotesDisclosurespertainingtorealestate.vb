@@ -60,4 +60,6 @@ Partial Public Class frmNotesDisclosurespertainingtorealestate
     ''' read and set it.
     ''' </summary>
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
 End Class

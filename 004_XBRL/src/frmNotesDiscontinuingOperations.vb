@@ -54,6 +54,8 @@ Partial Public Class frmNotesDiscontinuingOperations
     Friend WithEvents btnValidateDataDiscloser As System.Windows.Forms.Button
 
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer
+    Private intFootNoteColumn As Integer
     Private DiscloserFY As String
 
     'Form overrides dispose to clean up the component list.

@@ -4,6 +4,8 @@ Imports System.Data.SqlClient
 Public Class frmNotesEarningsPerShare
 #Region "************ Global Declarations ************"
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
 #End Region
 
     Public Sub New()
@@ -168,6 +170,8 @@ ErrorHandler:
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         ' Column 0 holds labels, so footnotes apply only to the value columns.
         If Me.sprNotes_Sheet1.ActiveColumnIndex = 0 Then Exit Sub
+        intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+        intFootNoteColumn = sprNotes_Sheet1.ActiveColumnIndex
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
         lblElementName.Text = Me.sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -181,14 +185,14 @@ ErrorHandler:
         txtFootNote.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note
     End Sub
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note is written to whichever cell is active when OK is pressed.
-        Me.sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note is written to the cell that was active when the footnote box was opened.
+        Me.sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        Me.sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        Me.sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

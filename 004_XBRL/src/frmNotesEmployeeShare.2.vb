@@ -465,6 +465,8 @@ L1:     LogError(Err.Description, "frmNotesDiscontinuingOperations - btnDelete_C
         ' Footnotes attach only to value columns. Column 1 is shown as strFY and column 2 as the
         ' previous year; for any other column the year label keeps its old text.
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprNotes_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim()
@@ -489,14 +491,14 @@ L1:     LogError(Err.Description, "frmNotesDiscontinuingOperations - btnDelete_C
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when OK is pressed.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the footnote box was opened.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

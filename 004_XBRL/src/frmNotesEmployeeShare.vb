@@ -13,6 +13,8 @@ Partial Public Class frmNotesEmployeeShare
     ''' this partial class and keep their values for the life of the form instance.
     ''' </summary>
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
     Dim DiscloserFY As String
     Dim blnLoadLabel As Boolean
 

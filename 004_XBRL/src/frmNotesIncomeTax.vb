@@ -14,6 +14,8 @@ Public Class frmNotesIncomeTax
     ''' checked when the form closes.
     ''' </summary>
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteColumn As Integer
     Public Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -192,6 +194,8 @@ L1:     LogError(Err.Description, "frmNotesIncomeTax_Load") : Resume L0
         ' Footnotes belong to value cells. Column 1 maps to the current FY and column 2 to the
         ' previous year.
         If Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex <> 0 Then
+            intFootNoteRow = Me.sprProvisionsAndContingencies_Sheet1.ActiveRowIndex
+            intFootNoteColumn = Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = Me.sprProvisionsAndContingencies_Sheet1.Cells(Me.sprProvisionsAndContingencies_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -205,14 +209,14 @@ L1:     LogError(Err.Description, "frmNotesIncomeTax_Load") : Resume L0
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when Ok is clicked.
-        Me.sprProvisionsAndContingencies_Sheet1.Cells(Me.sprProvisionsAndContingencies_Sheet1.ActiveRowIndex, Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the footnote box was opened.
+        Me.sprProvisionsAndContingencies_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        Me.sprProvisionsAndContingencies_Sheet1.Cells(Me.sprProvisionsAndContingencies_Sheet1.ActiveRowIndex, Me.sprProvisionsAndContingencies_Sheet1.ActiveColumnIndex).Note = ""
+        Me.sprProvisionsAndContingencies_Sheet1.Cells(intFootNoteRow, intFootNoteColumn).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
