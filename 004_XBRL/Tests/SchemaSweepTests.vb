@@ -106,8 +106,10 @@ Public Class SchemaSweepTests
                                       Next
                                   End Sub)
         For Each b In SaveButtons(f)
+            ' An empty borrowing summary is not written, and its Save says so.
+            Dim nothingToSave = TypeOf f Is frmNotesBorrowing AndAlso b.Name = "btnSaveSummary" AndAlso DirectCast(f, frmNotesBorrowing).sprBorrowingSummary_Sheet1.NonEmptyRowCount = 0
             For Each m In TestSupport.AnswerDialogs(Sub() TestSupport.Click(b), "Yes")
-                If m.Contains("does not belong") OrElse m.ToLower().Contains("not saved") Then failed.Add(f.Name & "." & b.Name & ": " & m)
+                If m.Contains("does not belong") OrElse (m.ToLower().Contains("not saved") AndAlso Not nothingToSave) Then failed.Add(f.Name & "." & b.Name & ": " & m)
             Next
         Next
         Return typed
