@@ -234,6 +234,19 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 
+    ' Real estate note: construction and development cost is the cost incurred directly plus the
+    ' cost apportioned (100 + (30 + 5)).
+    <Test>
+    Public Sub RealEstateConstructionCostAddsBothSubtotals()
+        Dim f = Opened(Of frmNotesDisclosurespertainingtorealestate)()
+        Dim s = f.sprNotesDisclosurespertainingtorealestate_Sheet1
+        s.Cells(57, 1).Value = 100
+        s.Cells(60, 1).Value = 30
+        s.Cells(64, 1).Value = 5
+        Assert.That(Val(s.Cells(66, 1).Value), Iz.EqualTo(135), CStr(s.Cells(66, 0).Tag).Trim)
+        AnswerDialogs(Sub() f.Close(), "No")
+    End Sub
+
     ' Indirect method: the increase must equal closing less opening, and the saved closing cash
     ' must equal the cash notes' figures, else frmError lists the three.
     <Test>
