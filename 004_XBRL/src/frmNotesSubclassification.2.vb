@@ -45,7 +45,7 @@ Err_Handler:
         Dim cmdDelSheet2 As New SqlClient.SqlCommand(StrSql, cnDraleTix)
         cmdDelSheet2.Parameters.AddWithValue("@FY", strFY)
         ' Each delete takes effect on its own. If a later one fails, the handler skips the rest,
-        ' so the tables already emptied stay empty while the grids keep their rows and no success
+        ' so the tables already emptied stay empty while the grids keep their rows and a failure
         ' message appears.
         cmdDelSheet2.ExecuteNonQuery()
         StrSql = "Delete From [NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
@@ -107,6 +107,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "frmNotesSubclassification - btnDelete_Click")
+        MsgBox("Data Not Deleted", vbExclamation)
         Resume Exit_Handler
 
     End Sub
