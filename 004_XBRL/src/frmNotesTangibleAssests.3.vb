@@ -40,17 +40,17 @@ Partial Public Class frmNotesTangibleAssests
 
             introw1 = 0
             While introw1 <= dt.Rows.Count - 1
+                ' When there are more data rows than grid rows, one row is added and the Tags
+                ' of the row above are copied into it. This keeps the column-to-field mapping
+                ' going for the extra rows.
+                If introw > Spread.RowCount - 1 Then
+                    Spread.RowCount = Spread.RowCount + 1
+                    For intcol1 = 0 To Spread.ColumnCount - 1
+                        Spread.Cells(Spread.RowCount - 1, intcol1).Tag = Trim(Spread.Cells(Spread.RowCount - 2, intcol1).Tag)
+                    Next
+                End If
                 If Spread.Cells(introw, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                     dr = dt.Rows(introw1)
-                    ' When there are more data rows than grid rows, one row is added and the Tags
-                    ' of the row above are copied into it. This keeps the column-to-field mapping
-                    ' going for the extra rows.
-                    If introw1 > Spread.RowCount - 1 Then
-                        Spread.RowCount = Spread.RowCount + 1
-                        For intcol1 = 0 To Spread.ColumnCount - 1
-                            Spread.Cells(Spread.RowCount - 1, intcol1).Tag = Trim(Spread.Cells(Spread.RowCount - 2, intcol1).Tag)
-                        Next
-                    End If
                     For intcol = 1 To Spread.ColumnCount - 1
                         ' Grey and (192,192,255) cells are never filled from the table, so any
                         ' values they hold stay as they are.
