@@ -163,7 +163,7 @@ Err_Renamed:
 
 
     Private Sub btnPreviewPrintPreproducingProperties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrintPreproducingProperties.Click
-        DRALETIX.PrintSpreadSheet(Me.SprDisclosurePreproducingPropertiesThird, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
+        DRALETIX.PrintSpreadSheet(Me.SprDisclosurePreproducingPropertiesThird, Me.Text & "For F.Y." & DiscloserFY, "GalreRen XBRL")
     End Sub
 
     ''' <summary>
@@ -192,7 +192,7 @@ Err_Renamed:
     End Sub
 
     Private Sub btnPreviewPrintLoansAndAdvances_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrintLoansAndAdvances.Click
-        DRALETIX.PrintSpreadSheet(Me.sprLoansAndAdvances, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
+        DRALETIX.PrintSpreadSheet(Me.sprLoansAndAdvances, Me.Text & "For F.Y." & DiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub btnCloseLoansAndAdvances_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseLoansAndAdvances.Click
@@ -214,7 +214,7 @@ Err_Renamed:
     End Sub
 
     Private Sub btnPreviewPrintLongTermTradeReceivables_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewPrintLongTermTradeReceivables.Click
-        DRALETIX.PrintSpreadSheet(Me.SprLongTermTradeReceivables, Me.Text & "For F.Y." & DRALETIX.strFY, "GalreRen XBRL")
+        DRALETIX.PrintSpreadSheet(Me.SprLongTermTradeReceivables, Me.Text & "For F.Y." & DiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub btnCloseLongTermTradeReceivables_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseLongTermTradeReceivables.Click
