@@ -13,9 +13,7 @@ Partial Public Class frmNotesSubclasificationOne
         End If
     End Sub
     Private Sub btnPreviewPrintClassificationInventories_Click(sender As Object, e As EventArgs) Handles btnPreviewPrintClassificationInventories.Click
-        ' The print title uses strFY, while the grid's contents and the group caption use
-        ' frmDiscloserFY.
-        PrintSpreadSheet(SprClassificationInventories, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(SprClassificationInventories, Me.Text & "For F.Y." & frmDiscloserFY, "GalreRen XBRL")
     End Sub
 
     ''' <summary>
@@ -127,7 +125,7 @@ Partial Public Class frmNotesSubclasificationOne
     End Sub
 
     Private Sub btnPreviewPrintTradeReceivables_Click(sender As Object, e As EventArgs) Handles btnPreviewPrintTradeReceivables.Click
-        PrintSpreadSheet(SprTradeReceivables, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(SprTradeReceivables, Me.Text & "For F.Y." & frmDiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub btnCloseTradeReceivables_Click(sender As Object, e As EventArgs) Handles btnCloseTradeReceivables.Click
@@ -149,7 +147,7 @@ Partial Public Class frmNotesSubclasificationOne
     End Sub
 
     Private Sub btnPreviewPrintBankBalance_Click(sender As Object, e As EventArgs) Handles btnPreviewPrintBankBalance.Click
-        PrintSpreadSheet(sprBankBalance, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprBankBalance, Me.Text & "For F.Y." & frmDiscloserFY, "GalreRen XBRL")
     End Sub
 
 
@@ -173,7 +171,7 @@ Partial Public Class frmNotesSubclasificationOne
     End Sub
 
     Private Sub btnPreviewPrintForeignBank_Click(sender As Object, e As EventArgs) Handles btnPreviewPrintForeignBank.Click
-        PrintSpreadSheet(SprForeignBanksBalance, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(SprForeignBanksBalance, Me.Text & "For F.Y." & frmDiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub btnCloseForeignBank_Click(sender As Object, e As EventArgs) Handles btnCloseForeignBank.Click
@@ -190,7 +188,7 @@ Partial Public Class frmNotesSubclasificationOne
     End Sub
 
     Private Sub btnPrintPreview_Click(sender As Object, e As EventArgs) Handles btnPrintPreview.Click
-        PrintSpreadSheet(sprDisclosureBreakupofProvisionsFirst, Me.Text & "For F.Y." & strFY, "GalreRen XBRL")
+        PrintSpreadSheet(sprDisclosureBreakupofProvisionsFirst, Me.Text & "For F.Y." & frmDiscloserFY, "GalreRen XBRL")
     End Sub
 
     Private Sub btnclose_Click(sender As Object, e As EventArgs) Handles btnclose.Click
