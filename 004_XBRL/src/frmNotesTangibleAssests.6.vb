@@ -40,10 +40,10 @@ Partial Public Class frmNotesTangibleAssests
             ReDim dblGrossClosing(sprTangibleAssets_Sheet1.NonEmptyRowCount - 2)
             ReDim dblDeprClosing(sprTangibleAssets_Sheet1.NonEmptyRowCount - 2)
             If PrevYearData.Rows.Count > 0 Then
-                ' The previous-year result needs at least as many rows as compared sheet rows. If
-                ' it has fewer, Rows(i) raises an error, and the handler logs it and exits before
-                ' the validation list is shown.
+                ' The previous-year result is paired with the compared sheet rows. If it has
+                ' fewer, the comparison stops after its last row and the validation list is shown.
                 For i = 0 To sprTangibleAssets_Sheet1.NonEmptyRowCount - 2
+                    If i >= PrevYearData.Rows.Count Then Exit For
                     dr = PrevYearData.Rows(i)
                     dblGrossClosing(i) = Val(IIf(IsDBNull(dr.Item("GrossTangibleAssets-Closing")), 0, dr.Item("GrossTangibleAssets-Closing")))
                     dblDeprClosing(i) = Val(IIf(IsDBNull(dr.Item("DeprTangibleAssets-Closing")), 0, dr.Item("DeprTangibleAssets-Closing")))
