@@ -116,6 +116,17 @@ Public Class GridLayoutTests
         g.Close()
     End Sub
 
+    ' Producing properties' Validate with fewer previous-year rows stored than the sheet compares:
+    ' opening fills and the check compares only the stored rows, and Validate reports its result.
+    <Test>
+    Public Sub ProducingValidationReportsWithFewerPreviousYearRows()
+        TestSupport.Exec("INSERT INTO [NotesSubclassificationFY12-DetailProducingProertiesFY12] (CompanyID, FY, YearDetail, ReportType, MemberName, [ProducingProperties-Closing]) VALUES (18, @p0, @p1, 0, 'GrossCarryingAmountMember', '250')", DRALETIX.strFY, DRALETIX.strPreviousYear)
+        Dim f = Open(Of frmNotesSubclassification)()
+        Assert.That(AnswerDialogs(Sub() ClickButtonCell(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, 79, 1)), Iz.Empty)
+        Assert.That(AnswerDialogs(Sub() Click(f.btnValidateProducing)), Iz.EqualTo({"Data Validation Successful"}))
+        f.Close()
+    End Sub
+
     <Test>
     Public Sub ProvisionsScreenOpensFromItsRowButton()
         Dim f = Open(Of frmNotesSubclassification)()
