@@ -78,7 +78,7 @@ Partial Public Class frmMainForm
     End Sub
 
     Private Sub GalreRenXBRLUserGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GalreRenXBRLUserGuideToolStripMenuItem.Click
-        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " + Application.StartupPath + "\GalreRen XBRL User Guide.pdf", AppWinStyle.MaximizedFocus)
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " + Chr(34) + Application.StartupPath + "\GalreRen XBRL User Guide.pdf" + Chr(34), AppWinStyle.MaximizedFocus)
     End Sub
 
     ''' <summary>
@@ -111,7 +111,7 @@ Partial Public Class frmMainForm
 
     Private Sub GalreRenXBRLExcelTemplateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GalreRenXBRLExcelTemplateToolStripMenuItem.Click
         ' Explorer opens the template with whatever program is associated with .xls files.
-        Shell("EXPLORER.EXE " + Application.StartupPath + "\GalreRen XBRL Excel Templates.xls", AppWinStyle.MaximizedFocus)
+        Shell("EXPLORER.EXE " + Chr(34) + Application.StartupPath + "\GalreRen XBRL Excel Templates.xls" + Chr(34), AppWinStyle.MaximizedFocus)
     End Sub
 
     Private Sub ImportDataFromExcelTemplateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportDataFromExcelTemplateToolStripMenuItem.Click
