@@ -31,13 +31,14 @@ Partial Public Class frmStmtOfCashFlowDirectMethod
     Friend WithEvents Label1 As System.Windows.Forms.Label
 
     Dim blnDataChange As Boolean
+    Dim intFootNoteRow As Integer, intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
         Me.MdiParent = frmMainForm
     End Sub
     ''' <summary>
-    ''' Errors from the save are logged and swallowed, so the user sees no message and no change to
+    ''' Errors from the save are logged and reported to the user, with no change to
     ''' blnDataChange when SaveVerticleSpreadDetails fails.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
@@ -55,6 +56,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmStmtOfCashFlowDirectMethod _ btnSave_Click")
+        MsgBox("Data not Saved")
         Resume L0
     End Sub
 
@@ -197,6 +199,8 @@ L1:
         ' Footnotes attach only to value cells; column 1 is the current year, column 2 the
         ' previous year.
         If sprStmtOfCashFlowDirtMethod_Sheet1.ActiveColumnIndex = 0 Then Exit Sub
+        intFootNoteRow = sprStmtOfCashFlowDirtMethod_Sheet1.ActiveRowIndex
+        intFootNoteCol = sprStmtOfCashFlowDirtMethod_Sheet1.ActiveColumnIndex
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
         grpFootNote.Size = New System.Drawing.Size(510, 230)
@@ -212,15 +216,14 @@ L1:
 
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Writes to the cell active now, which is the one chosen from the menu unless the user
-        ' moved in the grid meanwhile.
-        sprStmtOfCashFlowDirtMethod_Sheet1.Cells(sprStmtOfCashFlowDirtMethod_Sheet1.ActiveRowIndex, sprStmtOfCashFlowDirtMethod_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' Writes to the cell chosen from the menu, even if the user moved in the grid meanwhile.
+        sprStmtOfCashFlowDirtMethod_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprStmtOfCashFlowDirtMethod_Sheet1.Cells(sprStmtOfCashFlowDirtMethod_Sheet1.ActiveRowIndex, sprStmtOfCashFlowDirtMethod_Sheet1.ActiveColumnIndex).Note = ""
+        sprStmtOfCashFlowDirtMethod_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -267,6 +270,7 @@ L1:
         ' Only selected, unlocked cells are cleared, so locked formula cells keep their values.
         If (e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Escape) AndAlso (sprStmtOfCashFlowDirtMethod_Sheet1.IsSelected(intActiveRow, intActiveCol) And sprStmtOfCashFlowDirtMethod_Sheet1.Cells(intActiveRow, intActiveCol).Locked = False) Then
             sprStmtOfCashFlowDirtMethod_Sheet1.Cells(intActiveRow, intActiveCol).ResetText()
+            blnDataChange = True
         End If
     End Sub
 
