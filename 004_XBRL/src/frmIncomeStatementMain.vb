@@ -88,6 +88,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "frmIncomeStatementMain _ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume Exit_Handler
     End Sub
 
@@ -504,6 +505,7 @@ Err_Handler:
             If (sprIncomeStatement_Sheet1.IsSelected(iCurrRow, iCurrCol) And sprIncomeStatement_Sheet1.Cells(iCurrRow, iCurrCol).Locked = False) Then
 
                 sprIncomeStatement_Sheet1.Cells(iCurrRow, iCurrCol).ResetText()
+                blnDataChange = True
             End If
         End If
     End Sub
