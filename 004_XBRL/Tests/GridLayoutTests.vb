@@ -71,6 +71,25 @@ Public Class GridLayoutTests
         b.Close()
     End Sub
 
+    ' Validate marks this year's opening share capital red when last year's closing (1500.5)
+    ' differs, with that value in its note; a double-click takes the value over as it is.
+    <Test>
+    Public Sub ShareCapitalOpeningTakesLastYearsDecimalClosing()
+        Dim closing = RowOf(Open(Of frmShareCapital)().sprShareDetails_Sheet1, "ShareCapital-Closing *")
+        SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareDetails_Sheet1, Function(f) f.btnSaveClassShareCapital, {(closing, 1, "1500.5")},
+                                          Sub(f) ClickButtonCell(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 2, 2)).Close()
+        Dim g = Open(Of frmShareCapital)()
+        ClickButtonCell(g, "sprShareCapital_ButtonClicked", g.sprShareCapital, 2, 1)
+        AnswerDialogs(Sub() Click(g.btnValidate))
+        Dim s = g.sprShareDetails_Sheet1
+        Assert.That(s.Cells(51, 1).BackColor, Iz.EqualTo(Drawing.Color.Red))
+        Dim e = Activator.CreateInstance(GetType(CellClickEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {51, 1, MouseButtons.Left, False, False}, Nothing)
+        GetType(frmShareCapital).GetMethod("sprShareDetails_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {g.sprShareDetails, e})
+        Assert.That(Val(s.Cells(51, 1).Text), Iz.EqualTo(1500.5))
+        XBRL.My.MyProject.Forms.frmValidation.Close()
+        g.Close()
+    End Sub
+
     <Test>
     Public Sub ShareholdingComesBack()
         Dim g = SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareholding_Sheet1, Function(f) f.btnSaveShareHolding,
