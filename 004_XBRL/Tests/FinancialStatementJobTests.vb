@@ -247,6 +247,28 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 
+    ' The footnote panel opened on receipts (4,1) writes there though another cell was clicked
+    ' before Ok; a value cleared with Delete then counts as a change, so closing asks to save.
+    <Test>
+    Public Sub CashFlowDirectFootnoteKeepsItsCellAndDeleteAsksToSave()
+        Dim f = Opened(Of frmStmtOfCashFlowDirectMethod)()
+        Dim s = f.sprStmtOfCashFlowDirtMethod_Sheet1
+        s.SetActiveCell(4, 1)
+        f.InsertFootNoteForElementToolStripMenuItem.PerformClick()
+        s.SetActiveCell(10, 2)
+        f.txtFootNote.Text = "Receipts note"
+        Click(f.btnOk)
+        Assert.That({s.Cells(4, 1).Note, s.Cells(10, 2).Note}, Iz.EqualTo({"Receipts note", ""}))
+        Assert.That(AnswerDialogs(Sub() Click(f.btnSave)), Iz.EqualTo({"Saved Successfully"}))
+        s.SetActiveCell(3, 1)
+        PressKey(f.sprStmtOfCashFlowDirtMethod, Keys.Down)
+        PressKey(f.sprStmtOfCashFlowDirtMethod, Keys.Delete)
+        ' Close raises no FormClosing on a form without a window here; the close's own event is raised.
+        Dim closing = GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.That(AnswerDialogs(Sub() closing.Invoke(f, {New FormClosingEventArgs(CloseReason.UserClosing, False)}), "Yes"), Iz.EqualTo({"Do you want to Save the Changes Made in " & f.Text & "?", "Saved Successfully"}))
+        f.Close()
+    End Sub
+
     ' Indirect method: the increase must equal closing less opening, and the saved closing cash
     ' must equal the cash notes' figures, else frmError lists the three.
     <Test>
