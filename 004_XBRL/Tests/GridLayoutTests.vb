@@ -71,6 +71,25 @@ Public Class GridLayoutTests
         b.Close()
     End Sub
 
+    ' Validate marks this year's opening share capital red when last year's closing (1500.5)
+    ' differs, with that value in its note; a double-click takes the value over as it is.
+    <Test>
+    Public Sub ShareCapitalOpeningTakesLastYearsDecimalClosing()
+        Dim closing = RowOf(Open(Of frmShareCapital)().sprShareDetails_Sheet1, "ShareCapital-Closing *")
+        SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareDetails_Sheet1, Function(f) f.btnSaveClassShareCapital, {(closing, 1, "1500.5")},
+                                          Sub(f) ClickButtonCell(f, "sprShareCapital_ButtonClicked", f.sprShareCapital, 2, 2)).Close()
+        Dim g = Open(Of frmShareCapital)()
+        ClickButtonCell(g, "sprShareCapital_ButtonClicked", g.sprShareCapital, 2, 1)
+        AnswerDialogs(Sub() Click(g.btnValidate))
+        Dim s = g.sprShareDetails_Sheet1
+        Assert.That(s.Cells(51, 1).BackColor, Iz.EqualTo(Drawing.Color.Red))
+        Dim e = Activator.CreateInstance(GetType(CellClickEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {51, 1, MouseButtons.Left, False, False}, Nothing)
+        GetType(frmShareCapital).GetMethod("sprShareDetails_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {g.sprShareDetails, e})
+        Assert.That(Val(s.Cells(51, 1).Text), Iz.EqualTo(1500.5))
+        XBRL.My.MyProject.Forms.frmValidation.Close()
+        g.Close()
+    End Sub
+
     <Test>
     Public Sub ShareholdingComesBack()
         Dim g = SaveAndReopen(Of frmShareCapital)(Function(f) f.sprShareholding_Sheet1, Function(f) f.btnSaveShareHolding,
@@ -114,6 +133,17 @@ Public Class GridLayoutTests
         Assert.That({g.lblFY4.Text, g.sprLoansAndAdvances_Sheet1.Cells(0, 1).Text, g.sprLoansAndAdvances_Sheet1.Cells(0, 5).Text},
                     Iz.EqualTo({"2024-2025", "OtherLoansAndAdvancesMember", "900.00"}))
         g.Close()
+    End Sub
+
+    ' Producing properties' Validate with fewer previous-year rows stored than the sheet compares:
+    ' opening fills and the check compares only the stored rows, and Validate reports its result.
+    <Test>
+    Public Sub ProducingValidationReportsWithFewerPreviousYearRows()
+        TestSupport.Exec("INSERT INTO [NotesSubclassificationFY12-DetailProducingProertiesFY12] (CompanyID, FY, YearDetail, ReportType, MemberName, [ProducingProperties-Closing]) VALUES (18, @p0, @p1, 0, 'GrossCarryingAmountMember', '250')", DRALETIX.strFY, DRALETIX.strPreviousYear)
+        Dim f = Open(Of frmNotesSubclassification)()
+        Assert.That(AnswerDialogs(Sub() ClickButtonCell(f, "sprNotesSubclassification_ButtonClicked", f.sprNotesSubclassification, 79, 1)), Iz.Empty)
+        Assert.That(AnswerDialogs(Sub() Click(f.btnValidateProducing)), Iz.EqualTo({"Data Validation Successful"}))
+        f.Close()
     End Sub
 
     <Test>

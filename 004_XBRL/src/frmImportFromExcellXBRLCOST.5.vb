@@ -20,6 +20,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
     ''' </summary>
     Private Sub ImportCYDetailsOfRawMaterial()
         On Error GoTo err_Renamed
+        Dim trn As SqlTransaction = Nothing
         Dim da As SqlDataAdapter
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
@@ -36,8 +37,9 @@ Partial Public Class frmImportFromExcellXBRLCOST
         End If
 
         ' Current Year Details  - 15600
+        trn = DRALETIX.cnDraleTix.BeginTransaction()
         DRALETIX.StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         ' YearDetail equals FY here, which marks these as current-year rows. The previous-year
         ' import stores its rows under the same FY, with YearDetail set to the previous year.
@@ -48,6 +50,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' columns. Every row added below is new, and Update issues only inserts.
         DRALETIX.StrSql = "Select * From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", DRALETIX.strFY)
         da.Fill(ds, "DetailsOfRawMaterialConsumed")
@@ -90,7 +93,10 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' The builder derives the INSERT command from the select above. It must be attached to the
         ' adapter before Update runs.
         cb = New SqlCommandBuilder(da)
+        da.InsertCommand = cb.GetInsertCommand()
+        da.InsertCommand.Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         ' This is reached only when Update completes. An error jumps to the handler and leaves the
         ' flag as it was.
@@ -100,6 +106,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 ' Any error in the method is logged here, and the method returns without raising it to the caller.
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
     End Sub
@@ -125,7 +132,8 @@ ex_Renamed:
 
         ' Previous Year Details  - 15600
         DRALETIX.StrSql = "Delete From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         ' Previous-year rows keep FY as the current filing year and differ only in YearDetail.
         ' This delete therefore clears just the previous-year rows and leaves the current-year
@@ -135,6 +143,7 @@ ex_Renamed:
 
         DRALETIX.StrSql = "Select * From [DetailsOfRawMaterialConsumed] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", DRALETIX.strPreviousYear)
         da.Fill(ds, "DetailsOfRawMaterialConsumed")
@@ -165,13 +174,16 @@ ex_Renamed:
 
         cb = New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        cb.GetInsertCommand().Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
     End Sub
@@ -200,12 +212,14 @@ ex_Renamed:
 
         ' Current Year Details
         DRALETIX.StrSql = "Delete From [Notes DetailsOfAmalgamation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         SQLCmd1.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [Notes DetailsOfAmalgamation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.Fill(ds, "Notes DetailsOfAmalgamation")
         dt = ds.Tables("Notes DetailsOfAmalgamation")
@@ -246,7 +260,9 @@ ex_Renamed:
 
         cb = New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        cb.GetInsertCommand().Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
@@ -255,6 +271,7 @@ ex_Renamed:
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmNoteAmalgamation _ btnSave_Click")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
 
@@ -281,13 +298,15 @@ ex_Renamed:
 
         ' Current Year Details  - 15600
         DRALETIX.StrSql = "Delete From [NotesDetailsOfRelatedParty] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
+        Dim SQLCmd1 As New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         SQLCmd1.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         SQLCmd1.Parameters.AddWithValue("@YearDetail", DRALETIX.strFY)
         SQLCmd1.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [NotesDetailsOfRelatedParty] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        da.SelectCommand.Transaction = trn
         da.SelectCommand.Parameters.AddWithValue("@FY", DRALETIX.strFY)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", DRALETIX.strFY)
         ' The in-memory table name differs from the database table name. dt is looked up by the
@@ -331,13 +350,16 @@ ex_Renamed:
 
         cb = New SqlCommandBuilder
         cb = New SqlCommandBuilder(da)
+        cb.GetInsertCommand().Transaction = trn
         da.Update(dt)
+        trn.Commit()
 
         blnUploadStatus = True
 
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frm401000 _ btnsubmit")
+        RollbackImportTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
 

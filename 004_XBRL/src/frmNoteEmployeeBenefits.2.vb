@@ -3,6 +3,8 @@ Imports System.Data.SqlClient
 Imports FarPoint.Win.Spread
 Partial Public Class frmNoteEmployeeBenefits
     Inherits System.Windows.Forms.Form
+    Private intFootNoteRow As Integer = -1
+    Private intFootNoteCol As Integer = -1
 
     Private Sub frmNoteEmployeeBenefits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L1
@@ -170,6 +172,8 @@ Partial Public Class frmNoteEmployeeBenefits
         grpFootNote.Visible = True
         grpFootNote.BringToFront()
 
+        intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+        intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
         lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
         If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
             lblFootNoteFY.Text = strFY
@@ -180,15 +184,15 @@ Partial Public Class frmNoteEmployeeBenefits
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active now, so it should still be the cell the
-        ' footnote box was opened from.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell the footnote box was opened from, even if another cell is
+        ' active now.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -220,6 +224,7 @@ Partial Public Class frmNoteEmployeeBenefits
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        Dim trans As SqlTransaction = Nothing
         On Error GoTo L1
         If MsgBox("Do you want to delete All Data saved in the " & lblEmployeeBenefits.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' A closed or broken shared connection is replaced and reopened before use.
@@ -228,15 +233,18 @@ Partial Public Class frmNoteEmployeeBenefits
                 cnDraleTix.Open()
             End If
             ' Both the note table and the defined benefit table are cleared for the current FY and
-            ' report type only. A null FY is sent as an empty string.
+            ' report type only, in one transaction. A null FY is sent as an empty string.
+            trans = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [NotesEmployeeBenefits] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix)
+            Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix, trans)
             cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdDraleTix.ExecuteNonQuery()
             StrSql = "Delete From [NotesOfDefinedBenefitPlansFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString
-            cmdDraleTix = New SqlCommand(StrSql, cnDraleTix)
+            cmdDraleTix = New SqlCommand(StrSql, cnDraleTix, trans)
             cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdDraleTix.ExecuteNonQuery()
+            trans.Commit()
+            trans = Nothing
             ' Clearing starts at column 1, so the labels in column 0 survive.
             sprNotes_Sheet1.ClearRange(0, 1, sprNotes_Sheet1.RowCount, sprNotes_Sheet1.ColumnCount, True)
             ClearSpread(sprEmployeeBenefits_Sheet1, 0)
@@ -248,7 +256,18 @@ Partial Public Class frmNoteEmployeeBenefits
         Exit Sub
     L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - btnDelete_Click")
+        RollbackTransaction(trans)
+        trans = Nothing
+        MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
+    End Sub
+
+    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
+        Try
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+        Catch ex As Exception
+            LogError(ex.Message, "frmNoteEmployeeBenefits - RollbackTransaction")
+        End Try
     End Sub
 
     Private Sub sprNotes_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprNotes.CellClick
@@ -324,8 +343,9 @@ Partial Public Class frmNoteEmployeeBenefits
         Dim dtDraleTix As New DataTable
         Dim drCurrent As DataRow
         Dim i As Integer, j As Integer
-        ' blnSaved stays False unless every step succeeds; any error jumps to L1 and the caller
-        ' then reports "Data Not Saved".
+        Dim trnSave As SqlTransaction = Nothing
+        ' blnSaved stays False unless every step succeeds; any error jumps to L1, which rolls the
+        ' delete back, and the caller then reports "Data Not Saved".
         blnSaved = False
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -333,8 +353,9 @@ Partial Public Class frmNoteEmployeeBenefits
         End If
         ' Existing rows for this company, year detail, FY and report type are deleted first, so
         ' the select below returns an empty table that only supplies the schema for the new rows.
+        trnSave = cnDraleTix.BeginTransaction()
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix)
+        Dim cmdDraleTix As New SqlCommand(StrSql, cnDraleTix, trnSave)
         cmdDraleTix.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmdDraleTix.ExecuteNonQuery()
@@ -342,6 +363,7 @@ Partial Public Class frmNoteEmployeeBenefits
         dtAdapDraleTix = New SqlDataAdapter(StrSql, cnDraleTix)
         dtAdapDraleTix.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         dtAdapDraleTix.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        dtAdapDraleTix.SelectCommand.Transaction = trnSave
         dtAdapDraleTix.Fill(dsDraleTix, TableNameToSave)
         dtDraleTix = dsDraleTix.Tables(TableNameToSave)
         ' One database row is built per grid column. Column 1 is the foreign member, 2 domestic
@@ -381,12 +403,16 @@ Nextstep:
         ' The builder supplies the insert command that Update needs for the new rows.
         objCmdBuilder = New SqlClient.SqlCommandBuilder(dtAdapDraleTix)
         ' All rows were added in memory, so they are written to the database in one Update call.
+        dtAdapDraleTix.InsertCommand = objCmdBuilder.GetInsertCommand()
+        dtAdapDraleTix.InsertCommand.Transaction = trnSave
         dtAdapDraleTix.Update(dtDraleTix)
+        trnSave.Commit()
         blnSaved = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - SaveHoriZontalSpreadDetails")
+        RollbackTransaction(trnSave)
         Resume L0
     End Sub
 

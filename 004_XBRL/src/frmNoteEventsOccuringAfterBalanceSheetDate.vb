@@ -2,6 +2,8 @@ Imports System.Data.SqlClient
 
 Public Class frmNoteEventsOccuringAfterBalanceSheetDate
     Dim blnDataChange As Boolean        'To specify the Change of Data in the form
+    Dim intFootNoteRow As Integer
+    Dim intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -53,10 +55,14 @@ Err_Handler:
     '-----------------------------------------------------------------------------------------
     Private Sub frmNoteEventsOccuringAfterBalanceSheetDate_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This flag is set by cell edits, by footnote Ok/Clear and by Assign Changes. The user is
-        ' asked about saving only when it is set. The form closes whether the answer is Yes or No.
+        ' asked about saving only when it is set. A save that fails keeps the form open.
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' This runs on every close, so the open-form marker for Me.Name is removed.
@@ -164,6 +170,8 @@ Err_Handler:
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -179,8 +187,8 @@ Err_Handler:
     '   To save the Foot Note of the cell.
     '-----------------------------------------------------------------------------------------
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The footnote is stored as the Note of whichever cell is active when Ok is pressed.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The footnote is stored as the Note of the cell the footnote box was opened for.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -190,7 +198,7 @@ Err_Handler:
     '   To clear the Foot Note of the cell.
     '-----------------------------------------------------------------------------------------
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
@@ -261,7 +269,7 @@ Err_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "frmNoteEventsOccuringAfterBalanceSheetDate - btnDelete_Click")
-        Resume Next
+        MsgBox("Data Not Deleted")
     End Sub
     '-----------------------------------------------------------------------------------------
     '   Module Name: sprNotes_CellDoubleClick

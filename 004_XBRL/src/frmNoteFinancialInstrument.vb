@@ -10,6 +10,8 @@ Public Class frmNoteFinancialInstrument
     ''' when the form closes.
     ''' </summary>
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -28,8 +30,9 @@ Public Class frmNoteFinancialInstrument
         End If
 L0:
         Exit Sub
-' On error the failure is only logged and the user sees no message.
+' On error the failure is reported to the user and logged.
 L1:
+        MsgBox("Data Not Saved" & vbCrLf & Err.Description, MsgBoxStyle.Critical)
         LogError(Err.Description, "frmNoteFinancialInstrument_ btnSave_Click")
         Resume L0
     End Sub
@@ -37,8 +40,12 @@ L1:
     Private Sub frmNoteFinancialInstrument_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                ' The form closes whatever the answer, because e.Cancel is never set.
+                ' The form stays open when the save fails, so the edits are kept.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Runs on every close, whether or not the user chose to save.
@@ -203,6 +210,8 @@ L1:
         If sprFinancialinstruments_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprFinancialinstruments_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprFinancialinstruments_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprFinancialinstruments_Sheet1.Cells(sprFinancialinstruments_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprFinancialinstruments_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -225,14 +234,14 @@ L1:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The footnote goes to whichever cell is active when OK is pressed.
-        sprFinancialinstruments_Sheet1.Cells(sprFinancialinstruments_Sheet1.ActiveRowIndex, sprFinancialinstruments_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The footnote goes to the cell the footnote box was opened for.
+        sprFinancialinstruments_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprFinancialinstruments_Sheet1.Cells(sprFinancialinstruments_Sheet1.ActiveRowIndex, sprFinancialinstruments_Sheet1.ActiveColumnIndex).Note = ""
+        sprFinancialinstruments_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

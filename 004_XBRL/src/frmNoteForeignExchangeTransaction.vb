@@ -3,6 +3,8 @@ Imports System.Data.SqlClient
 Public Class frmNoteForeignExchangeTransaction
 
     Private blnDataChange As Boolean
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
 
@@ -43,6 +45,7 @@ Public Class frmNoteForeignExchangeTransaction
         End If
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction_ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume L0
     End Sub
 
@@ -62,9 +65,13 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction _ LoadForei
 
     Private Sub frmNoteForeignExchangeTransaction_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
-            ' Closing always continues after this prompt. There is no way to cancel it.
+            ' A save that fails keeps the form open, so the edits are kept.
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         deleteFormStatus(Me.Name)
@@ -162,6 +169,8 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction_Load")
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             ' Column 1 is the current year and column 2 the previous year. Column 3 is hidden.
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
@@ -174,15 +183,14 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction_Load")
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active now. If the active cell changed after the box
-        ' opened, the note lands on that other cell.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell that was active when the box opened.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

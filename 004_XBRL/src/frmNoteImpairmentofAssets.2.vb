@@ -1,5 +1,7 @@
 Partial Public Class frmNoteImpairmentofAssets
     Inherits System.Windows.Forms.Form
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -9,11 +11,10 @@ Partial Public Class frmNoteImpairmentofAssets
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        ' Any runtime error is logged and the sub exits without a message to the user.
+        ' Any runtime error is logged and the user is told the data was not saved.
         On Error GoTo Error_Renamed
         DRALETIX.SaveVerticleSpreadDetails(sprImpairment_sheet1, "NotesImpairmentAssets")
-        ' blnSaved is the outcome flag set by SaveVerticleSpreadDetails. No message is shown
-        ' unless that call returns normally.
+        ' blnSaved is the outcome flag set by SaveVerticleSpreadDetails.
         If DRALETIX.blnSaved = True Then
             MsgBox("Saved Successfully")
         Else
@@ -23,6 +24,7 @@ Exit_Sub:
         Exit Sub
 Error_Renamed:
         LogError(Err.Description, "frmNoteImpairmentofAssets _ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume Exit_Sub
 
     End Sub
@@ -47,12 +49,16 @@ Error_Renamed:
 
     Private Sub frmNoteImpairmentofAssets_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The save prompt appears only after an edit or footnote change. deleteFormStatus runs
-        ' whether or not the user saves.
+        ' whenever the form actually closes, whether or not the user saves.
         If blnDataChange = True AndAlso btnSave.Enabled Then
             If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 ' Closing reuses the Save button handler, so the same success or failure message
                 ' appears.
                 Call btnSave_Click(sender, e)
+                If DRALETIX.blnSaved = False Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         DRALETIX.deleteFormStatus(Me.Name)
@@ -345,6 +351,8 @@ Error_Renamed:
         If sprImpairment_sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprImpairment_sheet1.ActiveRowIndex
+            intFootNoteCol = sprImpairment_sheet1.ActiveColumnIndex
             lblElementName.Text = sprImpairment_sheet1.Cells(sprImpairment_sheet1.ActiveRowIndex, 0).Tag.trim
             If sprImpairment_sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = strFY
@@ -356,8 +364,8 @@ Error_Renamed:
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' The note goes to whichever cell is active when OK is pressed.
-        sprImpairment_sheet1.Cells(sprImpairment_sheet1.ActiveRowIndex, sprImpairment_sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' The note goes to the cell the footnote box was opened for.
+        sprImpairment_sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         ' Footnotes live in the cell Note, so changing one needs a save just like a value edit.
         blnDataChange = True ' Declare at top of the form
@@ -365,7 +373,7 @@ Error_Renamed:
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         ' Clearing sets an empty note, not a removal, and still marks the form dirty.
-        sprImpairment_sheet1.Cells(sprImpairment_sheet1.ActiveRowIndex, sprImpairment_sheet1.ActiveColumnIndex).Note = ""
+        sprImpairment_sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

@@ -1,6 +1,8 @@
 Imports FarPoint.Win.Spread
 Partial Public Class frmNoteLeases
     Inherits System.Windows.Forms.Form
+    Private intFootNoteRow As Integer
+    Private intFootNoteCol As Integer
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -23,6 +25,7 @@ ExitHere:
         Exit Sub
 ErrHandler:
         LogError(Err.Description, "frmNoteLeases_ btnSave_Click")
+        MsgBox("Data Not Saved")
         Resume ExitHere
     End Sub
     Private Sub LoadLeases()
@@ -44,8 +47,13 @@ ErrHandler:
         If blnDataChange = True AndAlso btnSave.Enabled Then
             Dim intAns As Integer = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             If intAns = MsgBoxResult.Yes Then
-                ' Saving runs before the form status is removed below.
+                ' Saving runs before the form status is removed below; a save that fails keeps
+                ' the form open.
                 btnSave_Click(sender, e)
+                If blnDataChange Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         deleteFormStatus(Me.Name)
@@ -140,6 +148,8 @@ ErrHandler:
         If sprNotes_Sheet1.ActiveColumnIndex <> 0 Then
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
+            intFootNoteRow = sprNotes_Sheet1.ActiveRowIndex
+            intFootNoteCol = sprNotes_Sheet1.ActiveColumnIndex
             lblElementName.Text = sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, 0).Tag.trim
             If sprNotes_Sheet1.ActiveColumnIndex = 1 Then
                 lblFootNoteFY.Text = DRALETIX.strFY
@@ -151,15 +161,14 @@ ErrHandler:
     End Sub
 
     Private Sub btnOk_Click(sender As System.Object, e As System.EventArgs) Handles btnOk.Click
-        ' Writes to whichever cell is active when OK is clicked, not necessarily the cell the menu
-        ' was opened on.
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = txtFootNote.Text
+        ' Writes to the cell the menu was opened on, even if another cell is active now.
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = txtFootNote.Text
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub
 
     Private Sub btnClear_Click(sender As System.Object, e As System.EventArgs) Handles btnClear.Click
-        sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).Note = ""
+        sprNotes_Sheet1.Cells(intFootNoteRow, intFootNoteCol).Note = ""
         grpFootNote.Visible = False
         blnDataChange = True
     End Sub

@@ -59,6 +59,7 @@ Partial Public Class frmNotesBorrowing
         If GetFormStatus(Me.Name) = True Then
             btnSave.Enabled = False
             btnDelete.Enabled = False
+            btnDeleteSummary.Enabled = False
             lblstatus.Visible = True
             lblstatus.ForeColor = Color.Red
             lblstatus.Text = "This form is already open in " & UserCompName
@@ -87,6 +88,8 @@ err_Handler:
         ' Column 1 maps to the current year and column 2 to the previous year. For column 0, the
         ' label keeps whatever year it last showed.
         If sprBorrowing_Sheet1.ActiveColumnIndex <> -1 Then
+            intFootNoteRow = sprBorrowing_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprBorrowing_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             lblElementName.Text = sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, 0).Tag.trim
@@ -104,7 +107,7 @@ err_Handler:
         If sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, sprBorrowing_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprBorrowing_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = sprBorrowing_Sheet1.Cells(sprBorrowing_Sheet1.ActiveRowIndex, sprBorrowing_Sheet1.ActiveColumnIndex).Value
         End If
     End Sub

@@ -92,6 +92,8 @@ ErrHandler:
 
     Private Sub InsertFootNoteForElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertFootNoteForElementToolStripMenuItem.Click
         If sprCurrentInvestment_Sheet1.ActiveColumnIndex <> -1 Then
+            intFootNoteRow = sprCurrentInvestment_Sheet1.ActiveRowIndex
+            intFootNoteColumn = sprCurrentInvestment_Sheet1.ActiveColumnIndex
             grpFootNote.Visible = True
             grpFootNote.BringToFront()
             ' Column 0's Tag holds the element name for the row.
@@ -114,7 +116,7 @@ ErrHandler:
         If sprCurrentInvestment_Sheet1.Cells(sprCurrentInvestment_Sheet1.ActiveRowIndex, sprCurrentInvestment_Sheet1.ActiveColumnIndex).BackColor = Color.LightCyan Then
             frmDisclosure.Show()
             frmDisclosure.BringToFront()
-            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
+            frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & If(sprCurrentInvestment_Sheet1.ActiveColumnIndex = 1, strFY, strPreviousYear)
             frmDisclosure.rtxtDisclosure.Rtf = CType(sprCurrentInvestment_Sheet1.Cells(sprCurrentInvestment_Sheet1.ActiveRowIndex, sprCurrentInvestment_Sheet1.ActiveColumnIndex).Value, String)
         End If
     End Sub
