@@ -165,6 +165,18 @@ Error_Renamed:
         Resume L0
     End Sub
 
+    ''' <summary>
+    ''' Rolls back a transaction that is still open. A failed rollback is passed over, or logged
+    ''' under strProcName when one is given.
+    ''' </summary>
+    Public Sub RollbackTransaction(ByVal trn As SqlTransaction, Optional ByVal strProcName As String = "")
+        Try
+            If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
+        Catch ex As Exception
+            If strProcName <> "" Then LogError(ex.Message, strProcName)
+        End Try
+    End Sub
+
     Public Sub ClearSpread(ByRef Spread As SheetView, Optional ByVal k As Integer = 0)
         Dim i As Integer, j As Integer
         ' Column 0 and rows above k are left untouched.

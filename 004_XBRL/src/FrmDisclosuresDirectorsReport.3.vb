@@ -310,18 +310,9 @@ L1:
         ' Any failure from the delete onward is logged under this fixed name, the stored rows are
         ' restored, and the user is told that the save did not complete.
         LogError(Err.Description, "SaveVerticlesprDisclosure_Sheet1Details")
-        RollbackDisclosures(trnDisclosures)
+        RollbackTransaction(trnDisclosures, "SaveVerticlesprDisclosure_Sheet1Details")
         MsgBox("Save failed: " & Err.Description, MsgBoxStyle.Exclamation)
         Resume L0
-    End Sub
-
-    Private Sub RollbackDisclosures(ByVal trn As SqlTransaction)
-        If trn Is Nothing Then Exit Sub
-        Try
-            trn.Rollback()
-        Catch ex As Exception
-            LogError(ex.Message, "SaveVerticlesprDisclosure_Sheet1Details")
-        End Try
     End Sub
 
     ''' <summary>

@@ -112,7 +112,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         LogError(Err.Description, "frmImportFromExcel _ btnSaveShareDetails")
-        RollbackDebentureImport(tran)
+        RollbackTransaction(tran)
         Resume Exit_Handler
     End Sub
     ''' <summary>
@@ -281,13 +281,5 @@ Err_Handler:
         If TypeOf value Is String AndAlso Double.TryParse(CStr(value), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.CurrentCulture, d) Then Return d
         Return Val(value)
     End Function
-
-    Private Sub RollbackDebentureImport(ByVal tran As SqlClient.SqlTransaction)
-        If tran Is Nothing Then Exit Sub
-        Try
-            tran.Rollback()
-        Catch ex As Exception
-        End Try
-    End Sub
 
 End Class

@@ -126,7 +126,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "FrmNotesDirectorRemuerationAndOtherInformatiion_BtnSaveDBWFB")
-        RollbackImport(objTrans)
+        RollbackTransaction(objTrans)
         Resume Exit_Handler
 
     End Sub
@@ -229,7 +229,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
-        RollbackImport(objTrans)
+        RollbackTransaction(objTrans)
         Resume Exit_Handler
     End Sub
 
@@ -330,16 +330,8 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Errors.LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
-        RollbackImport(objTrans)
+        RollbackTransaction(objTrans)
         Resume Exit_Handler
-    End Sub
-
-    Private Sub RollbackImport(ByVal objTrans As SqlTransaction)
-        If objTrans Is Nothing Then Exit Sub
-        Try
-            objTrans.Rollback()
-        Catch ex As Exception
-        End Try
     End Sub
 
 End Class

@@ -107,7 +107,7 @@ Err_Handler:
         ' The routine still returns normally after logging, so blnUploadStatus is the caller's
         ' only sign of failure.
         Call LogError(Err.Description, ThisProc)
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -190,7 +190,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -267,7 +267,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -353,7 +353,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -439,7 +439,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ExitHere
     End Sub
 
@@ -527,7 +527,7 @@ ExitHere:
 
 Err_Handler:
         Call LogError(Err.Description, ThisProc)
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ExitHere
     End Sub
 End Class

@@ -185,7 +185,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "PanelSignatoriesDisclosures_BtnDetailSave_Click")
-        RollbackImportTransaction(trDraleTix)
+        RollbackTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
@@ -259,7 +259,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "PanelSignatoriesDisclosures_BtnDetailSave_Click")
-        RollbackImportTransaction(trDraleTix)
+        RollbackTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
@@ -340,7 +340,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "FrmDisclosuresAuditorsReport_btnSave_Click")
-        RollbackImportTransaction(trDraleTix)
+        RollbackTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 
@@ -417,7 +417,7 @@ Exit_Handler:
         Exit Sub
 Err_Handler:
         Call LogError(Err.Description, "FrmDisclosuresDirectorsReport_BtnDDRSave_Click")
-        RollbackImportTransaction(trDraleTix)
+        RollbackTransaction(trDraleTix)
         Resume Exit_Handler
     End Sub
 

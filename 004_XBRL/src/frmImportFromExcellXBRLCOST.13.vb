@@ -108,7 +108,7 @@ ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportDirector")
-        RollbackImportTransaction(trnImport)
+        RollbackTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
@@ -200,7 +200,7 @@ ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportManager")
-        RollbackImportTransaction(trnImport)
+        RollbackTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
@@ -283,7 +283,7 @@ ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportDirectorMaster")
-        RollbackImportTransaction(trnImport)
+        RollbackTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region
@@ -385,7 +385,7 @@ ExitPart:
         Exit Sub
 ErrPart:
         LogError(Err.Description, "frmImportFromExcel _ ImportCompanySecretory")
-        RollbackImportTransaction(trnImport)
+        RollbackTransaction(trnImport)
         Resume ExitPart
     End Sub
 #End Region

@@ -449,7 +449,7 @@ L0:
         Exit Sub
 L1:
         Call Errors.LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
-        RollbackImportTransaction(oTrn)
+        RollbackTransaction(oTrn)
         ' Resume returns normally, so callers see no exception and must check blnUploadStatus.
         Resume L0
     End Sub

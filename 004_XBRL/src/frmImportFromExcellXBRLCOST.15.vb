@@ -259,7 +259,7 @@ L1:
         ' Shows the loop's end bounds, not the cell that failed.
         MessageBox.Show("row " & CStr(intRowIndexNew) & " col " & CStr(intLastColNew))
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
         blnUploadStatus = False
         ' Resuming at L0 leaves the sub without saving any of the rows gathered so far.
         Resume L0
@@ -404,7 +404,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
         blnUploadStatus = False
         Resume L0
     End Sub
@@ -540,7 +540,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
         blnUploadStatus = False
         Resume L0
     End Sub

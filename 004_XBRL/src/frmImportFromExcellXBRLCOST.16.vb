@@ -259,7 +259,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 Exit_Handler:
         Exit Sub
 Err_Handler:
-        RollbackImportTransaction(trans)
+        RollbackTransaction(trans)
         ' Shows the loop bounds, not the cell that failed.
         MessageBox.Show("row " & intTotalRow & " col " & intLastCol1)
         Errors.LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
@@ -497,7 +497,7 @@ Err_Handler:
 Exit_Handler:
         Exit Sub
 Err_Handler:
-        RollbackImportTransaction(trans)
+        RollbackTransaction(trans)
         MessageBox.Show("row " & intTotalRow & " col " & intLastCol1)
         Errors.LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
         Resume Exit_Handler

@@ -385,7 +385,7 @@ ErrorHandler:
 ExitHandler:
         Exit Sub
 ErrorHandler:
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         LogError(Err.Description, "frmImportFromExcell _ " & "ImportPYDetailsOfShareCapital")
         Resume ExitHandler
     End Sub

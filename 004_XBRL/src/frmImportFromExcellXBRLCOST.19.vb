@@ -119,17 +119,9 @@ PROC_EXIT:
         Exit Sub
 PROC_ERR:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         blnUploadStatus = False
         Resume PROC_EXIT
-    End Sub
-
-    Private Sub RollbackImportTransaction(trn As SqlTransaction)
-        If trn Is Nothing Then Exit Sub
-        Try
-            trn.Rollback()
-        Catch ex As Exception
-        End Try
     End Sub
 
 

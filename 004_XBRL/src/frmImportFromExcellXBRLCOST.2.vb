@@ -207,7 +207,7 @@ L0:
 L1:
         Errors.LogError(Err.Description, "frmImportFromExcel _ btnSave_Click")
         blnUploadStatus = False
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume L0
     End Sub
 

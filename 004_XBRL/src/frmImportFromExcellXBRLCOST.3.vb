@@ -119,7 +119,7 @@ L1:
         ' Any error, whether from Excel, the label lookup or SQL, is logged and the sub exits.
         ' Rows built before the error are not saved, because Update was not reached.
         LogError(Err.Description, "frmImportFromExcel _ btnSaveShareDetails")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
 
         Resume L0
 
@@ -215,7 +215,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcel _ btnSaveShareDetails")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
 
         Resume L0
 
@@ -337,7 +337,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
 
         Resume L0
     End Sub

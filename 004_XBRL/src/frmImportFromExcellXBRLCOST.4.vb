@@ -123,7 +123,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAddtInfoRegToBalSht _ btnSaveShareDetails")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         blnUploadStatus = False
     End Sub
 
@@ -214,7 +214,7 @@ Errorhandler:
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         blnUploadStatus = False
     End Sub
 
@@ -303,7 +303,7 @@ Errorhandler:
         Exit Sub
 Errorhandler:
         LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         blnUploadStatus = False
     End Sub
 

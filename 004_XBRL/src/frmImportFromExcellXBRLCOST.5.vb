@@ -106,7 +106,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 ' Any error in the method is logged here, and the method returns without raising it to the caller.
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
     End Sub
@@ -183,7 +183,7 @@ ex_Renamed:
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmAdditionalDetIncomeTaxStmt _ btnSaveShareDetails")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
     End Sub
@@ -271,7 +271,7 @@ ex_Renamed:
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frmNoteAmalgamation _ btnSave_Click")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
 
@@ -359,7 +359,7 @@ ex_Renamed:
         GoTo ex_Renamed
 err_Renamed:
         Call Errors.LogError(Err.Description, "frm401000 _ btnsubmit")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume ex_Renamed
 ex_Renamed:
 

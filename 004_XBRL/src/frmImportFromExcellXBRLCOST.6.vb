@@ -115,7 +115,7 @@ L0:
 ' When any step fails, the delete and the inserts are rolled back together. The handler logs and exits.
 L1:
         Call LogError(Err.Description, "frm401000 _ btnsubmit")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume L0
     End Sub
     Private Sub ImportDetailsOfNotesSubsidiaryInformation()
@@ -235,7 +235,7 @@ L0:
         Exit Sub
 L1:
         Call LogError(Err.Description, "frmSubsidiaryInformation _ btnSave")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume L0
     End Sub
     Private Sub ImportDetailsOfNotesInvestmentInAssociates()
@@ -331,7 +331,7 @@ L0:
         Exit Sub
 L1:
         Call LogError(Err.Description, "frmNoteInvestmentsinAssociates.vb _ btnSave_Click")
-        RollbackImportTransaction(trn)
+        RollbackTransaction(trn)
         Resume L0
     End Sub
 End Class

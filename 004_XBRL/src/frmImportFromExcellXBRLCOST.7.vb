@@ -108,7 +108,7 @@ Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "frmDiscontinuingOperations _ btnSave")
-        Call RollbackImportTransaction(tran)
+        Call RollbackTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -187,7 +187,7 @@ Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "FrmNotesCashFlowStatementAndBalances - BtnSaveDBWFB_Click")
-        Call RollbackImportTransaction(tran)
+        Call RollbackTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -262,7 +262,7 @@ Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "FrmNotesCashFlowStatementAndBalances - BtnSaveDBWFB_Click")
-        Call RollbackImportTransaction(tran)
+        Call RollbackTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -339,7 +339,7 @@ Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "PanelDetailsOfAmtDueToMicroEnterprises_BtnDetailofADMMSE_Click")
-        Call RollbackImportTransaction(tran)
+        Call RollbackTransaction(tran)
         Resume Exit_Renamed
     End Sub
     ''' <summary>
@@ -413,7 +413,7 @@ Exit_Renamed:
         Exit Sub
 Err_Renamed:
         Call LogError(Err.Description, "PanelDetailsOfAmtDueToMicroEnterprises_BtnDetailofADMMSE_Click")
-        Call RollbackImportTransaction(tran)
+        Call RollbackTransaction(tran)
         Resume Exit_Renamed
     End Sub
     Private Function ValAmount(ByVal objValue As Object) As Double

@@ -122,7 +122,7 @@ Exitsub:
         Exit Sub
 Err:
         LogError(Err.Description, "FrmNotesDirectorRemuerationAndOtherInformatiion_BtnSaveDBWFB")
-        RollbackImportTransaction(trnWFB)
+        RollbackTransaction(trnWFB)
         Resume Exitsub
     End Sub
 
@@ -217,7 +217,7 @@ Exitsub:
         Exit Sub
 Err:
         LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
-        RollbackImportTransaction(trnAPP)
+        RollbackTransaction(trnAPP)
         Resume Exitsub
     End Sub
 
@@ -303,7 +303,7 @@ Exitsub:
         Exit Sub
 Err:
         LogError(Err.Description, "FrmNotesOtherDisclosures _ BtnInvestSave_Click")
-        RollbackImportTransaction(trnAPP)
+        RollbackTransaction(trnAPP)
         Resume Exitsub
     End Sub
 #End Region

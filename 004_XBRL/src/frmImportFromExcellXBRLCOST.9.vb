@@ -109,7 +109,7 @@ Exit_Sub:
 ' Errors are logged and the method returns normally, so the caller sees no exception.
 L1:
         Call LogError(Err.Description, "PanelSegment_BtnPrimarySave_Click")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
         Resume Exit_Sub
 
 
@@ -204,7 +204,7 @@ Exit_Sub:
         Exit Sub
 L1:
         Call LogError(Err.Description, "PanelSegment_BtnPrimarySave_Click")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
         Resume Exit_Sub
 
 
@@ -286,7 +286,7 @@ Exit_Sub:
         Exit Sub
 L1:
         Call LogError(Err.Description, "PanelSegment2_BtnSecondarySave_Click")
-        RollbackImportTransaction(tran)
+        RollbackTransaction(tran)
         Resume Exit_Sub
 
 

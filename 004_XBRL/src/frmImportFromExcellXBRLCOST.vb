@@ -210,7 +210,7 @@ ErrP:
 ExitP:
         Exit Sub
 ErrP:
-        RollbackImportTransaction(tr)
+        RollbackTransaction(tr)
         LogError(Err.Description, "frmImportFromExcel _ ImportDetailsOfPrincipalProduct")
         Resume ExitP
     End Sub
@@ -325,7 +325,7 @@ ErrP:
 ExitP:
         Exit Sub
 ErrP:
-        RollbackImportTransaction(tr)
+        RollbackTransaction(tr)
         LogError(Err.Description, "frmImportFromExcel _ ImportDocumentInfo")
         Resume ExitP
     End Sub

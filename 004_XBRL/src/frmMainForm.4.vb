@@ -285,16 +285,9 @@ L0:
 ' Resume L0 clears the error state before Exit Sub, so no error reaches the menu.
 L1:
         MsgBox("Import was not completed." & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        RollbackImport(Tx)
+        RollbackTransaction(Tx)
         Resume L0
 
-    End Sub
-
-    Private Sub RollbackImport(ByVal Tx As SqlClient.SqlTransaction)
-        Try
-            If Tx IsNot Nothing AndAlso Tx.Connection IsNot Nothing Then Tx.Rollback()
-        Catch ex As Exception
-        End Try
     End Sub
 
     Private Sub QuantitativeInformationOfProductOrActivityGroupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuantitativeInformationOfProductOrActivityGroupToolStripMenuItem.Click

@@ -256,18 +256,10 @@ Partial Public Class frmNoteEmployeeBenefits
         Exit Sub
     L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - btnDelete_Click")
-        RollbackTransaction(trans)
+        RollbackTransaction(trans, "frmNoteEmployeeBenefits - RollbackTransaction")
         trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
-    End Sub
-
-    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
-        Try
-            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
-        Catch ex As Exception
-            LogError(ex.Message, "frmNoteEmployeeBenefits - RollbackTransaction")
-        End Try
     End Sub
 
     Private Sub sprNotes_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprNotes.CellClick
@@ -412,7 +404,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - SaveHoriZontalSpreadDetails")
-        RollbackTransaction(trnSave)
+        RollbackTransaction(trnSave, "frmNoteEmployeeBenefits - RollbackTransaction")
         Resume L0
     End Sub
 

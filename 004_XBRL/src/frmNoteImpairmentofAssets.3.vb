@@ -77,19 +77,11 @@ L0:
 ' Resume L0 clears the error state, so the handler exits normally instead of raising the error
 ' again.
 L1:     Call LogError(Err.Description, "frmNoteImpairmentofAssets - btnDelete_Click")
-        RollbackTransaction(trans)
+        RollbackTransaction(trans, "frmNoteImpairmentofAssets - RollbackTransaction")
         trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
 
-    End Sub
-
-    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
-        Try
-            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
-        Catch ex As Exception
-            LogError(ex.Message, "frmNoteImpairmentofAssets - RollbackTransaction")
-        End Try
     End Sub
 
     Private Sub sprImpairment_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles sprImpairment.KeyDown

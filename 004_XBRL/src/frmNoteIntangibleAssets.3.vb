@@ -429,18 +429,10 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmNoteIntangibleAssets - btnDelete_Click")
-        RollbackTransaction(trans)
+        RollbackTransaction(trans, "frmNoteIntangibleAssets - RollbackTransaction")
         trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
-    End Sub
-
-    Private Sub RollbackTransaction(ByVal trans As SqlTransaction)
-        Try
-            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
-        Catch ex As Exception
-            LogError(ex.Message, "frmNoteIntangibleAssets - RollbackTransaction")
-        End Try
     End Sub
     ''' <summary>
     ''' Delete or Escape clears only the active cell, and only when it is selected and not locked.

@@ -123,7 +123,7 @@ ErrHandler:
 ' Logs the error and resumes at the message instead of raising it to the caller.
 ErrHandler1:
         Call Errors.LogError(Err.Description, "frmNotesIntangibleAssets-SaveAdditionalInformationIntangibleAssets")
-        Call RollbackTransaction(trnSave)
+        Call RollbackTransaction(trnSave, "frmNoteIntangibleAssets - RollbackTransaction")
         Resume ErrHandler
     End Sub
 
@@ -202,7 +202,7 @@ ErrHandler:
         Exit Sub
 ErrHandler1:
         Call Errors.LogError(Err.Description, "frmNotesIntangibleAssets-SaveInformationOnMaterialIndividualIntangibleAssetsTable")
-        Call RollbackTransaction(trnSave)
+        Call RollbackTransaction(trnSave, "frmNoteIntangibleAssets - RollbackTransaction")
         Resume ErrHandler
     End Sub
 End Class

@@ -226,7 +226,7 @@ FunExit:
         Exit Sub
 FunErr:
         LogError(Err.Description, "frmNotesIntangibleAssets-SaveInTangibleAssetsDetails")
-        RollbackTransaction(trnSave)
+        RollbackTransaction(trnSave, "frmNoteIntangibleAssets - RollbackTransaction")
         Resume FunExit
     End Sub
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click

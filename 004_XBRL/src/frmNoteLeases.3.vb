@@ -94,7 +94,7 @@ Partial Public Class frmNoteLeases
         End If
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteLeases - btnDelete_Click")
-        RollbackSave(trans)
+        RollbackTransaction(trans)
         trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0

@@ -8,14 +8,6 @@ Partial Public Class frmNoteLeases
         cmd.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
     End Sub
 
-    Private Sub RollbackSave(ByVal trn As SqlTransaction)
-        If trn Is Nothing Then Return
-        Try
-            trn.Rollback()
-        Catch
-        End Try
-    End Sub
-
     Private Sub btnSaveDetailsOfTransaction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDetailsOfTransaction.Click
         ' Any error jumps to the log call and skips the success message. In each branch the
         ' Delete and inserts share one transaction, so a failure after the Delete keeps the old rows.
@@ -219,7 +211,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         Call LogError(Err.Description, "frmNoteLeases_ btnSaveDetailsOfTransaction_Click")
-        RollbackSave(trn)
+        RollbackTransaction(trn)
         trn = Nothing
         Resume ExitHandler
     End Sub

@@ -205,16 +205,8 @@ Exit_Proc:
         Exit Sub
 Err_Trap:
         LogError(Err.Description, "frmNotesTangibleAssets-SaveTangibleAssetDetails")
-        RollbackTangibleSave(trans)
+        RollbackTransaction(trans)
         Resume Exit_Proc
-    End Sub
-
-    Private Sub RollbackTangibleSave(ByVal trans As SqlTransaction)
-        If trans Is Nothing Then Exit Sub
-        Try
-            trans.Rollback()
-        Catch ex As Exception
-        End Try
     End Sub
 
     ''' <summary>

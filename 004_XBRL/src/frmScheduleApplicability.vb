@@ -60,15 +60,9 @@ ExitHere:
         Exit Sub
 ErrorHandler:
         Errors.LogError(Err.Description, "frmScheduleApplicability _ SaveScheduleApplicability")
-        RollbackSave(oTran)
+        RollbackTransaction(oTran)
         MsgBox("The schedule applicability could not be saved.", MsgBoxStyle.Exclamation)
         Resume ExitHere
-    End Sub
-    Private Sub RollbackSave(ByVal oTran As SqlClient.SqlTransaction)
-        Try
-            If Not oTran Is Nothing AndAlso Not oTran.Connection Is Nothing Then oTran.Rollback()
-        Catch
-        End Try
     End Sub
     Private Sub LoadSchedule()
         On Error GoTo ErrorHandler
