@@ -244,7 +244,6 @@ Partial Public Class frmNoteEmployeeBenefits
             cmdDraleTix.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdDraleTix.ExecuteNonQuery()
             trans.Commit()
-            trans = Nothing
             ' Clearing starts at column 1, so the labels in column 0 survive.
             sprNotes_Sheet1.ClearRange(0, 1, sprNotes_Sheet1.RowCount, sprNotes_Sheet1.ColumnCount, True)
             ClearSpread(sprEmployeeBenefits_Sheet1, 0)
@@ -257,7 +256,6 @@ Partial Public Class frmNoteEmployeeBenefits
     L1:
         LogError(Err.Description, "frmNoteEmployeeBenefits - btnDelete_Click")
         RollbackTransaction(trans, "frmNoteEmployeeBenefits - RollbackTransaction")
-        trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
     End Sub

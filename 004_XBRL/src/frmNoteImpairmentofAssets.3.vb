@@ -58,7 +58,6 @@ Partial Public Class frmNoteImpairmentofAssets
         cmdSpread2.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmdSpread2.ExecuteNonQuery()
         trans.Commit()
-        trans = Nothing
 
         ' The grids are cleared only after all four deletes succeed, so the screen never looks
         ' empty while rows are still stored.
@@ -78,7 +77,6 @@ L0:
 ' again.
 L1:     Call LogError(Err.Description, "frmNoteImpairmentofAssets - btnDelete_Click")
         RollbackTransaction(trans, "frmNoteImpairmentofAssets - RollbackTransaction")
-        trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
 

@@ -410,7 +410,6 @@ L1:
             Command4.Parameters.AddWithValue("@ReportType", intNatureOfReport)
             Command4.ExecuteNonQuery()
             trans.Commit()
-            trans = Nothing
 
 
             ' Clears data from column 1 onward on every row. Column 0 labels and cell formatting
@@ -430,7 +429,6 @@ L0:
 L1:
         LogError(Err.Description, "frmNoteIntangibleAssets - btnDelete_Click")
         RollbackTransaction(trans, "frmNoteIntangibleAssets - RollbackTransaction")
-        trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
     End Sub

@@ -83,7 +83,6 @@ Partial Public Class frmNoteLeases
             cmdCompany.Parameters.AddWithValue("@FY", If(strFY, ""))
             cmdCompany.ExecuteNonQuery()
             trans.Commit()
-            trans = Nothing
             '============================
             ClearSpread(Me.sprNotes_Sheet1)
             ClearSpread(Me.sprOfLeasesExplanatory_Sheet1)
@@ -95,7 +94,6 @@ Partial Public Class frmNoteLeases
 L0:     Exit Sub
 L1:     LogError(Err.Description, "frmNoteLeases - btnDelete_Click")
         RollbackTransaction(trans)
-        trans = Nothing
         MsgBox("Data could not be deleted. No data was removed.", MsgBoxStyle.Exclamation)
         Resume L0
     End Sub

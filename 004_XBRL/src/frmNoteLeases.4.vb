@@ -78,7 +78,6 @@ Partial Public Class frmNoteLeases
             da.InsertCommand.Transaction = trn
             da.Update(dt)
             trn.Commit()
-            trn = Nothing
             ' The sheet now matches the database, so the unsaved-changes flag is cleared.
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Minimum Operating Lease Payments By Lessee" Then
@@ -119,7 +118,6 @@ Partial Public Class frmNoteLeases
             da.InsertCommand.Transaction = trn
             da.Update(dt)
             trn.Commit()
-            trn = Nothing
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Gross Investment In Lease And Present Value Of Minimum Lease Payments Receivable In Finance Lease By Lessor" Then
             If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
@@ -161,7 +159,6 @@ Partial Public Class frmNoteLeases
             da.InsertCommand.Transaction = trn
             da.Update(dt)
             trn.Commit()
-            trn = Nothing
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Future Minimum Lease Payments Receivable Under Non Cancellable Operating Leases By Lessor" Then
             If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
@@ -201,7 +198,6 @@ Partial Public Class frmNoteLeases
             da.InsertCommand.Transaction = trn
             da.Update(dt)
             trn.Commit()
-            trn = Nothing
             blnDataChange = False
         End If
 
@@ -212,7 +208,6 @@ ExitHandler:
 ErrorHandler:
         Call LogError(Err.Description, "frmNoteLeases_ btnSaveDetailsOfTransaction_Click")
         RollbackTransaction(trn)
-        trn = Nothing
         Resume ExitHandler
     End Sub
     Private Sub sprOfLeasesExplanatory_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprOfLeasesExplanatory.CellDoubleClick

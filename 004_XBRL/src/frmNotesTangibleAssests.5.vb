@@ -190,7 +190,6 @@ Err_Trap:
         ' Every row added in the loop is new, so Update issues one insert per grid row.
         da.Update(dt)
         trans.Commit()
-        trans = Nothing
 
         ' This is reached only if every step above succeeded, so the message at Exit_Proc reflects
         ' the whole save.
