@@ -40,15 +40,15 @@ Module RegistryAccess
    End Function
 
 
-    Function GetKeyValueHKLU(ByVal KeyName As String, ByVal SubKeyEntry As String) As String
+    Function GetKeyValueHKLM(ByVal KeyName As String, ByVal SubKeyEntry As String) As String
         Dim OpenKey As RegistryKey
         Try
             ' Same as GetKeyValue but under HKEY_LOCAL_MACHINE, opened read-only since opening
             ' for write usually needs administrator rights.
             OpenKey = Registry.LocalMachine.OpenSubKey(KeyName)
-            GetKeyValueHKLU = OpenKey.GetValue(SubKeyEntry, "").ToString()
+            GetKeyValueHKLM = OpenKey.GetValue(SubKeyEntry, "").ToString()
         Catch ex As NullReferenceException
-            GetKeyValueHKLU = ""
+            GetKeyValueHKLM = ""
         Finally
             If OpenKey IsNot Nothing Then
                 OpenKey.Close()
@@ -58,7 +58,7 @@ Module RegistryAccess
 
     ' Updates (or creates) a value for a subkey in the registry. Returns True on success
     ' and False if the call fails.
-    Function SetKeyValueHKLU(ByVal KeyName As String, ByVal SubKeyEntry As String, _
+    Function SetKeyValueHKLM(ByVal KeyName As String, ByVal SubKeyEntry As String, _
                           ByVal SubKeyValue As String) As Boolean
         Dim OpenKey As RegistryKey
         Try
