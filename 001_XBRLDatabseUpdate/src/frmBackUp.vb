@@ -145,7 +145,6 @@ L:
             If Dir(strTempBackUPPath) = "" Then
                 My.Computer.FileSystem.CreateDirectory(strTempBackUPPath)
             End If
-            strTempBackUPPath = strTempBackUPPath
             ' CopyFile without overwrite throws if the target exists, so any earlier temporary
             ' copy is deleted first.
             If My.Computer.FileSystem.FileExists(strTempBackUPPath & "\GalreRen XBRL 2012.Bak") Then
