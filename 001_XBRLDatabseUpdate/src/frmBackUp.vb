@@ -99,7 +99,7 @@ CheckConnection:
         ' Zero means no timeout, so a long backup is not cut off.
         sqlCmdTPForms.CommandTimeout = 0
         sqlCmdTPForms.ExecuteNonQuery()
-        MsgBox("Backup & Restore Manager has successfully backed up database to folder" & vbCrLf & BackUpPath.ToString, MsgBoxStyle.Information)
+        MsgBox("Backup & Restore Manager has successfully backed up database to folder" & vbCrLf & BackUpPath, MsgBoxStyle.Information)
 MsgGoto:
         If cnTpForms.State = ConnectionState.Open Then
             cnTpForms.Close()
