@@ -79,7 +79,7 @@ Partial Module DBPatches
                 ' The name is recorded only for the normal database, so a later switch to master
                 ' leaves XBRLDBName unchanged.
                 If ConnectToBackDatabase = False Then
-                    XBRLDBName = cnTpForms.Database.ToString()
+                    XBRLDBName = cnTpForms.Database
                 End If
                 If String.IsNullOrEmpty(XBRLDBName) Then XBRLDBName = "GalreRen XBRL 2012"
 
