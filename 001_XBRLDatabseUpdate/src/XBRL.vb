@@ -1001,9 +1001,7 @@ Module XBRL
       If Not File.Exists(Application.StartupPath & "\" & "Taxonomy2015.sql") Then
       Exit Sub
       Else
-      Dim strJobFileName As String
-      strJobFileName = Application.StartupPath & "\" & "Taxonomy2015.sql"
-      Dim strJobFileInfo As FileInfo = New FileInfo(strJobFileName)
+      Dim strJobFileInfo As FileInfo = New FileInfo(Application.StartupPath & "\" & "Taxonomy2015.sql")
 
       'Open file and read script.
       Dim strJobScript As String = File.ReadAllText(strJobFileInfo.FullName)
@@ -1033,9 +1031,7 @@ Module XBRL
     If Not File.Exists(Application.StartupPath & "\" & "Taxonomy2016.sql") Then
       Exit Sub
     Else
-      Dim strJobFileName As String
-      strJobFileName = Application.StartupPath & "\" & "Taxonomy2016.sql"
-      Dim strJobFileInfo As FileInfo = New FileInfo(strJobFileName)
+      Dim strJobFileInfo As FileInfo = New FileInfo(Application.StartupPath & "\" & "Taxonomy2016.sql")
 
       'Open file and read script.
       Dim strJobScript As String = File.ReadAllText(strJobFileInfo.FullName)
