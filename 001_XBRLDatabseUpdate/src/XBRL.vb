@@ -1001,10 +1001,10 @@ Module XBRL
       If Not File.Exists(Application.StartupPath & "\" & "Taxonomy2015.sql") Then
       Exit Sub
       Else
-      Dim strJobFileInfo As FileInfo = New FileInfo(Application.StartupPath & "\" & "Taxonomy2015.sql")
+      Dim JobFileInfo As FileInfo = New FileInfo(Application.StartupPath & "\" & "Taxonomy2015.sql")
 
       'Open file and read script.
-      Dim strJobScript As String = File.ReadAllText(strJobFileInfo.FullName)
+      Dim strJobScript As String = File.ReadAllText(JobFileInfo.FullName)
       DBUpdateCommand = New SqlCommand(strJobScript, cnTpForms)
       DBUpdateCommand.CommandTimeout = 0
       ' No transaction is opened here. A syntax error anywhere in the file stops the batch before
@@ -1031,10 +1031,10 @@ Module XBRL
     If Not File.Exists(Application.StartupPath & "\" & "Taxonomy2016.sql") Then
       Exit Sub
     Else
-      Dim strJobFileInfo As FileInfo = New FileInfo(Application.StartupPath & "\" & "Taxonomy2016.sql")
+      Dim JobFileInfo As FileInfo = New FileInfo(Application.StartupPath & "\" & "Taxonomy2016.sql")
 
       'Open file and read script.
-      Dim strJobScript As String = File.ReadAllText(strJobFileInfo.FullName)
+      Dim strJobScript As String = File.ReadAllText(JobFileInfo.FullName)
       DBUpdateCommand = New SqlCommand(strJobScript, cnTpForms)
       DBUpdateCommand.CommandTimeout = 0
       DBUpdateCommand.ExecuteNonQuery()
