@@ -41,7 +41,7 @@ Public Class frmDatabsePatch
                 ConnectToDatabase()
                 CreateTableDatabaseVersion()
 
-                Dim Cmd As SqlCommand = New SqlCommand
+                Dim Cmd As SqlCommand
 
                 strSQL = "Select * From [DatabaseVersion]"
 
