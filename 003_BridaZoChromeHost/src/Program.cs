@@ -143,7 +143,7 @@ namespace BridaZo.Chrome.Host
             var xmlDoc = InData["xmlDoc"]?.Value<string>() ?? "";
 
             var B64Data = InData["b64Data"]?.Value<string>() ?? "";
-            bool UseOAEPPadding = InData["useOAEPPadding"]?.Value<bool?>() ?? false; ;
+            bool UseOAEPPadding = InData["useOAEPPadding"]?.Value<bool?>() ?? false;
             nonce = InData["nonce"]?.Value<string>() ?? "";
 
             if (String.IsNullOrEmpty(hashAlgorithm))
