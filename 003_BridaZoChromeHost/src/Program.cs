@@ -319,13 +319,10 @@ namespace BridaZo.Chrome.Host
                 SelCertResp selCert = ShowOrSelectCert.SelCertByThumbPrintOrShowUI(CertThumbPrint);
                 if (selCert.IsSuccess)
                 {
-                    byte[] cert_raw_data = selCert.SelCertficate.RawData;
-
-                    Org.BouncyCastle.X509.X509Certificate[] clientCerts = new Org.BouncyCastle.X509.X509Certificate[] { BCX509CertParser.ReadCertificate(cert_raw_data) };
+                    Org.BouncyCastle.X509.X509Certificate[] clientCerts = new Org.BouncyCastle.X509.X509Certificate[] { BCX509CertParser.ReadCertificate(selCert.SelCertficate.RawData) };
                     PdfPKCS7 pKCS7 = new PdfPKCS7(clientCerts,hashAlgorithm);
                     Asn1Set asn1Set = pKCS7.GetAuthenticatedAttributeSet(MsgDigest);
-                    byte[] MsgDigest2 = asn1Set.GetEncoded("DER");
-                    byte[] signedHash = CertUtils.Sign(MsgDigest2, selCert.SelCertficate, hashAlgorithm);
+                    byte[] signedHash = CertUtils.Sign(asn1Set.GetEncoded("DER"), selCert.SelCertficate, hashAlgorithm);
 
                     signature = Convert.ToBase64String(pKCS7.GetEncodedPKCS7(signedHash, MsgDigest, "1.2.840.113549.1.1.1"));
                     IsSuccess = true;
