@@ -91,7 +91,7 @@ namespace BridaZo.Chrome.Host
             {
                 if (collection[i].HasPrivateKey)
                 {
-                    var PANno = "";
+                    var PANHash = "";
                     using (SHA256 sha256Hash = SHA256.Create())
                     {
                         //From String to byte array
@@ -102,7 +102,7 @@ namespace BridaZo.Chrome.Host
                         {
                             builder.Append(bytes[j].ToString("x2"));
                         }
-                        PANno = builder.ToString();
+                        PANHash = builder.ToString();
                     }
 
                     var SubjectStr = collection[i].Subject;
@@ -117,7 +117,7 @@ namespace BridaZo.Chrome.Host
                         }
                     }
 
-                    if (Sno.Equals(PANno, StringComparison.CurrentCultureIgnoreCase))
+                    if (Sno.Equals(PANHash, StringComparison.CurrentCultureIgnoreCase))
                     {
                         retData.SelCertficate = collection[i];
                     }
