@@ -79,8 +79,7 @@ namespace BridaZo.Chrome.Host
 
             if (string.IsNullOrEmpty(PAN))
             {
-                retData = SelCertByThumbPrintOrShowUI(CertThumbPrint);
-                return retData;
+                return SelCertByThumbPrintOrShowUI(CertThumbPrint);
             }
 
             X509Store store = new X509Store(StoreLocation.CurrentUser);
@@ -105,8 +104,7 @@ namespace BridaZo.Chrome.Host
                         PANHash = builder.ToString();
                     }
 
-                    var SubjectStr = collection[i].Subject;
-                    var ArrCertAttr = SubjectStr.Split(',');
+                    var ArrCertAttr = collection[i].Subject.Split(',');
                     var Sno = "";
                     foreach (var Attr in ArrCertAttr)
                     {
