@@ -39,8 +39,7 @@ Public Class frmBackUp
                 ' The column must be named "Path" because the load code reads Rows(0)("Path").
                 ' btnChangeBackUpPath_Click expects this table at index 0.
                 Dim dtApplicationSetting As New DataTable("BackUpPath")
-                Dim dc As New DataColumn("Path")
-                dtApplicationSetting.Columns.Add(dc)
+                dtApplicationSetting.Columns.Add(New DataColumn("Path"))
                 Dim dr As DataRow
                 dr = dtApplicationSetting.NewRow
                 dr(0) = BackUpPath
