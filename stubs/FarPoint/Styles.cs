@@ -172,8 +172,8 @@ namespace FarPoint.Win.Spread
     public class ActiveSheetChangingEventArgs : EventArgs
     {
         internal ActiveSheetChangingEventArgs(int activeSheetIndex, int newActiveSheetIndex)
-        { ActivateSheetIndex = activeSheetIndex; NewActiveSheetIndex = newActiveSheetIndex; }
-        internal readonly int ActivateSheetIndex, NewActiveSheetIndex;
+        { ActiveSheetIndex = activeSheetIndex; NewActiveSheetIndex = newActiveSheetIndex; }
+        internal readonly int ActiveSheetIndex, NewActiveSheetIndex;
     }
 
     public delegate void CellClickEventHandler(object sender, CellClickEventArgs e);
