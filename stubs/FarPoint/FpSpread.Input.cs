@@ -74,8 +74,7 @@ namespace FarPoint.Win.Spread
             switch (hit)
             {
                 case Hit.Cell:
-                    var ce = new CellClickEventArgs(row, col, e.Button, false, false);
-                    CellClick?.Invoke(this, ce);
+                    CellClick?.Invoke(this, new CellClickEventArgs(row, col, e.Button, false, false));
                     if (e.Button != MouseButtons.Left && s.IsSelected(row, col)) return;
                     bool wasActive = row == s.ActiveRowIndex && col == s.ActiveColumnIndex;
                     MoveTo(row, col, (ModifierKeys & Keys.Shift) != 0);

@@ -89,8 +89,7 @@ namespace FarPoint.Win.Spread
             set
             {
                 if (value == activeSheetIndex || value < 0 || value >= sheets.Count) return;
-                var e = new ActiveSheetChangingEventArgs(activeSheetIndex, value);
-                ActiveSheetChanging?.Invoke(this, e);
+                ActiveSheetChanging?.Invoke(this, new ActiveSheetChangingEventArgs(activeSheetIndex, value));
                 EndEdit(true);
                 activeSheetIndex = value;
                 topRow = leftCol = 0;
