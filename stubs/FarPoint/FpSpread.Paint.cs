@@ -220,10 +220,8 @@ namespace FarPoint.Win.Spread
                 g.SetClip(Rectangle.FromLTRB(colsBand.Start, inner.Top, inner.Right, inner.Top + headerH));
                 var hcover = SpanCover(s.HeaderData, s.HeaderRowAxis.Count, s.ColumnCount);
                 var hp = new HashSet<long>();
-                int y = inner.Top;
                 for (int hr = 0; hr < s.HeaderRowAxis.Count; hr++)
                 {
-                    int hh = (int)s.HeaderRowAxis.SizeOf(hr);
                     for (int ci = 0; ci < colsBand.Index.Count; ci++)
                     {
                         int r = hr, c = colsBand.Index[ci];
@@ -239,7 +237,6 @@ namespace FarPoint.Win.Spread
                         bool sel = s.ActiveColumnIndex >= c && s.ActiveColumnIndex < c + (d?.ColumnSpan ?? 1);
                         PaintHeader(g, new Rectangle(x, yy, w, h), s.HeaderText(r, c), d, hdrBack, sel && Focused);
                     }
-                    y += hh;
                 }
             }
 
