@@ -330,12 +330,12 @@ namespace FarPoint.Win.Spread
 
             if (type is ButtonCellType bt)
             {
-                var br2 = Rectangle.Inflate(rc, -1, -1);
-                using (var b = new SolidBrush(bt.ButtonColor.IsEmpty ? SystemColors.Control : bt.ButtonColor)) g.FillRectangle(b, br2);
-                ControlPaint.DrawBorder3D(g, br2, Border3DStyle.Raised);
+                var buttonRect = Rectangle.Inflate(rc, -1, -1);
+                using (var b = new SolidBrush(bt.ButtonColor.IsEmpty ? SystemColors.Control : bt.ButtonColor)) g.FillRectangle(b, buttonRect);
+                ControlPaint.DrawBorder3D(g, buttonRect, Border3DStyle.Raised);
                 using (var sf = Format(CellHorizontalAlignment.Center, CellVerticalAlignment.Center, false))
                 using (var b = new SolidBrush(bt.TextColor.IsEmpty ? SystemColors.ControlText : bt.TextColor))
-                    g.DrawString(bt.Text ?? "", font, b, br2, sf);
+                    g.DrawString(bt.Text ?? "", font, b, buttonRect, sf);
             }
             else if (type is CheckBoxCellType)
             {
