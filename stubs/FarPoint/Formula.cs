@@ -358,7 +358,7 @@ namespace FarPoint.Win.Spread
                     if (I < S.Length && S[I] == ')') { I++; return f; }
                     for (;;)
                     {
-                        f.Args.Add(ParseRangeOrExpr());
+                        f.Args.Add(ParseExpr());
                         SkipWs();
                         if (I < S.Length && S[I] == ',') { I++; continue; }
                         Expect(')');
@@ -370,8 +370,6 @@ namespace FarPoint.Win.Spread
                 if (I < S.Length && S[I] == ':') { I++; SkipWs(); return new RangeExpr { A = r, B = ParseRef() }; }
                 return r;
             }
-
-            Expr ParseRangeOrExpr() => ParseExpr();
 
             void Expect(char c)
             {
