@@ -782,7 +782,7 @@ namespace SqlServerStandIn
                 if (File.Exists(target)) File.Delete(target);
                 Exec1(src, "VACUUM INTO " + TSql.Lit(target));
             }
-            w.Info(3014, $"BACKUP DATABASE successfully processed.");
+            w.Info(3014, "BACKUP DATABASE successfully processed.");
             Done(0, 0);
         }
 
