@@ -11,6 +11,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Runtime.InteropServices;
 using NPOI.HSSF.UserModel;
+using NPOI.SS;
 using NPOI.SS.UserModel;
 using NPOI.SS.Util;
 
@@ -225,8 +226,8 @@ namespace Microsoft.Office.Interop.Excel
             Inner = sheet;
         }
 
-        internal int MaxRows => Parent.Book is HSSFWorkbook ? 65536 : 1048576;
-        internal int MaxColumns => Parent.Book is HSSFWorkbook ? 256 : 16384;
+        internal int MaxRows => Parent.Book is HSSFWorkbook ? SpreadsheetVersion.EXCEL97.MaxRows : SpreadsheetVersion.EXCEL2007.MaxRows;
+        internal int MaxColumns => Parent.Book is HSSFWorkbook ? SpreadsheetVersion.EXCEL97.MaxColumns : SpreadsheetVersion.EXCEL2007.MaxColumns;
 
         public string Name
         {
