@@ -22,7 +22,7 @@ Public Class DesignerFormTests
         DRALETIX.intCompanyID = 7
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         ' The label, mandatory and taxonomy tables the forms look elements up in, as the program loads them.
         TaxonomyTests.LoadTaxonomy()
     End Sub
