@@ -18,7 +18,7 @@ Public Class DirectorsReportTests
         DRALETIX.intCompanyID = 11
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         DRALETIX.dtMandatory = New DataTable : DRALETIX.dtMandatory.Columns.Add("ElementName")
         DRALETIX.dtLabelDefination = New DataTable : DRALETIX.dtLabelDefination.Columns.Add("ElementName") : DRALETIX.dtLabelDefination.Columns.Add("StandardLabel")
     End Sub
