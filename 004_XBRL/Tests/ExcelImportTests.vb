@@ -19,7 +19,7 @@ Public Class ExcelImportTests
              "CREATE TABLE [NotesChangesInAccountingPolicies] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         ' The label and taxonomy tables the import looks labels up in, as the program loads them.
         TaxonomyTests.LoadTaxonomy()
     End Sub
