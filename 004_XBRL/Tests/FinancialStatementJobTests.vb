@@ -19,7 +19,7 @@ Public Class FinancialStatementJobTests
         DRALETIX.intCompanyID = Company
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         TaxonomyTests.LoadTaxonomy()
     End Sub
 
