@@ -16,7 +16,7 @@ Public Class GridLayoutTests
         DRALETIX.intCompanyID = 18
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         ' The label, mandatory and taxonomy tables the forms look elements up in, empty.
         For Each dt In {DRALETIX.dtLabelDefination, DRALETIX.dtLabelDefinationCost, DRALETIX.dtMandatory, DRALETIX.dtMandatoryCost, DRALETIX.dtTaxonomyCost}
             For Each c In {"ElementName", "StandardLabel", "DataType"}
