@@ -38,7 +38,7 @@ Public Class ImportBackupTests
         TestSupport.Exec("INSERT INTO [CompanyInfo] (CompanyName, PAN) VALUES (@p0, @p1)", "Alpha Traders Private Limited", "AAACA1234A")
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         ' The label and mandatory tables the Balance Sheet names and marks its rows from, as the
         ' company index loads them (empty: the program ships no taxonomy rows).
         For Each c In {"ElementName", "StandardLabel"}
