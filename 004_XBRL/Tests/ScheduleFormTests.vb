@@ -15,7 +15,7 @@ Public Class ScheduleFormTests
         DRALETIX.intCompanyID = 9
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
     End Sub
 
     ' Opens a form, types a value into row 0 of column col, saves, closes; then opens a new form
