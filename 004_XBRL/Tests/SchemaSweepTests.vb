@@ -20,7 +20,7 @@ Public Class SchemaSweepTests
         DRALETIX.intCompanyID = 17
         DRALETIX.strFY = "2025-2026"
         DRALETIX.strPreviousYear = "2024-2025"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         ' The taxonomy, label and rule tables the forms look elements up in, as the company index
         ' loads them at the program's start.
         TaxonomyTests.LoadTaxonomy()
