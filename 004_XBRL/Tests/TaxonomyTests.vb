@@ -48,7 +48,7 @@ Public Class TaxonomyTests
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
         DRALETIX.strPreviousYear = "2024-2025"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
     End Sub
 
     ' Answers a window a click opens: a message box is noted and closed with its first button; a
