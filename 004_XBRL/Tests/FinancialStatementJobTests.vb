@@ -370,15 +370,15 @@ Public Class FinancialStatementJobTests
     <Test>
     Public Sub GenerateDialogDeleteLogRemovesAnotherPcsLock()
         Const Insert As String = "INSERT INTO ManageXBRLForms (CompanyID, FY, FormName, ComputerName, FormDescription) VALUES (@p0, '2024-2025', 'frmBalanceSheet', @p1, 'Balance Sheet')"
-        Const Own As String = "SELECT COUNT(*) FROM ManageXBRLForms WHERE ComputerName = @p0"
+        Const LocksOfPc As String = "SELECT COUNT(*) FROM ManageXBRLForms WHERE ComputerName = @p0"
         Exec(Insert, Company, "OTHERPC")
         Exec(Insert, Company, Environment.MachineName)
-        Dim mine = CInt(Exec(Own, Environment.MachineName))
+        Dim mine = CInt(Exec(LocksOfPc, Environment.MachineName))
         Dim f = Opened(Of frmGenerateInstanceDocument)()
         Assert.That(f.sprUserInfo_Sheet1.Cells(0, 1).Text, Iz.EqualTo("OTHERPC"))
         Assert.That(AnswerDialogs(Sub() f.DeleteLogToolStripMenuItem.PerformClick()), Iz.EqualTo({"Open Forms Logs Deleted for Selected Company."}))
-        Assert.That(CInt(Exec(Own, "OTHERPC")), Iz.EqualTo(0))
-        Assert.That(CInt(Exec(Own, Environment.MachineName)), Iz.EqualTo(mine))
+        Assert.That(CInt(Exec(LocksOfPc, "OTHERPC")), Iz.EqualTo(0))
+        Assert.That(CInt(Exec(LocksOfPc, Environment.MachineName)), Iz.EqualTo(mine))
         Assert.That(f.sprUserInfo_Sheet1.Cells(0, 1).Text, Iz.Empty)
         f.Close()
         MyProject.Forms.frmCompanyIndex = Nothing
