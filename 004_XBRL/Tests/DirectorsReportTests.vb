@@ -10,11 +10,11 @@ Public Class DirectorsReportTests
 
     <OneTimeSetUp>
     Public Sub FreshDatabase()
-        Const Keys As String = "ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType bit"
+        Const KeyColumns As String = "ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType bit"
         OpenFreshDatabase("DirectorsReportTests",
             "CREATE TABLE [ManageXBRLForms] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID nvarchar(50), FY nvarchar(50), FormName nvarchar(200), ComputerName nvarchar(200), FormDescription nvarchar(max))",
-            "CREATE TABLE [DisclosuresDirectorReport] (" & Keys & ", ElementName nvarchar(max), CYAmount nvarchar(max), FootNotesCY nvarchar(max))",
-            "CREATE TABLE [DisclosuresDirectorReport-DetailsOfDirectorsSigningBoardReport] (" & Keys & ", YearDetail nvarchar(50), FirstNameOfDirector nvarchar(max), MiddleNameOfDirector nvarchar(max), LastNameOfDirector nvarchar(max), DesignationOfDirector nvarchar(max), DirectorIdentificationNumberOfDirector nvarchar(max), DateOfSigningBoardReport nvarchar(max))")
+            "CREATE TABLE [DisclosuresDirectorReport] (" & KeyColumns & ", ElementName nvarchar(max), CYAmount nvarchar(max), FootNotesCY nvarchar(max))",
+            "CREATE TABLE [DisclosuresDirectorReport-DetailsOfDirectorsSigningBoardReport] (" & KeyColumns & ", YearDetail nvarchar(50), FirstNameOfDirector nvarchar(max), MiddleNameOfDirector nvarchar(max), LastNameOfDirector nvarchar(max), DesignationOfDirector nvarchar(max), DirectorIdentificationNumberOfDirector nvarchar(max), DateOfSigningBoardReport nvarchar(max))")
         DRALETIX.intCompanyID = 11
         DRALETIX.strFY = "2024-2025"
         DRALETIX.strPreviousYear = "2023-2024"
