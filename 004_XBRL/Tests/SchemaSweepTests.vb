@@ -35,7 +35,7 @@ Public Class SchemaSweepTests
             If p.Length <> 2 OrElse Not GetType(EventArgs).IsAssignableFrom(p(1).ParameterType) Then Continue For
             Dim il = m.GetMethodBody().GetILAsByteArray()
             For i = 0 To il.Length - 5
-                If il(i) <> &H28 AndAlso il(i) <> &H6F AndAlso il(i) <> &H73 Then Continue For
+                If il(i) <> Emit.OpCodes.Call.Value AndAlso il(i) <> Emit.OpCodes.Callvirt.Value AndAlso il(i) <> Emit.OpCodes.Newobj.Value Then Continue For
                 Dim t As Type = Nothing
                 Try
                     Dim target = m.Module.ResolveMethod(BitConverter.ToInt32(il, i + 1))
