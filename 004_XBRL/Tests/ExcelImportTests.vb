@@ -146,7 +146,7 @@ Public Class ExcelImportTests
     Public Sub WebBrowserRoundTripReturnsTheLoadedHtml()
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "Temp"))
         DRALETIX.lnDisclosure = 1
-        Dim convert = GetType(LicenseTool).Assembly.GetType("XBRL.ConvertToHTML").GetMethod("ConvertToHTML2", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim convert = GetType(ConvertToHTML).GetMethod("ConvertToHTML2", BindingFlags.NonPublic Or BindingFlags.Static)
         Dim html = CStr(convert.Invoke(Nothing, {"{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Going concern.\par}"}))
         Assert.That(html, Does.Contain("Going concern."))
         Assert.That(html, Iz.EqualTo(File.ReadAllText(Path.Combine(Windows.Forms.Application.StartupPath, "Temp", "TPDisclosureTemp1.htm"))))
