@@ -113,9 +113,9 @@ Public Class TaxonomyTests
         End Try
         Assert.That(seen.Last(), Does.Contain("Created Successfully"))
         Assert.That(seen.Where(Function(s) s.Contains("Index was outside")), Iz.Empty)
-        Dim x = IO.File.ReadAllText(file)
-        StringAssert.Contains("contextRef=""I2026"" unitRef=""INR"">1234567</in-gaap:MoneyReceivedAgainstShareWarrants>", x)
-        StringAssert.Contains("contextRef=""I2025"" unitRef=""INR"">7654321</in-gaap:MoneyReceivedAgainstShareWarrants>", x)
+        Dim text = IO.File.ReadAllText(file)
+        StringAssert.Contains("contextRef=""I2026"" unitRef=""INR"">1234567</in-gaap:MoneyReceivedAgainstShareWarrants>", text)
+        StringAssert.Contains("contextRef=""I2025"" unitRef=""INR"">7654321</in-gaap:MoneyReceivedAgainstShareWarrants>", text)
     End Sub
 
     ' Tools > Find Schedule Name from Element shows the schedule of the element typed.
