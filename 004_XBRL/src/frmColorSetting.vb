@@ -16,9 +16,9 @@ Public Class frmColorSetting
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' The raw text is saved as typed, while the globals hold its Val result.
-        AddUpdateApplicationSetting("Red", txtRed.Text.ToString)
-        AddUpdateApplicationSetting("Green", txtGreen.Text.ToString)
-        AddUpdateApplicationSetting("Blue", txtBlue.Text.ToString)
+        AddUpdateApplicationSetting("Red", txtRed.Text)
+        AddUpdateApplicationSetting("Green", txtGreen.Text)
+        AddUpdateApplicationSetting("Blue", txtBlue.Text)
         intRed = Val(txtRed.Text)
         intGreen = Val(txtGreen.Text)
         intBlue = Val(txtBlue.Text)
@@ -57,9 +57,9 @@ Public Class frmColorSetting
         txtRed.Text = "235"
         txtGreen.Text = "228"
         txtBlue.Text = "255"
-        AddUpdateApplicationSetting("Red", txtRed.Text.ToString)
-        AddUpdateApplicationSetting("Green", txtGreen.Text.ToString)
-        AddUpdateApplicationSetting("Blue", txtBlue.Text.ToString)
+        AddUpdateApplicationSetting("Red", txtRed.Text)
+        AddUpdateApplicationSetting("Green", txtGreen.Text)
+        AddUpdateApplicationSetting("Blue", txtBlue.Text)
         intRed = Val(txtRed.Text)
         intGreen = Val(txtGreen.Text)
         intBlue = Val(txtBlue.Text)
