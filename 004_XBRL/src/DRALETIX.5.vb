@@ -299,37 +299,37 @@ L1:
                 If DRALETIX.strFY >= "FY14" Then
                     'condition for  NotesReservesAndSurplusFY12 table
                     If TableNameToSave = "[Notes ResurveAndSurplus - ChangesInReserveFY12]" And i < 27 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for  NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12 table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfGoodsPurchasedFY12  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfGoodsPurchasedFY12" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfWorkInProgressFY12  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfWorkInProgressFY12" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
@@ -343,19 +343,19 @@ L1:
                         End If
                         'condition for NotesOtherProvisionDiscloserFY12  table
                     ElseIf TableNameToSave = "NotesOtherProvisionDiscloserFY12" And i < 9 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesOtherProvisionContingentLiabilitiesFY12  table
                     ElseIf TableNameToSave = "NotesOtherProvisionContingentLiabilitiesFY12" And i < 34 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for DisclosureOfNumberAndWeightedAverageExerciseFY12  table
                     ElseIf TableNameToSave = "DisclosureOfNumberAndWeightedAverageExerciseFY12" And i < 7 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
@@ -387,37 +387,37 @@ L1:
                 Else
                     'condition for  NotesReservesAndSurplusFY11 table
                     If TableNameToSave = "NotesReservesAndSurplusFY11" And i < 27 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for  NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY11 table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY11" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfGoodsPurchasedFY11  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfGoodsPurchasedFY11" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfWorkInProgressFY11  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfWorkInProgressFY11" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY11  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY11" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY11  table
                     ElseIf TableNameToSave = "NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY11" And i < 20 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
@@ -429,19 +429,19 @@ L1:
                         End If
                         'condition for NotesOtherProvisionDiscloserFY11  table
                     ElseIf TableNameToSave = "NotesOtherProvisionDiscloserFY11" And i < 9 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for NotesOtherProvisionContingentLiabilitiesFY11  table
                     ElseIf TableNameToSave = "NotesOtherProvisionContingentLiabilitiesFY11" And i < 34 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
                         'condition for DisclosureOfNumberAndWeightedAverageExerciseFY11  table
                     ElseIf TableNameToSave = "DisclosureOfNumberAndWeightedAverageExerciseFY11" And i < 7 And CStr(Spread.Cells.Item(RowCount, 0).Tag) <> Nothing Then
-                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).ToString().Trim() <> NewRow.Item("MemberName").ToString() Then
+                        If CStr(Spread.Cells.Item(RowCount, 0).Tag).Trim() <> NewRow.Item("MemberName").ToString() Then
                             RowCount += 1
                             Continue While
                         End If
