@@ -417,7 +417,7 @@ Partial Module DRALETIX
                         StrSql = "Select NoOfEquityShare,NoOfPreferenceShare From DetailsOfClassesOfShareCapitalFY12 where CompanyID = @CompanyID and YearDetail = @YearDetail"
                         cmdNoOfEquityPrefer = New SqlCommand(StrSql, cnDraleTix)
                         cmdNoOfEquityPrefer.Parameters.AddWithValue("@CompanyID", intCompanyID)
-                        cmdNoOfEquityPrefer.Parameters.AddWithValue("@YearDetail", strYearDetail.ToString)
+                        cmdNoOfEquityPrefer.Parameters.AddWithValue("@YearDetail", strYearDetail)
                         rsNoOfEquityPrefer = cmdNoOfEquityPrefer.ExecuteReader
                         ' Only the first matching row is read. With no row, the two counts stay
                         ' blank.
