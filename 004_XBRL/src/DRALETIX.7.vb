@@ -475,42 +475,42 @@ Partial Module DRALETIX
                         ' InvalidOperationException on a closed connection.
                         StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12] Where FY = @FY And CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And ReportType =" & intNatureOfReport.ToString
 
-                        Dim cmdSave22 As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-                        cmdSave22.Parameters.AddWithValue("@FY", If(strFY, ""))
-                        cmdSave22.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
-                        Dim rtl12 As SqlClient.SqlDataReader = cmdSave22.ExecuteReader
+                        Dim cmdBorrowingCY As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+                        cmdBorrowingCY.Parameters.AddWithValue("@FY", If(strFY, ""))
+                        cmdBorrowingCY.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+                        Dim rdrCurrentYear As SqlClient.SqlDataReader = cmdBorrowingCY.ExecuteReader
                         Dim ClasficaionAxis As String = ""
                         ' This loop only asks whether any current-year borrowing detail row has a
                         ' ClassificationOfBorrowingsAxis value. The first non-empty value ends the
                         ' search. If every row is blank or DBNull, or there are no rows,
                         ' ClasficaionAxis stays an empty string. That empty-or-not result chooses
                         ' which bonds test runs below.
-                        While rtl12.Read
+                        While rdrCurrentYear.Read
                             ' DBNull is turned into an empty string before the test, so a NULL
                             ' axis counts the same as a blank one.
-                            ClasficaionAxis = IIf(IsDBNull(rtl12("ClassificationOfBorrowingsAxis")), "", rtl12("ClassificationOfBorrowingsAxis"))
+                            ClasficaionAxis = IIf(IsDBNull(rdrCurrentYear("ClassificationOfBorrowingsAxis")), "", rdrCurrentYear("ClassificationOfBorrowingsAxis"))
                             If ClasficaionAxis <> "" Then
                                 ' The reader is closed before the jump because the next
                                 ' ExecuteReader runs on the same cnDraleTix. A SqlConnection allows
                                 ' only one open data reader at a time unless Multiple Active
                                 ' Result Sets is enabled in the connection string, so jumping with
                                 ' this reader open would make that call throw.
-                                rtl12.Close()
+                                rdrCurrentYear.Close()
                                 GoTo Change
                             End If
                         End While
                         ' This line is reached only when no row had an axis value, so it is the
                         ' single close on that path. The GoTo path has already closed the reader
                         ' before jumping.
-                        rtl12.Close()
+                        rdrCurrentYear.Close()
 ' Both paths arrive here with the borrowing reader closed. The bonds query uses the same company,
 ' report type and year filter as the borrowing query, so the two tables are compared for the same
 ' filing.
 Change: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebenturesFY12] Where FY = @FY And CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And ReportType =" & intNatureOfReport.ToString
-                        Dim cmdSave223 As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-                        cmdSave223.Parameters.AddWithValue("@FY", If(strFY, ""))
-                        cmdSave223.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
-                        rtl12 = cmdSave223.ExecuteReader
+                        Dim cmdBondsCY As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+                        cmdBondsCY.Parameters.AddWithValue("@FY", If(strFY, ""))
+                        cmdBondsCY.Parameters.AddWithValue("@YearDetail", If(strFY, ""))
+                        rdrCurrentYear = cmdBondsCY.ExecuteReader
                         ' The two branches apply opposite tests to the bonds table. With no
                         ' classification axis on any borrowing row, the presence of any bonds or
                         ' debentures row is reported. With an axis present, an empty bonds table
@@ -520,7 +520,7 @@ Change: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDeben
                         If ClasficaionAxis = "" Then
                             ' Read returns True as soon as one row exists, so a single bond row is
                             ' enough to raise the entry. The row's contents are never examined.
-                            If rtl12.Read Then
+                            If rdrCurrentYear.Read Then
 
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -536,7 +536,7 @@ Change: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDeben
                             ' HasRows tells whether the result set holds any row without advancing
                             ' the reader. It answers the same question as the Read test in the
                             ' other branch.
-                            If Not rtl12.HasRows Then
+                            If Not rdrCurrentYear.HasRows Then
 
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -552,40 +552,40 @@ Change: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDeben
                         ' This close must happen before the previous-year reader is opened on the
                         ' same connection, because a connection allows only one open reader at a
                         ' time.
-                        rtl12.Close()
+                        rdrCurrentYear.Close()
                         ' The previous-year pass repeats the same two-table check. YearDetail
                         ' takes strPreviousYear while FY stays strFY, so previous-year detail rows
                         ' are looked up under the current filing's FY value.
                         StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12] Where FY = @FY And CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And ReportType =" & intNatureOfReport.ToString
 
-                        Dim cmdSave212 As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-                        cmdSave212.Parameters.AddWithValue("@FY", If(strFY, ""))
-                        cmdSave212.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
-                        Dim rtl112 As SqlClient.SqlDataReader = cmdSave212.ExecuteReader
+                        Dim cmdBorrowingPY As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+                        cmdBorrowingPY.Parameters.AddWithValue("@FY", If(strFY, ""))
+                        cmdBorrowingPY.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+                        Dim rdrPreviousYear As SqlClient.SqlDataReader = cmdBorrowingPY.ExecuteReader
                         ' This reset is required. After the current-year pass, ClasficaionAxis can
                         ' still hold a non-empty value. If no previous-year row had an axis, that
                         ' leftover value would still send the previous-year test down the "axis
                         ' present" branch.
                         ClasficaionAxis = ""
-                        While rtl112.Read
-                            ClasficaionAxis = IIf(IsDBNull(rtl112("ClassificationOfBorrowingsAxis")), "", rtl112("ClassificationOfBorrowingsAxis"))
+                        While rdrPreviousYear.Read
+                            ClasficaionAxis = IIf(IsDBNull(rdrPreviousYear("ClassificationOfBorrowingsAxis")), "", rdrPreviousYear("ClassificationOfBorrowingsAxis"))
                             If ClasficaionAxis <> "" Then
                                 ' Closed before the jump for the same one-reader-per-connection
                                 ' reason as in the current-year pass.
-                                rtl112.Close()
+                                rdrPreviousYear.Close()
                                 GoTo Change1
                             End If
                         End While
-                        rtl112.Close()
+                        rdrPreviousYear.Close()
 Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebenturesFY12] Where FY = @FY And CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And ReportType =" & intNatureOfReport.ToString
-                        Dim cmdSave213 As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-                        cmdSave213.Parameters.AddWithValue("@FY", If(strFY, ""))
-                        cmdSave213.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
-                        ' rtl112 is reassigned to the bonds reader here. The borrowing reader it
+                        Dim cmdBondsPY As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+                        cmdBondsPY.Parameters.AddWithValue("@FY", If(strFY, ""))
+                        cmdBondsPY.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+                        ' rdrPreviousYear is reassigned to the bonds reader here. The borrowing reader it
                         ' held earlier has already been closed on both paths.
-                        rtl112 = cmdSave213.ExecuteReader
+                        rdrPreviousYear = cmdBondsPY.ExecuteReader
                         If ClasficaionAxis = "" Then
-                            If rtl112.Read Then
+                            If rdrPreviousYear.Read Then
 
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -598,7 +598,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                                 ValidationRow = ValidationRow + 1
                             End If
                         Else
-                            If Not rtl112.HasRows Then
+                            If Not rdrPreviousYear.HasRows Then
 
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -611,7 +611,7 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                                 ValidationRow = ValidationRow + 1
                             End If
                         End If
-                        rtl112.Close()
+                        rdrPreviousYear.Close()
                     Case "IncreaseDecreaseInCashAndCashEquivalents"
                         If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                             frmValidation.sprvalidation_Sheet1.RowCount += 1
