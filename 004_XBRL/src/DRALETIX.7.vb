@@ -469,8 +469,6 @@ Partial Module DRALETIX
                             ValidationRow = ValidationRow + 1
                         End If
                     Case "DetailsOfBondsOrDebenturesTable"
-                        Dim Advances1 As New SqlClient.SqlCommand
-
                         ' ExecuteReader needs cnDraleTix to be open at this point; SqlCommand throws
                         ' InvalidOperationException on a closed connection.
                         StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12] Where FY = @FY And CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And ReportType =" & intNatureOfReport.ToString
