@@ -13,7 +13,6 @@ Partial Module DRALETIX
         Dim TableLabel As String
         Dim i, j As Integer
         Dim IndividualValidation As String
-        Dim strText As String
         Dim strElementName As String
         Dim NoofEquity As String
         Dim NoofPreference As String
