@@ -250,7 +250,6 @@ L1:
     End Sub
     Private Sub sprProductOrActivityGroup_Advance(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprProductOrActivityGroup.Advance
 
-        Dim i As Short
         Dim j As Short
 
         If e.AdvanceNext Then
