@@ -246,9 +246,9 @@ L1:
     Private Sub LoadDataFromOtherForm(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal introw As Integer)
         On Error GoTo L1
 
-        Dim cs As DataSet = New DataSet
-        Dim dtCashTable As DataTable = New DataTable
-        Dim dtrowCashRowRow As DataRow
+        Dim dsSource As DataSet = New DataSet
+        Dim dtSource As DataTable = New DataTable
+        Dim drSource As DataRow
 
         ' Cleared first, so an empty result or an error before the end leaves the fill-from label
         ' hidden.
@@ -263,22 +263,22 @@ L1:
         ' Order by ID keeps the member columns in a stable order from one load to the next.
         StrSql = "Select * From [" & TableNameToSave & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString & " Order by ID"
 
-        Dim cscom As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        Dim daSource As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         ' @YearDetail takes the year passed in, while @FY always takes the current filing year.
-        cscom.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FY, ""))
-        cscom.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        cscom.Fill(cs, TableNameToSave)
-        dtCashTable = cs.Tables(TableNameToSave)
+        daSource.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FY, ""))
+        daSource.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daSource.Fill(dsSource, TableNameToSave)
+        dtSource = dsSource.Tables(TableNameToSave)
         Dim introwCopy As Integer = 0
         Dim ElementNameCopy As String
         Dim introwvalidation2 As Int16
         Dim introw2 As Integer
-        If dtCashTable.Rows.Count > 0 Then
+        If dtSource.Rows.Count > 0 Then
             ' Each database row fills one grid column, starting at column introw. For example, 3
             ' rows with introw = 1 fill columns 1, 2 and 3. introw is ByVal, so the caller's value
             ' is unchanged.
-            While introwCopy <= dtCashTable.Rows.Count - 1
-                dtrowCashRowRow = dtCashTable.Rows(introwCopy)
+            While introwCopy <= dtSource.Rows.Count - 1
+                drSource = dtSource.Rows(introwCopy)
                 ' Adds a column when the rows run past the grid. The new column copies column 1's
                 ' cell setup, width and label, and its text is blanked.
                 If introw > Spread.ColumnCount - 1 Then
@@ -301,11 +301,11 @@ L1:
                         ' quantity elements are copied; every other row keeps what it had.
                         If TypeOf Spread.Cells(introw2, introw).CellType Is FarPoint.Win.Spread.CellType.RichTextCellType Then
                             If ElementNameCopy = "NameOfManufacturedProduct" Or ElementNameCopy = "CETACodeOfManufacturedProduct" Or ElementNameCopy = "SubheadingOfCETACode" Or ElementNameCopy = "UnitOfMeasurementForManufacturedProduct" Or ElementNameCopy = "ActualProductionQuantity" Or ElementNameCopy = "ChangeInStockOfFinishedGoods" Or ElementNameCopy = "FinishedGoodsPurchased" Then
-                                Spread.Cells(introw2, introw).Value = IIf(IsDBNull(dtrowCashRowRow(ElementNameCopy)), "", dtrowCashRowRow(ElementNameCopy))
+                                Spread.Cells(introw2, introw).Value = IIf(IsDBNull(drSource(ElementNameCopy)), "", drSource(ElementNameCopy))
                             End If
                         Else
                             If ElementNameCopy = "NameOfManufacturedProduct" Or ElementNameCopy = "CETACodeOfManufacturedProduct" Or ElementNameCopy = "SubheadingOfCETACode" Or ElementNameCopy = "UnitOfMeasurementForManufacturedProduct" Or ElementNameCopy = "ActualProductionQuantity" Or ElementNameCopy = "ChangeInStockOfFinishedGoods" Or ElementNameCopy = "FinishedGoodsPurchased" Then
-                                Spread.Cells(introw2, introw).Text = IIf(IsDBNull(dtrowCashRowRow(ElementNameCopy)), "", dtrowCashRowRow(ElementNameCopy))
+                                Spread.Cells(introw2, introw).Text = IIf(IsDBNull(drSource(ElementNameCopy)), "", drSource(ElementNameCopy))
                             End If
                         End If
                     End If
