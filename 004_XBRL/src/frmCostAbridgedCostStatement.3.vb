@@ -243,7 +243,7 @@ L1:
         Next
     End Sub
 
-    Private Sub LoadDataFromOtherForm(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal introw As Integer)
+    Private Sub LoadDataFromOtherForm(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal intCol As Integer)
         On Error GoTo L1
 
         Dim dsSource As DataSet = New DataSet
@@ -274,14 +274,14 @@ L1:
         Dim introwvalidation2 As Int16
         Dim introw2 As Integer
         If dtSource.Rows.Count > 0 Then
-            ' Each database row fills one grid column, starting at column introw. For example, 3
-            ' rows with introw = 1 fill columns 1, 2 and 3. introw is ByVal, so the caller's value
+            ' Each database row fills one grid column, starting at column intCol. For example, 3
+            ' rows with intCol = 1 fill columns 1, 2 and 3. intCol is ByVal, so the caller's value
             ' is unchanged.
             While introwCopy <= dtSource.Rows.Count - 1
                 drSource = dtSource.Rows(introwCopy)
                 ' Adds a column when the rows run past the grid. The new column copies column 1's
                 ' cell setup, width and label, and its text is blanked.
-                If introw > Spread.ColumnCount - 1 Then
+                If intCol > Spread.ColumnCount - 1 Then
                     Spread.ColumnCount = Spread.ColumnCount + 1
                     Spread.CopyRange(0, 1, 0, Spread.ColumnCount - 1, Spread.RowCount, 1, False)
                     Spread.Columns(Spread.ColumnCount - 1).Width = Spread.Columns(Spread.ColumnCount - 2).Width
@@ -294,24 +294,24 @@ L1:
                 ' Row 0 is never filled. Grey (224,224,224) cells and cells with the validation
                 ' highlight (192,192,255) are skipped.
                 For introw2 = 1 To Spread.RowCount - 1
-                    If Spread.Cells(introw2, introw).BackColor <> Color.FromArgb(224, 224, 224) AndAlso _
-                              Spread.Cells(introw2, introw).BackColor <> Color.FromArgb(192, 192, 255) Then
+                    If Spread.Cells(introw2, intCol).BackColor <> Color.FromArgb(224, 224, 224) AndAlso _
+                              Spread.Cells(introw2, intCol).BackColor <> Color.FromArgb(192, 192, 255) Then
                         ElementNameCopy = Spread.RowHeader.Rows(introw2).Tag.Trim
                         ' Rich-text cells take Value and other cells take Text. Only these seven
                         ' quantity elements are copied; every other row keeps what it had.
-                        If TypeOf Spread.Cells(introw2, introw).CellType Is FarPoint.Win.Spread.CellType.RichTextCellType Then
+                        If TypeOf Spread.Cells(introw2, intCol).CellType Is FarPoint.Win.Spread.CellType.RichTextCellType Then
                             If ElementNameCopy = "NameOfManufacturedProduct" Or ElementNameCopy = "CETACodeOfManufacturedProduct" Or ElementNameCopy = "SubheadingOfCETACode" Or ElementNameCopy = "UnitOfMeasurementForManufacturedProduct" Or ElementNameCopy = "ActualProductionQuantity" Or ElementNameCopy = "ChangeInStockOfFinishedGoods" Or ElementNameCopy = "FinishedGoodsPurchased" Then
-                                Spread.Cells(introw2, introw).Value = IIf(IsDBNull(drSource(ElementNameCopy)), "", drSource(ElementNameCopy))
+                                Spread.Cells(introw2, intCol).Value = IIf(IsDBNull(drSource(ElementNameCopy)), "", drSource(ElementNameCopy))
                             End If
                         Else
                             If ElementNameCopy = "NameOfManufacturedProduct" Or ElementNameCopy = "CETACodeOfManufacturedProduct" Or ElementNameCopy = "SubheadingOfCETACode" Or ElementNameCopy = "UnitOfMeasurementForManufacturedProduct" Or ElementNameCopy = "ActualProductionQuantity" Or ElementNameCopy = "ChangeInStockOfFinishedGoods" Or ElementNameCopy = "FinishedGoodsPurchased" Then
-                                Spread.Cells(introw2, introw).Text = IIf(IsDBNull(drSource(ElementNameCopy)), "", drSource(ElementNameCopy))
+                                Spread.Cells(introw2, intCol).Text = IIf(IsDBNull(drSource(ElementNameCopy)), "", drSource(ElementNameCopy))
                             End If
                         End If
                     End If
                 Next
                 introwCopy = introwCopy + 1
-                introw = introw + 1
+                intCol = intCol + 1
             End While
             blnLoadFromSave = True
         End If
@@ -319,7 +319,7 @@ L1:
 Exit_block:
         Exit Sub
 L1:
-        MessageBox.Show("Row- " & introw & " Col - " & introw2)
+        MessageBox.Show("Row- " & intCol & " Col - " & introw2)
 
         LogError(Err.Description, "LoadDataFromOtherForm")
         Resume Exit_block

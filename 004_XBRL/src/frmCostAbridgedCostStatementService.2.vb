@@ -256,7 +256,7 @@ EventErr:
         Next
     End Sub
 
-    Private Sub LoadDataFromOtherForm(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal introw As Integer)
+    Private Sub LoadDataFromOtherForm(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal intCol As Integer)
         On Error GoTo EventErr
         Dim DtIndirectTax As New DataSet
         Dim DTab As New DataTable
@@ -285,14 +285,14 @@ EventErr:
         If DTab.Rows.Count <= 0 Then Exit Sub
         i = 0
 
-        ' Each source row fills one grid column. introw is a column index that starts at the given
+        ' Each source row fills one grid column. intCol is a column index that starts at the given
         ' column and moves right once per row.
         While i <= DTab.Rows.Count - 1
             dr = DTab.Rows(i)
 
             ' When rows run past the last column, a new column copies the format, width and label
             ' of the column before it. Its text is then cleared so only formatting carries over.
-            If introw > Spread.ColumnCount - 1 Then
+            If intCol > Spread.ColumnCount - 1 Then
                 Spread.ColumnCount = Spread.ColumnCount + 1
                 Spread.CopyRange(0, Spread.ColumnCount - 2, 0, Spread.ColumnCount - 1, Spread.RowCount, 1, False)
                 Spread.Columns(Spread.ColumnCount - 1).Width = Spread.Columns(Spread.ColumnCount - 2).Width
@@ -304,12 +304,12 @@ EventErr:
             ' Row 0 is skipped. Grey (224,224,224) cells and cells in (192,192,255), the colour
             ' the validation button gives to a flagged row, are left as they are.
             For j = 1 To Spread.RowCount - 1
-                If Spread.Cells(j, introw).BackColor <> Color.FromArgb(224, 224, 224) AndAlso Spread.Cells(j, introw).BackColor <> Color.FromArgb(192, 192, 255) Then
+                If Spread.Cells(j, intCol).BackColor <> Color.FromArgb(224, 224, 224) AndAlso Spread.Cells(j, intCol).BackColor <> Color.FromArgb(192, 192, 255) Then
 
                     strMembers = Spread.RowHeader.Rows(j).Tag.Trim
                     ' Rich text cells take the value through Value; other cell types take it
                     ' through Text.
-                    If TypeOf Spread.Cells(j, introw).CellType Is FarPoint.Win.Spread.CellType.RichTextCellType Then
+                    If TypeOf Spread.Cells(j, intCol).CellType Is FarPoint.Win.Spread.CellType.RichTextCellType Then
                         ' Only these six quantity fields are copied from the source table. Every
                         ' other row keeps its current content, and DBNull becomes an empty string.
                         If strMembers = "NameOfService" Or
@@ -318,7 +318,7 @@ EventErr:
                             strMembers = "UnitOfMeasurementForService" Or
                             strMembers = "ActualServiceProvided" Or
                             strMembers = "ActualServiceRendered" Then
-                            Spread.Cells(j, introw).Value = IIf(IsDBNull(dr.Item(strMembers)), "", dr.Item(strMembers))
+                            Spread.Cells(j, intCol).Value = IIf(IsDBNull(dr.Item(strMembers)), "", dr.Item(strMembers))
                         End If
                     Else
                         If strMembers = "NameOfService" Or
@@ -327,21 +327,21 @@ EventErr:
                             strMembers = "UnitOfMeasurementForService" Or
                             strMembers = "ActualServiceProvided" Or
                             strMembers = "ActualServiceRendered" Then
-                            Spread.Cells(j, introw).Text = IIf(IsDBNull(dr.Item(strMembers)), "", dr.Item(strMembers))
+                            Spread.Cells(j, intCol).Text = IIf(IsDBNull(dr.Item(strMembers)), "", dr.Item(strMembers))
                         End If
                     End If
                 End If
             Next
             i = i + 1
-            introw = introw + 1
+            intCol = intCol + 1
         End While
         blnLoadFromSave = True
 EventExit:
         Exit Sub
 EventErr:
-        ' Shows the column (introw) and row (j) reached when the error was raised, before it is
+        ' Shows the column (intCol) and row (j) reached when the error was raised, before it is
         ' logged.
-        MessageBox.Show("Row- " & introw & " Col - " & j)
+        MessageBox.Show("Row- " & intCol & " Col - " & j)
         LogError(Err.Description, "LoadDataFromOtherForm")
         Resume EventExit
     End Sub
