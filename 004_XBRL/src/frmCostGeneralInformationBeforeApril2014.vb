@@ -58,35 +58,35 @@ Public Class frmCostGeneralInformationBeforeApril2014
         lblstatus.Location = New Point(0, lblstatus.Location.Y)
 
         Dim r, J1 As Integer
-        Dim stringlable As String
+        Dim strElementName As String
         Dim s As String = ""
         ' This must run before column 0's Text is replaced below. The raw label is kept in the
         ' cell Tag, and later handlers read Tag.Trim as the element name.
         For r = 0 To sprCostAuditor_Sheet1.NonEmptyRowCount - 1
             s = ""
-            stringlable = sprCostAuditor_Sheet1.Cells(r, 0).Text
+            strElementName = sprCostAuditor_Sheet1.Cells(r, 0).Text
             ' Counts leading spaces to keep the label's indent. For example, "
             ' CategoryOfCostAuditor" gives s = 5 spaces and the element "CategoryOfCostAuditor".
-            For J1 = 0 To stringlable.Length - 1
-                If stringlable.Substring(J1, 1) = " " Then
+            For J1 = 0 To strElementName.Length - 1
+                If strElementName.Substring(J1, 1) = " " Then
                     s = s & " "
                 Else
                     Exit For
                 End If
             Next
-            sprCostAuditor_Sheet1.Cells(r, 0).Tag = stringlable
-            If DRALETIX.strSearchedElement = stringlable.Trim Then
+            sprCostAuditor_Sheet1.Cells(r, 0).Tag = strElementName
+            If DRALETIX.strSearchedElement = strElementName.Trim Then
                 sprCostAuditor_Sheet1.Cells(r, 0).BackColor = Color.Yellow
             End If
             ' Monetary elements are drawn in maroon, which matches the maroon legend box beside
             ' Label2.
-            If dtTaxonomyCost.Select("ElementName='" & stringlable.Trim & "'").Length > 0 Then
-                If dtTaxonomyCost.Select("ElementName='" & stringlable.Trim & "'")(0).Item("DataType").ToString.ToLower = "xbrli:monetaryItemType".ToLower Then
+            If dtTaxonomyCost.Select("ElementName='" & strElementName.Trim & "'").Length > 0 Then
+                If dtTaxonomyCost.Select("ElementName='" & strElementName.Trim & "'")(0).Item("DataType").ToString.ToLower = "xbrli:monetaryItemType".ToLower Then
                     sprCostAuditor_Sheet1.Cells(r, 0).ForeColor = Color.Maroon
                 End If
             End If
-            sprCostAuditor_Sheet1.Cells(r, 0).Text = GetLabel(stringlable.Trim, s, True)
-            If dtMandatoryCost.Select("ElementName ='" & stringlable.Trim & "'").Length > 0 Then
+            sprCostAuditor_Sheet1.Cells(r, 0).Text = GetLabel(strElementName.Trim, s, True)
+            If dtMandatoryCost.Select("ElementName ='" & strElementName.Trim & "'").Length > 0 Then
                 sprCostAuditor_Sheet1.Cells(r, 0).Text = sprCostAuditor_Sheet1.Cells(r, 0).Text & " -  (Mandatory)"
             End If
         Next
