@@ -17,8 +17,8 @@ Partial Public Class frmCostAbridgedCostStatement
         Dim intcol As Integer
         Dim strtextvalue As String
         Dim strvalue As String
-        Dim intmagnifyrow As Integer
-        intmagnifyrow = -1
+        Dim intSearchedRowIndex As Integer
+        intSearchedRowIndex = -1
         strtextvalue = ""
         cboFY.Items.Clear()
         cboFY.Items.Add(strFY)
@@ -44,7 +44,7 @@ Partial Public Class frmCostAbridgedCostStatement
             'Code added for magnifying search element row
             If (strSearchedElement = strvalue.Trim) Then
                 sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(introw, 0).BackColor = Color.Yellow
-                intmagnifyrow = introw
+                intSearchedRowIndex = introw
             End If
             'Code added for data type Monetery
             If dtTaxonomyCost.Select("ElementName='" & strvalue.Trim & "'").Length > 0 Then
@@ -65,9 +65,9 @@ Partial Public Class frmCostAbridgedCostStatement
             lblSubsidies.Text = lblSubsidies.Text & " ( Consolidated )"
         End If
 
-        If intmagnifyrow <> -1 Then
+        If intSearchedRowIndex <> -1 Then
             ' Column 1 is the first value column; column 0 holds the labels.
-            sprTypeOfIndirectTaxesOfCompany_Sheet1.SetActiveCell(intmagnifyrow, 1)
+            sprTypeOfIndirectTaxesOfCompany_Sheet1.SetActiveCell(intSearchedRowIndex, 1)
         End If
 
 

@@ -24,8 +24,8 @@ Partial Public Class frmCostAbridgedCostStatementService
         cboFY.Items.Add(strFY)
         cboFY.Items.Add(strPreviousYear)
 
-        Dim intBlue1 As Integer
-        intBlue1 = -1
+        Dim intSearchedRowIndex As Integer
+        intSearchedRowIndex = -1
 
         For i = 0 To sprTypeOfIndirectTaxesOfCompany_Sheet1.NonEmptyRowCount - 1
             strSpaces = ""
@@ -43,11 +43,11 @@ Partial Public Class frmCostAbridgedCostStatementService
             ' replaced by the display label below. EnterCell reads the name back from Tag after
             ' Text no longer holds it.
             sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(i, 0).Tag = strItem
-            ' If several rows match, the last one wins. intBlue1 stays -1 when nothing matches, so
+            ' If several rows match, the last one wins. intSearchedRowIndex stays -1 when nothing matches, so
             ' no cell is made active.
             If strSearchedElement = strItem.Trim Then
                 sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells(i, 0).BackColor = Color.Yellow
-                intBlue1 = i
+                intSearchedRowIndex = i
             End If
 
             If dtTaxonomyCost.Select("ElementName='" & strItem.Trim & "'").Length > 0 Then
@@ -72,8 +72,8 @@ Partial Public Class frmCostAbridgedCostStatementService
             lblSubsidies.Text = lblSubsidies.Text & " ( Consolidated )"
         End If
 
-        If intBlue1 <> -1 Then
-            sprTypeOfIndirectTaxesOfCompany_Sheet1.SetActiveCell(intBlue1, 1)
+        If intSearchedRowIndex <> -1 Then
+            sprTypeOfIndirectTaxesOfCompany_Sheet1.SetActiveCell(intSearchedRowIndex, 1)
         End If
 
         ' When the form is already marked open elsewhere, this copy stays read-only (save and
