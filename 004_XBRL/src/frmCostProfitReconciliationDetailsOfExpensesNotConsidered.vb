@@ -240,8 +240,8 @@ L1:
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         Dim rdTemp As SqlDataReader
         Dim cmdTemp As New SqlCommand
-        Dim str1 As String
-        Dim str2 As String
+        Dim strExpenses As String
+        Dim strExpensesTotal As String
         Dim i As Integer
 
         ' Results are written from row 0, overwriting any earlier listing.
@@ -261,7 +261,7 @@ L1:
 
         ValidationRow = 0
 
-        str1 = ""
+        strExpenses = ""
 
         StrSql = "Select * From [Cost - ProfitReconciliation] Where FY = @FY And CompanyID = @CompanyID And ElementName = 'AmountOfExpensesnotConsideredInCostAccounts' " & " And ReportType = @ReportType"
 
@@ -273,12 +273,12 @@ L1:
 
         If rdTemp.Read Then
             ' The query always filters on strFY. The combo only picks CYAmount or PYAmount. If it
-            ' matches neither year, str1 stays empty and the check runs as if nothing was
+            ' matches neither year, strExpenses stays empty and the check runs as if nothing was
             ' reported.
             If Trim(cboFY.Text) = strFY Then
-                str1 = IIf(IsDBNull(rdTemp.Item("CYAmount")), "", rdTemp.Item("CYAmount"))
+                strExpenses = IIf(IsDBNull(rdTemp.Item("CYAmount")), "", rdTemp.Item("CYAmount"))
             ElseIf Trim(cboFY.Text) = strPreviousYear Then
-                str1 = IIf(IsDBNull(rdTemp.Item("PYAmount")), "", rdTemp.Item("PYAmount"))
+                strExpenses = IIf(IsDBNull(rdTemp.Item("PYAmount")), "", rdTemp.Item("PYAmount"))
             End If
         End If
 
@@ -289,7 +289,7 @@ L1:
         ' There are three outcomes. An amount is reported but the table is empty: the table rule
         ' is listed. An amount is reported but the rows sum to something else: the amount rule is
         ' listed. No amount is reported but the table has rows: the table rule is listed.
-        If str1 <> "" Then
+        If strExpenses <> "" Then
             If sprDetailsOfExpensesNotConsideredInCostAccounts_Sheet1.NonEmptyRowCount = 0 Then
                 ' The validation grid grows one row at a time, so ValidationRow always points at
                 ' an existing row.
@@ -305,19 +305,19 @@ L1:
                 ValidationRow += 1
             Else
                 ' Assigning 0 stores the text "0", the starting total.
-                str2 = 0
+                strExpensesTotal = 0
                 ' Only rows from 0 up to the last non-empty row are summed. Blank rows in between
                 ' still add their cell value.
                 For i = 0 To sprDetailsOfExpensesNotConsideredInCostAccounts_Sheet1.NonEmptyRowCount - 1
-                    ' str2 is a String, so each pass turns the running total back into text. Val
+                    ' strExpensesTotal is a String, so each pass turns the running total back into text. Val
                     ' reads it as a number for the next addition, e.g. "100.5" + 200 gives
                     ' "300.5".
-                    str2 = Val(str2) + (sprDetailsOfExpensesNotConsideredInCostAccounts_Sheet1.Cells(i, 1).Value)
+                    strExpensesTotal = Val(strExpensesTotal) + (sprDetailsOfExpensesNotConsideredInCostAccounts_Sheet1.Cells(i, 1).Value)
                 Next
 
                 ' The match is numeric and exact, with no tolerance. A reported 300.50 equals a
                 ' table total of "300.5", but 300.5 against 300.49 is listed as a mismatch.
-                If Val(str1) <> Val(str2) Then
+                If Val(strExpenses) <> Val(strExpensesTotal) Then
                     If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                         frmValidation.sprvalidation_Sheet1.RowCount += 1
                     End If
