@@ -17,7 +17,7 @@ Public Class Connect
 
     Shared Function Getsqlvalue(ByVal sql As String, Optional ByVal t As SqlTransaction = Nothing) As String
 
-        Dim fast As SqlDataReader
+        Dim reader As SqlDataReader
         Dim cmd As New SqlCommand
         '//
         '// This function will only be used for integer and single value from the databases
@@ -34,19 +34,19 @@ Public Class Connect
             cmd = New SqlCommand(sql, cnDraleTix, t)
         End If
 
-        fast = Nothing
+        reader = Nothing
         varReturnValue = ""
         Try
-            fast = cmd.ExecuteReader
+            reader = cmd.ExecuteReader
 
-            If fast.Read() Then
-                varReturnValue = fast.Item(0).ToString
+            If reader.Read() Then
+                varReturnValue = reader.Item(0).ToString
             Else
                 varReturnValue = ""
             End If
         Finally
-            If fast IsNot Nothing Then
-                fast.Close()
+            If reader IsNot Nothing Then
+                reader.Close()
             End If
             cmd.Dispose()
             cmd = Nothing
@@ -64,7 +64,7 @@ Public Class Connect
         '//
         '// Generic method used for Insert,Update and Delete.
         '//
-        Dim myDuplicateCmd As New SqlCommand
+        Dim cmd As New SqlCommand
 
         If cnDraleTix.State <> ConnectionState.Open Then
 
@@ -74,11 +74,11 @@ Public Class Connect
 
         End If
 
-        myDuplicateCmd = New SqlCommand(sql, cnDraleTix)
+        cmd = New SqlCommand(sql, cnDraleTix)
         Try
-            myDuplicateCmd.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
         Finally
-            myDuplicateCmd.Dispose()
+            cmd.Dispose()
             cnDraleTix.Close()
         End Try
     End Sub
