@@ -111,7 +111,6 @@ Partial Module DRALETIX
                         End If
                     Case "DisclosureOfShareholdingMoreThanFivePerCentInCompanyTable"
                         Dim DS5 As New DataSet
-                        Dim DT5 As New DataTable
 
                         ' When the shared connection is Closed or Broken, a new SqlConnection
                         ' built from strRegConnectionString replaces cnDraleTix. That new connection
@@ -1121,7 +1120,6 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         End If
                     Case "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable"
                         Dim DS12 As New DataSet
-                        Dim DT12 As New DataTable
 
                         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -1213,7 +1211,6 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         End If
                     Case "DescriptionOfInformationOfAssociatesTable"
                         Dim DS15 As New DataSet
-                        Dim DT15 As New DataTable
 
                         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -1266,7 +1263,6 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         End If
                     Case "DisclosureOfInterestsInSignificantJointVenturesTable"
                         Dim DS16 As New DataSet
-                        Dim DT16 As New DataTable
 
                         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -1320,7 +1316,6 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
 
                     Case "DisclosureOfDetailsOfSubsidiariesTable"
                         Dim DS17 As New DataSet
-                        Dim DT17 As New DataTable
 
                         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -1351,7 +1346,6 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                     Case ""
                     Case "DisclosureOfAuditorsQualificationsReservationsOrAdverseRemarksInAuditorsReportTable"
                         Dim DS As New DataSet
-                        Dim DT As New DataTable
 
                         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -1402,7 +1396,6 @@ Change1: StrSql = "Select * From [NotesBorrowingFY12 - NotesDetailsOfBondsOrDebe
                         End If
                     Case "DetailsRegardingAuditorsTable"
                         Dim DS18 As New DataSet
-                        Dim DT18 As New DataTable
 
                         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
                             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
