@@ -148,7 +148,6 @@ Error_Renamed:
             End If
         Next i
 
-        Dim cmd As New SqlClient.SqlCommandBuilder
         cmbHoriZontalDetails = New SqlClient.SqlCommandBuilder(daHorizontalDetails)
         daHorizontalDetails.InsertCommand = cmbHoriZontalDetails.GetInsertCommand()
         daHorizontalDetails.InsertCommand.Transaction = tran
