@@ -896,7 +896,6 @@ ERR1:    MsgBox(Err.Description)
             ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
 
-        Dim cmdPrevYear As New SqlCommand
         Dim drd As SqlDataReader
 
         StrSql = "select * from AdditionalDetailsIncomeStatement where  CompanyID = @CompanyID and FY = @FY and ElementName = 'RevenueFromSaleOfProducts'"
