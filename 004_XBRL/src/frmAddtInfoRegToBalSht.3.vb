@@ -124,7 +124,6 @@ Partial Public Class frmAddtInfoRegToBalSht
         Dim drShareHolding As DataRow
         Dim strMemb As String
         Dim strLineMemb As String
-        Dim blnNewRow As Boolean
         Dim intColumn As Integer
         For lngColumn = 1 To sprShareHolding_Sheet1.ColumnCount - 1
             ' Only unlocked cells are cleared, so captions and locked cells keep their content.
@@ -197,7 +196,6 @@ ErrorHandler:
     Private Sub btnSaveShareHolding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveShareHolding.Click
         ' On any error the description is logged and the method exits. blnSaved then stays False.
         On Error GoTo ErrorHandler
-        Dim lngRow As Integer
         Dim lngColumn As Integer
         Dim ds As New DataSet ' Dataset
         Dim cb As SqlCommandBuilder
