@@ -91,7 +91,6 @@ L1:     LogError(Err.Description, "frmComplianceGeneralInfo _ btnSave_Click")
 
         Next RowIndex
 
-        Dim cmdbuild As New SqlCommandBuilder
         ' Builds the insert command that DA.Update uses for the added rows. It must exist before
         ' Update is called.
         Dim objcmd As New SqlCommandBuilder(DA)
