@@ -286,8 +286,6 @@ L1:
         ' Any failure jumps to the handler, so the closing message appears only when the file
         ' was written.
         On Error GoTo L1
-        Dim objSheet As New FarPoint.Win.Spread.SheetView
-        Dim objGrid As New FarPoint.Win.Spread.SheetView
         Dim objSpread As FarPoint.Win.Spread.FpSpread
         objSpread = sprReport
         Dim lstrFilePath, lstrFileName As String
