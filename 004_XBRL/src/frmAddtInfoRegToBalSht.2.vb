@@ -22,7 +22,6 @@ Partial Public Class frmAddtInfoRegToBalSht
     ''' buttons use this value.
     ''' </summary>
     Private Sub sprAdditionalInfoRelBaSheet1_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprAdditionalInfoRelBaSheet1.ButtonClicked
-        Dim spr As New FpSpread
         Select Case e.Row
             Case 28
                 Dim spread As FpSpread = sprMSMED
