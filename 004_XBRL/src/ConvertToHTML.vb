@@ -19,7 +19,6 @@ Module ConvertToHTML
         On Error Resume Next
 
         Dim strRet As String = ""
-        Dim newString As String
         Dim strHTML As String = ""
         Dim x As RtfPipe.RtfHtmlSettings = Nothing
         strHTML = RtfPipe.Rtf.ToHtml(sRTF, x)
@@ -105,10 +104,8 @@ Module ConvertToHTML
 
         '-----------------------------------Special Characters--------------------------------------------------
 
-        newString = strHTML
 
-
-        strRet = newString
+        strRet = strHTML
 
 Label5:
         Return strRet
