@@ -20,8 +20,8 @@ Module ConvertToHTML
 
         Dim strRet As String = ""
         Dim strHTML As String = ""
-        Dim x As RtfPipe.RtfHtmlSettings = Nothing
-        strHTML = RtfPipe.Rtf.ToHtml(sRTF, x)
+        Dim settings As RtfPipe.RtfHtmlSettings = Nothing
+        strHTML = RtfPipe.Rtf.ToHtml(sRTF, settings)
         strHTML = strHTML.Substring(strHTML.IndexOf("<body"))
 
         strHTML = CleanHtml(strHTML, blnIncludeBorder)
