@@ -2,8 +2,7 @@ Module Errors
 
     Public Sub ReportErrors()
 
-        Dim Report As Short
-        Report = MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "GalreRen XBRL - Error")
+        MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "GalreRen XBRL - Error")
 
     End Sub
 
