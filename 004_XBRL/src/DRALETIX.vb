@@ -322,7 +322,7 @@ Partial Module DRALETIX
     ''' Shows the print settings dialog first. The dialog sets blnCancelprinting to abort before
     ''' anything is printed.
     ''' </summary>
-    Public Function PrintSpreadSheet(ByVal sprActiveCintrol As Control, Optional ByVal strSheetHeader As String = "", Optional ByVal strSheetFooter As String = "GalreRen XBRL")
+    Public Function PrintSpreadSheet(ByVal sprActiveControl As Control, Optional ByVal strSheetHeader As String = "", Optional ByVal strSheetFooter As String = "GalreRen XBRL")
 
         Try
             ' Cleared before the dialog so a cancel left over from an earlier call cannot stop
@@ -335,7 +335,7 @@ Partial Module DRALETIX
             End If
 
             Dim sheetview As New SheetView
-            Dim fpSpread1 As FpSpread = sprActiveCintrol
+            Dim fpSpread1 As FpSpread = sprActiveControl
             sheetview = fpSpread1.ActiveSheet
             sheetview.PrintInfo.ShowShadows = False
             sheetview.PrintInfo.Header = strSheetHeader
@@ -448,9 +448,9 @@ Partial Module DRALETIX
     ''' Sets number formatting and locks on the active sheet for one or two value columns. Pass -1
     ''' as intCol2 when there is only one column.
     ''' </summary>
-    Public Sub LockFormulaFields(ByVal sprActiveCintrol As Control, ByVal intCol As Integer, ByVal intCol2 As Integer)
+    Public Sub LockFormulaFields(ByVal sprActiveControl As Control, ByVal intCol As Integer, ByVal intCol2 As Integer)
         Dim sheetview As New SheetView
-        Dim fpSpread1 As FpSpread = sprActiveCintrol
+        Dim fpSpread1 As FpSpread = sprActiveControl
         ' One cell type instance is shared by every changed cell: up to 8 decimal places, with
         ' values limited to 14 nines either side of zero.
         Dim decCellType As New NumberCellType
