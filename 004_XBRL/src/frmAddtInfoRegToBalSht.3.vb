@@ -60,7 +60,7 @@ Partial Public Class frmAddtInfoRegToBalSht
         If blnValidateData Then
             ' Before the validation list is rebuilt, this recolors the caption cell of the row
             ' last picked in it. That list keeps the target row index in column 4.
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         frmValidation.Close()
         ValidateSheet(Me.sprAdditionalInfoRelBaSheet1_Sheet1)
