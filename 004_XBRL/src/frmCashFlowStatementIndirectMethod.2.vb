@@ -97,7 +97,7 @@ Partial Public Class frmCashFlowStatementIndirectMethod
             If Val(sprCashFlow_Sheet1.Cells(79, 1).Text) <> Val(sprCashFlow_Sheet1.Cells(81, 1).Text) - Val(sprCashFlow_Sheet1.Cells(80, 1).Text) Then
                 If blnValidateData = True Then
                     ' Column 4 of the active validation row holds the sheet row index to tint.
-                    ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+                    ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), 0).BackColor = System.Drawing.Color.FromArgb(192, 192, 255)
                 End If
 
                 ' Close, revalidate, then show again so the list reflects the current sheet.
