@@ -209,7 +209,7 @@ L1:
         ' Before the old validation list closes, the grid row named in column 4 of its active row
         ' has its first cell recoloured.
         If blnValidateData = True Then
-            ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), 0).ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+            ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), 0).ForeColor = System.Drawing.Color.FromArgb(192, 192, 255)
         End If
         frmValidation.Close()
 
