@@ -300,7 +300,7 @@ L1:
         If blnValidateData = True Then
             ' Restores the default label colour of column 0 on the row flagged by the last
             ' validation. Column 4 of the validation sheet holds that row index.
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CType(192, Byte), CType(192, Byte), CType(255, Byte))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         ' The validation form is closed and reused, with ValidationRow restarting at 0 for each
         ' run.
