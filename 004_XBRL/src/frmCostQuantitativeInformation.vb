@@ -355,7 +355,7 @@ ErrHandle:
             If blnValidateData = True Then
                 ' Column 4 of the validation grid holds the row index. The previously flagged row
                 ' is set back to the label colour.
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
             End If
             frmValidation.Close()
             ValidationRow = 0
