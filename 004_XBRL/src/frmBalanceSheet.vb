@@ -9,21 +9,21 @@ Public Class frmBalanceSheet
         MdiParent = frmMainForm
     End Sub
 
-    Private Sub txtSourcesOfFundsPY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLiabilityPY.TextChanged
+    Private Sub txtLiabilityPY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLiabilityPY.TextChanged
         ' Difference is liabilities minus assets, rounded to 4 places. Val of an empty box is 0.
         ' Example: 1000.5 and 1000.25 give 0.25, which turns the difference box red.
         txtDifferencePY.Text = Math.Round((Val(txtLiabilityPY.Text) - Val(txtAssetPY.Text)), 4).ToString()
     End Sub
 
-    Private Sub txtAppOfFundsPY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAssetPY.TextChanged
+    Private Sub txtAssetPY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAssetPY.TextChanged
         txtDifferencePY.Text = Math.Round((Val(txtLiabilityPY.Text) - Val(txtAssetPY.Text)), 4).ToString()
     End Sub
 
-    Private Sub txtSourcesOfFundsCY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLiabilityCY.TextChanged
+    Private Sub txtLiabilityCY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLiabilityCY.TextChanged
         txtDifferenceCY.Text = Math.Round((Val(txtLiabilityCY.Text) - Val(txtAssetCY.Text)), 4).ToString()
     End Sub
 
-    Private Sub txtAppOfFundsCY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAssetCY.TextChanged
+    Private Sub txtAssetCY_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAssetCY.TextChanged
         txtDifferenceCY.Text = Math.Round((Val(txtLiabilityCY.Text) - Val(txtAssetCY.Text)), 4).ToString()
     End Sub
 
