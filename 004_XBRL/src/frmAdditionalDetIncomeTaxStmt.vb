@@ -985,7 +985,7 @@ ERR1:    MsgBox(Err.Description)
         frmValidation.BringToFront()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnValidateDataDetailsOfGoods.Click
+    Private Sub btnValidateDataDetailsOfGoods_Click(sender As Object, e As EventArgs) Handles btnValidateDataDetailsOfGoods.Click
         frmValidation.Show()
         frmValidation.BringToFront()
     End Sub
