@@ -34,7 +34,7 @@ Public Class frmComplianceReconciliationStatementDetailsofIncomesNotConsidered
         Call deleteFormStatus(Me.Name)
     End Sub
 
-    Private Sub frm_Reconciliation_statementDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmComplianceReconciliationStatementDetailsofIncomesNotConsidered_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any error is logged and ends the load early, so the lock check below may be skipped and
         ' its controls left as the designer set them.
         On Error GoTo L1
