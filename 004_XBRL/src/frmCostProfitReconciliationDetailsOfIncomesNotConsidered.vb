@@ -71,7 +71,7 @@ L1:
     ''' <summary>
     ''' Any error in the steps below is logged, and the rest of the load is skipped.
     ''' </summary>
-    Private Sub sprPRIncomesNotConsidered_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCostProfitReconciliationDetailsOfIncomesNotConsidered_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L1
         frmMainForm.pnlMain.Visible = True
 
