@@ -17,11 +17,11 @@ Public Class frmCINDINDetails
     ''' reported in a message box, and the fields may be left cleared or partly filled.
     ''' </summary>
     Private Sub GetCINDINDetails(ByVal CINDIN As String)
-        Dim HResult As HttpWebResponse = Nothing
-        Dim oResult As StreamReader = Nothing
+        Dim response As HttpWebResponse = Nothing
+        Dim responseReader As StreamReader = Nothing
         Try
             Dim sxml As String = Nothing
-            Dim xmlhttp As HttpWebRequest
+            Dim request As HttpWebRequest
             Dim xmlDoc As XmlDocument = New XmlDocument
             Dim i As Integer
             ' The branch is chosen by the tab caption, so these strings must match the designer's
@@ -53,21 +53,21 @@ Public Class frmCINDINDetails
                             & "</soap:Envelope>"
             End Select
 
-            xmlhttp = DirectCast(HttpWebRequest.Create("http://mca.gov.in/DCAPortalWeb/services/PrefillService"), HttpWebRequest)
-            xmlhttp.ContentType = "text/xml; charset=utf-8"
-            xmlhttp.Method = "POST"
-            xmlhttp.Accept = "*/*"
+            request = DirectCast(HttpWebRequest.Create("http://mca.gov.in/DCAPortalWeb/services/PrefillService"), HttpWebRequest)
+            request.ContentType = "text/xml; charset=utf-8"
+            request.Method = "POST"
+            request.Accept = "*/*"
             ' SOAP 1.1 requires a SOAPAction header to be present; an empty quoted value is sent
             ' here.
-            xmlhttp.Headers.Add("SOAPAction", Chr(34) & Chr(34))
+            request.Headers.Add("SOAPAction", Chr(34) & Chr(34))
             Dim wStream As StreamWriter = New StreamWriter _
-                       (xmlhttp.GetRequestStream, System.Text.Encoding.UTF8)
+                       (request.GetRequestStream, System.Text.Encoding.UTF8)
             wStream.Write(sxml)
             wStream.Flush()
             wStream.Close()
-            HResult = DirectCast(xmlhttp.GetResponse(), HttpWebResponse)
-            oResult = New StreamReader(HResult.GetResponseStream, System.Text.Encoding.UTF8)
-            sxml = oResult.ReadToEnd
+            response = DirectCast(request.GetResponse(), HttpWebResponse)
+            responseReader = New StreamReader(response.GetResponseStream, System.Text.Encoding.UTF8)
+            sxml = responseReader.ReadToEnd
 
             xmlDoc.LoadXml(sxml)
             Select Case DetailsTab.SelectedTab.Text
@@ -155,8 +155,8 @@ Public Class frmCINDINDetails
             MessageBox.Show(ex.Message)
 
         Finally
-            If oResult IsNot Nothing Then oResult.Close()
-            If HResult IsNot Nothing Then HResult.Close()
+            If responseReader IsNot Nothing Then responseReader.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
     End Sub
     Private Sub btnCINDetails_Click(sender As Object, e As EventArgs) Handles btnCINDetails.Click
