@@ -10,8 +10,8 @@ Partial Module DRALETIX
     ''' element. dtMandatory is not loaded here and must be filled before the call.
     ''' </summary>
     Public Sub ValidateOtherSheet(ByRef Spread As FarPoint.Win.Spread.SheetView)
-        Dim strCurrentYear As String = "Current Year"
-        Dim strPreviousYear As String = "Previous Year"
+        Dim strCurrentYearName As String = "Current Year"
+        Dim strPreviousYearName As String = "Previous Year"
 
         Dim ValLastRow As Integer
         ValLastRow = 0
@@ -49,7 +49,7 @@ Partial Module DRALETIX
 
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementCode, "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementCode, False, "")
-                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYear
+                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                         ' Column 4 keeps the source row index of the sheet as text.
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = ValLastRow.ToString
                         frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
@@ -64,7 +64,7 @@ Partial Module DRALETIX
                             End If
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementCode, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementCode, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYear
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = ValLastRow.ToString
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
                             ValidationRow = ValidationRow + 1
@@ -78,7 +78,7 @@ Partial Module DRALETIX
 
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementCode, "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementCode, False, "")
-                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYear
+                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = ValLastRow.ToString
                         frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
 
@@ -91,7 +91,7 @@ Partial Module DRALETIX
                         End If
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementCode, "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementCode, False, "")
-                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYear
+                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = ValLastRow.ToString
                         frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
                         ValidationRow = ValidationRow + 1
@@ -108,7 +108,7 @@ Partial Module DRALETIX
                     ' Blue separates negative-amount rows from blank-mandatory rows.
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementCode, False, "")
-                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYear
+                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = ValLastRow.ToString
                     frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
 
@@ -121,7 +121,7 @@ Partial Module DRALETIX
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementCode, "", False)
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).ForeColor = Color.Blue
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementCode, False, "")
-                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYear
+                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = ValLastRow.ToString
                     frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
                     ValidationRow = ValidationRow + 1
@@ -140,7 +140,7 @@ Partial Module DRALETIX
                 End If
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = "If Yes Details Of SuchC onversions Text Block"
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule("IfYesDetailsOfSuchConversionsTextBlock", False, "")
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYear
+                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                 ' Hard-coded to match the fixed source row 43 checked above.
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = "43"
                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
@@ -155,7 +155,7 @@ Partial Module DRALETIX
                 End If
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = "If Yes Details Of SuchC onversions Text Block"
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule("IfYesDetailsOfSuchConversionsTextBlock", False, "")
-                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYear
+                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = "43"
                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight
                 ValidationRow = ValidationRow + 1
