@@ -16,9 +16,9 @@ Partial Module DRALETIX
         Dim intRow As Integer
         Dim intCol As Integer
         Dim ElementName As String
-        Dim ColCurYear, ColPrevYear As String
-        ColCurYear = "Current Year"
-        ColPrevYear = "Previous Year"
+        Dim strCurrentYearName, strPreviousYearName As String
+        strCurrentYearName = "Current Year"
+        strPreviousYearName = "Previous Year"
 
         intRow = 0
 
@@ -126,7 +126,7 @@ Partial Module DRALETIX
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
                         ' These entries show a year caption instead of FY, and they fill no column
                         ' position in grid column 5.
-                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ColCurYear
+                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = intRow.ToString
                         frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                         ValidationRow += 1
@@ -138,7 +138,7 @@ Partial Module DRALETIX
                         If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = ColPrevYear
+                        frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                         frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = intRow.ToString
                         frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                         ValidationRow += 1
