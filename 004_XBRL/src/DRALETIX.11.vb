@@ -9,8 +9,8 @@ Partial Module DRALETIX
         Dim rowindex As Integer
         Dim colindex As Integer
         Dim ColName As String
-        Dim CY As String = "Current Year"
-        Dim PY As String = "Previous Year"
+        Dim strCurrentYearName As String = "Current Year"
+        Dim strPreviousYearName As String = "Previous Year"
         Dim Message As String = "This is Mandatory Element"
         rowindex = 0
         colindex = 0
@@ -111,7 +111,7 @@ Partial Module DRALETIX
                                 If blnMatchRows = False Then
                                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = "Details of Raw Material Consumed"
                                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = "'RawMaterialsConsumed' is entered for the Previous Year, corresponding value for Current Year should be entered."
-                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = CY
+                                    frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                                     frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = rowindex.ToString()
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                     ValidationRow = ValidationRow + 1
@@ -135,7 +135,7 @@ Partial Module DRALETIX
                             End If
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ColName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ColName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = CY
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = rowindex.ToString()
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow = ValidationRow + 1
@@ -149,7 +149,7 @@ Partial Module DRALETIX
                             End If
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ColName, "", False)
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ColName, False, "")
-                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = PY
+                            frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                             frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = rowindex.ToString()
                             frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                             ValidationRow = ValidationRow + 1
