@@ -46,7 +46,7 @@ err_handler:
         On Error GoTo err_handler
         Dim i, intCnt As Integer
         Dim strElementName, strSpace As String
-        Dim intSearchRowIndex As Integer = -1
+        Dim intSearchedRowIndex As Integer = -1
 
         frmMainForm.pnlMain.Visible = True
         Me.lblCashFlow.Width = frmMainForm.Width
@@ -75,7 +75,7 @@ err_handler:
             sprCashFlow_Sheet1.Cells(i, 0).Tag = strElementName
             If strSearchedElement = strElementName.Trim Then
                 sprCashFlow_Sheet1.Cells(i, 0).BackColor = Color.Yellow
-                intSearchRowIndex = i
+                intSearchedRowIndex = i
             End If
             sprCashFlow_Sheet1.Cells(i, 0).Text = DRALETIX.GetLabel(strElementName.Trim, strSpace, False)
             ' The name goes inside quotes in the filter expression, so a name containing a single
@@ -95,8 +95,8 @@ err_handler:
         Call LoadCashFlowStatementIndirectMethod()
 
         ' Column 1 is the current-year value column.
-        If intSearchRowIndex <> -1 Then
-            sprCashFlow_Sheet1.SetActiveCell(intSearchRowIndex, 1)
+        If intSearchedRowIndex <> -1 Then
+            sprCashFlow_Sheet1.SetActiveCell(intSearchedRowIndex, 1)
         End If
 
         ' If the form is already marked open elsewhere, this copy becomes read-only: Save and
