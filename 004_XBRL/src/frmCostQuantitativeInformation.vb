@@ -132,7 +132,7 @@ ErrHandle:
         cboFY.Items.Clear()
         cboFY.Items.Add(strFY)
         cboFY.Items.Add(strPreviousYear)
-        Dim SearchedRow As Integer = -1
+        Dim intSearchedRowIndex As Integer = -1
         ' Must run before any data load. It reads element names from column 0 and then replaces
         ' them with labels, so a second pass would look up labels instead of names.
         For intCount = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
@@ -155,7 +155,7 @@ ErrHandle:
             If strSearchedElement = strText.Trim Then
                 sprProductOrActivityGroup_Sheet1.Cells.Get(intCount, 0).BackColor = Color.Yellow
                 ' Remembered so column 1 of this row becomes the active cell after the loop.
-                SearchedRow = intCount
+                intSearchedRowIndex = intCount
             End If
             If dtTaxonomyCost.Select("ElementName='" & strText.Trim & "'").Length > 0 Then
                 ' Monetary elements are shown in maroon, matching the legend in TextBox4 and
@@ -176,8 +176,8 @@ ErrHandle:
         ElseIf intNatureOfReport = enumNatureOfReport.Consolidated Then
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
-        If SearchedRow <> -1 Then
-            sprProductOrActivityGroup_Sheet1.SetActiveCell(SearchedRow, 1)
+        If intSearchedRowIndex <> -1 Then
+            sprProductOrActivityGroup_Sheet1.SetActiveCell(intSearchedRowIndex, 1)
         End If
         ' If another machine holds the form, saving, deleting and the sheet are all disabled.
         If GetFormStatus((Me.Name)) = True Then 'When Form is Open from Other Machine
