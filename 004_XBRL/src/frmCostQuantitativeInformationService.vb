@@ -116,13 +116,13 @@ L1:
         Dim j As Integer
         Dim strData As String
         Dim BlankSpace As String = ""
-        Dim lntSearchRow As Integer
+        Dim intSearchedRowIndex As Integer
 
         cboFY.Items.Clear()
         cboFY.Items.Add(strFY)
         cboFY.Items.Add(strPreviousYear)
 
-        lntSearchRow = -1
+        intSearchedRowIndex = -1
 
         For i = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
             BlankSpace = ""
@@ -145,7 +145,7 @@ L1:
             'Change Color Of Searched Element to Yellow
             If strSearchedElement = strData.Trim() Then
                 sprProductOrActivityGroup_Sheet1.Cells(i, 0).BackColor = Color.Yellow
-                lntSearchRow = i
+                intSearchedRowIndex = i
             End If
             If dtTaxonomyCost.Select("ElementName='" & strData.Trim & "'").Length > 0 Then
                 ' Maroon marks monetary elements, matching the maroon legend box beside the
@@ -173,10 +173,10 @@ L1:
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 
-        If lntSearchRow <> -1 Then
+        If intSearchedRowIndex <> -1 Then
             ' The cursor is placed on the first service column of the searched row, not on the
             ' label.
-            sprProductOrActivityGroup_Sheet1.SetActiveCell(lntSearchRow, 1)
+            sprProductOrActivityGroup_Sheet1.SetActiveCell(intSearchedRowIndex, 1)
         End If
 
         'Check This Form Is Opened or not
