@@ -25,15 +25,15 @@ ErrHandler:
         If MsgBox("Do you want to delete All Data saved in the form?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' The shared connection is reopened only when it is Closed or Broken. Any other state
             ' is used as it is.
-            If CnDraleTix.State = ConnectionState.Closed Or CnDraleTix.State = ConnectionState.Broken Then
-                CnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
-                CnDraleTix.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
+                cnDraleTix.Open()
             End If
             ' This removes every saved row for intCompanyID, strFY and intNatureOfReport. The year
             ' selected in cboFY is not part of the filter.
             StrSql = "Delete From [Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
 
-            Dim cmDelete As New SqlCommand(StrSql, CnDraleTix)
+            Dim cmDelete As New SqlCommand(StrSql, cnDraleTix)
             cmDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
             cmDelete.Parameters.AddWithValue("@FY", strFY)
             cmDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
