@@ -62,14 +62,14 @@ L1:
 
         If MsgBox("Do you want to delete All Data saved in the form?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' The shared connection is reopened only when it is Closed or Broken.
-            If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
-                cnDRALETIX = New SqlConnection(strRegConnectionString)
-                cnDRALETIX.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(strRegConnectionString)
+                cnDraleTix.Open()
             End If
             ' The delete is keyed on strFY, whatever year cboFY currently shows.
             StrSql = "Delete From " & _
                     "[Cost - QuantitativeInformationofServiceDetails2015] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-            Dim cmdTP As New SqlCommand(StrSql, cnDRALETIX)
+            Dim cmdTP As New SqlCommand(StrSql, cnDraleTix)
             cmdTP.Parameters.AddWithValue("@CompanyID", intCompanyID)
             cmdTP.Parameters.AddWithValue("@FY", strFY)
             cmdTP.Parameters.AddWithValue("@ReportType", intNatureOfReport)
