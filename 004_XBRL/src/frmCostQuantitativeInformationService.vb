@@ -32,8 +32,6 @@ Public Class frmCostQuantitativeInformationService
             Case 1
                 Select Case e.Column
                     Case 1, 2
-                        Dim ff As Boolean
-                        ff = grpProductOrActivityGroup.Visible
                 End Select
         End Select
 
