@@ -198,7 +198,6 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim lngColumn As Integer
         Dim ds As New DataSet ' Dataset
-        Dim cb As SqlCommandBuilder
         Dim cb1 As SqlCommandBuilder
         Dim dt As New DataTable
         Dim dr As DataRow
@@ -280,7 +279,6 @@ ErrorHandler:
             Next
             dt.Rows.Add(dr)
         Next
-        cb = New SqlCommandBuilder
         ' The builder bound to the adapter generates the insert command that Update uses for the
         ' added rows.
         cb1 = New SqlCommandBuilder(daGalreRen)
