@@ -352,8 +352,6 @@ L1:
                 rdrData = Cmd.ExecuteReader
                 If rdrData.HasRows Then
                     rdrData.Close()
-                    Dim SqlCmnd As SqlCommand
-                    SqlCmnd = Cmd.Clone
                     strQry = "SELECT  physical_name AS current_file_location FROM sys.master_files Where name='GalreRen XBRL 2012'"
                     Cmd = New SqlCommand(strQry, Con)
                     Dim strDBPath As String
