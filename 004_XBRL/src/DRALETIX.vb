@@ -403,8 +403,7 @@ Partial Module DRALETIX
     End Function
 
     Public Function ISConsolidated(ByVal strElementName As String) As Boolean  'Check this element is volume element or amount element
-        Dim blnConsolidted As Boolean = False
-        Return blnConsolidted
+        Return False
     End Function
 
     ''' <summary>
