@@ -198,7 +198,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim lngColumn As Integer
         Dim ds As New DataSet ' Dataset
-        Dim cb1 As SqlCommandBuilder
+        Dim cb As SqlCommandBuilder
         Dim dt As New DataTable
         Dim dr As DataRow
         Dim daGalreRen As SqlDataAdapter
@@ -281,8 +281,8 @@ ErrorHandler:
         Next
         ' The builder bound to the adapter generates the insert command that Update uses for the
         ' added rows.
-        cb1 = New SqlCommandBuilder(daGalreRen)
-        daGalreRen.InsertCommand = cb1.GetInsertCommand()
+        cb = New SqlCommandBuilder(daGalreRen)
+        daGalreRen.InsertCommand = cb.GetInsertCommand()
         daGalreRen.InsertCommand.Transaction = trn
         daGalreRen.Update(dt)
         trn.Commit()
