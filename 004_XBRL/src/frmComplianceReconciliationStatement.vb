@@ -66,7 +66,7 @@ L1:
         sprReconciliationStatement_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
         'loading formula fields in the spreadsheet
         LockFormulaFields(sprReconciliationStatement, 1, 2)
-        Dim intRow, intCol, intToolTipIndex, intIndentCount As Integer
+        Dim intRow, intCol, intToolTipIndex As Integer
         Dim strElementName As String
         Dim strIdentLabel As String
         strIdentLabel = ""
