@@ -72,7 +72,7 @@ L1:     Errors.LogError(Err.Description, Me.Name & "_ btnSave_Click")
         lblstatus.Location = New Point(0, lblstatus.Location.Y)
         Me.BackColor = System.Drawing.Color.FromArgb(intRed, intGreen, intBlue)
         sprProfitReconciliation_Sheet1.GrayAreaBackColor = Me.BackColor
-        Dim I As Integer, J As Integer, K As Integer, strElementName As String, strLabel As String, intActiveRowIndex As Integer = -1
+        Dim I As Integer, J As Integer, strElementName As String, strLabel As String, intActiveRowIndex As Integer = -1
         ' The designer stores each element name in column 0 with leading spaces as indentation.
         ' This loop keeps those spaces as the label's indent, stores the untrimmed name in Tag,
         ' and then swaps the cell text for a display label. Tag must be set before Text is
