@@ -26,11 +26,11 @@ Partial Public Class frmGenerateInstanceDocument
         Dim dtTP As New DataTable
         Dim dsTPPY As New DataSet
         Dim dtTPPY As New DataTable
-        Dim lblnstartwrting As Boolean
+        Dim blnElementOpen As Boolean
         Dim drTagging As DataRow, strContextRef As String
 
         Dim strColumnName As String
-        lblnstartwrting = False
+        blnElementOpen = False
         lblStatus2.Text = ""
         ' The shared connection is reopened only when it is closed or broken; an open connection
         ' is reused as is.
@@ -625,7 +625,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 Else
                                                     lnTAG = lnTAG + 1
                                                     textWriter.WriteStartElement(strRowElementPrefix & ":" & strLastColumn)
-                                                    lblnstartwrting = True
+                                                    blnElementOpen = True
                                                     lblStatus2.Text = "Writing Taxonomy Element : " & strLastColumn
                                                     ' DoEvents lets the status label repaint during a
                                                     ' long run.
@@ -753,7 +753,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     End Select
 
                                                     textWriter.WriteEndElement()
-                                                    lblnstartwrting = False
+                                                    blnElementOpen = False
 
                                                     ' The fact is recorded after its end tag so the same
                                                     ' element and context are not written again by a
@@ -785,7 +785,7 @@ L103:
 
 L104:
 
-        If lblnstartwrting = True Then textWriter.WriteEndElement()
+        If blnElementOpen = True Then textWriter.WriteEndElement()
         ' After an error the rest of the table is skipped. The message carries the table name and
         ' the error text.
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

@@ -36,7 +36,7 @@ Partial Public Class frmGenerateInstanceDocument
         lblStatus2.Text = ""
         Dim dsSum As New DataSet
         Dim dtSum As New DataTable
-        Dim blnHaveAxis As Boolean = False
+        Dim blnElementOpen As Boolean = False
         ' The shared connection is replaced only when it is Closed or Broken. In any other state
         ' it is used as it stands.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -542,7 +542,7 @@ Notagging:
                                                 ' is stored in the tag record below.
                                                 lnTAG = lnTAG + 1
                                                 textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                                blnHaveAxis = True
+                                                blnElementOpen = True
                                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                                 ' DoEvents lets the status label repaint during long
                                                 ' schedules.
@@ -659,7 +659,7 @@ Notagging:
                                                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)(strContextReffence)), "", dt.Rows(i)(strContextReffence))).Trim))
                                                 End Select
                                                 textWriter.WriteEndElement()
-                                                blnHaveAxis = False
+                                                blnElementOpen = False
 
                                                 ' The pair is recorded so that later columns, later
                                                 ' schedules and the previous-year pass can see that
@@ -687,7 +687,7 @@ EXIT_Renamed:
 ERR_Renamed:
         ' Each error shows two message boxes, the raw description and then the element and table.
         MsgBox(Err.Description)
-        If blnHaveAxis = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the ElementName = " & strElementName & " Of Table " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

@@ -19,7 +19,7 @@ Partial Public Class frmGenerateInstanceDocument
         On Error GoTo err_Handler
         Dim dsData As New DataSet
         Dim dtData As New DataTable
-        Dim blnDimensionWrite As Boolean = False
+        Dim blnElementOpen As Boolean = False
         Dim dr As DataRow
         Dim strPrefix As String
         Dim strElementName As String
@@ -287,7 +287,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
 
                                             textWriter.WriteStartElement(strPrefix & ":" & strElementNameVal)
-                                            blnDimensionWrite = True
+                                            blnElementOpen = True
 
                                             lblStatus2.Text = "Writing Taxonomy Element : " & strElementNameVal
                                             ' Lets the status label repaint during a long write.
@@ -419,7 +419,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtData.Rows(lnRow).Item(strColumnName)) = True, "", dtData.Rows(lnRow).Item(strColumnName))).Trim))
                                             End Select
                                             textWriter.WriteEndElement()
-                                            blnDimensionWrite = False
+                                            blnElementOpen = False
 
                                             ' Each written fact is logged with the same TAG id and
                                             ' context id it carries in the document.
@@ -447,7 +447,7 @@ exit_Handler:
 ' lnTAG keeps any increment already made.
 err_Handler:
         MsgBox(Err.Description)
-        If blnDimensionWrite = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

@@ -14,8 +14,8 @@ Partial Public Class frmGenerateInstanceDocument
         On Error GoTo Err_Handler
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
-        Dim lnCheckDeclarationID As Boolean
-        lnCheckDeclarationID = False
+        Dim blnElementOpen As Boolean
+        blnElementOpen = False
         ' A closed or broken shared connection is replaced, and every other user of cnDraleTix gets
         ' the new one.
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
@@ -235,7 +235,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     ' contextRef, unitRef) before any content, so the WriteString
                                     ' calls must stay after every WriteAttributeString.
                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                    lnCheckDeclarationID = True
+                                    blnElementOpen = True
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                                     ' The type names must match exactly, including case. Types not
                                     ' listed get no decimals attribute.
@@ -430,7 +430,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(lnRow).Item(strContextColumn)), "", dt.Rows(lnRow).Item(strContextColumn))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
-                                    lnCheckDeclarationID = False
+                                    blnElementOpen = False
                                     ' One tagging row is stored for every fact written, linking
                                     ' the element, its tag id, its context and its source table.
                                     drTag = dtElementTaging.NewRow
@@ -456,7 +456,7 @@ Exit_Handler:
 ' normally to the caller.
 Err_Handler:
         MsgBox(Err.Description)
-        If lnCheckDeclarationID = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

@@ -21,7 +21,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim dsData As New DataSet, dtData As New DataTable
         Dim dtrFields As DataRow
         Dim dsDataParent As New DataSet, dtDataParent As New DataTable
-        Dim blnDumyContext As Boolean = False
+        Dim blnElementOpen As Boolean = False
         Dim strMemberFullName As String
         Dim strPrefixp As String
         Dim intR As Integer, intCol As Integer
@@ -568,7 +568,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' across schedules and stay unique in the document.
                         lnTAG += 1
                         textWriter.WriteStartElement(strPrefix & ":" & strElementP)
-                        blnDumyContext = True
+                        blnElementOpen = True
                         lblStatus2.Text = "Writing Taxonomy Element : " & strElementP
                         ' DoEvents lets the status label repaint during long runs.
                         Application.DoEvents()
@@ -806,7 +806,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' The element is closed before the fact is registered. The registered row
                         ' is what the duplicate check and the previous-year checks read.
                         textWriter.WriteEndElement()
-                        blnDumyContext = False
+                        blnElementOpen = False
                         dtrFields = dtElementTaging.NewRow
                         dtrFields("ElementName") = strElementP
                         dtrFields("TAGName") = "TAG" & lnTAG.ToString
@@ -827,7 +827,7 @@ L55:
 ' stay in the document.
 L56:
         MsgBox(Err.Description)
-        If blnDumyContext = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

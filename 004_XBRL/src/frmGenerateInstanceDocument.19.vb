@@ -20,14 +20,14 @@ Partial Public Class frmGenerateInstanceDocument
         ' caller so every id stays unique across the document. dtElementTaging holds every fact
         ' already written, and this method never writes an element and context pair that is
         ' already recorded there.
-        Dim blnEndBalanceMember As Boolean
+        Dim blnElementOpen As Boolean
         Dim ds As New DataSet 'Dataset for the strTAbleName
         Dim dt As New DataTable 'Datatable for the strTAbleName
         Dim strTotalMemberSql As String 'Query for the Total member data of the strTableName
         Dim ds1 As New DataSet 'Dataset for the total member data of the strTableName
         Dim dt1 As New DataTable 'Datatable for the total member data of the strTableName
         ' Err_Handler closes an open element only when this flag is True.
-        blnEndBalanceMember = False
+        blnElementOpen = False
         lblStatus2.Text = ""
         ' Only a closed or broken connection is replaced. Any other state reuses cnDraleTix as it
         ' is.
@@ -535,7 +535,7 @@ WriteMember:
                                                 ' from here.
                                                 lnTAG = lnTAG + 1
                                                 textWriter.WriteStartElement(strElePrefix & ":" & strElement)
-                                                blnEndBalanceMember = True
+                                                blnElementOpen = True
                                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElement
                                                 ' This lets the status label repaint during long
                                                 ' schedules. It also lets other form events run
@@ -784,7 +784,7 @@ WriteMember:
                                                 ' This record is what 83-93 and 361 look up later in
                                                 ' the run.
                                                 textWriter.WriteEndElement()
-                                                blnEndBalanceMember = False
+                                                blnElementOpen = False
                                                 drTag = dtElementTaging.NewRow
                                                 drTag("ElementName") = strElement
                                                 drTag("TAGName") = "TAG" & lnTAG.ToString
@@ -811,7 +811,7 @@ AfterWriting:
 ' stay in place, and the remaining rows and columns of this schedule are skipped.
 Err_Handler:
         MsgBox(Err.Description)
-        If blnEndBalanceMember = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, vbInformation)

@@ -29,7 +29,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         Dim strContextRef As String
         Dim strMemberName As String
-        Dim Elng As Boolean = False
+        Dim blnElementOpen As Boolean = False
 
         Dim blnCheckMandatory As Boolean
         Dim strCheckName As Object
@@ -174,7 +174,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' If PeriodType is neither duration nor instant, strContextRef stays
                             ' "" and no contextRef attribute is written.
                             textWriter.WriteStartElement(strRowref & ":" & strElementToSearch)
-                            Elng = True
+                            blnElementOpen = True
                             lblStatus2.Text = "Writing Taxonomy Element : " & strElementToSearch
                             ' DoEvents lets the status label repaint during long runs. It also
                             ' lets other UI events run in the middle of writing.
@@ -287,7 +287,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement))).Trim))
                             End If
                             textWriter.WriteEndElement()
-                            Elng = False
+                            blnElementOpen = False
 
                             ' Each written fact is logged with its TAG ID and context, so
                             ' dtElementTaging must already have these columns.
@@ -311,7 +311,7 @@ Exitproc:
 Errproc:
         ' After both messages, Resume returns to Exitproc and the sub ends.
         MsgBox(Err.Description)
-        If Elng = True Then textWriter.WriteEndElement()
+        If blnElementOpen = True Then textWriter.WriteEndElement()
 
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf &
         "Error : " & Err.Description, MsgBoxStyle.Information)

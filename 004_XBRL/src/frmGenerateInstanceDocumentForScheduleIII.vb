@@ -17,7 +17,7 @@ Partial Public Class frmGenerateInstanceDocument
         On Error GoTo ErrorHandle
         Dim dsData As New DataSet
         Dim dtData As New DataTable
-        Dim blnAttributeWritten As Boolean = False
+        Dim blnElementOpen As Boolean = False
         Dim drElementTaging As DataRow
         Dim strIntervalDuration As String
         Dim ConextRef As String
@@ -187,7 +187,7 @@ Partial Public Class frmGenerateInstanceDocument
                             End If
                         End If
                         textWriter.WriteStartElement(strNamespace & ":" & strElementName)
-                        blnAttributeWritten = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                         ' Monetary and share facts take the caller's decimals. Percentages use 4,
                         ' decimal and pure use 2, and per-share uses INF.
@@ -294,7 +294,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dtData.Rows(rowCount)(strFieldName)), "", dtData.Rows(rowCount)(strFieldName)).Trim))
                         End Select
                         textWriter.WriteEndElement()
-                        blnAttributeWritten = False
+                        blnElementOpen = False
                         ' Each fact is logged with its element, tag id, context, table and
                         ' company.
                         drElementTaging = dtElementTaging.NewRow
@@ -313,7 +313,7 @@ ExitHandle:
         Exit Sub
 ErrorHandle:
         MsgBox(Err.Description)
-        If blnAttributeWritten Then
+        If blnElementOpen Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)
