@@ -74,10 +74,10 @@ Partial Public Class frmGenerateInstanceDocument
         Dim cmdData As SqlClient.SqlCommand
         Dim strContextId As String
         Dim strValue As String
-        Dim lngDirector As Long
+        Dim lnTAG As Long
 
         ' Set to -1 here, and this same variable is passed to every writer below.
-        lngDirector = -1
+        lnTAG = -1
         ' Or evaluates both tests. A closed or broken connection is replaced by a fresh one built
         ' from the registered connection string; an open one is reused as is.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -229,293 +229,293 @@ Partial Public Class frmGenerateInstanceDocument
             lblStatus.Text = "Please wait checking and writing [100300] Cash flow statement, direct"
             ' DoEvents lets the status label repaint, since the whole run stays on the UI thread.
             Application.DoEvents()
-            WriteSchedule("CashFlowDirectMethod", xwriter, lngDirector, strRoundOff1)
+            WriteSchedule("CashFlowDirectMethod", xwriter, lnTAG, strRoundOff1)
         End If
         If frmCompanyIndex.cboCashFlowStatement.Text = "Indirect Method" Then
             lblStatus.Text = "Please wait checking and writing [100400] Cash flow statement, indirect"
             Application.DoEvents()
-            WriteSchedule("CashFlowIndirectMethod", xwriter, lngDirector, strRoundOff1)
+            WriteSchedule("CashFlowIndirectMethod", xwriter, lnTAG, strRoundOff1)
         End If
 
         lblStatus.Text = "Please wait checking and writing Schedule - Share capital"
         Application.DoEvents()
-        WriteSchedule("Share Capital", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("Share Capital", xwriter, lnTAG, strRoundOff1)
 
         ' Class details are written once, then summed per member in this order: equity shares,
         ' preference shares, then the overall share capital member. The previous-year block
         ' repeats the same order.
-        WriteShareCapitaldetails("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, 0)
+        WriteShareCapitaldetails("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, 0)
 
-        WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, "EquitySharesMember", 0)
-        WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, "PreferenceSharesMember", 0)
-        WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, "ShareCapitalMember", 0)
+        WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, "EquitySharesMember", 0)
+        WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, "PreferenceSharesMember", 0)
+        WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strFY, "ShareCapitalMember", 0)
         ' This pattern repeats throughout: each current-year detail call is followed by the same
         ' call with strPreviousYear, but only when this is not the first year of filing. The
         ' first-year check box alone decides whether previous-year detail is written.
         If chkFirstYearOfFiling.Checked = False Then
-            WriteShareCapitaldetails("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, 0)
+            WriteShareCapitaldetails("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, 0)
 
-            WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, "EquitySharesMember", 0)
-            WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, "PreferenceSharesMember", 0)
-            WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, "ShareCapitalMember", 0)
+            WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, "EquitySharesMember", 0)
+            WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, "PreferenceSharesMember", 0)
+            WriteShareCapitaldetailsSummationMember("DetailsOfClassesOfShareCapitalFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfClassesOfShareCapitalTable", strPreviousYear, "ShareCapitalMember", 0)
 
         End If
         ' Written for the current FY only; no previous-year call follows.
-        WriteDisclosureOfShareholdingMoreThanFivePerCentInCompany("DetailsOfShareHoldingFivePercentFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfShareholdingMoreThanFivePerCentInCompanyTable", strFY, 0, "TypeOfShare")
+        WriteDisclosureOfShareholdingMoreThanFivePerCentInCompany("DetailsOfShareHoldingFivePercentFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfShareholdingMoreThanFivePerCentInCompanyTable", strFY, 0, "TypeOfShare")
 
         lblStatus.Text = "Please wait checking and writing [200200] Notes - Reserves and surplus"
         Application.DoEvents()
-        WriteSchedule("ReservsAndSurplus", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleReservesAndSurplusDetails("Notes ResurveAndSurplus - ChangesInReserveFY12", xwriter, lngDirector, strRoundOff1, "StatementOfChangesInReservesTable", strFY, 0, "Reserves-Opening")
+        WriteSchedule("ReservsAndSurplus", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleReservesAndSurplusDetails("Notes ResurveAndSurplus - ChangesInReserveFY12", xwriter, lnTAG, strRoundOff1, "StatementOfChangesInReservesTable", strFY, 0, "Reserves-Opening")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleReservesAndSurplusDetails("Notes ResurveAndSurplus - ChangesInReserveFY12", xwriter, lngDirector, strRoundOff1, "StatementOfChangesInReservesTable", strPreviousYear, 0, "Reserves-Opening")
+            WriteScheduleReservesAndSurplusDetails("Notes ResurveAndSurplus - ChangesInReserveFY12", xwriter, lnTAG, strRoundOff1, "StatementOfChangesInReservesTable", strPreviousYear, 0, "Reserves-Opening")
         End If
         lblStatus.Text = "Please wait checking and writing [200300] Notes - Borrowings"
         Application.DoEvents()
-        WriteSchedule("NotesBorrowingFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesBorrowingFY12", xwriter, lnTAG, strRoundOff1)
         ' The details and the summary come from two separate source names but are written against
         ' the same table and axis.
-        WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12", xwriter, lngDirector, strRoundOff1, "ClassificationOfBorrowingsTable", strFY, 0, "ClassificationBasedOnTimePeriodAxis")
-        WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12Summary", xwriter, lngDirector, strRoundOff1, "ClassificationOfBorrowingsTable", strFY, 0, "ClassificationBasedOnTimePeriodAxis")
+        WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12", xwriter, lnTAG, strRoundOff1, "ClassificationOfBorrowingsTable", strFY, 0, "ClassificationBasedOnTimePeriodAxis")
+        WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12Summary", xwriter, lnTAG, strRoundOff1, "ClassificationOfBorrowingsTable", strFY, 0, "ClassificationBasedOnTimePeriodAxis")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12", xwriter, lngDirector, strRoundOff1, "ClassificationOfBorrowingsTable", strPreviousYear, 0, "ClassificationBasedOnTimePeriodAxis")
-            WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12Summary", xwriter, lngDirector, strRoundOff1, "ClassificationOfBorrowingsTable", strPreviousYear, 0, "ClassificationBasedOnTimePeriodAxis")
+            WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12", xwriter, lnTAG, strRoundOff1, "ClassificationOfBorrowingsTable", strPreviousYear, 0, "ClassificationBasedOnTimePeriodAxis")
+            WriteScheduleDetailsOfBorrowings("NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12Summary", xwriter, lnTAG, strRoundOff1, "ClassificationOfBorrowingsTable", strPreviousYear, 0, "ClassificationBasedOnTimePeriodAxis")
 
         End If
         ' Bond details are written per axis row, with no members. The current-year and
         ' previous-year calls differ only in the year argument.
-        WriteScheduleDetailsWithoutMember("NotesBorrowingFY12 - NotesDetailsOfBondsOrDebenturesFY12", "DetailsOfBondsOrDebenturesAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfBondsOrDebenturesTable", strFY, -1, "")
+        WriteScheduleDetailsWithoutMember("NotesBorrowingFY12 - NotesDetailsOfBondsOrDebenturesFY12", "DetailsOfBondsOrDebenturesAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfBondsOrDebenturesTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesBorrowingFY12 - NotesDetailsOfBondsOrDebenturesFY12", "DetailsOfBondsOrDebenturesAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfBondsOrDebenturesTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesBorrowingFY12 - NotesDetailsOfBondsOrDebenturesFY12", "DetailsOfBondsOrDebenturesAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfBondsOrDebenturesTable", strPreviousYear, -1, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [200400] Notes - Non-current investments"
         Application.DoEvents()
-        WriteSchedule("NotesNonCurrentInvestmentFY12", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithoutMember("NotesDetailsNonCurrentInvestmentFY12", "ClassificationOfNoncurrentInvestmentsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfNoncurrentInvestmentsTable", strFY, -1, "")
+        WriteSchedule("NotesNonCurrentInvestmentFY12", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithoutMember("NotesDetailsNonCurrentInvestmentFY12", "ClassificationOfNoncurrentInvestmentsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfNoncurrentInvestmentsTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesDetailsNonCurrentInvestmentFY12", "ClassificationOfNoncurrentInvestmentsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfNoncurrentInvestmentsTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesDetailsNonCurrentInvestmentFY12", "ClassificationOfNoncurrentInvestmentsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfNoncurrentInvestmentsTable", strPreviousYear, -1, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [200500] Notes - Current investments"
         Application.DoEvents()
-        WriteSchedule("NotesCurrentInvestmentFY12", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithoutMember("NotesDetailsCurrentInvestmentFY12", "ClassificationOfCurrentInvestmentsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfCurrentInvestmentsTable", strFY, -1, "")
+        WriteSchedule("NotesCurrentInvestmentFY12", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithoutMember("NotesDetailsCurrentInvestmentFY12", "ClassificationOfCurrentInvestmentsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfCurrentInvestmentsTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesDetailsCurrentInvestmentFY12", "ClassificationOfCurrentInvestmentsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfCurrentInvestmentsTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesDetailsCurrentInvestmentFY12", "ClassificationOfCurrentInvestmentsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfCurrentInvestmentsTable", strPreviousYear, -1, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [200600] Notes - Subclassification and notes on liabilities and assets"
-        WriteSchedule("NotesSubclassificationFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesSubclassificationFY12", xwriter, lnTAG, strRoundOff1)
 
-        WriteDiscloserofBreakupofProvision("NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfBreakupOfProvisionsTable", strFY, 0)
+        WriteDiscloserofBreakupofProvision("NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfBreakupOfProvisionsTable", strFY, 0)
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteDiscloserofBreakupofProvision("NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfBreakupOfProvisionsTable", strPreviousYear, 0)
+            WriteDiscloserofBreakupofProvision("NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfBreakupOfProvisionsTable", strPreviousYear, 0)
 
         End If
 
-        WriteScheduleDetailsOfProducingProperties("NotesSubclassificationFY12-DetailProducingProertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfProducingPropertiesTable", strFY, 0, "")
+        WriteScheduleDetailsOfProducingProperties("NotesSubclassificationFY12-DetailProducingProertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfProducingPropertiesTable", strFY, 0, "")
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsOfProducingProperties("NotesSubclassificationFY12-DetailProducingProertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfProducingPropertiesTable", strPreviousYear, 0, "")
+            WriteScheduleDetailsOfProducingProperties("NotesSubclassificationFY12-DetailProducingProertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfProducingPropertiesTable", strPreviousYear, 0, "")
         End If
 
         ' Pre-producing properties repeat the gross carrying amount, depletion and carrying amount
         ' members for each year, in that order.
-        WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strFY, "DepletionMember", 0, "")
+        WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strFY, "DepletionMember", 0, "")
 
-        WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strFY, "CarryingAmountOfPreproducingPropertiesMember", 0, "")
+        WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strFY, "CarryingAmountOfPreproducingPropertiesMember", 0, "")
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strPreviousYear, "DepletionMember", 0, "")
+            WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strPreviousYear, "DepletionMember", 0, "")
 
-            WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strPreviousYear, "CarryingAmountOfPreproducingPropertiesMember", 0, "")
+            WriteScheduleDetailsOfPreproducingProperties("NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfPreproducingPropertiesTable", strPreviousYear, "CarryingAmountOfPreproducingPropertiesMember", 0, "")
 
         End If
         ' Five calls on the same table and member: one with an empty last argument, then one for
         ' each named loan category.
-        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "")
-        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "AdvanceTaxMember")
-        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "LoansAndAdvancesToRelatedPartiesMember")
-        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "OtherLoansAndAdvancesMember")
-        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "LoansAndAdvancesMember")
+        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "")
+        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "AdvanceTaxMember")
+        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "LoansAndAdvancesToRelatedPartiesMember")
+        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "OtherLoansAndAdvancesMember")
+        WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strFY, 0, "ClassificationBasedOnTimePeriodMember", "LoansAndAdvancesMember")
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "")
-            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "AdvanceTaxMember")
-            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "LoansAndAdvancesToRelatedPartiesMember")
-            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "OtherLoansAndAdvancesMember")
-            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lngDirector, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "LoansAndAdvancesMember")
+            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "")
+            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "AdvanceTaxMember")
+            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "LoansAndAdvancesToRelatedPartiesMember")
+            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "OtherLoansAndAdvancesMember")
+            WriteScheduleDetailsLoansAndAdvances("NotesSubclassificationFY12-LoansAndAdvancesFY12", xwriter, lnTAG, strRoundOff1, "LoansAndAdvancesTable", strPreviousYear, 0, "LoansAndAdvancesGross", "LoansAndAdvancesMember")
         End If
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lngDirector, strRoundOff1, "ClassificationOfLongTermTradeReceivablesTable", strFY, 0, "LongTermTradeReceivablesGross", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lnTAG, strRoundOff1, "ClassificationOfLongTermTradeReceivablesTable", strFY, 0, "LongTermTradeReceivablesGross", False)
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lngDirector, strRoundOff1, "ClassificationOfLongTermTradeReceivablesTable", strPreviousYear, 0, "LongTermTradeReceivablesGross", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsLongTermTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lnTAG, strRoundOff1, "ClassificationOfLongTermTradeReceivablesTable", strPreviousYear, 0, "LongTermTradeReceivablesGross", False)
 
         End If
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsInventoriesFY12", "ClassificationOfInventoriesAxis", xwriter, lngDirector, strRoundOff1, "ClassificationOfInventoriesTable", strFY, 0, "Inventories", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsInventoriesFY12", "ClassificationOfInventoriesAxis", xwriter, lnTAG, strRoundOff1, "ClassificationOfInventoriesTable", strFY, 0, "Inventories", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsInventoriesFY12", "ClassificationOfInventoriesAxis", xwriter, lngDirector, strRoundOff1, "ClassificationOfInventoriesTable", strPreviousYear, 0, "Inventories", False)
-        End If
-
-
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lngDirector, strRoundOff1, "SubclassificationOfTradeReceivablesTable", strFY, 0, "TradeReceivablesGross", False)
-        If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lngDirector, strRoundOff1, "SubclassificationOfTradeReceivablesTable", strPreviousYear, 0, "TradeReceivablesGross", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsInventoriesFY12", "ClassificationOfInventoriesAxis", xwriter, lnTAG, strRoundOff1, "ClassificationOfInventoriesTable", strPreviousYear, 0, "Inventories", False)
         End If
 
-        WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsBankBalanceFY12", "DetailsOfBalancesWithBanksAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfBalancesWithBanksTable", strFY, -1, "")
+
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lnTAG, strRoundOff1, "SubclassificationOfTradeReceivablesTable", strFY, 0, "TradeReceivablesGross", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsBankBalanceFY12", "DetailsOfBalancesWithBanksAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfBalancesWithBanksTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesSubclassificationFY12-DetailsTradeReceivablesFY12", "ClassificationOfAssetsBasedOnSecurityAxis", xwriter, lnTAG, strRoundOff1, "SubclassificationOfTradeReceivablesTable", strPreviousYear, 0, "TradeReceivablesGross", False)
         End If
-        WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsForeignBankBalanceFY12", "DetailsOfBalancesWithForeignBanksAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfBalancesWithForeignBanksTable", strFY, -1, "")
+
+        WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsBankBalanceFY12", "DetailsOfBalancesWithBanksAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfBalancesWithBanksTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsForeignBankBalanceFY12", "DetailsOfBalancesWithForeignBanksAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfBalancesWithForeignBanksTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsBankBalanceFY12", "DetailsOfBalancesWithBanksAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfBalancesWithBanksTable", strPreviousYear, -1, "")
+        End If
+        WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsForeignBankBalanceFY12", "DetailsOfBalancesWithForeignBanksAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfBalancesWithForeignBanksTable", strFY, -1, "")
+        If chkFirstYearOfFiling.Checked = False Then
+            WriteScheduleDetailsWithoutMember("NotesSubclassificationFY12-DetailsForeignBankBalanceFY12", "DetailsOfBalancesWithForeignBanksAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfBalancesWithForeignBanksTable", strPreviousYear, -1, "")
 
         End If
 
         lblStatus.Text = "Please wait checking and writing [200700] Notes - Additional disclosures on balance sheet"
         Application.DoEvents()
-        WriteSchedule("AdditionalDetailsBalanceSheet", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("AdditionalDetailsBalanceSheet", xwriter, lnTAG, strRoundOff1)
         ' Two axes here: the promoter/public pattern axis and the nationality or origin axis.
-        WriteDetailsOfShareholdingPatternOfPromotersAndPublic("AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic", xwriter, lngDirector, strRoundOff1, "ShareholdingPatternOfPromotersAndPublicAxis", "ClassificationBasedOnNationalityOrOriginAxis", "DetailsOfShareholdingPatternOfPromotersAndPublicTable", strFY, 0, "")
+        WriteDetailsOfShareholdingPatternOfPromotersAndPublic("AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic", xwriter, lnTAG, strRoundOff1, "ShareholdingPatternOfPromotersAndPublicAxis", "ClassificationBasedOnNationalityOrOriginAxis", "DetailsOfShareholdingPatternOfPromotersAndPublicTable", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteDetailsOfShareholdingPatternOfPromotersAndPublic("AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic", xwriter, lngDirector, strRoundOff1, "ShareholdingPatternOfPromotersAndPublicAxis", "ClassificationBasedOnNationalityOrOriginAxis", "DetailsOfShareholdingPatternOfPromotersAndPublicTable", strPreviousYear, 0, "")
+            WriteDetailsOfShareholdingPatternOfPromotersAndPublic("AddInfoBS-DetailsOfShareholdingPatternOfPromotersAndPublic", xwriter, lnTAG, strRoundOff1, "ShareholdingPatternOfPromotersAndPublicAxis", "ClassificationBasedOnNationalityOrOriginAxis", "DetailsOfShareholdingPatternOfPromotersAndPublicTable", strPreviousYear, 0, "")
         End If
 
-        WriteScheduleDetailsWithoutMember("NotesDetailsMSMEDFY12", "MicroSmallMediumEnterprisesAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfDisclosuresRequiredUnderMSMEDAct2006Table", strFY, -1, "")
+        WriteScheduleDetailsWithoutMember("NotesDetailsMSMEDFY12", "MicroSmallMediumEnterprisesAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfDisclosuresRequiredUnderMSMEDAct2006Table", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesDetailsMSMEDFY12", "MicroSmallMediumEnterprisesAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfDisclosuresRequiredUnderMSMEDAct2006Table", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesDetailsMSMEDFY12", "MicroSmallMediumEnterprisesAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfDisclosuresRequiredUnderMSMEDAct2006Table", strPreviousYear, -1, "")
 
         End If
 
-        WriteScheduleDetailsWithoutMember("NotesAcquisitionDisposalInvestmentsFY12", "AcquisitionAndDisposalOfInvestmentsAxis", xwriter, lngDirector, strRoundOff1, "AcquisitionAndDisposalOfInvestmentsTable", strFY, -1, "")
+        WriteScheduleDetailsWithoutMember("NotesAcquisitionDisposalInvestmentsFY12", "AcquisitionAndDisposalOfInvestmentsAxis", xwriter, lnTAG, strRoundOff1, "AcquisitionAndDisposalOfInvestmentsTable", strFY, -1, "")
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesAcquisitionDisposalInvestmentsFY12", "AcquisitionAndDisposalOfInvestmentsAxis", xwriter, lngDirector, strRoundOff1, "AcquisitionAndDisposalOfInvestmentsTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesAcquisitionDisposalInvestmentsFY12", "AcquisitionAndDisposalOfInvestmentsAxis", xwriter, lnTAG, strRoundOff1, "AcquisitionAndDisposalOfInvestmentsTable", strPreviousYear, -1, "")
         End If
         '**************** Tangible Assets*********************************************
         lblStatus.Text = "Please wait checking and writing [201000] Notes - Tangible assets"
         Application.DoEvents()
-        WriteSchedule("NotesTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1)
 
         ' Tangible asset movements are written for four flag combinations: all three flags off,
         ' and each flag on by itself. No call sets two flags. Each combination is written for the
         ' gross carrying amount, the accumulated depreciation and impairment, and the carrying
         ' amount members, giving twelve calls per year.
-        WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
-        WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
-        WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
-        WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
 
-            WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, False, True, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
 
-            WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(False, True, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
 
-            WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "AccumulatedDepreciationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsTangibleAsset(True, False, False, "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfTangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
         End If
 
-        WriteScheduleDetailsTangibleAssetAddinfo("Notes - Tangible assets - DisclosureOfAdditionalInformationTangibleAssets", xwriter, lngDirector, strRoundOff1, "DisclosureOfAdditionalInformationTangibleAssetsTable", strFY, 0, "DepreciationMethodTangibleAssets")
+        WriteScheduleDetailsTangibleAssetAddinfo("Notes - Tangible assets - DisclosureOfAdditionalInformationTangibleAssets", xwriter, lnTAG, strRoundOff1, "DisclosureOfAdditionalInformationTangibleAssetsTable", strFY, 0, "DepreciationMethodTangibleAssets")
 
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsTangibleAssetAddinfo("Notes - Tangible assets - DisclosureOfAdditionalInformationTangibleAssets", xwriter, lngDirector, strRoundOff1, "DisclosureOfAdditionalInformationTangibleAssetsTable", strPreviousYear, 0, "DepreciationMethodTangibleAssets")
+            WriteScheduleDetailsTangibleAssetAddinfo("Notes - Tangible assets - DisclosureOfAdditionalInformationTangibleAssets", xwriter, lnTAG, strRoundOff1, "DisclosureOfAdditionalInformationTangibleAssetsTable", strPreviousYear, 0, "DepreciationMethodTangibleAssets")
         End If
 
 
         '*************** Intangible asset ************************************************
         lblStatus.Text = "Please wait checking and writing [201100] Notes - Intangible assets"
         Application.DoEvents()
-        WriteSchedule("NotesIntangibleAssets", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesIntangibleAssets", xwriter, lnTAG, strRoundOff1)
 
         ' The same twelve-call grid as tangible assets, with accumulated amortization and
         ' impairment in place of depreciation.
-        WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
 
-        WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
-        WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
-        WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-        WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "GrossCarryingAmountMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+        WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strFY, "CarryingAmountMember", 0, "")
 
         If chkFirstYearOfFiling.Checked = False Then
 
-            WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
 
-            WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, False, True, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
 
-            WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(False, True, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
 
-            WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
-            WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "GrossCarryingAmountMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "AccumulatedAmortizationAndImpairmentMember", 0, "")
+            WriteScheduleDetailsIntangibleAssetNew(True, False, False, "Notes - Intangible assets - DisclosureOfIntangibleAssetsFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfIntangibleAssetsTable", strPreviousYear, "CarryingAmountMember", 0, "")
         End If
         ' Called between the asset grid and the additional-information writer. Keep it ahead of
         ' that writer if these steps are reordered.
         Call InsertAddInfoToIntangibleAsset()
-        WriteScheduleDetailsIntangibleAssetAddinfo("Notes - Intangible assets - DisclosureOfAdditionalInformationIntangibleAssets", xwriter, lngDirector, strRoundOff1, "DisclosureOfAdditionalInformationIntangibleAssetsTable", strFY, 0, "UsefulLivesOrAmortizationRatesIntangibleAssets")
+        WriteScheduleDetailsIntangibleAssetAddinfo("Notes - Intangible assets - DisclosureOfAdditionalInformationIntangibleAssets", xwriter, lnTAG, strRoundOff1, "DisclosureOfAdditionalInformationIntangibleAssetsTable", strFY, 0, "UsefulLivesOrAmortizationRatesIntangibleAssets")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsIntangibleAssetAddinfo("Notes - Intangible assets - DisclosureOfAdditionalInformationIntangibleAssets", xwriter, lngDirector, strRoundOff1, "DisclosureOfAdditionalInformationIntangibleAssetsTable", strPreviousYear, 0, "UsefulLivesOrAmortizationRatesIntangibleAssets")
+            WriteScheduleDetailsIntangibleAssetAddinfo("Notes - Intangible assets - DisclosureOfAdditionalInformationIntangibleAssets", xwriter, lnTAG, strRoundOff1, "DisclosureOfAdditionalInformationIntangibleAssetsTable", strPreviousYear, 0, "UsefulLivesOrAmortizationRatesIntangibleAssets")
 
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strFY, 0, "", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strPreviousYear, 0, "", False)
         End If
 
         ' Same source, axis and table as the call above; only the final Boolean differs, so both
         ' variants are written for each year.
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strFY, 0, "", True)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strFY, 0, "", True)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strPreviousYear, 0, "", True)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Intangible assets - DisclosureOfInformationOnMaterialIndividualIntangibleAssets", "MaterialIndividualIntangibleAssetsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfInformationOnMaterialIndividualIntangibleAssetsTable", strPreviousYear, 0, "", True)
         End If
 
         lblStatus.Text = "Please wait checking and writing [201600] Notes - Related party"
         Application.DoEvents()
-        WriteSchedule("NotesRelatedParty", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithoutMember("NotesDetailsOfRelatedPartyFY12", "CategoriesOfRelatedPartiesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable", strFY, -1, "")
+        WriteSchedule("NotesRelatedParty", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithoutMember("NotesDetailsOfRelatedPartyFY12", "CategoriesOfRelatedPartiesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("NotesDetailsOfRelatedPartyFY12", "CategoriesOfRelatedPartiesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesDetailsOfRelatedPartyFY12", "CategoriesOfRelatedPartiesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfRelationshipAndTransactionsBetweenRelatedPartiesTable", strPreviousYear, -1, "")
         End If
 
         ' Associates and joint ventures are written only when intNatureOfReport is 0. The demo
@@ -537,15 +537,15 @@ Partial Public Class frmGenerateInstanceDocument
             If dtInvestmentAssociates.Rows.Count > 0 Then
                 lblStatus.Text = "Please wait checking and writing [202400] Notes - Investments in associates"
                 Application.DoEvents()
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DisclosureOfNotesOnInvestmentInAssociatesExplanatoryTextBlock", dtInvestmentAssociates.Rows(0)("DisclosureOfInvestmentInAssociatesExplanatory"), "", "")
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasInvestedInAssociates", dtInvestmentAssociates.Rows(0)("WhetherInvested"), "", "")
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasAssociatesWhichAreYetToCommenceOperations", dtInvestmentAssociates.Rows(0)("WhetherCompanyHasAssociatesWhichAreYetToCommenceOperations"), "", "")
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasAssociatesLiquidatedOrSoldDuringYear", dtInvestmentAssociates.Rows(0)("WhetherCompanyHasAssociatesLiquidatedOrSoldDuringYear"), "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DisclosureOfNotesOnInvestmentInAssociatesExplanatoryTextBlock", dtInvestmentAssociates.Rows(0)("DisclosureOfInvestmentInAssociatesExplanatory"), "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasInvestedInAssociates", dtInvestmentAssociates.Rows(0)("WhetherInvested"), "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasAssociatesWhichAreYetToCommenceOperations", dtInvestmentAssociates.Rows(0)("WhetherCompanyHasAssociatesWhichAreYetToCommenceOperations"), "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasAssociatesLiquidatedOrSoldDuringYear", dtInvestmentAssociates.Rows(0)("WhetherCompanyHasAssociatesLiquidatedOrSoldDuringYear"), "", "")
             End If
             ' These three detail writers run even when the query above returned no row.
-            WriteScheduleDetailsWithoutMember("NotesInvestmentInAssociatesDisclosureFY12", "InvestmentsInAssociatesAxis", xwriter, lngDirector, strRoundOff1, "DescriptionOfInformationOfAssociatesTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("NotesInvestmentInAssociatesCommence2015", "AssociatesWhichAreYetToCommenceOperationsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfAssociatesWhichAreYetToCommenceOperationsTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("NotesInvestmentInAssociatesLiquidated2015", "AssociatesLiquidatedOrSoldDuringYearAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfAssociatesLiquidatedOrSoldDuringYearTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesInvestmentInAssociatesDisclosureFY12", "InvestmentsInAssociatesAxis", xwriter, lnTAG, strRoundOff1, "DescriptionOfInformationOfAssociatesTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesInvestmentInAssociatesCommence2015", "AssociatesWhichAreYetToCommenceOperationsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfAssociatesWhichAreYetToCommenceOperationsTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesInvestmentInAssociatesLiquidated2015", "AssociatesLiquidatedOrSoldDuringYearAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfAssociatesLiquidatedOrSoldDuringYearTable", strFY, -1, "")
 
 
         End If
@@ -553,10 +553,10 @@ Partial Public Class frmGenerateInstanceDocument
         If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblStatus.Text = "Please wait checking and writing [202500] Notes - Financial reporting of interests in joint ventures"
             Application.DoEvents()
-            WriteSchedule("NotesFinancialReportingofInterestsinJointVenturesFY12", xwriter, lngDirector, strRoundOff1)
-            WriteScheduleDetailsWithoutMember("NotesFinancialReportingofInterestsinJointVenturesDiscloserFY12", "InterestsInSignificantJointVenturesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfInterestsInSignificantJointVenturesTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("NotesFinancialReportingofInterestsinJointVenturesCommence2015", "JointVenturesWhichAreYetToCommenceOperationsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfJointVenturesWhichAreYetToCommenceOperationsTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("NotesFinancialReportingofInterestsinJointVenturesLiquidated2015", "JointVenturesLiquidatedOrSoldDuringYearAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfJointVenturesLiquidatedOrSoldDuringYearTable", strFY, -1, "")
+            WriteSchedule("NotesFinancialReportingofInterestsinJointVenturesFY12", xwriter, lnTAG, strRoundOff1)
+            WriteScheduleDetailsWithoutMember("NotesFinancialReportingofInterestsinJointVenturesDiscloserFY12", "InterestsInSignificantJointVenturesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfInterestsInSignificantJointVenturesTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesFinancialReportingofInterestsinJointVenturesCommence2015", "JointVenturesWhichAreYetToCommenceOperationsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfJointVenturesWhichAreYetToCommenceOperationsTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesFinancialReportingofInterestsinJointVenturesLiquidated2015", "JointVenturesLiquidatedOrSoldDuringYearAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfJointVenturesLiquidatedOrSoldDuringYearTable", strFY, -1, "")
 
         End If
         ' Written only when the value is exactly 1. Any value other than 0 or 1 gets neither the
@@ -565,57 +565,57 @@ Partial Public Class frmGenerateInstanceDocument
             lblStatus.Text = "Please wait checking and writing [202600] Notes - Consolidated financial statements"
             Application.DoEvents()
 
-            WriteSchedule("NotesConsolidatedFinancialStatementsFY12", xwriter, lngDirector, strRoundOff1)
-            WriteScheduleDetailsWithoutMember("NotesConsolidatedFinancialStatementsDiscloserFY12", "SubsidiariesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfSubsidiariesTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("NotesConsolidatedFinancialStatementsAddInfo", "EntitiesConsolidatedAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDetailsOfEntitiesConsolidatedTable", strFY, -1, "")
+            WriteSchedule("NotesConsolidatedFinancialStatementsFY12", xwriter, lnTAG, strRoundOff1)
+            WriteScheduleDetailsWithoutMember("NotesConsolidatedFinancialStatementsDiscloserFY12", "SubsidiariesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfSubsidiariesTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesConsolidatedFinancialStatementsAddInfo", "EntitiesConsolidatedAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDetailsOfEntitiesConsolidatedTable", strFY, -1, "")
         End If
         lblStatus.Text = "Please wait checking and writing [100100] Balance sheet"
         Application.DoEvents()
-        WriteSchedule("BalanceSheetFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("BalanceSheetFY12", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [100200] Statement of profit and loss"
         Application.DoEvents()
-        WriteSchedule("IncomeStatementMain", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("IncomeStatementMain", xwriter, lnTAG, strRoundOff1)
         lblStatus.Text = "Please wait checking and writing [202200] Notes - Effects of changes in foreign exchange rates"
         Application.DoEvents()
-        WriteSchedule("NotesForeignExchangeTransactions", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesForeignExchangeTransactions", xwriter, lnTAG, strRoundOff1)
         lblStatus.Text = "Please wait checking and writing [300100] Notes - Revenue"
         Application.DoEvents()
-        WriteSchedule("NotesRevenueFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesRevenueFY12", xwriter, lnTAG, strRoundOff1)
         lblStatus.Text = "Please wait checking and writing [300500] Notes - Subclassification and notes on income and expense"
         Application.DoEvents()
-        WriteSchedule("NotesSubclassificationAndNotesOnIncomeAndExpensesFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesSubclassificationAndNotesOnIncomeAndExpensesFY12", xwriter, lnTAG, strRoundOff1)
         lblStatus.Text = "Please wait checking and writing Notes - Additional information statement of profit and loss"
         Application.DoEvents()
-        WriteSchedule("AdditionalDetailsIncomeStatement", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("AdditionalDetailsIncomeStatement", xwriter, lnTAG, strRoundOff1)
 
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12", "CategoriesOfRawMaterialsConsumedAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfRawMaterialsConsumedTable", strFY, 0, "RawMaterialsConsumed", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12", "CategoriesOfRawMaterialsConsumedAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfRawMaterialsConsumedTable", strFY, 0, "RawMaterialsConsumed", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12", "CategoriesOfRawMaterialsConsumedAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfRawMaterialsConsumedTable", strPreviousYear, 0, "RawMaterialsConsumed", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfRawMaterialsConsumedFY12", "CategoriesOfRawMaterialsConsumedAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfRawMaterialsConsumedTable", strPreviousYear, 0, "RawMaterialsConsumed", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfGoodsPurchasedFY12", "CategoriesOfGoodsPurchasedAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfGoodsPurchasedTable", strFY, 0, "GoodsPurchased", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfGoodsPurchasedFY12", "CategoriesOfGoodsPurchasedAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfGoodsPurchasedTable", strFY, 0, "GoodsPurchased", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfGoodsPurchasedFY12", "CategoriesOfGoodsPurchasedAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfGoodsPurchasedTable", strPreviousYear, 0, "GoodsPurchased", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfGoodsPurchasedFY12", "CategoriesOfGoodsPurchasedAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfGoodsPurchasedTable", strPreviousYear, 0, "GoodsPurchased", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12", "CategoriesOfManufacturedAndTradedGoodsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfManufacturedAndTradedGoodsTable", strFY, 0, "DescriptionOfFinishedGoods", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12", "CategoriesOfManufacturedAndTradedGoodsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfManufacturedAndTradedGoodsTable", strFY, 0, "DescriptionOfFinishedGoods", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12", "CategoriesOfManufacturedAndTradedGoodsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfManufacturedAndTradedGoodsTable", strPreviousYear, 0, "DescriptionOfFinishedGoods", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfManufacturedAndTradedGoodsFY12", "CategoriesOfManufacturedAndTradedGoodsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfManufacturedAndTradedGoodsTable", strPreviousYear, 0, "DescriptionOfFinishedGoods", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfWorkInProgressFY12", "CategoriesOfWorkInProgressAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfWorkInProgressTable", strFY, 0, "WorkInProgress", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfWorkInProgressFY12", "CategoriesOfWorkInProgressAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfWorkInProgressTable", strFY, 0, "WorkInProgress", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfWorkInProgressFY12", "CategoriesOfWorkInProgressAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfWorkInProgressTable", strPreviousYear, 0, "WorkInProgress", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfWorkInProgressFY12", "CategoriesOfWorkInProgressAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfWorkInProgressTable", strPreviousYear, 0, "WorkInProgress", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12", "CategoriesOfTradedGoodsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfPurchasesAndSalesOfTradingCompaniesTable", strFY, 0, "AmountOfPurchasesOfTradedGoods", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12", "CategoriesOfTradedGoodsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfPurchasesAndSalesOfTradingCompaniesTable", strFY, 0, "AmountOfPurchasesOfTradedGoods", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12", "CategoriesOfTradedGoodsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfPurchasesAndSalesOfTradingCompaniesTable", strPreviousYear, 0, "AmountOfPurchasesOfTradedGoods", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesAdditionalInformationDetailsOfPurchasesAndSalesOfTradingCompaniesFY12", "CategoriesOfTradedGoodsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfPurchasesAndSalesOfTradingCompaniesTable", strPreviousYear, 0, "AmountOfPurchasesOfTradedGoods", False)
         End If
-        WriteScheduleDetailsOfRawMaterialsSparePartsAndComponentsConsumed("NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAndComponentsConsumedFY12", xwriter, lngDirector, strRoundOff1, "DetailsOfRawMaterialsSparePartsAndComponentsConsumedTable", strFY, 0, "ValueConsumed")
+        WriteScheduleDetailsOfRawMaterialsSparePartsAndComponentsConsumed("NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAndComponentsConsumedFY12", xwriter, lnTAG, strRoundOff1, "DetailsOfRawMaterialsSparePartsAndComponentsConsumedTable", strFY, 0, "ValueConsumed")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsOfRawMaterialsSparePartsAndComponentsConsumed("NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAndComponentsConsumedFY12", xwriter, lngDirector, strRoundOff1, "DetailsOfPurchasesAndSalesOfTradingCompaniesTable", strPreviousYear, 0, "ValueConsumed")
+            WriteScheduleDetailsOfRawMaterialsSparePartsAndComponentsConsumed("NotesAdditionalInformationDetailsOfRawMaterialsSparePartsAndComponentsConsumedFY12", xwriter, lnTAG, strRoundOff1, "DetailsOfPurchasesAndSalesOfTradingCompaniesTable", strPreviousYear, 0, "ValueConsumed")
 
         End If
 
@@ -636,14 +636,14 @@ Partial Public Class frmGenerateInstanceDocument
                 ' element. IIf evaluates both branches, which causes no error here because reading
                 ' a DBNull column does not throw.
                 If IIf(IsDBNull(drReport("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock")), "", drReport("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock")) <> "" Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock", IIf(IsDBNull(drReport("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock")), "", drReport("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock")), "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock", IIf(IsDBNull(drReport("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock")), "", drReport("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock")), "", "")
                 End If
             End If
             drReport.Close()
 
 
             ' Director details are written for the current FY only, after the text block above.
-            WriteScheduleDetailsWithoutMember("NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector2015", "KeyManagerialPersonnelsAndDirectorsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDirectorsAndRemunerationToDirectorsTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector2015", "KeyManagerialPersonnelsAndDirectorsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDirectorsAndRemunerationToDirectorsTable", strFY, -1, "")
         End If
         If intNatureOfReport = enumNatureOfReport.Standalone Then
             Dim objDsTemp As DataSet
@@ -663,7 +663,7 @@ Partial Public Class frmGenerateInstanceDocument
                 lblStatus.Text = "Please wait checking and writing  [202800] Notes - Subsidiary information"
                 Application.DoEvents()
                 If dtTemp.Rows(0)("DisclosureOfSubsidiary").ToString <> "" Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DisclosureOfSubsidiaryInformationExplanatoryTextBlock", dtTemp.Rows(0)("DisclosureOfSubsidiary"), "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DisclosureOfSubsidiaryInformationExplanatoryTextBlock", dtTemp.Rows(0)("DisclosureOfSubsidiary"), "", "")
                 End If
                 If dtTemp.Rows(0)("CompanySubsidary").ToString <> "" Then
                     ' Yes/no text is normalised to lower-case "true" or "false". "Yes", "y", "1"
@@ -675,11 +675,11 @@ Partial Public Class frmGenerateInstanceDocument
                         Case Else
                             strTemp = "false"
                     End Select
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasSubsidiaryCompanies", strTemp, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasSubsidiaryCompanies", strTemp, "", "")
                 End If
                 ' Passed through as text, unchanged.
                 If dtTemp.Rows(0)("NumberOfSubsidiaryCompanies").ToString <> "" Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NumberOfSubsidiaryCompanies", dtTemp.Rows(0)("NumberOfSubsidiaryCompanies").ToString, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NumberOfSubsidiaryCompanies", dtTemp.Rows(0)("NumberOfSubsidiaryCompanies").ToString, "", "")
                 End If
 
                 ' Written even when the column is null or empty. That case falls to Case Else and
@@ -690,7 +690,7 @@ Partial Public Class frmGenerateInstanceDocument
                     Case Else
                         strTemp = "false"
                 End Select
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasSubsidiaryCompaniesWhichAreYetToCommenceOperations", strTemp, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasSubsidiaryCompaniesWhichAreYetToCommenceOperations", strTemp, "", "")
 
                 Select Case UCase(dtTemp.Rows(0)("WhetherCompanyHasSubsidiaryCompaniesLiquidatedOrSoldDuringYear").ToString)
                     Case "TRUE", "1", "YES", "Y"
@@ -698,15 +698,15 @@ Partial Public Class frmGenerateInstanceDocument
                     Case Else
                         strTemp = "false"
                 End Select
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasSubsidiaryCompaniesLiquidatedOrSoldDuringYear", strTemp, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasSubsidiaryCompaniesLiquidatedOrSoldDuringYear", strTemp, "", "")
                 ' Written between the yes/no flags and the section 129 text; the yet-to-commence
                 ' and liquidated tables follow after it.
-                WriteScheduleDetailsWithoutMember("NotesSubsidiaryInformationDiscloser2015", "SubsidiariesAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfSubsidiariesTable", strFY, -1, "")
+                WriteScheduleDetailsWithoutMember("NotesSubsidiaryInformationDiscloser2015", "SubsidiariesAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfSubsidiariesTable", strFY, -1, "")
                 If dtTemp.Rows(0)("DetailsIfExemptionIsGrantedForStatementUnderSection129").ToString <> "" Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DetailsIfExemptionIsGrantedForStatementUnderSection129", dtTemp.Rows(0)("DetailsIfExemptionIsGrantedForStatementUnderSection129"), "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DetailsIfExemptionIsGrantedForStatementUnderSection129", dtTemp.Rows(0)("DetailsIfExemptionIsGrantedForStatementUnderSection129"), "", "")
                 End If
-                WriteScheduleDetailsWithoutMember("NotesSubsidiaryInformationCommence2015", "SubsidiariesWhichAreYetToCommenceOperationsAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfSubsidiariesWhichAreYetToCommenceOperationsTable", strFY, -1, "")
-                WriteScheduleDetailsWithoutMember("NotesSubsidiaryInformationLiquidated2015", "SubsidiariesLiquidatedOrSoldDuringYearAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfSubsidiariesLiquidatedOrSoldDuringYearTable", strFY, -1, "")
+                WriteScheduleDetailsWithoutMember("NotesSubsidiaryInformationCommence2015", "SubsidiariesWhichAreYetToCommenceOperationsAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfSubsidiariesWhichAreYetToCommenceOperationsTable", strFY, -1, "")
+                WriteScheduleDetailsWithoutMember("NotesSubsidiaryInformationLiquidated2015", "SubsidiariesLiquidatedOrSoldDuringYearAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfSubsidiariesLiquidatedOrSoldDuringYearTable", strFY, -1, "")
             End If
 
         End If
@@ -715,9 +715,9 @@ Partial Public Class frmGenerateInstanceDocument
         Application.DoEvents()
         ' Auditors' report, qualifications and auditor details are written for the current FY
         ' only, and for both report natures.
-        WriteSchedule("DisclosuresAuditorsReport", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithOneAxisAndMembers("DetailsAuditorOpinionFY12", "AuditorsQualificationsReservationsOrAdverseRemarksInAuditorsReportAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfAuditorsQualificationsReservationsOrAdverseRemarksInAuditorsReportTable", strFY, 0, "", False)
-        WriteScheduleDetailsWithoutMember("DetailsAuditorFY12", "AuditorsAxis", xwriter, lngDirector, strRoundOff1, "DetailsRegardingAuditorsTable", strFY, -1, "")
+        WriteSchedule("DisclosuresAuditorsReport", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithOneAxisAndMembers("DetailsAuditorOpinionFY12", "AuditorsQualificationsReservationsOrAdverseRemarksInAuditorsReportAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfAuditorsQualificationsReservationsOrAdverseRemarksInAuditorsReportTable", strFY, 0, "", False)
+        WriteScheduleDetailsWithoutMember("DetailsAuditorFY12", "AuditorsAxis", xwriter, lnTAG, strRoundOff1, "DetailsRegardingAuditorsTable", strFY, -1, "")
         lblStatus.Text = "Please wait checking and writing [400300] Disclosures - Signatories of balance sheet"
         Application.DoEvents()
 
@@ -763,25 +763,25 @@ Partial Public Class frmGenerateInstanceDocument
                     CreateContextReferenceDuration(strContextId, xwriter, "DetailsOfDirectorsSigningFinancialStatementsTable", "in-ca", "DirectorsSigningFinancialStatementsAxis", (lngCtr + 1).ToString)
 
                     If IIf(IsDBNull(dtTemp.Rows(lngCtr)("FirstName")), "", dtTemp.Rows(lngCtr)("FirstName")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "FirstNameOfDirector", dtTemp.Rows(lngCtr)("FirstName"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "FirstNameOfDirector", dtTemp.Rows(lngCtr)("FirstName"), "", strContextId)
 
                     End If
                     If IIf(IsDBNull(dtTemp.Rows(lngCtr)("MiddleName")), "", dtTemp.Rows(lngCtr)("MiddleName")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "MiddleNameOfDirector", dtTemp.Rows(lngCtr)("MiddleName"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "MiddleNameOfDirector", dtTemp.Rows(lngCtr)("MiddleName"), "", strContextId)
                     End If
                     If IIf(IsDBNull(dtTemp.Rows(lngCtr)("LastName")), "", dtTemp.Rows(lngCtr)("LastName")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "LastNameOfDirector", dtTemp.Rows(lngCtr)("LastName"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "LastNameOfDirector", dtTemp.Rows(lngCtr)("LastName"), "", strContextId)
                     End If
                     If IIf(IsDBNull(dtTemp.Rows(lngCtr)("Designation")), "", dtTemp.Rows(lngCtr)("Designation")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DesignationOfDirector", dtTemp.Rows(lngCtr)("Designation"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DesignationOfDirector", dtTemp.Rows(lngCtr)("Designation"), "", strContextId)
                     End If
                     If IIf(IsDBNull(dtTemp.Rows(lngCtr)("DIN")), "", dtTemp.Rows(lngCtr)("DIN")) <> "" Then
                         ' The DIN is trimmed before writing; the other director fields are written
                         ' as stored.
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DirectorIdentificationNumberOfDirector", dtTemp.Rows(lngCtr)("DIN").ToString.Trim, "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DirectorIdentificationNumberOfDirector", dtTemp.Rows(lngCtr)("DIN").ToString.Trim, "", strContextId)
                     End If
                     If IIf(IsDBNull(dtTemp.Rows(lngCtr)("DateOfSigning")), "", dtTemp.Rows(lngCtr)("DateOfSigning")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfSigningOfFinancialStatementsByDirector", dtTemp.Rows(lngCtr)("DateOfSigning"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfSigningOfFinancialStatementsByDirector", dtTemp.Rows(lngCtr)("DateOfSigning"), "", strContextId)
                     End If
                 Next
             End If
@@ -818,13 +818,13 @@ Partial Public Class frmGenerateInstanceDocument
                 If dtSignatoryCS.Rows.Count > 0 Then
                     If IIf(IsDBNull(dtSignatoryCS.Rows(0)("NameOfCS")), "", dtSignatoryCS.Rows(0)("NameOfCS")) <> "" Then
 
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NameOfCompanySecretary", dtSignatoryCS.Rows(0)("NameOfCS"), "", "")
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NameOfCompanySecretary", dtSignatoryCS.Rows(0)("NameOfCS"), "", "")
                     End If
                     If IIf(IsDBNull(dtSignatoryCS.Rows(0)("PAN")), "", dtSignatoryCS.Rows(0)("PAN")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "PermanentAccountNumberOfCompanySecretary", dtSignatoryCS.Rows(0)("PAN"), "", "")
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "PermanentAccountNumberOfCompanySecretary", dtSignatoryCS.Rows(0)("PAN"), "", "")
                     End If
                     If IIf(IsDBNull(dtSignatoryCS.Rows(0)("DateOfSigning")), "", dtSignatoryCS.Rows(0)("DateOfSigning")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfSigningOfFinancialStatementsByCompanySecretary", dtSignatoryCS.Rows(0)("DateOfSigning"), "", "")
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfSigningOfFinancialStatementsByCompanySecretary", dtSignatoryCS.Rows(0)("DateOfSigning"), "", "")
                     End If
                 End If
             End If
@@ -859,15 +859,15 @@ Partial Public Class frmGenerateInstanceDocument
                 If dtSignatoryCFO.Rows.Count > 0 Then
                     If IIf(IsDBNull(dtSignatoryCFO.Rows(0)("NameOfCFO")), "", dtSignatoryCFO.Rows(0)("NameOfCFO")) <> "" Then
 
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NameOfChiefFinancialOfficer", dtSignatoryCFO.Rows(0)("NameOfCFO"), "", "")
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NameOfChiefFinancialOfficer", dtSignatoryCFO.Rows(0)("NameOfCFO"), "", "")
                     End If
                     If IIf(IsDBNull(dtSignatoryCFO.Rows(0)("PAN")), "", dtSignatoryCFO.Rows(0)("PAN")) <> "" Then
                         ' The CFO PAN is trimmed, whereas the company secretary PAN above is
                         ' written as stored.
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "PermanentAccountNumberOfChiefFinancialOfficer", dtSignatoryCFO.Rows(0)("PAN").ToString.Trim, "", "")
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "PermanentAccountNumberOfChiefFinancialOfficer", dtSignatoryCFO.Rows(0)("PAN").ToString.Trim, "", "")
                     End If
                     If IIf(IsDBNull(dtSignatoryCFO.Rows(0)("DateOfSigning")), "", dtSignatoryCFO.Rows(0)("DateOfSigning")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfSigningOfFinancialStatementsByChiefFinancialOfficer", dtSignatoryCFO.Rows(0)("DateOfSigning"), "", "")
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfSigningOfFinancialStatementsByChiefFinancialOfficer", dtSignatoryCFO.Rows(0)("DateOfSigning"), "", "")
 
                     End If
                 End If
@@ -909,23 +909,23 @@ Partial Public Class frmGenerateInstanceDocument
                     CreateContextReferenceDuration(strContextId, xwriter, "DetailsOfManagerSigningFinancialStatementsTable", "in-ca", "ManagerSigningFinancialStatementsAxis", (lngCtr + 1).ToString)
 
                     If IIf(IsDBNull(dtSignatoryManager.Rows(lngCtr)("FirstName")), "", dtSignatoryManager.Rows(lngCtr)("FirstName")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "FirstNameOfManager", dtSignatoryManager.Rows(lngCtr)("FirstName"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "FirstNameOfManager", dtSignatoryManager.Rows(lngCtr)("FirstName"), "", strContextId)
 
                     End If
                     If IIf(IsDBNull(dtSignatoryManager.Rows(lngCtr)("MiddleName")), "", dtSignatoryManager.Rows(lngCtr)("MiddleName")) <> "" Then
                         ' The middle name column feeds the SecondNameOfManager element.
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "SecondNameOfManager", dtSignatoryManager.Rows(lngCtr)("MiddleName"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "SecondNameOfManager", dtSignatoryManager.Rows(lngCtr)("MiddleName"), "", strContextId)
                     End If
                     If IIf(IsDBNull(dtSignatoryManager.Rows(lngCtr)("LastName")), "", dtSignatoryManager.Rows(lngCtr)("LastName")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "LastNameOfManager", dtSignatoryManager.Rows(lngCtr)("LastName"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "LastNameOfManager", dtSignatoryManager.Rows(lngCtr)("LastName"), "", strContextId)
                     End If
                     If IIf(IsDBNull(dtSignatoryManager.Rows(lngCtr)("PAN")), "", dtSignatoryManager.Rows(lngCtr)("PAN")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "PermanentAccountNumberOfManager", dtSignatoryManager.Rows(lngCtr)("PAN"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "PermanentAccountNumberOfManager", dtSignatoryManager.Rows(lngCtr)("PAN"), "", strContextId)
 
                     End If
 
                     If IIf(IsDBNull(dtSignatoryManager.Rows(lngCtr)("DateOfSigning")), "", dtSignatoryManager.Rows(lngCtr)("DateOfSigning")) <> "" Then
-                        WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfSigningOfFinancialStatementsByManager", dtSignatoryManager.Rows(lngCtr)("DateOfSigning"), "", strContextId)
+                        WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfSigningOfFinancialStatementsByManager", dtSignatoryManager.Rows(lngCtr)("DateOfSigning"), "", strContextId)
                     End If
                 Next
             End If
@@ -936,220 +936,220 @@ Partial Public Class frmGenerateInstanceDocument
 
             lblStatus.Text = "Please wait checking and writing [400400] Disclosures - Directors report"
             Application.DoEvents()
-            WriteSchedule("DisclosuresDirectorReport", xwriter, lngDirector, strRoundOff1)
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfContractsArrangementsTransactionsNotAtArmsLengthBasis", "ContractsArrangementsTransactionsNotAtArmsLengthBasisAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfContractsArrangementsTransactionsNotAtArmsLengthBasisTable", strFY, -1, "")
+            WriteSchedule("DisclosuresDirectorReport", xwriter, lnTAG, strRoundOff1)
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfContractsArrangementsTransactionsNotAtArmsLengthBasis", "ContractsArrangementsTransactionsNotAtArmsLengthBasisAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfContractsArrangementsTransactionsNotAtArmsLengthBasisTable", strFY, -1, "")
 
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfMaterialContractsArrangementsTransactionsAtArmsLengthBasis", "MaterialContractsArrangementsTransactionsAtArmsLengthBasisAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfMaterialContractsArrangementsTransactionsAtArmsLengthBasisTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfMaterialContractsArrangementsTransactionsAtArmsLengthBasis", "MaterialContractsArrangementsTransactionsAtArmsLengthBasisAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfMaterialContractsArrangementsTransactionsAtArmsLengthBasisTable", strFY, -1, "")
 
-            WriteScheduleDetailsWithOneAxisAndMembers("DisclosuresDirectorReport-DetailsOfPrincipalBusinessActivities", "PrincipalBusinessActivitiesOfCompanyAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfPrincipalBusinessActivitiesContributing10PercentOrMoreOfTotalTurnoverOfCompanyTable", strFY, 0, "", False)
-
-
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-ParticularsOfHoldingSubsidiaryAndAssociateCompanies", "ParticularsOfCompaniesAxis", xwriter, lngDirector, strRoundOff1, "ParticularsOfHoldingSubsidiaryAndAssociateCompaniesTable", strFY, -1, "")
+            WriteScheduleDetailsWithOneAxisAndMembers("DisclosuresDirectorReport-DetailsOfPrincipalBusinessActivities", "PrincipalBusinessActivitiesOfCompanyAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfPrincipalBusinessActivitiesContributing10PercentOrMoreOfTotalTurnoverOfCompanyTable", strFY, 0, "", False)
 
 
-            WriteScheduleDetailsWithOneAxisAndMembers("DisclosuresDirectorReport-DetailsOfShareholdingPattern", "ShareholdingPatternAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfShareholdingPatternTable", strFY, 0, "NumberOfDematSharesHeld-Opening", False)
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-ParticularsOfHoldingSubsidiaryAndAssociateCompanies", "ParticularsOfCompaniesAxis", xwriter, lnTAG, strRoundOff1, "ParticularsOfHoldingSubsidiaryAndAssociateCompaniesTable", strFY, -1, "")
 
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfShareholdingOfPromoters", "PromotersAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfShareholdingOfPromotersTable", strFY, -1, "")
+
+            WriteScheduleDetailsWithOneAxisAndMembers("DisclosuresDirectorReport-DetailsOfShareholdingPattern", "ShareholdingPatternAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfShareholdingPatternTable", strFY, 0, "NumberOfDematSharesHeld-Opening", False)
+
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfShareholdingOfPromoters", "PromotersAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfShareholdingOfPromotersTable", strFY, -1, "")
             ' Each of these three pairs its own axis with the change-in-shareholding axis.
-            WriteDisclosureWithTwoAxis("DisclosuresDirectorReport-DetailsOfChangeInPromotersShareholding", xwriter, lngDirector, strRoundOff1, "PromotersAxis", "ChangeInShareholdingAxis", "DetailsOfChangeInPromotersShareholdingTable", strFY, 0, "")
-            WriteDisclosureWithTwoAxis("DisclosuresDirectorReport-DetailsOfShareholdingPatternOfTop10Shareholders", xwriter, lngDirector, strRoundOff1, "NameOfTop10ShareholderAxis", "ChangeInShareholdingAxis", "DetailsOfShareholdingPatternOfTop10ShareholdersTable", strFY, 0, "")
-            WriteDisclosureWithTwoAxis("DisclosuresDirectorReport-DetailsOfShareholdingPatternOfDirectorsAndKeyManagerialPersonnel", xwriter, lngDirector, strRoundOff1, "DirectorsAndKeyManagerialPersonnelAxis", "ChangeInShareholdingAxis", "DetailsOfShareholdingPatternOfDirectorsAndKeyManagerialPersonnelTable", strFY, 0, "")
-            WriteScheduleDetailsWithOneAxisAndMembers("DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany", "IndebtednessAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfIndebtednessOfCompanyTable", strFY, 0, "PrincipalAmount-Opening", False)
+            WriteDisclosureWithTwoAxis("DisclosuresDirectorReport-DetailsOfChangeInPromotersShareholding", xwriter, lnTAG, strRoundOff1, "PromotersAxis", "ChangeInShareholdingAxis", "DetailsOfChangeInPromotersShareholdingTable", strFY, 0, "")
+            WriteDisclosureWithTwoAxis("DisclosuresDirectorReport-DetailsOfShareholdingPatternOfTop10Shareholders", xwriter, lnTAG, strRoundOff1, "NameOfTop10ShareholderAxis", "ChangeInShareholdingAxis", "DetailsOfShareholdingPatternOfTop10ShareholdersTable", strFY, 0, "")
+            WriteDisclosureWithTwoAxis("DisclosuresDirectorReport-DetailsOfShareholdingPatternOfDirectorsAndKeyManagerialPersonnel", xwriter, lnTAG, strRoundOff1, "DirectorsAndKeyManagerialPersonnelAxis", "ChangeInShareholdingAxis", "DetailsOfShareholdingPatternOfDirectorsAndKeyManagerialPersonnelTable", strFY, 0, "")
+            WriteScheduleDetailsWithOneAxisAndMembers("DisclosuresDirectorReport-DetailsOfIndebtednessOfCompany", "IndebtednessAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfIndebtednessOfCompanyTable", strFY, 0, "PrincipalAmount-Opening", False)
 
 
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfPenaltyPunishmentCompoundingOfOffence", "OffenderAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfPenaltyPunishmentCompoundingOfOffenceTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfPenaltyPunishmentCompoundingOfOffence", "OffenderAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfPenaltyPunishmentCompoundingOfOffenceTable", strFY, -1, "")
 
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsRegardingAuditorsQualificationsReservationsAdverseRemarksInAuditorsReport", "AuditorsQualificationsReservationsAdverseRemarksInAuditorsReportAxis", xwriter, lngDirector, strRoundOff1, "DetailsRegardingAuditorsQualificationsReservationsAdverseRemarksInAuditorsReportTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsRegardingCompanySecretaryQualificationOrObservationOrOtherRemarksInSecretarialAuditReport", "CompanySecretaryQualificationOrObservationOrOtherRemarksInSecretarialAuditReportAxis", xwriter, lngDirector, strRoundOff1, "DetailsRegardingCompanySecretaryQualificationOrObservationOrOtherRemarksInSecretarialAuditReportTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsRegardingAuditorsQualificationsReservationsAdverseRemarksInAuditorsReport", "AuditorsQualificationsReservationsAdverseRemarksInAuditorsReportAxis", xwriter, lnTAG, strRoundOff1, "DetailsRegardingAuditorsQualificationsReservationsAdverseRemarksInAuditorsReportTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsRegardingCompanySecretaryQualificationOrObservationOrOtherRemarksInSecretarialAuditReport", "CompanySecretaryQualificationOrObservationOrOtherRemarksInSecretarialAuditReportAxis", xwriter, lnTAG, strRoundOff1, "DetailsRegardingCompanySecretaryQualificationOrObservationOrOtherRemarksInSecretarialAuditReportTable", strFY, -1, "")
 
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfManagerialPersonnelsRemuneration", "ManagerialPersonnelsRemunerationAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfManagerialPersonnelsRemunerationTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport - DisclosuresRelatingToEmployeeStockOptionSchemeFY12", "CategoriesOfEmployeeStockOptionSchemeAxis", xwriter, lngDirector, strRoundOff1, "DisclosuresRelatingToEmployeeStockOptionSchemeTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfManagerialPersonnelsRemuneration", "ManagerialPersonnelsRemunerationAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfManagerialPersonnelsRemunerationTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport - DisclosuresRelatingToEmployeeStockOptionSchemeFY12", "CategoriesOfEmployeeStockOptionSchemeAxis", xwriter, lnTAG, strRoundOff1, "DisclosuresRelatingToEmployeeStockOptionSchemeTable", strFY, -1, "")
 
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport - DisclosuresRelatingToEmployeeStockPurchaseSchemeFY12", "CategoriesOfEmployeeStockPurchaseSchemeAxis", xwriter, lngDirector, strRoundOff1, "DisclosuresRelatingToEmployeeStockPurchaseSchemeTable", strFY, -1, "")
-            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfDirectorsSigningBoardReport", "DirectorsSigningBoardReportAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfDirectorsSigningBoardReportTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport - DisclosuresRelatingToEmployeeStockPurchaseSchemeFY12", "CategoriesOfEmployeeStockPurchaseSchemeAxis", xwriter, lnTAG, strRoundOff1, "DisclosuresRelatingToEmployeeStockPurchaseSchemeTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosuresDirectorReport-DetailsOfDirectorsSigningBoardReport", "DirectorsSigningBoardReportAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfDirectorsSigningBoardReportTable", strFY, -1, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [200800] Notes - Disclosure of accounting policies, changes in accounting policies and estimates"
         Application.DoEvents()
-        WriteSchedule("NotesChangesInAccountingPolicies", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesChangesInAccountingPolicies", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [200900] Notes - Events occurring after balance sheet date"
         Application.DoEvents()
-        WriteSchedule("NotesEventsOccuringAfterBalanceSheetDate", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesEventsOccuringAfterBalanceSheetDate", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [201200] Notes - Employee benefits"
         Application.DoEvents()
-        WriteSchedule("NotesEmployeeBenefits", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesEmployeeBenefits", xwriter, lnTAG, strRoundOff1)
 
-        WriteDisclosureWithTwoAxis("NotesOfDefinedBenefitPlansFY12", xwriter, lngDirector, strRoundOff1, "DefinedBenefitPlansAxis", "DefinedBenefitPlansCategoriesAxis", "DisclosureOfDefinedBenefitPlansTable", strFY, 0, "")
+        WriteDisclosureWithTwoAxis("NotesOfDefinedBenefitPlansFY12", xwriter, lnTAG, strRoundOff1, "DefinedBenefitPlansAxis", "DefinedBenefitPlansCategoriesAxis", "DisclosureOfDefinedBenefitPlansTable", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteDisclosureWithTwoAxis("NotesOfDefinedBenefitPlansFY12", xwriter, lngDirector, strRoundOff1, "DefinedBenefitPlansAxis", "DefinedBenefitPlansCategoriesAxis", "DisclosureOfDefinedBenefitPlansTable", strPreviousYear, 0, "")
+            WriteDisclosureWithTwoAxis("NotesOfDefinedBenefitPlansFY12", xwriter, lnTAG, strRoundOff1, "DefinedBenefitPlansAxis", "DefinedBenefitPlansCategoriesAxis", "DisclosureOfDefinedBenefitPlansTable", strPreviousYear, 0, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [201300] Notes - Segments"
         Application.DoEvents()
-        WriteSchedule("NotesSegmentReporting", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesSegmentReporting", xwriter, lnTAG, strRoundOff1)
 
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfPrimaryReportableSegmentsFY12", "EnterprisesPrimaryReportableSegmentsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strFY, 0, "NatureOfPrimaryReportableSegment", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfPrimaryReportableSegmentsFY12", "EnterprisesPrimaryReportableSegmentsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strFY, 0, "NatureOfPrimaryReportableSegment", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfPrimaryReportableSegmentsFY12", "EnterprisesPrimaryReportableSegmentsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strPreviousYear, 0, "NatureOfPrimaryReportableSegment", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfPrimaryReportableSegmentsFY12", "EnterprisesPrimaryReportableSegmentsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strPreviousYear, 0, "NatureOfPrimaryReportableSegment", False)
         End If
 
 
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfSecondaryReportableSegmentsFY12", "EnterprisesSecondaryReportableSegmentsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strFY, 0, "NatureOfSecondaryReportableSegment", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfSecondaryReportableSegmentsFY12", "EnterprisesSecondaryReportableSegmentsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strFY, 0, "NatureOfSecondaryReportableSegment", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfSecondaryReportableSegmentsFY12", "EnterprisesSecondaryReportableSegmentsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strPreviousYear, 0, "NatureOfSecondaryReportableSegment", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Segments - DetailsOfSecondaryReportableSegmentsFY12", "EnterprisesSecondaryReportableSegmentsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfPrimaryReportableSegmentsTable", strPreviousYear, 0, "NatureOfSecondaryReportableSegment", False)
 
         End If
-        WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOFRevenueFromCustomersBasedOnCustomerLocationFY12", "GeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationAxis", xwriter, lngDirector, strRoundOff1, "AdditionalGeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationTable", strFY, -1, "")
+        WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOFRevenueFromCustomersBasedOnCustomerLocationFY12", "GeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationAxis", xwriter, lnTAG, strRoundOff1, "AdditionalGeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOFRevenueFromCustomersBasedOnCustomerLocationFY12", "GeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationAxis", xwriter, lngDirector, strRoundOff1, "AdditionalGeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOFRevenueFromCustomersBasedOnCustomerLocationFY12", "GeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationAxis", xwriter, lnTAG, strRoundOff1, "AdditionalGeographicalDisclosureOfRevenueFromCustomersBasedOnCustomerLocationTable", strPreviousYear, -1, "")
         End If
-        WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOfOnAssetsBasedOnLocationOfAssetsFY12", "GeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsAxis", xwriter, lngDirector, strRoundOff1, "AdditionalGeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsTable", strFY, -1, "")
+        WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOfOnAssetsBasedOnLocationOfAssetsFY12", "GeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsAxis", xwriter, lnTAG, strRoundOff1, "AdditionalGeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsTable", strFY, -1, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOfOnAssetsBasedOnLocationOfAssetsFY12", "GeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsAxis", xwriter, lngDirector, strRoundOff1, "AdditionalGeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("Notes - Segments - DetailsOfOnAssetsBasedOnLocationOfAssetsFY12", "GeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsAxis", xwriter, lnTAG, strRoundOff1, "AdditionalGeographicalDisclosureOfDetailsOnAssetsBasedOnLocationOfAssetsTable", strPreviousYear, -1, "")
         End If
         lblStatus.Text = "Please wait checking and writing [201400] Notes - Leases"
         Application.DoEvents()
-        WriteSchedule("NotesLeases", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfMinimumFinanceLeasePaymentsAndPresentValueByLesseeTable", strFY, 0, "", False)
+        WriteSchedule("NotesLeases", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfMinimumFinanceLeasePaymentsAndPresentValueByLesseeTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfMinimumFinanceLeasePaymentsAndPresentValueByLesseeTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfMinimumFinanceLeasePaymentsAndPresentValueByLesseeTable", strPreviousYear, 0, "", False)
         End If
 
 
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfMinimumOperatingLeasePaymentsByLesseeTable", strFY, 0, "MinimumOperatingLeasePaymentsPayable", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfMinimumOperatingLeasePaymentsByLesseeTable", strFY, 0, "MinimumOperatingLeasePaymentsPayable", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfMinimumOperatingLeasePaymentsByLesseeTable", strPreviousYear, 0, "MinimumOperatingLeasePaymentsPayable", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfMinimumOperatingLeasePaymentsByLesseeTable", strPreviousYear, 0, "MinimumOperatingLeasePaymentsPayable", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfGrossInvestmentInLeaseAndPresentValueOfMinimumLeasePaymentsReceivableInFinanceLeaseByLessorTable", strFY, 0, "", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfGrossInvestmentInLeaseAndPresentValueOfMinimumLeasePaymentsReceivableInFinanceLeaseByLessorTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfGrossInvestmentInLeaseAndPresentValueOfMinimumLeasePaymentsReceivableInFinanceLeaseByLessorTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfGrossInvestmentInLeaseAndPresentValueOfMinimumLeasePaymentsReceivableInFinanceLeaseByLessorTable", strPreviousYear, 0, "", False)
         End If
 
 
-        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessorTable", strFY, 0, "MinimumOperatingLeasePaymentsReceivable", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessorTable", strFY, 0, "MinimumOperatingLeasePaymentsReceivable", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12", "MaturityAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessorTable", strPreviousYear, 0, "MinimumOperatingLeasePaymentsReceivable", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12", "MaturityAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessorTable", strPreviousYear, 0, "MinimumOperatingLeasePaymentsReceivable", False)
         End If
 
 
         lblStatus.Text = "Please wait checking and writing [201500] Notes - Impairment"
         Application.DoEvents()
-        WriteSchedule("NotesImpairmentAssets", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentLossAndReversalOfImpairmentLossFY12", "ClassesOfAssetsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfImpairmentLossAndReversalOfImpairmentLossTable", strFY, 0, "", False)
+        WriteSchedule("NotesImpairmentAssets", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentLossAndReversalOfImpairmentLossFY12", "ClassesOfAssetsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfImpairmentLossAndReversalOfImpairmentLossTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentLossAndReversalOfImpairmentLossFY12", "ClassesOfAssetsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfImpairmentLossAndReversalOfImpairmentLossTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentLossAndReversalOfImpairmentLossFY12", "ClassesOfAssetsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfImpairmentLossAndReversalOfImpairmentLossTable", strPreviousYear, 0, "", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatFY12", "PrimaryReportableSegmentsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatTable", strFY, 0, "", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatFY12", "PrimaryReportableSegmentsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatFY12", "PrimaryReportableSegmentsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("DetailsOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatFY12", "PrimaryReportableSegmentsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfImpairmentOfAssetsInPrimarySegmentDisclosureFormatTable", strPreviousYear, 0, "", False)
         End If
-        WriteScheduleDetailsOfImpairmentLossRecognisedOrReversed("DetailsOfImpairmentLossRecognisedOrReversedFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfImpairmentLossRecognisedOrReversedTable", strFY, 0, "")
+        WriteScheduleDetailsOfImpairmentLossRecognisedOrReversed("DetailsOfImpairmentLossRecognisedOrReversedFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfImpairmentLossRecognisedOrReversedTable", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsOfImpairmentLossRecognisedOrReversed("DetailsOfImpairmentLossRecognisedOrReversedFY12", xwriter, lngDirector, strRoundOff1, "DisclosureOfImpairmentLossRecognisedOrReversedTable", strPreviousYear, 0, "")
+            WriteScheduleDetailsOfImpairmentLossRecognisedOrReversed("DetailsOfImpairmentLossRecognisedOrReversedFY12", xwriter, lnTAG, strRoundOff1, "DisclosureOfImpairmentLossRecognisedOrReversedTable", strPreviousYear, 0, "")
         End If
 
 
         lblStatus.Text = "Please wait checking and writing [201700] Notes - Government grants"
         Application.DoEvents()
-        WriteSchedule("NotesGovernmentGrantAndSubsidies", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesGovernmentGrantAndSubsidies", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [201800] Notes - Borrowing cost"
         Application.DoEvents()
-        WriteSchedule("NotesBorrowingCostFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesBorrowingCostFY12", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [201900] Notes - Income taxes"
         Application.DoEvents()
-        WriteSchedule("NotesProvisionsAndContingencies", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesProvisionsAndContingencies", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [202000] Notes - Discontinuing operations"
         Application.DoEvents()
-        WriteSchedule("NotesDiscontinuingOperations", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithoutMember("NotesDODiscloserFY12", "DisclosureOfDiscontinuedOperationsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDiscontinuedOperationsTable", strFY, -1, "")
+        WriteSchedule("NotesDiscontinuingOperations", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithoutMember("NotesDODiscloserFY12", "DisclosureOfDiscontinuedOperationsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDiscontinuedOperationsTable", strFY, -1, "")
 
 
         If chkFirstYearOfFiling.Checked = False Then
 
-            WriteScheduleDetailsWithoutMember("NotesDODiscloserFY12", "DisclosureOfDiscontinuedOperationsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfDiscontinuedOperationsTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("NotesDODiscloserFY12", "DisclosureOfDiscontinuedOperationsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfDiscontinuedOperationsTable", strPreviousYear, -1, "")
         End If
 
 
         lblStatus.Text = "Please wait checking and writing [202100] Notes - Other provisions, contingent liabilities and contingent assets"
         Application.DoEvents()
-        WriteSchedule("NotesOtherProvisionsContingentLiabilitiesandContingentAssetsFY12", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionDiscloserFY12", "ClassesOfOtherProvisionsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfOtherProvisionsTable", strFY, 0, "", False)
+        WriteSchedule("NotesOtherProvisionsContingentLiabilitiesandContingentAssetsFY12", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionDiscloserFY12", "ClassesOfOtherProvisionsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfOtherProvisionsTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionDiscloserFY12", "ClassesOfOtherProvisionsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfOtherProvisionsTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionDiscloserFY12", "ClassesOfOtherProvisionsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfOtherProvisionsTable", strPreviousYear, 0, "", False)
         End If
 
-        WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionContingentLiabilitiesFY12", "ClassesOfContingentLiabilitiesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfContingentLiabilitiesTable", strFY, 0, "", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionContingentLiabilitiesFY12", "ClassesOfContingentLiabilitiesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfContingentLiabilitiesTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionContingentLiabilitiesFY12", "ClassesOfContingentLiabilitiesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfContingentLiabilitiesTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesOtherProvisionContingentLiabilitiesFY12", "ClassesOfContingentLiabilitiesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfContingentLiabilitiesTable", strPreviousYear, 0, "", False)
         End If
 
-        WriteSchedule("NotesAmalgamationFY12", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithoutMember("NotesAmalgamationDiscloserFY12", "AmalgamationsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfAmalgamationsTable", strFY, -1, "")
+        WriteSchedule("NotesAmalgamationFY12", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithoutMember("NotesAmalgamationDiscloserFY12", "AmalgamationsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfAmalgamationsTable", strFY, -1, "")
         lblStatus.Text = "Please wait checking and writing [202700] Notes - Cash flow statements"
         Application.DoEvents()
-        WriteSchedule("NotesCashFlowStatementAndBalance", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesCashFlowStatementAndBalance", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [300200] Notes - Construction contracts"
         Application.DoEvents()
-        WriteSchedule("NotesConstructionContractsFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesConstructionContractsFY12", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [300300] Notes - Earnings per share"
         Application.DoEvents()
-        WriteSchedule("NotesEarningPerShare", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesEarningPerShare", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [300400] Notes - Employee share-based payments"
         Application.DoEvents()
-        WriteSchedule("NotesEmployeeSharebasedPaymentsFY12", xwriter, lngDirector, strRoundOff1)
-        WriteScheduleDetailsWithoutMember("DisclosureOfTermsAndConditionsFY12", "TypesOfEmployeeSharebasedPaymentArrangementsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfTermsAndConditionsOfEmployeeSharebasedPaymentArrangementTable", strFY, -1, "")
+        WriteSchedule("NotesEmployeeSharebasedPaymentsFY12", xwriter, lnTAG, strRoundOff1)
+        WriteScheduleDetailsWithoutMember("DisclosureOfTermsAndConditionsFY12", "TypesOfEmployeeSharebasedPaymentArrangementsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfTermsAndConditionsOfEmployeeSharebasedPaymentArrangementTable", strFY, -1, "")
 
 
         If chkFirstYearOfFiling.Checked = False Then
 
-            WriteScheduleDetailsWithoutMember("DisclosureOfTermsAndConditionsFY12", "TypesOfEmployeeSharebasedPaymentArrangementsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfTermsAndConditionsOfEmployeeSharebasedPaymentArrangementTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosureOfTermsAndConditionsFY12", "TypesOfEmployeeSharebasedPaymentArrangementsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfTermsAndConditionsOfEmployeeSharebasedPaymentArrangementTable", strPreviousYear, -1, "")
 
         End If
-        WriteScheduleDetailsWithOneAxisAndMembers("DisclosureOfNumberAndWeightedAverageExerciseFY12", "GroupsOfStockOptionsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfNumberAndWeightedAverageExercisePricesOfStockOptionsTable", strFY, 0, "", False)
+        WriteScheduleDetailsWithOneAxisAndMembers("DisclosureOfNumberAndWeightedAverageExerciseFY12", "GroupsOfStockOptionsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfNumberAndWeightedAverageExercisePricesOfStockOptionsTable", strFY, 0, "", False)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisAndMembers("DisclosureOfNumberAndWeightedAverageExerciseFY12", "GroupsOfStockOptionsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfNumberAndWeightedAverageExercisePricesOfStockOptionsTable", strPreviousYear, 0, "", False)
+            WriteScheduleDetailsWithOneAxisAndMembers("DisclosureOfNumberAndWeightedAverageExerciseFY12", "GroupsOfStockOptionsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfNumberAndWeightedAverageExercisePricesOfStockOptionsTable", strPreviousYear, 0, "", False)
         End If
 
-        WriteScheduleDetailsWithoutMember("DisclosureOfNumberAndWeightedAverageRemainingContractualLifeFY12", "RangesOfExercisePricesForOutstandingStockOptionsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfNumberAndWeightedAverageRemainingContractualLifeOfOutstandingStockOptionsTable", strFY, -1, "")
+        WriteScheduleDetailsWithoutMember("DisclosureOfNumberAndWeightedAverageRemainingContractualLifeFY12", "RangesOfExercisePricesForOutstandingStockOptionsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfNumberAndWeightedAverageRemainingContractualLifeOfOutstandingStockOptionsTable", strFY, -1, "")
 
 
         If chkFirstYearOfFiling.Checked = False Then
 
-            WriteScheduleDetailsWithoutMember("DisclosureOfNumberAndWeightedAverageRemainingContractualLifeFY12", "RangesOfExercisePricesForOutstandingStockOptionsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfNumberAndWeightedAverageRemainingContractualLifeOfOutstandingStockOptionsTable", strPreviousYear, -1, "")
+            WriteScheduleDetailsWithoutMember("DisclosureOfNumberAndWeightedAverageRemainingContractualLifeFY12", "RangesOfExercisePricesForOutstandingStockOptionsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfNumberAndWeightedAverageRemainingContractualLifeOfOutstandingStockOptionsTable", strPreviousYear, -1, "")
         End If
 
 
         lblStatus.Text = "Please wait checking and writing [300800] Notes - Disclosures pertaining to real estate enterprises"
         Application.DoEvents()
-        WriteSchedule("NotesDisclosurespertainingtorealestateFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesDisclosurespertainingtorealestateFY12", xwriter, lnTAG, strRoundOff1)
 
         lblStatus.Text = "Please wait checking and writing [300900] Notes - Financial instruments"
         Application.DoEvents()
-        WriteSchedule("NotesFinancialinstrumentsFY12", xwriter, lngDirector, strRoundOff1)
+        WriteSchedule("NotesFinancialinstrumentsFY12", xwriter, lnTAG, strRoundOff1)
         ' CSR and secretarial audit sections are standalone-only and current-year only; the
         ' three-year net profit table is also written once.
         If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblStatus.Text = "Please wait checking and writing [301000] Notes - Corporate social responsibility"
             Application.DoEvents()
-            WriteSchedule("NotesCorporateSocialResponsibility", xwriter, lngDirector, strRoundOff1)
-            WriteScheduleDetailsWithoutMember("NotesCorporateSocialResponsibility-ClassificationOfCSRSpendingTable", "ClassificationOfCSRSpendingAxis", xwriter, lngDirector, strRoundOff1, "ClassificationOfCSRSpendingTable", strFY, -1, "")
-            WriteScheduleDetailsWithOneAxisAndMembers("NotesCorporateSocialResponsibility-NetProfitsForLastThreeFinancialYears", "NetProfitsForLastThreeFinancialYearsAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfNetProfitsForLastThreeFinancialYearsTable", strFY, 0, "", False)
+            WriteSchedule("NotesCorporateSocialResponsibility", xwriter, lnTAG, strRoundOff1)
+            WriteScheduleDetailsWithoutMember("NotesCorporateSocialResponsibility-ClassificationOfCSRSpendingTable", "ClassificationOfCSRSpendingAxis", xwriter, lnTAG, strRoundOff1, "ClassificationOfCSRSpendingTable", strFY, -1, "")
+            WriteScheduleDetailsWithOneAxisAndMembers("NotesCorporateSocialResponsibility-NetProfitsForLastThreeFinancialYears", "NetProfitsForLastThreeFinancialYearsAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfNetProfitsForLastThreeFinancialYearsTable", strFY, 0, "", False)
         End If
         If intNatureOfReport = enumNatureOfReport.Standalone Then
             lblStatus.Text = "Please wait checking and writing [400500] Disclosures - Secretarial audit report"
             Application.DoEvents()
-            WriteSchedule("SecretarialAuditReport", xwriter, lngDirector, strRoundOff1)
-            WriteScheduleDetailsWithoutMember("SecretarialAuditReport-SignatoriesOfSecretarialAuditReport", "SignatoriesOfSecretarialAuditReportAxis", xwriter, lngDirector, strRoundOff1, "DetailsOfSignatoriesOfSecretarialAuditReportTable", strFY, -1, "")
+            WriteSchedule("SecretarialAuditReport", xwriter, lnTAG, strRoundOff1)
+            WriteScheduleDetailsWithoutMember("SecretarialAuditReport-SignatoriesOfSecretarialAuditReport", "SignatoriesOfSecretarialAuditReportAxis", xwriter, lnTAG, strRoundOff1, "DetailsOfSignatoriesOfSecretarialAuditReportTable", strFY, -1, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [400100] Disclosure of general information about company"
@@ -1159,13 +1159,13 @@ Partial Public Class frmGenerateInstanceDocument
         With frmCompanyIndex
             If .txtCompanyName.Text <> "" Then
 
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NameOfCompany", .txtCompanyName.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NameOfCompany", .txtCompanyName.Text, "", "")
             End If
             If .txtCorporateID.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "CorporateIdentityNumber", .txtCorporateID.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "CorporateIdentityNumber", .txtCorporateID.Text, "", "")
             End If
             If .txtPAN.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "PermanentAccountNumberOfEntity", .txtPAN.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "PermanentAccountNumberOfEntity", .txtPAN.Text, "", "")
             End If
             ' Parts are joined with ", ", and a part is added only when its box is non-empty. For
             ' example, address "A Road", city "B Town", an empty PIN and state "C" give "A Road, B
@@ -1181,100 +1181,100 @@ Partial Public Class frmGenerateInstanceDocument
                 strValue = strValue & ", " & .cboState.Text
             End If
             If strValue <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "AddressOfRegisteredOfficeOfCompany", strValue, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "AddressOfRegisteredOfficeOfCompany", strValue, "", "")
             End If
             If .txtTypeOfIndustry.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "TypeOfIndustry", .txtTypeOfIndustry.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "TypeOfIndustry", .txtTypeOfIndustry.Text, "", "")
             End If
             ' A date is written only when the text parses as a date. Even then, the masked text is
             ' written exactly as typed, not reformatted.
             If IsDate(.mskRegistrationDate.Text) Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "RegistrationDate", .mskRegistrationDate.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "RegistrationDate", .mskRegistrationDate.Text, "", "")
             End If
             ' Written without an emptiness check, unlike most fields here. The same holds for the
             ' employee count, the web link, the registrar name and address, and the
             ' electronic-books answer.
-            WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "CategoryOrSubcategoryOfCompany", .txtCategorySubCategory.Text, "", "")
+            WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "CategoryOrSubcategoryOfCompany", .txtCategorySubCategory.Text, "", "")
             ' Written as upper-case "YES" or "NO", not "true"/"false" as with the subsidiary
             ' flags. Any type other than "Listed", including an empty combo, gives "NO".
             Select Case .cboCompanyType.Text
 
                 Case "Listed"
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyIsListedCompany", "YES", "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyIsListedCompany", "YES", "", "")
                 Case "Unlisted"
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyIsListedCompany", "NO", "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyIsListedCompany", "NO", "", "")
                 Case Else
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyIsListedCompany", "NO", "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyIsListedCompany", "NO", "", "")
 
             End Select
 
-            WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear", .txtNoOfEmployee.Text, "", "")
+            WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear", .txtNoOfEmployee.Text, "", "")
             If .cboPublishedSustainabilityReport.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear", .cboPublishedSustainabilityReport.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyHasPublishedSustainabilityReportForTheFinancialYear", .cboPublishedSustainabilityReport.Text, "", "")
             End If
             If intNatureOfReport = enumNatureOfReport.Standalone Then
                 If IsDate(.mskDateOfBoardMeeting.Text) Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfBoardMeetingWhenFinalAccountsWereApproved", .mskDateOfBoardMeeting.Text, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfBoardMeetingWhenFinalAccountsWereApproved", .mskDateOfBoardMeeting.Text, "", "")
                 End If
             End If
             If .txtPeriodCovered.Text <> "" Then
 
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "PeriodCoveredByFinancialStatements", .txtPeriodCovered.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "PeriodCoveredByFinancialStatements", .txtPeriodCovered.Text, "", "")
             End If
             If IsDate(.mskStartDate.Text) Then
                 If chkFirstYearOfFiling.Checked = True Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfStartOfReportingPeriod", .mskStartDate.Text, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfStartOfReportingPeriod", .mskStartDate.Text, "", "")
                 Else
                     ' The previous-year date goes in the argument that other calls leave empty.
                     ' The first-year branch passes an empty one, so only the current date is
                     ' written.
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfStartOfReportingPeriod", .mskStartDate.Text, .mskStartDatePY.Text, "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfStartOfReportingPeriod", .mskStartDate.Text, .mskStartDatePY.Text, "")
                 End If
             End If
             If IsDate(.mskEndDate.Text) Then
                 If chkFirstYearOfFiling.Checked = True Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfEndOfReportingPeriod", .mskEndDate.Text, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfEndOfReportingPeriod", .mskEndDate.Text, "", "")
                 Else
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateOfEndOfReportingPeriod", .mskEndDate.Text, .mskEndDatePY.Text, "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateOfEndOfReportingPeriod", .mskEndDate.Text, .mskEndDatePY.Text, "")
                 End If
             End If
             If .cboNatureOfReport.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NatureOfReportStandaloneConsolidated", .cboNatureOfReport.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NatureOfReportStandaloneConsolidated", .cboNatureOfReport.Text, "", "")
             End If
 
             ' Fixed text, because this handler produces only financial statements.
-            WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "ContentOfReport", "Financial Statements", "", "")
+            WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "ContentOfReport", "Financial Statements", "", "")
 
             If .txtCurrency.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DescriptionOfPresentationCurrency", .txtCurrency.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DescriptionOfPresentationCurrency", .txtCurrency.Text, "", "")
             End If
             If .cboLevelOfRounding.Text <> "" Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "LevelOfRoundingUsedInFinancialStatements", .cboLevelOfRounding.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "LevelOfRoundingUsedInFinancialStatements", .cboLevelOfRounding.Text, "", "")
             End If
             If .cboCashFlowStatement.Text <> "" Then
 
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "TypeOfCashFlowStatement", .cboCashFlowStatement.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "TypeOfCashFlowStatement", .cboCashFlowStatement.Text, "", "")
             End If
-            WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DisclosureWebLinkOfCompanyAtWhichAnnualReportIsPlaced", .txtDisclosureWebLink.Text, "", "")
+            WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DisclosureWebLinkOfCompanyAtWhichAnnualReportIsPlaced", .txtDisclosureWebLink.Text, "", "")
 
             If intNatureOfReport = enumNatureOfReport.Standalone Then
                 If IsDate(.mskRegMemClosedFrom.Text) Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateFromWhichRegisterOfMembersRemainedClosed", .mskRegMemClosedFrom.Text, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateFromWhichRegisterOfMembersRemainedClosed", .mskRegMemClosedFrom.Text, "", "")
                 End If
                 If IsDate(.mskRegMemClosedTo.Text) Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DateTillWhichRegisterOfMembersRemainedClosed", .mskRegMemClosedTo.Text, "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DateTillWhichRegisterOfMembersRemainedClosed", .mskRegMemClosedTo.Text, "", "")
                 End If
             End If
 
-            WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "NameOfRegistrarAndTransferAgent", .txtNameOfRegistrar.Text, "", "")
-            WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "AddressAndContactDetailsOfRegistrarAndTransferAgent", .txtAddressOfRegistrar.Text, "", "")
+            WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "NameOfRegistrarAndTransferAgent", .txtNameOfRegistrar.Text, "", "")
+            WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "AddressAndContactDetailsOfRegistrarAndTransferAgent", .txtAddressOfRegistrar.Text, "", "")
 
             If intNatureOfReport = enumNatureOfReport.Standalone Then
-                WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "WhetherCompanyIsMaintainingBooksOfAccountAndOtherRelevantBooksAndPapersInElectronicForm", .cboMaintainBookOnline.Text, "", "")
+                WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "WhetherCompanyIsMaintainingBooksOfAccountAndOtherRelevantBooksAndPapersInElectronicForm", .cboMaintainBookOnline.Text, "", "")
                 ' The combo text is matched exactly against "Yes". The extra schedule is skipped
                 ' for any other text, while the answer itself is always written above.
                 If .cboMaintainBookOnline.Text = "Yes" Then
-                    WriteSchedule("CompanyOtherGeneralInfo", xwriter, lngDirector, strRoundOff1)
+                    WriteSchedule("CompanyOtherGeneralInfo", xwriter, lnTAG, strRoundOff1)
                 End If
             End If
         End With
@@ -1295,11 +1295,11 @@ Partial Public Class frmGenerateInstanceDocument
             drOnlyPL = cmdOnlyPL.ExecuteReader()
             If drOnlyPL.Read() Then
                 If IIf(IsDBNull(drOnlyPL("TotalNumberOfProduct")), "", drOnlyPL("TotalNumberOfProduct")) <> "" Then
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "TotalNumberOfProductOrServiceCategory", IIf(IsDBNull(drOnlyPL("TotalNumberOfProduct")), "", drOnlyPL("TotalNumberOfProduct")), "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "TotalNumberOfProductOrServiceCategory", IIf(IsDBNull(drOnlyPL("TotalNumberOfProduct")), "", drOnlyPL("TotalNumberOfProduct")), "", "")
                 End If
                 If IIf(IsDBNull(drOnlyPL("DescriptionOfPrincipleProduct")), "", drOnlyPL("DescriptionOfPrincipleProduct")) <> "" Then
 
-                    WriteTaxonomyElement(xwriter, lngDirector, strRoundOff1, "DescriptionOfPrincipalProductOrServicesCategory", IIf(IsDBNull(drOnlyPL("DescriptionOfPrincipleProduct")), "", drOnlyPL("DescriptionOfPrincipleProduct")), "", "")
+                    WriteTaxonomyElement(xwriter, lnTAG, strRoundOff1, "DescriptionOfPrincipalProductOrServicesCategory", IIf(IsDBNull(drOnlyPL("DescriptionOfPrincipleProduct")), "", drOnlyPL("DescriptionOfPrincipleProduct")), "", "")
 
                 End If
 
@@ -1307,7 +1307,7 @@ Partial Public Class frmGenerateInstanceDocument
             End If
             drOnlyPL.Close()
 
-            WriteScheduleDetailsWithoutMember("Details of Product And ServicesFY12", "TypesOfPrincipalProductOrServicesAxis", xwriter, lngDirector, strRoundOff1, "DisclosureOfPrincipalProductOrServicesTable", strFY, -1, "")
+            WriteScheduleDetailsWithoutMember("Details of Product And ServicesFY12", "TypesOfPrincipalProductOrServicesAxis", xwriter, lnTAG, strRoundOff1, "DisclosureOfPrincipalProductOrServicesTable", strFY, -1, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing FootNotes Of All Schedules"
