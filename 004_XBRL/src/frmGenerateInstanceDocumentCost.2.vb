@@ -94,7 +94,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
         ' the pages written in this run.
         lnDisclosure = 1
 
-        Dim lastFocusedElement As Long = -1
+        Dim lnTAG As Long = -1
 
         ' A closed or broken shared connection is replaced by a new one before the deletes and
         ' fills, which all use it.
@@ -256,9 +256,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
         ''Write General Info
         lblStatus.Text = "Please wait checking and writing [100100] General information"
-        ' lastFocusedElement and strDecimals pass through every schedule writer in turn, so the
+        ' lnTAG and strDecimals pass through every schedule writer in turn, so the
         ' order of these calls is the order of the facts in the file.
-        WriteSchedule("Cost - GeneralInfo", XMLTextWriter, lastFocusedElement, strDecimals)
+        WriteSchedule("Cost - GeneralInfo", XMLTextWriter, lnTAG, strDecimals)
 
         ''FY Date Condition 
         If IsDate(strCYStartDate) Then
@@ -268,7 +268,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             ' 1 April 2014 in any culture.
             If CDate(strCYStartDate) >= New Date(2014, 4, 1) Then
                 lblStatus.Text = "Please wait checking and writing [100300] General details of cost auditor"
-                WriteScheduleDetailsWithoutMember("Cost - CostAuditReport2015", "GeneralDetailsOfCostAuditorAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfCostAuditorTable", strFY, 0)
+                WriteScheduleDetailsWithoutMember("Cost - CostAuditReport2015", "GeneralDetailsOfCostAuditorAxis", XMLTextWriter, lnTAG, strDecimals, "DetailsOfCostAuditorTable", strFY, 0)
             End If
 
         End If
@@ -278,28 +278,28 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
             If CDate(strCYStartDate) < New Date(2014, 4, 1) Then
                 lblStatus.Text = "Please wait checking and writing [100300a]General details of cost auditor for period prior to 01-APR-2014"
-                WriteScheduleDetailsWithoutMember("Cost - CostAuditReportBeforeApril2014", "GeneralDetailsOfCostAuditorAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfCostAuditorTable", strFY, 0)
+                WriteScheduleDetailsWithoutMember("Cost - CostAuditReportBeforeApril2014", "GeneralDetailsOfCostAuditorAxis", XMLTextWriter, lnTAG, strDecimals, "DetailsOfCostAuditorTable", strFY, 0)
             End If
 
         End If
 
         ''Write Cost Accounting Policy
         lblStatus.Text = "Please wait checking and writing [100310] Cost accounting policy"
-        WriteSchedule("Cost - AccountingPolicy", XMLTextWriter, lastFocusedElement, strDecimals)
+        WriteSchedule("Cost - AccountingPolicy", XMLTextWriter, lnTAG, strDecimals)
 
         ''Write Identification of Manufactured  Product or Servicse
         lblStatus.Text = "Please wait checking and writing [100320] Manufactured product or service"
-        WriteSchedule("Cost - ProductOrActivityGroup", XMLTextWriter, lastFocusedElement, strDecimals)
-        WriteScheduleDetailsWithoutMember("Cost - ProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
+        WriteSchedule("Cost - ProductOrActivityGroup", XMLTextWriter, lnTAG, strDecimals)
+        WriteScheduleDetailsWithoutMember("Cost - ProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
 
         ''Write Quantitative Information of Manufactured  Product or Servicse
         lblStatus.Text = "Please wait checking and writing [100330] Quantitative information of manufactured product "
-        WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
         ' In a first year of filing every previous-year pass is skipped. Otherwise each detail
         ' schedule is written twice, first for strFY and then for strPreviousYear, with the same
         ' axis and table.
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
 
         End If
 
@@ -307,109 +307,109 @@ Partial Public Class frmGenerateInstanceDocumentCost
         ''Write Abridged Cost Statement 
         ''Manufacturing
         lblStatus.Text = "Please wait checking and writing [100340] Abridged cost statement of manufactured product "
-        WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrActivityGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
         End If
 
         lblStatus.Text = "Please wait checking and writing [100340a] [100340a] Abridged Cost Statement-Details of Material Consumed"
         ' The empty last argument and the product name element are used the same way in every
         ' one-axis-with-members call below.
-        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumed2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfManufacturedProductAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfManufacturedProduct", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumed2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfManufacturedProductAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfManufacturedProduct", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumed2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfManufacturedProductAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfManufacturedProduct", strPreviousYear, 0, "")
+            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumed2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfManufacturedProductAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfManufacturedProduct", strPreviousYear, 0, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [100340b] Abridged cost statement-Details of utilities"
-        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilities2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesOfManufacturedProductAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfManufacturedProduct", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilities2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesOfManufacturedProductAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfManufacturedProduct", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilities2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesOfManufacturedProductAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfManufacturedProduct", strPreviousYear, 0, "")
+            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilities2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesOfManufacturedProductAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfManufacturedProduct", strPreviousYear, 0, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [100340c] Abridged cost statement-Details of industry specific operating expenses"
-        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfManufacturedProduct", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfManufacturedProduct", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfManufacturedProduct", strPreviousYear, 0, "")
+            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfManufacturedProduct", strPreviousYear, 0, "")
         End If
 
         ''Servicing
         ''Cost_QuantitativeInformationofService
         lblStatus.Text = "Please wait checking and writing [100341] Quantitative information of service"
-        WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofServiceDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofServiceDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofServiceDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - QuantitativeInformationofServiceDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
         End If
 
         'Cost_AbridgedCostStatementOfService
         lblStatus.Text = "Please wait checking and writing [100342] Abridged cost statement of service"
-        WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrServiceGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrServiceGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrServiceGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - AbridgedCostStatementOfProductOrServiceGroupDetails2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
         End If
 
         lblStatus.Text = "Please wait checking and writing [100342a] Abridged cost statement-Details of material consumed"
-        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumedService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfService", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumedService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfServiceAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfService", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumedService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfService", strPreviousYear, 0, "")
+            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfMaterialConsumedService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfMaterialConsumedOfServiceAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfService", strPreviousYear, 0, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [100342b] Abridged cost statement-Details of utilities"
-        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilitiesService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesForServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfService", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilitiesService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesForServiceAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfService", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilitiesService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesForServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfService", strPreviousYear, 0, "")
+            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfUtilitiesService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfUtilitiesForServiceAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfService", strPreviousYear, 0, "")
         End If
 
         lblStatus.Text = "Please wait checking and writing [100342c] Abridged cost statement-Details of industry specific operating expenses"
-        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfService", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfService", strFY, 0, "")
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfService", strPreviousYear, 0, "")
+            WriteScheduleDetailsWithOneAxisWithoutMemberAndOtherWithMembers("Cost - AbridgedCostStatementDetailsOfIndustrySpecificOperatingExpensesDetailsService2015", "IdentificationOfManufacturedProductOrServiceAxis", "DetailsOfIndustrySpecificElementsOfOperatingExpensesAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfService", strPreviousYear, 0, "")
         End If
 
 
         ''Write Product and Service Profitability Statement of Manufactured and Service
         lblStatus.Text = "Please wait checking and writing [100350] Product and service profitability statement of manufactured product or service "
-        WriteScheduleDetailsWithoutMember("Cost - ProfitabilityOfProductOrService2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - ProfitabilityOfProductOrService2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strFY, 0)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - ProfitabilityOfProductOrService2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lastFocusedElement, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - ProfitabilityOfProductOrService2015", "IdentificationOfManufacturedProductOrServiceAxis", XMLTextWriter, lnTAG, strDecimals, "ManufacturedProductOrServiceTable", strPreviousYear, 0)
         End If
 
 
         ''Write Profit Recocniliation
         lblStatus.Text = "Please wait checking and writing [100360] Profit reconciliation"
-        WriteSchedule("Cost - ProfitReconciliation", XMLTextWriter, lastFocusedElement, strDecimals)
+        WriteSchedule("Cost - ProfitReconciliation", XMLTextWriter, lnTAG, strDecimals)
 
         lblStatus.Text = "Please wait checking and writing [100360a] Profit reconciliation-Details of incomes not considered"
-        WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfIncomesNotConsidered", "DetailsOfIncomesNotConsideredInCostAccountsAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfIncomesNotConsideredInCostAccountsTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfIncomesNotConsidered", "DetailsOfIncomesNotConsideredInCostAccountsAxis", XMLTextWriter, lnTAG, strDecimals, "DetailsOfIncomesNotConsideredInCostAccountsTable", strFY, 0)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfIncomesNotConsidered", "DetailsOfIncomesNotConsideredInCostAccountsAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfIncomesNotConsideredInCostAccountsTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfIncomesNotConsidered", "DetailsOfIncomesNotConsideredInCostAccountsAxis", XMLTextWriter, lnTAG, strDecimals, "DetailsOfIncomesNotConsideredInCostAccountsTable", strPreviousYear, 0)
         End If
 
 
         lblStatus.Text = "Please wait checking and writing [100360b] Profit reconciliation-Details of expenses not considered"
-        WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfExpensesNotConsideredDetails", "DetailsOfExpensesNotConsideredInCostAccountsAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfExpensesNotConsideredInCostAccountsTable", strFY, 0)
+        WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfExpensesNotConsideredDetails", "DetailsOfExpensesNotConsideredInCostAccountsAxis", XMLTextWriter, lnTAG, strDecimals, "DetailsOfExpensesNotConsideredInCostAccountsTable", strFY, 0)
         If chkFirstYearOfFiling.Checked = False Then
-            WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfExpensesNotConsideredDetails", "DetailsOfExpensesNotConsideredInCostAccountsAxis", XMLTextWriter, lastFocusedElement, strDecimals, "DetailsOfExpensesNotConsideredInCostAccountsTable", strPreviousYear, 0)
+            WriteScheduleDetailsWithoutMember("Cost - ProfitReconciliationDetailsOfExpensesNotConsideredDetails", "DetailsOfExpensesNotConsideredInCostAccountsAxis", XMLTextWriter, lnTAG, strDecimals, "DetailsOfExpensesNotConsideredInCostAccountsTable", strPreviousYear, 0)
         End If
 
 
         ''Write Value addition and distribution of earnings
         lblStatus.Text = "Please wait checking and writing [100370] Value addition and distribution of earnings"
-        WriteSchedule("Cost - ValueAdditionandDistributionofEarnings", XMLTextWriter, lastFocusedElement, strDecimals)
+        WriteSchedule("Cost - ValueAdditionandDistributionofEarnings", XMLTextWriter, lnTAG, strDecimals)
 
         ''Write Liquidity ratio
         lblStatus.Text = "Please wait checking and writing [100400] Financial position and ratio analysis"
-        WriteSchedule("Cost - FinancialPositionandRatioAnalysis", XMLTextWriter, lastFocusedElement, strDecimals)
+        WriteSchedule("Cost - FinancialPositionandRatioAnalysis", XMLTextWriter, lnTAG, strDecimals)
 
         ''Write Related party transactions
         lblStatus.Text = "Please wait checking and writing [100410] Related party transactions"
         ' Related party transactions are written for the current year only, with no previous-year
         ' pass.
-        WriteScheduleDetailsWithTwoAxisWithoutMemberAndOtherWithMembers("Cost - RelatedPartyTransactions2015", "NameOfRelatedPartyAxis", "IdentificationDetailsForProductOrServiceAxis", "NatureOfRelatedPartyTransactionsAxis", XMLTextWriter, lastFocusedElement, strDecimals, "NameOfRelatedParty", strFY, 0, "")
+        WriteScheduleDetailsWithTwoAxisWithoutMemberAndOtherWithMembers("Cost - RelatedPartyTransactions2015", "NameOfRelatedPartyAxis", "IdentificationDetailsForProductOrServiceAxis", "NatureOfRelatedPartyTransactionsAxis", XMLTextWriter, lnTAG, strDecimals, "NameOfRelatedParty", strFY, 0, "")
 
         ''Write Reconciliation of indirect taxes
         lblStatus.Text = "Please wait checking and writing [100420] Reconciliation of indirect taxes"
         'TypesOfIndirectTaxesOfCompanyTable
-        WriteScheduleDetailsWithOneAxisAndMembers("Cost - ReconciliationOfIndirectTaxesDetails2019", "TypesOfIndirectTaxesOfCompanyAxis", XMLTextWriter, lastFocusedElement, strDecimals, "TypesOfIndirectTaxesOfCompanyTable", strFY, 0, "")
+        WriteScheduleDetailsWithOneAxisAndMembers("Cost - ReconciliationOfIndirectTaxesDetails2019", "TypesOfIndirectTaxesOfCompanyAxis", XMLTextWriter, lnTAG, strDecimals, "TypesOfIndirectTaxesOfCompanyTable", strFY, 0, "")
 
         ''Write FootNotes 
         lblStatus.Text = "Please wait checking and writing FootNotes Of All Schedules"
