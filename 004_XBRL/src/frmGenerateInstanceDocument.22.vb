@@ -289,9 +289,9 @@ Partial Public Class frmGenerateInstanceDocument
                                                     ' through a hidden browser. lnDisclosure numbers the
                                                     ' files so each disclosure gets its own.
                                                     If HTMLData = "" Then
-                                                        Dim objRtfPipe As RTFtoHTML = New RTFtoHTML()
-                                                        objRtfPipe.rtf = rDisclosure.Rtf
-                                                        File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRtfPipe.html)
+                                                        Dim objRTFtoHTML As RTFtoHTML = New RTFtoHTML()
+                                                        objRTFtoHTML.rtf = rDisclosure.Rtf
+                                                        File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
                                                         webBrowserPrint.Visible = False
                                                         webBrowserPrint.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                         ' DocumentText is read only after the page has
