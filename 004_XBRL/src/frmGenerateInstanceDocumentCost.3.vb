@@ -373,12 +373,12 @@ Partial Public Class frmGenerateInstanceDocumentCost
                             ' If ConvertToHTMLFile returns nothing, the RtfPipe output is written
                             ' to a temporary file and read back through a hidden WebBrowser.
                             If strHTML = "" Then
-                                Dim objRtfPipeFile As New RTFtoHTML
-                                objRtfPipeFile.rtf = rDisclosure.Rtf
+                                Dim objRTFtoHTML As New RTFtoHTML
+                                objRTFtoHTML.rtf = rDisclosure.Rtf
                                 ' The Temp folder under the startup path must already exist.
                                 ' lnDisclosure is advanced after each use, so each fallback
                                 ' disclosure gets its own file name.
-                                System.IO.File.WriteAllText(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRtfPipeFile.html)
+                                System.IO.File.WriteAllText(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
 
                                 wbDisclosure = New System.Windows.Forms.WebBrowser
                                 wbDisclosure.Visible = False
