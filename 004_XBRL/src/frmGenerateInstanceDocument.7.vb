@@ -103,14 +103,14 @@ Partial Public Class frmGenerateInstanceDocument
 
                     Dim strExistData As String
                     strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
-                    If strExistData.ToString().StartsWith("{\") = True Then
+                    If strExistData.StartsWith("{\") = True Then
                         rMultiData.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
                     Else
                         rMultiData.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
                     End If
 
                     strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
-                    If strExistData.ToString().StartsWith("{\") = True Then
+                    If strExistData.StartsWith("{\") = True Then
                         rMultiDataPY.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                     Else
                         rMultiDataPY.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
@@ -456,7 +456,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         ' for RTF it cannot read, and that error lands in L17.
                                         ' Because plain text is loaded through Text, the Rtf read
                                         ' below is always produced by the control.
-                                        If strExistData.ToString().StartsWith("{\") = True Then
+                                        If strExistData.StartsWith("{\") = True Then
                                             rDisclosure.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
                                         Else
                                             rDisclosure.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
@@ -623,7 +623,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         Dim myWeb As WebBrowser
                                         Dim strExistData As String
                                         strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
-                                        If strExistData.ToString().StartsWith("{\") = True Then
+                                        If strExistData.StartsWith("{\") = True Then
                                             rDisclosure.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
                                         Else
                                             rDisclosure.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")))
@@ -942,7 +942,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     Dim myWeb As WebBrowser
                                                     Dim strExistData As String
                                                     strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
-                                                    If strExistData.ToString().StartsWith("{\") = True Then
+                                                    If strExistData.StartsWith("{\") = True Then
                                                         rDisclosure.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                                                     Else
                                                         rDisclosure.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
@@ -1113,7 +1113,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                     Dim strExistData As String
 
                                                     strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
-                                                    If strExistData.ToString().StartsWith("{\") = True Then
+                                                    If strExistData.StartsWith("{\") = True Then
                                                         rDisclosure.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                                                     Else
                                                         rDisclosure.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
@@ -1231,7 +1231,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         Dim myWeb As WebBrowser
                                                         Dim strExistData As String
                                                         strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
-                                                        If strExistData.ToString().StartsWith("{\") = True Then
+                                                        If strExistData.StartsWith("{\") = True Then
                                                             rDisclosure.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                                                         Else
                                                             rDisclosure.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
@@ -1395,7 +1395,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                         Dim strExistData As String
 
                                                         strExistData = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
-                                                        If strExistData.ToString().StartsWith("{\") = True Then
+                                                        If strExistData.StartsWith("{\") = True Then
                                                             rDisclosure.Rtf = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
                                                         Else
                                                             rDisclosure.Text = CStr(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount")))
