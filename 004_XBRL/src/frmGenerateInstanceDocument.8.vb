@@ -161,7 +161,7 @@ Partial Public Class frmGenerateInstanceDocument
 
                     ' Text starting with {\ is loaded as RTF and anything else as plain text.
                     ' Either way, rDisclosure.Rtf then holds RTF for the converter.
-                    If strCY.ToString.StartsWith("{\") Then
+                    If strCY.StartsWith("{\") Then
                         'rich text format
                         rDisclosure.Rtf = strCY                                     'copying RTF in rich text control
                     Else
@@ -319,7 +319,7 @@ Partial Public Class frmGenerateInstanceDocument
                         'CY
                         Dim wb As WebBrowser
 
-                        If strCY.ToString.StartsWith("{\") Then
+                        If strCY.StartsWith("{\") Then
                             'rich text format
                             rDisclosure.Rtf = strCY                                     'copying RTF in rich text control
                         Else
@@ -450,7 +450,7 @@ Partial Public Class frmGenerateInstanceDocument
                             'CY
                             Dim wb As WebBrowser
 
-                            If strCY.ToString.StartsWith("{\") Then
+                            If strCY.StartsWith("{\") Then
                                 'rich text format
                                 rDisclosure.Rtf = strCY                                     'copying RTF in rich text control
                             Else
@@ -578,7 +578,7 @@ Partial Public Class frmGenerateInstanceDocument
                     'PY
                     Dim wb As WebBrowser
 
-                    If strPY.ToString.StartsWith("{\") Then
+                    If strPY.StartsWith("{\") Then
                         'rich text format
                         rDisclosure.Rtf = strPY                                     'copying RTF in rich text control
                     Else
@@ -637,7 +637,7 @@ Partial Public Class frmGenerateInstanceDocument
                 .Item("CompanyID") = DRALETIX.intCompanyID
                 dtElementTaging.Rows.Add(drTag)
             End With
-        ElseIf blnUsedInMaster = True And Not strMasterElementName.ToString = "NumberOfSubsidiaryCompanies" And Not strMasterElementName.ToString = "NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear" Then
+        ElseIf blnUsedInMaster = True And Not strMasterElementName = "NumberOfSubsidiaryCompanies" And Not strMasterElementName = "NumberOfEmployeesInTheCompanyAtTheEndOfTheFinancialYear" Then
             'check not used primary element with nature of report=2 ( original and revised)
             'element should writer
             Dim strDatatype As String
@@ -709,7 +709,7 @@ Partial Public Class frmGenerateInstanceDocument
                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                         'PY
                         Dim wb As WebBrowser
-                        Dim ss As Boolean = strPY.ToString.StartsWith("{\")
+                        Dim ss As Boolean = strPY.StartsWith("{\")
                         If ss.ToString = True Then
                             'rich text format
                             rDisclosure.Rtf = strPY                                     'copying RTF in rich text control
@@ -831,7 +831,7 @@ Partial Public Class frmGenerateInstanceDocument
                             'PY
                             Dim wb As WebBrowser
 
-                            If strPY.ToString.StartsWith("{\") Then
+                            If strPY.StartsWith("{\") Then
                                 'rich text format
                                 rDisclosure.Rtf = strPY                                     'copying RTF in rich text control
                             Else
