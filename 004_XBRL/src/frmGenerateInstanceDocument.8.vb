@@ -709,8 +709,7 @@ Partial Public Class frmGenerateInstanceDocument
                     Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                         'PY
                         Dim wb As WebBrowser
-                        Dim ss As Boolean = strPY.StartsWith("{\")
-                        If ss.ToString = True Then
+                        If strPY.StartsWith("{\") Then
                             'rich text format
                             rDisclosure.Rtf = strPY                                     'copying RTF in rich text control
                         Else
