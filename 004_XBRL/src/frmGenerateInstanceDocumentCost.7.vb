@@ -145,7 +145,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 textWriter.WriteEndElement()
                 textWriter.WriteEndElement()
                 textWriter.WriteStartElement("xbrli:period", "")
-                If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strPYStartDate) Then
+                If CDate(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1))).ToString("yyyy-MM-dd") > CDate(strPYStartDate) Then
                     textWriter.WriteElementString("xbrli:instant", CDate(strPYStartDate).AddDays(-1).ToString("yyyy-MM-dd"))
                 Else
                     textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
@@ -268,7 +268,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
             textWriter.WriteEndElement()
             textWriter.WriteEndElement()
             textWriter.WriteStartElement("xbrli:period", "")
-            If CDate(CStr(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)))).ToString("yyyy-MM-dd") > CDate(strCYStartDate) Then
+            If CDate(frmCompanyIndex.mskEndDate.Text.Substring(0, 6) & (CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1))).ToString("yyyy-MM-dd") > CDate(strCYStartDate) Then
                 textWriter.WriteElementString("xbrli:instant", CDate(strPYStartDate).AddDays(-1).ToString("yyyy-MM-dd"))
             Else
                 textWriter.WriteElementString("xbrli:instant", CDate(strCYEndDate.Substring(0, 6) + CStr(Val(Strings.Right(DRALETIX.strPreviousYear, 4)) - 1)).ToString("yyyy-MM-dd"))
