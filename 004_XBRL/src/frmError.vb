@@ -2,8 +2,8 @@ Public Class frmError
     Private Sub sprvalidation_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprvalidation.CellDoubleClick
         ' Matched on the exact text of the Element Name column. Text that matches no case leaves
         ' the active sheet and cell colours unchanged.
-        Dim valesg As String = sprvalidation_Sheet1.Cells(e.Row, 1).Text
-        Select Case valesg
+        Dim strElementName As String = sprvalidation_Sheet1.Cells(e.Row, 1).Text
+        Select Case strElementName
             Case "Cash And Bank Balances"
                 DRALETIX.ActiveSheet = frmNotesSubclassification.sprNotesSubclassification_Sheet1
                 ' Row indexes are fixed positions in the target sheets and must follow any row
@@ -18,8 +18,8 @@ Public Class frmError
         End Select
         ' Both lookups always run. When the element name and the schedule name both match, this
         ' second block sets the active sheet last, so it wins.
-        Dim vals As String = sprvalidation_Sheet1.Cells(e.Row, 0).Text
-        Select Case vals
+        Dim strScheduleName As String = sprvalidation_Sheet1.Cells(e.Row, 0).Text
+        Select Case strScheduleName
             Case "[300600] Additional Information Statement of profit & Loss"
                 DRALETIX.ActiveSheet = frmAdditionalDetIncomeTaxStmt.sprIncomeStatement_Sheet1
                 DRALETIX.ActiveSheet.Cells(185, 0).BackColor = Color.Yellow
