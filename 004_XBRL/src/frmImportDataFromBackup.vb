@@ -208,12 +208,12 @@ L1:
         Else
             strNatureOfXBRL = "Standalone"
         End If
-        Dim lngTEMCompanyID As Integer
+        Dim intWorkingCompanyID As Integer
         ' IDs differ between the backup and the working database, so the company is matched by PAN
         ' and name; 0 means no match.
         StrSql = "Select CompanyID from CompanyInfo where PAN='" & PAN.Replace("'", "''") & "' And CompanyName='" & strImportCompany.Replace("'", "''") & "'"
-        lngTEMCompanyID = Val(Connect.Getsqlvalue(StrSql, Nothing))
-        If lngTEMCompanyID = 0 Then
+        intWorkingCompanyID = Val(Connect.Getsqlvalue(StrSql, Nothing))
+        If intWorkingCompanyID = 0 Then
             MessageBox.Show("Company with PAN =" & PAN & " And Name = " & strImportCompany & " not found in current database. No data will be imported.")
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -227,19 +227,19 @@ L1:
             StrSql = "Select TABLE_NAME as name  from INFORMATION_SCHEMA.COLUMNS where COLUMN_NAME='ReportType'"
             Dim ad As New SqlDataAdapter(StrSql, cnTemp)
             ad.Fill(dtH)
-            Dim dam As New SqlDataAdapter
-            Dim dam1 As New SqlDataAdapter
+            Dim daBackup As New SqlDataAdapter
+            Dim daWorking As New SqlDataAdapter
             For j = 0 To dtH.Rows.Count - 1
-                Dim tadata As New DataTable
-                Dim tadatam As New DataTable
+                Dim dtBackupTable As New DataTable
+                Dim dtWorkingTable As New DataTable
                 lblImport.Text = "Please Wait Importing " & strNatureOfXBRL & " data from table [" & dtH.Rows(j)("name").ToString & "]"
                 Application.DoEvents()
                 StrSql = "select * from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=" & lnImportCompanyID.ToString & " and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
-                dam = New SqlDataAdapter(StrSql, cnTemp)
-                dam.Fill(tadata)
+                daBackup = New SqlDataAdapter(StrSql, cnTemp)
+                daBackup.Fill(dtBackupTable)
                 ' Existing rows are deleted before the copy so the import replaces them instead of
                 ' adding duplicates. The delete and the later insert share no transaction.
-                StrSql = "Delete from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=" & lngTEMCompanyID.ToString & " and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
+                StrSql = "Delete from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=" & intWorkingCompanyID.ToString & " and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
                 Dim c As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
                 ' Getsqlvalue above closed cnDraleTix; the adapters reopen it themselves, a command does not.
                 If cnDraleTix.State <> ConnectionState.Open Then cnDraleTix.Open()
@@ -247,27 +247,27 @@ L1:
                 ' CompanyID=-1 returns no rows, only the working table's schema, so only columns
                 ' present in both databases are copied.
                 StrSql = "select * from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=-1 and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
-                dam1 = New SqlDataAdapter(StrSql, cnDraleTix)
-                dam1.Fill(tadatam)
+                daWorking = New SqlDataAdapter(StrSql, cnDraleTix)
+                daWorking.Fill(dtWorkingTable)
                 Dim i1 As Integer
-                For i1 = 0 To tadata.Rows.Count - 1
+                For i1 = 0 To dtBackupTable.Rows.Count - 1
                     Dim dr As DataRow
-                    dr = tadata.Rows(i1)
+                    dr = dtBackupTable.Rows(i1)
                     Dim newrow As DataRow
-                    newrow = tadatam.NewRow
+                    newrow = dtWorkingTable.NewRow
                     Dim col As Integer
-                    For col = 0 To tadata.Columns.Count - 1
-                        If tadatam.Columns.Contains(tadata.Columns(col).ColumnName) Then
-                            If tadata.Columns(col).ColumnName = "CompanyID" Then
+                    For col = 0 To dtBackupTable.Columns.Count - 1
+                        If dtWorkingTable.Columns.Contains(dtBackupTable.Columns(col).ColumnName) Then
+                            If dtBackupTable.Columns(col).ColumnName = "CompanyID" Then
                                 ' Each row is rewritten to the working database's CompanyID.
-                                newrow.Item(tadata.Columns(col).ColumnName) = lngTEMCompanyID
+                                newrow.Item(dtBackupTable.Columns(col).ColumnName) = intWorkingCompanyID
                             Else
-                                newrow.Item(tadata.Columns(col).ColumnName) = dr(tadata.Columns(col).ColumnName)
+                                newrow.Item(dtBackupTable.Columns(col).ColumnName) = dr(dtBackupTable.Columns(col).ColumnName)
                             End If
 
                         End If
                     Next
-                    tadatam.Rows.Add(newrow)
+                    dtWorkingTable.Rows.Add(newrow)
                 Next
                 Dim cb As New SqlCommandBuilder
                 Dim aadapter As SqlDataAdapter
@@ -275,7 +275,7 @@ L1:
                 ' derives the INSERT used for every new row.
                 aadapter = New SqlDataAdapter(StrSql, cnDraleTix)
                 Dim builder As SqlCommandBuilder = New SqlCommandBuilder(aadapter)
-                aadapter.Update(tadatam)
+                aadapter.Update(dtWorkingTable)
             Next
             MsgBox("Data Imported Successfully.")
             lblImport.Text = "Data Imported Successfully."
