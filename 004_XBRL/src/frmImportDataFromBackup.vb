@@ -16,14 +16,14 @@ Public Class frmImportDataFromBackup
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim dlgTTN As New OpenFileDialog()
-        dlgTTN.DefaultExt = ".bak"
-        dlgTTN.Filter = "bak File (*.bak)|*.bak"
+        Dim dlgOpenBackup As New OpenFileDialog()
+        dlgOpenBackup.DefaultExt = ".bak"
+        dlgOpenBackup.Filter = "bak File (*.bak)|*.bak"
 
-        If dlgTTN.ShowDialog() <> DialogResult.Cancel Then
+        If dlgOpenBackup.ShowDialog() <> DialogResult.Cancel Then
             sprAssesseeImport_Sheet1.ClearRange(0, 0, sprAssesseeImport_Sheet1.RowCount, sprAssesseeImport_Sheet1.ColumnCount, True)
             sprAssesseeImport_Sheet1.RowCount = 0
-            txtFolder.Text = dlgTTN.FileName
+            txtFolder.Text = dlgOpenBackup.FileName
             If Trim(txtFolder.Text) = "" Then
                 MsgBox("Please specify the Path from which you want to restore the data.", MsgBoxStyle.Information)
                 Me.Cursor = Cursors.Default
