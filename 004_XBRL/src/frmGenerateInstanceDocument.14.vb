@@ -36,14 +36,14 @@ Partial Public Class frmGenerateInstanceDocument
         ' This query has no YearDetail filter, so it returns the company's rows for every year
         ' detail of this FY and report type. Those rows are what the zero checks compare against.
         Dim StrSql_Previous = "Select * From [" & Replace(strTableName, "]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType Order by ID"
-        Dim myCB = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        myCB.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
-        myCB.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        myCB.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-        myCB.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strYearDetail, ""))
+        Dim daDataTable = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daDataTable.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
+        daDataTable.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daDataTable.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+        daDataTable.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strYearDetail, ""))
         ' The DataSet table is named with the literal text "strTableName", and the lookup on the
         ' next line must use the same text.
-        myCB.Fill(dsDataTable, "strTableName")
+        daDataTable.Fill(dsDataTable, "strTableName")
         rdrDataTable = dsDataTable.Tables("strTableName")
         'Fetching Table's Data End
 

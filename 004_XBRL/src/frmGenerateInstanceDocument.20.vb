@@ -202,7 +202,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End If
                                             textWriter.WriteString(strElementValue1)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim x As WebBrowser = Nothing
+                                            Dim wbDisclosure As WebBrowser = Nothing
                                             Dim html1 As String
                                             ' Text starting with "{\" is loaded as RTF, and
                                             ' anything else as plain text. An empty disclosure
@@ -223,21 +223,21 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' The Temp folder must exist under the startup path,
                                                 ' or the write throws into ErrLine.
                                                 If html1 = "" Then
-                                                    x = New WebBrowser
+                                                    wbDisclosure = New WebBrowser
                                                     Dim r As New RTFtoHTML()
                                                     r.rtf = rDisclosure.Rtf
                                                     File.WriteAllText(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", r.html)
-                                                    x.Visible = False
-                                                    x.Navigate(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
+                                                    wbDisclosure.Visible = False
+                                                    wbDisclosure.Navigate(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                     ' Pumps messages until the page has loaded, because
                                                     ' Navigate returns before loading finishes.
-                                                    While x.ReadyState <> WebBrowserReadyState.Complete
+                                                    While wbDisclosure.ReadyState <> WebBrowserReadyState.Complete
                                                         System.Windows.Forms.Application.DoEvents()
                                                     End While
-                                                    textWriter.WriteString(x.DocumentText)
+                                                    textWriter.WriteString(wbDisclosure.DocumentText)
                                                     lnDisclosure = lnDisclosure + 1
-                                                    x.Stop()
-                                                    x.Dispose()
+                                                    wbDisclosure.Stop()
+                                                    wbDisclosure.Dispose()
                                                 Else
                                                     html1 = CleanHtml(html1, chkIncludeBorder.Checked)
                                                     ' If cleaning leaves nothing, the plain text of the
