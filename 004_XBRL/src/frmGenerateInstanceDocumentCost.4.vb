@@ -49,7 +49,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Dim blnNamespace As Boolean
 
         Dim i As Integer
-        Dim lnContextref As String = ""
+        Dim strContextRef As String = ""
 
         For i = 0 To dt.Rows.Count - 1
             blnIsLB = False
@@ -194,7 +194,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ' to be a duplicate still uses up a number. Ids can then jump, for example
                     ' from TAG5 to TAG7.
                     lnTAG = lnTAG + 1
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         ' Context ids are "D" for a duration or "I" for an instant, followed by
                         ' the last four characters of the year string. For a value ending in
@@ -202,7 +202,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         ' CreateContextReferenceCYPY and the contextRef attribute, or the fact
                         ' points at a context that was never defined.
                         CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strFY, 4)
+                        strContextRef = "D" & Strings.Right(strFY, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         ' Opening and brought-forward balances are dated at the previous year-end.
                         ' A first-year filing has no previous year, so such rows are dropped
@@ -210,24 +210,24 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             If chkFirstYearOfFiling.Checked Then Continue For
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         End If
                     End If
 
                     ' A fact is written only if no entry in dtElementTaging already has this
                     ' element name and context id. The first row to reach a given element and
                     ' period wins, and later rows for the same pair write nothing.
-                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                         blnNamespace = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
-                        If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                        If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))).Trim))
                         textWriter.WriteEndElement()
                         blnNamespace = False
@@ -235,7 +235,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
                         dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                        dNewRow("ContextRefence") = lnContextref
+                        dNewRow("ContextRefence") = strContextRef
                         dNewRow("CompanyID") = intCompanyID
                         dtElementTaging.Rows.Add(dNewRow)
                     End If
@@ -246,25 +246,25 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 ' date such as "31/03/2024" also lands here, while "Yes" does not.
                 If Val(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))) <> 0 Then
                     lnTAG = lnTAG + 1
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strFY, 4)
+                        strContextRef = "D" & Strings.Right(strFY, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             If chkFirstYearOfFiling.Checked Then Continue For
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         End If
                     End If
 
-                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                         blnNamespace = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
@@ -287,7 +287,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                         ' All attributes have to be written before WriteString, because once
                         ' element content starts no more attributes can be added.
-                        If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                        If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
                                 ' Each unitRef must name a unit id that is defined in the same
@@ -388,7 +388,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
                         dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                        dNewRow("ContextRefence") = lnContextref
+                        dNewRow("ContextRefence") = strContextRef
                         dNewRow("CompanyID") = intCompanyID
                         ' TableName records which schedule produced the fact.
                         dNewRow("TableName") = strTableName
@@ -397,21 +397,21 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                 ElseIf blnIncludeInextbrlFile = True Then
 
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strFY, 4)
+                        strContextRef = "D" & Strings.Right(strFY, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             If chkFirstYearOfFiling.Checked Then Continue For
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         End If
                     End If
 
@@ -419,21 +419,21 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ' value written is zero or empty. The context computed here is the one used
                     ' for contextRef.
                     lnTAG = lnTAG + 1
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strFY, 4)
+                        strContextRef = "D" & Strings.Right(strFY, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             If chkFirstYearOfFiling.Checked Then Continue For
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strFY, 4)
+                            strContextRef = "I" & Strings.Right(strFY, 4)
                         End If
                     End If
 
@@ -443,7 +443,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         If IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount")) = "" Or chkFirstYearOfFiling.Checked Then Continue For
                     End If
 
-                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
 
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                         blnNamespace = True
@@ -462,7 +462,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                         End Select
 
-                        If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                        If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
                                 textWriter.WriteAttributeString("unitRef", "INR")
@@ -541,7 +541,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
                         dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                        dNewRow("ContextRefence") = lnContextref
+                        dNewRow("ContextRefence") = strContextRef
                         dNewRow("CompanyID") = intCompanyID
                         dNewRow("TableName") = strTableName
                         dtElementTaging.Rows.Add(dNewRow)
@@ -559,25 +559,25 @@ Partial Public Class frmGenerateInstanceDocumentCost
                             Case "xbrli:pureItemType", "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:nonNegativeIntegerItemType", "xbrli:integerItemType"
                             Case Else
                                 lnTAG = lnTAG + 1
-                                lnContextref = ""
+                                strContextRef = ""
                                 If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                                     CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
-                                    lnContextref = "D" & Strings.Right(strFY, 4)
+                                    strContextRef = "D" & Strings.Right(strFY, 4)
                                 ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                                     If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                                         If chkFirstYearOfFiling.Checked Then Continue For
                                         CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                                        lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                     ElseIf strTaxonomyTableName.EndsWith("-Closing") Or strTaxonomyTableName.EndsWith("-Carried to Balance Sheet") Then
                                         CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                        lnContextref = "I" & Strings.Right(strFY, 4)
+                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                     Else
                                         CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                        lnContextref = "I" & Strings.Right(strFY, 4)
+                                        strContextRef = "I" & Strings.Right(strFY, 4)
                                     End If
                                 End If
 
-                                If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                                If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                                     blnNamespace = True
                                     textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
@@ -591,7 +591,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                             textWriter.WriteAttributeString("decimals", strDecimals)
                                     End Select
 
-                                    If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                                    If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
                                     Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                                         Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
                                             textWriter.WriteAttributeString("unitRef", "INR")
@@ -666,7 +666,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                     dNewRow = dtElementTaging.NewRow
                                     dNewRow("ElementName") = strElementName
                                     dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                                    dNewRow("ContextRefence") = lnContextref
+                                    dNewRow("ContextRefence") = strContextRef
                                     dNewRow("CompanyID") = intCompanyID
                                     dNewRow("TableName") = strTableName
                                     dtElementTaging.Rows.Add(dNewRow)
@@ -694,24 +694,24 @@ Partial Public Class frmGenerateInstanceDocumentCost
             If blnIsLB = True Then
                 If IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount")).ToString <> "" And IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount")).ToString <> "0" Then
                     lnTAG = lnTAG + 1
-                    lnContextref = ""
+                    strContextRef = ""
 
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strPreviousYear, 4)
+                        strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         ' Previous-year string facts use the previous year-end for every instant,
                         ' with no shift for opening rows.
                         CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                        lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                     End If
 
-                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                         blnNamespace = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
 
-                        If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                        If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
 
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount"))).Trim))
                         textWriter.WriteEndElement()
@@ -721,7 +721,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
                         dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                        dNewRow("ContextRefence") = lnContextref
+                        dNewRow("ContextRefence") = strContextRef
                         dNewRow("CompanyID") = intCompanyID
                         dNewRow("TableName") = strTableName
                         dtElementTaging.Rows.Add(dNewRow)
@@ -732,23 +732,23 @@ Partial Public Class frmGenerateInstanceDocumentCost
                 ' previous-year amount is numerically non-zero.
                 If Val(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount"))) <> 0 Then
                     lnTAG = lnTAG + 1
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strPreviousYear, 4)
+                        strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             ' A previous-year opening balance is dated one year earlier still. The
                             ' minus sign turns the four-character text into a number, so a value
                             ' ending in "2023" gives the context id "I2022".
                             CreateContextReferenceCYPY("I", Val(Strings.Right(strPreviousYear, 4) - 1).ToString, textWriter)
-                            lnContextref = "I" & Val(Strings.Right(strPreviousYear, 4) - 1).ToString
+                            strContextRef = "I" & Val(Strings.Right(strPreviousYear, 4) - 1).ToString
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         End If
                     End If
-                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
 
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                         blnNamespace = True
@@ -767,7 +767,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                 textWriter.WriteAttributeString("decimals", strDecimals)
                         End Select
 
-                        If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                        If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
 
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
@@ -811,43 +811,43 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
                         dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                        dNewRow("ContextRefence") = lnContextref
+                        dNewRow("ContextRefence") = strContextRef
                         dNewRow("CompanyID") = intCompanyID
                         dNewRow("TableName") = strTableName
                         dtElementTaging.Rows.Add(dNewRow)
                     End If
 
                 ElseIf blnIncludeInextbrlFile = True Then
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strPreviousYear, 4)
+                        strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             CreateContextReferenceCYPY("I", Val(Strings.Right(strPreviousYear, 4) - 1).ToString, textWriter)
-                            lnContextref = "I" & Val(Strings.Right(strPreviousYear, 4) - 1).ToString
+                            strContextRef = "I" & Val(Strings.Right(strPreviousYear, 4) - 1).ToString
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         End If
                     End If
 
                     lnTAG = lnTAG + 1
-                    lnContextref = ""
+                    strContextRef = ""
                     If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                         CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
-                        lnContextref = "D" & Strings.Right(strPreviousYear, 4)
+                        strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                     ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                         If strTaxonomyTableName.EndsWith("-Opening") Or strTaxonomyTableName.EndsWith("-Brought Forward") Then
                             CreateContextReferenceCYPY("I", Val(Strings.Right(strPreviousYear, 4) - 1).ToString, textWriter)
-                            lnContextref = "I" & Val(Strings.Right(strPreviousYear, 4) - 1).ToString
+                            strContextRef = "I" & Val(Strings.Right(strPreviousYear, 4) - 1).ToString
                         Else
                             CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                            lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                            strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                         End If
                     End If
 
-                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                    If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                         blnNamespace = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
@@ -865,7 +865,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                 textWriter.WriteAttributeString("decimals", strDecimals)
                         End Select
 
-                        If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                        If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
 
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
@@ -946,7 +946,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
                         dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                        dNewRow("ContextRefence") = lnContextref
+                        dNewRow("ContextRefence") = strContextRef
                         dNewRow("CompanyID") = intCompanyID
                         dNewRow("TableName") = strTableName
                         dtElementTaging.Rows.Add(dNewRow)
@@ -959,18 +959,18 @@ Partial Public Class frmGenerateInstanceDocumentCost
                             Case "xbrli:pureItemType", "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "xbrli:nonNegativeIntegerItemType", "xbrli:integerItemType"
                             Case Else
                                 lnTAG = lnTAG + 1
-                                lnContextref = ""
+                                strContextRef = ""
                                 If dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "duration" Then
                                     CreateContextReferenceCYPY("D", Strings.Right(strPreviousYear, 4), textWriter)
-                                    lnContextref = "D" & Strings.Right(strPreviousYear, 4)
+                                    strContextRef = "D" & Strings.Right(strPreviousYear, 4)
                                 ElseIf dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("PeriodType") = "instant" Then
                                     ' In this branch every previous-year instant is dated at the
                                     ' previous year-end, whatever the row's suffix.
                                     CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
-                                    lnContextref = "I" & Strings.Right(strPreviousYear, 4)
+                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                 End If
 
-                                If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & lnContextref & "'").Length = 0 Then
+                                If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix + ":" & strElementName)
                                     blnNamespace = True
                                     textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
@@ -982,7 +982,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                             textWriter.WriteAttributeString("decimals", strDecimals)
                                     End Select
 
-                                    If lnContextref <> "" Then textWriter.WriteAttributeString("contextRef", lnContextref)
+                                    If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
                                     Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                                         Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
                                             textWriter.WriteAttributeString("unitRef", "INR")
@@ -1055,7 +1055,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                     dNewRow = dtElementTaging.NewRow
                                     dNewRow("ElementName") = strElementName
                                     dNewRow("TAGName") = "TAG" + lnTAG.ToString
-                                    dNewRow("ContextRefence") = lnContextref
+                                    dNewRow("ContextRefence") = strContextRef
                                     dNewRow("CompanyID") = intCompanyID
                                     dNewRow("TableName") = strTableName
                                     dtElementTaging.Rows.Add(dNewRow)
