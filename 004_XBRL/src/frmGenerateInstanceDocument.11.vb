@@ -700,7 +700,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                             textWriter.WriteString(strBooleanValue)
                                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                                                             Dim strValue As String
-                                                            Dim wbTPDocumnet As New WebBrowser
+                                                            Dim wbTPDocument As New WebBrowser
                                                             ' Text starting with "{\" is loaded as RTF. Anything
                                                             ' else is loaded as plain text, so rDisclosure.Rtf
                                                             ' still yields RTF for the conversion.
@@ -723,20 +723,20 @@ Partial Public Class frmGenerateInstanceDocument
                                                                     Dim objRTFtoHTML As New RTFtoHTML()
                                                                     objRTFtoHTML.rtf = rDisclosure.Rtf
                                                                     File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
-                                                                    wbTPDocumnet.Visible = False
-                                                                    wbTPDocumnet.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
+                                                                    wbTPDocument.Visible = False
+                                                                    wbTPDocument.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                                     ' This pumps messages until the page reports
                                                                     ' Complete; DocumentText is read only after that.
-                                                                    Do While wbTPDocumnet.ReadyState <> WebBrowserReadyState.Complete
+                                                                    Do While wbTPDocument.ReadyState <> WebBrowserReadyState.Complete
                                                                         Application.DoEvents()
                                                                     Loop
                                                                     ' WriteString escapes markup, so the HTML goes into
                                                                     ' the element as escaped text rather than as child
                                                                     ' elements.
-                                                                    textWriter.WriteString(wbTPDocumnet.DocumentText)
+                                                                    textWriter.WriteString(wbTPDocument.DocumentText)
                                                                     lnDisclosure = lnDisclosure + 1
-                                                                    wbTPDocumnet.Stop()
-                                                                    wbTPDocumnet.Dispose()
+                                                                    wbTPDocument.Stop()
+                                                                    wbTPDocument.Dispose()
                                                                 Else
                                                                     strValue = CleanHtml(strValue, chkIncludeBorder.Checked)
                                                                     ' If cleaning leaves nothing, the plain text is
@@ -744,7 +744,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strValue), rDisclosure.Text, strValue).ToString)
                                                                 End If
                                                             End If
-                                                            wbTPDocumnet.Dispose()
+                                                            wbTPDocument.Dispose()
 
                                                         Case Else
                                                             ' All other types are written as trimmed text after

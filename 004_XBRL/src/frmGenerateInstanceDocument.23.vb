@@ -32,7 +32,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim blnElementOpen As Boolean = False
 
         Dim blnCheckMandatory As Boolean
-        Dim strCheckName As Object
+        Dim strDataType As Object
 
         lblStatus2.Text = ""
 
@@ -126,9 +126,9 @@ Partial Public Class frmGenerateInstanceDocument
                         ' A non-mandatory numeric cell is written only when Val gives a non-zero
                         ' value. Any other type is written when its text is non-empty.
                         If blnCheckMandatory = False AndAlso IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement)).ToString <> "" Then
-                            strCheckName = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
+                            strDataType = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
 
-                            If strCheckName = "xbrli:monetaryItemType" Or strCheckName = "xbrli:monetaryitemtype" Or strCheckName = "num:perShareItemType" Or strCheckName = "num:pershareitemtype" Or strCheckName = "xbrli:sharesItemType" Or strCheckName = "xbrli:sharesitemtype" Or strCheckName = "num:percentItemType" Or strCheckName = "num:percentitemtype" Or strCheckName = "xbrli:decimalItemType" Or strCheckName = "xbrli:decimalitemtype" Or strCheckName = "pure" Or strCheckName = "xbrli:pureItemType" Or strCheckName = "xbrli:pureitemtype" Then
+                            If strDataType = "xbrli:monetaryItemType" Or strDataType = "xbrli:monetaryitemtype" Or strDataType = "num:perShareItemType" Or strDataType = "num:pershareitemtype" Or strDataType = "xbrli:sharesItemType" Or strDataType = "xbrli:sharesitemtype" Or strDataType = "num:percentItemType" Or strDataType = "num:percentitemtype" Or strDataType = "xbrli:decimalItemType" Or strDataType = "xbrli:decimalitemtype" Or strDataType = "pure" Or strDataType = "xbrli:pureItemType" Or strDataType = "xbrli:pureitemtype" Then
                                 If Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement))) <> 0 Then
                                     blnCheckMandatory = True
                                 End If
@@ -181,57 +181,57 @@ Partial Public Class frmGenerateInstanceDocument
                             Application.DoEvents()
                             textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
 
-                            strCheckName = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
+                            strDataType = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
                             ' Monetary and shares facts take the caller's strDecimals. Percent
                             ' facts use 4, decimal and pure facts use 2, and per-share facts use
                             ' INF. Any other type gets no decimals attribute.
-                            If strCheckName = "xbrli:monetaryItemType" Or strCheckName = "xbrli:monetaryitemtype" Then
+                            If strDataType = "xbrli:monetaryItemType" Or strDataType = "xbrli:monetaryitemtype" Then
                                 textWriter.WriteAttributeString("decimals", strDecimals)
 
-                            ElseIf strCheckName = "num:percentItemType" Or strCheckName = "num:percentitemtype" Then
+                            ElseIf strDataType = "num:percentItemType" Or strDataType = "num:percentitemtype" Then
                                 textWriter.WriteAttributeString("decimals", "4")
 
-                            ElseIf strCheckName = "xbrli:decimalItemType" Or strCheckName = "xbrli:decimalitemtype" Or strCheckName = "xbrli:pureItemType" Or strCheckName = "xbrli:pureitemtype" Then
+                            ElseIf strDataType = "xbrli:decimalItemType" Or strDataType = "xbrli:decimalitemtype" Or strDataType = "xbrli:pureItemType" Or strDataType = "xbrli:pureitemtype" Then
                                 textWriter.WriteAttributeString("decimals", "2")
-                            ElseIf strCheckName = "num:perShareItemType" Or strCheckName = "num:pershareitemtype" Then
+                            ElseIf strDataType = "num:perShareItemType" Or strDataType = "num:pershareitemtype" Then
                                 textWriter.WriteAttributeString("decimals", "INF")
-                            ElseIf strCheckName = "xbrli:sharesItemType" Or strCheckName = "xbrli:sharesitemtype" Then
+                            ElseIf strDataType = "xbrli:sharesItemType" Or strDataType = "xbrli:sharesitemtype" Then
                                 textWriter.WriteAttributeString("decimals", strDecimals)
                             End If
 
                             If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
-                            strCheckName = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
-                            If strCheckName = "xbrli:monetaryItemType" Or strCheckName = "xbrli:monetaryitemtype" Then
+                            strDataType = dtTaxonomy.Select("ElementName='" & strElementToSearch & "'")(0).Item("DataType")
+                            If strDataType = "xbrli:monetaryItemType" Or strDataType = "xbrli:monetaryitemtype" Then
                                 textWriter.WriteAttributeString("unitRef", "INR")
                                 ' Amounts are scaled by the company's rounding level before
                                 ' writing.
                                 textWriter.WriteString(ConvertToActualAmount(strCompanyLevelsOfRounding, Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, 0, dtSchedule.Rows(intRow).Item(strElement)))))
-                            ElseIf strCheckName = "xbrli:decimalItemType" Or strCheckName = "xbrli:decimalitemtype" Then
+                            ElseIf strDataType = "xbrli:decimalItemType" Or strDataType = "xbrli:decimalitemtype" Then
                                 ' Decimal items also carry the INR unit.
                                 textWriter.WriteAttributeString("unitRef", "INR")
                                 textWriter.WriteString(Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, 0, dtSchedule.Rows(intRow).Item(strElement))))
-                            ElseIf strCheckName = "num:perShareItemType" Or strCheckName = "num:pershareitemtype" Then
+                            ElseIf strDataType = "num:perShareItemType" Or strDataType = "num:pershareitemtype" Then
                                 textWriter.WriteAttributeString("unitRef", "INRPerShare")
                                 textWriter.WriteString(Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, 0, dtSchedule.Rows(intRow).Item(strElement))))
-                            ElseIf strCheckName = "num:percentItemType" Or strCheckName = "num:percentitemtype" Then
+                            ElseIf strDataType = "num:percentItemType" Or strDataType = "num:percentitemtype" Then
                                 textWriter.WriteAttributeString("unitRef", "Pure")
                                 ' Percentages are stored as whole numbers and written as fractions
                                 ' to 6 places without digit grouping. For example, 12.5 becomes
                                 ' 0.125000.
                                 textWriter.WriteString(FormatNumber(Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, 0, dtSchedule.Rows(intRow).Item(strElement))) * 0.01, 6, TriState.True, TriState.False, TriState.False))
-                            ElseIf strCheckName = "xbrli:pureItemType" Or strCheckName = "xbrli:pureitemtype" Then
+                            ElseIf strDataType = "xbrli:pureItemType" Or strDataType = "xbrli:pureitemtype" Then
                                 textWriter.WriteAttributeString("unitRef", "Pure")
                                 textWriter.WriteString(FormatNumber(Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, 0, dtSchedule.Rows(intRow).Item(strElement))) * 0.01, 6, TriState.True, TriState.False, TriState.False))
-                            ElseIf strCheckName = "xbrli:sharesItemType" Or strCheckName = "xbrli:sharesitemtype" Then
+                            ElseIf strDataType = "xbrli:sharesItemType" Or strDataType = "xbrli:sharesitemtype" Then
                                 textWriter.WriteAttributeString("unitRef", "Shares")
                                 textWriter.WriteString(Val(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, 0, dtSchedule.Rows(intRow).Item(strElement))))
-                            ElseIf strCheckName = "xbrli:dateItemType" Or strCheckName = "xbrli:dateitemtype" Then
+                            ElseIf strDataType = "xbrli:dateItemType" Or strDataType = "xbrli:dateitemtype" Then
                                 ' An empty date leaves the element with no content.
                                 If IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement)) <> "" Then
                                     textWriter.WriteString(CDate(CStr(dtSchedule.Rows(intRow).Item(strElement))).ToString("yyyy-MM-dd"))
                                 End If
 
-                            ElseIf strCheckName = "xbrli:booleanItemType" OrElse strCheckName = "xbrli:booleanitemtype" Then
+                            ElseIf strDataType = "xbrli:booleanItemType" OrElse strDataType = "xbrli:booleanitemtype" Then
                                 Dim strFlag As String
                                 Dim strData As String = UCase(CStr(IIf(IsDBNull(dtSchedule.Rows(intRow).Item(strElement)) = True, "", dtSchedule.Rows(intRow).Item(strElement))).Trim)
                                 ' Matching is case-insensitive after UCase. Anything else,
@@ -242,7 +242,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     strFlag = "false"
                                 End If
                                 textWriter.WriteString(strFlag)
-                            ElseIf strCheckName = "nonnum:textBlockItemType" OrElse strCheckName = "nonnum:textblockitemtype" Then
+                            ElseIf strDataType = "nonnum:textBlockItemType" OrElse strDataType = "nonnum:textblockitemtype" Then
                                 Dim wbTemp As New System.Windows.Forms.WebBrowser
                                 ' Text starting with "{\" is loaded as RTF, and anything else as
                                 ' plain text. rDisclosure serves only as the converter.
