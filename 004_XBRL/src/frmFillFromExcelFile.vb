@@ -51,7 +51,7 @@ L1:     LogError(Err.Description, "frmImportFromExcel _ lnkBrowse_LinkClicked")
     ''' <summary>
     ''' This clears Panel1, the panel that holds the filing form; the Excel grid stays in Panel2.
     ''' </summary>
-    Private Sub ResetSplitContainerPanel2()
+    Private Sub ResetSplitContainerPanel1()
         SplitContainer1.Panel1.Controls.Clear()
     End Sub
     ''' <summary>
