@@ -244,7 +244,7 @@ L1:
         frmWeb.BringToFront()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseEmployeeStockOptionScheme.Click
+    Private Sub btnCloseEmployeeStockOptionScheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseEmployeeStockOptionScheme.Click
         pnlCategoriesOfEmpStockOption.Visible = False
     End Sub
     Private Sub btnCloseEmployeeStockPurchase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseEmployeeStockPurchase.Click

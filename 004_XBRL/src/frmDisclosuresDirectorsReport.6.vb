@@ -190,7 +190,7 @@ Partial Public Class FrmDisclosuresDirectorsReport
     ''' The disclosure viewer gets a copy of this form's RTF, so its formatting matches. The title
     ''' uses strFY, not DiscloserFY.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnViewDisclosure.Click
+    Private Sub btnViewDisclosure_Click(sender As Object, e As EventArgs) Handles btnViewDisclosure.Click
         frmDisclosure.Show()
         frmDisclosure.BringToFront()
         frmDisclosure.Text = " Disclosure : " & Me.Text & " For F.Y. " & strFY
