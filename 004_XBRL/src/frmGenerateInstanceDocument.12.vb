@@ -26,8 +26,8 @@ Partial Public Class frmGenerateInstanceDocument
         Dim strStartElement1 As String = ""
         Dim dsTableEligibility As New DataSet
         Dim dtTableEligibility As New DataTable
-        Dim dsTextBox1 As New DataSet
-        Dim dtTextBox1 As New DataTable
+        Dim dsAllYearDetails As New DataSet
+        Dim dtAllYearDetails As New DataTable
         Dim blnElementExist As Boolean = False
         Dim strLastNodeName As String = ""
         Dim oRow As DataRow
@@ -67,8 +67,8 @@ Partial Public Class frmGenerateInstanceDocument
         strSqlQuery = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " Order by ID"
         Dim myAdapter1 As New SqlClient.SqlDataAdapter(strSqlQuery, cnDraleTix)
         myAdapter1.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        myAdapter1.Fill(dsTextBox1, "strTableName")
-        dtTextBox1 = dsTextBox1.Tables("strTableName")
+        myAdapter1.Fill(dsAllYearDetails, "strTableName")
+        dtAllYearDetails = dsAllYearDetails.Tables("strTableName")
 
         lblStatus2.Text = ""
 
@@ -236,27 +236,27 @@ Partial Public Class frmGenerateInstanceDocument
                                                     Case "EquitySharesMember"
                                                         strValues = 0
                                                         For shearrow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                strValues = strValues + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                strValues = strValues + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
                                                             Next
                                                         Next
                                                     Case "PreferenceSharesMember"
                                                         strValues = 0
                                                         For Prefsharerow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                strValues = strValues + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                strValues = strValues + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
                                                             Next
                                                         Next
                                                     Case "ShareCapitalMember"
                                                         strValues = 0
                                                         For shearrow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                strValues = strValues + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                strValues = strValues + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
                                                             Next
                                                         Next
                                                         For Prefsharerow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                strValues = strValues + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                strValues = strValues + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
                                                             Next
                                                         Next
 
@@ -312,7 +312,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
 
                                         ' These movement elements are decided by the sum across
-                                        ' every row of dtTextBox1 with this element name. That
+                                        ' every row of dtAllYearDetails with this element name. That
                                         ' covers all year details of the FY, not only the current
                                         ' row, and it overrides the row-based result set just
                                         ' above. Example: an issue of 500 shares in the previous
@@ -333,27 +333,27 @@ Partial Public Class frmGenerateInstanceDocument
                                                     Case "EquitySharesMember"
                                                         dcCummulative = 0
                                                         For shearrow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
                                                             Next
                                                         Next
                                                     Case "PreferenceSharesMember"
                                                         dcCummulative = 0
                                                         For Prefsharerow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
                                                             Next
                                                         Next
                                                     Case "ShareCapitalMember"
                                                         dcCummulative = 0
                                                         For shearrow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("EquityShares" & shearrow.ToString & "Member")))
                                                             Next
                                                         Next
                                                         For Prefsharerow As Int16 = 1 To 10
-                                                            For intRow As Integer = 0 To dtTextBox1.Select("ElementName='" & strMemberName & "'").Length - 1
-                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtTextBox1.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
+                                                            For intRow As Integer = 0 To dtAllYearDetails.Select("ElementName='" & strMemberName & "'").Length - 1
+                                                                dcCummulative = dcCummulative + Val(IIf(IsDBNull(dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")), 0, dtAllYearDetails.Select("ElementName='" & strMemberName & "'")(intRow).Item("PreferenceShares" & Prefsharerow.ToString & "Member")))
                                                             Next
                                                         Next
                                                 End Select
