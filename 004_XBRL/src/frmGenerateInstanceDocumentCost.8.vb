@@ -442,9 +442,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                     ' startup path must already exist, or WriteAllText
                                                     ' fails and control goes to ERR1.
                                                     If strHTML = "" Then
-                                                        Dim replines As New RTFtoHTML
-                                                        replines.rtf = rDisclosure.Rtf
-                                                        IO.File.WriteAllText(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm", replines.html)
+                                                        Dim objRTFtoHTML As New RTFtoHTML
+                                                        objRTFtoHTML.rtf = rDisclosure.Rtf
+                                                        IO.File.WriteAllText(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
                                                         brwDesc.Visible = False
                                                         brwDesc.Navigate(Application.StartupPath & "\Temp\" & "TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                         ' DoEvents keeps the form's message loop running
