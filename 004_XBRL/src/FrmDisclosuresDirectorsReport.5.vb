@@ -319,13 +319,13 @@ L1:
 
     Private Sub btnLoadFromDirectorDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFromDirectorDetail.Click
         On Error GoTo L1
-        Dim dstboardReportDirector As New DataSet
-        Dim dtbReportDirector As New DataTable
+        Dim dsDirectorDetails As New DataSet
+        Dim dtDirectorDetails As New DataTable
 
 
         Dim intRow As Integer
 
-        Dim CmdboardReportDirector As SqlDataAdapter
+        Dim daDirectorDetails As SqlDataAdapter
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -336,24 +336,24 @@ L1:
         SprDirecorReport_Sheet1.ClearRange(0, 0, SprDirecorReport_Sheet1.RowCount, SprDirecorReport_Sheet1.ColumnCount, True)
         StrSql = "Select * From [Director Details] " & _
                  " Where CompanyID = " & intCompanyID.ToString
-        CmdboardReportDirector = New SqlDataAdapter(StrSql, cnDraleTix)
-        CmdboardReportDirector.Fill(dstboardReportDirector, "Director Details")
-        dtbReportDirector = dstboardReportDirector.Tables("Director Details")
+        daDirectorDetails = New SqlDataAdapter(StrSql, cnDraleTix)
+        daDirectorDetails.Fill(dsDirectorDetails, "Director Details")
+        dtDirectorDetails = dsDirectorDetails.Tables("Director Details")
 
         ' The sheet grows when the loop reaches its last row, so one blank row always follows the
         ' last director. Example: RowCount 3 with 3 directors becomes 4 at the third director.
         ' RowCount 5 with 2 directors stays 5.
-        For intRow = 0 To dtbReportDirector.Rows.Count - 1
+        For intRow = 0 To dtDirectorDetails.Rows.Count - 1
             If intRow >= SprDirecorReport_Sheet1.RowCount - 1 Then
                 SprDirecorReport_Sheet1.RowCount = SprDirecorReport_Sheet1.RowCount + 1
             End If
             ' DBNull values become empty text. Only columns 0 to 4 are filled here, so the signing
             ' date in column 5 stays empty until the user types it.
-            SprDirecorReport_Sheet1.Cells(intRow, 0).Text = IIf(IsDBNull(dtbReportDirector.Rows(intRow).Item("FirstName")) = True, "", dtbReportDirector.Rows(intRow).Item("FirstName"))
-            SprDirecorReport_Sheet1.Cells(intRow, 1).Text = IIf(IsDBNull(dtbReportDirector.Rows(intRow).Item("MiddleName")) = True, "", dtbReportDirector.Rows(intRow).Item("MiddleName"))
-            SprDirecorReport_Sheet1.Cells(intRow, 2).Text = IIf(IsDBNull(dtbReportDirector.Rows(intRow).Item("LastName")) = True, "", dtbReportDirector.Rows(intRow).Item("LastName"))
-            SprDirecorReport_Sheet1.Cells(intRow, 3).Text = IIf(IsDBNull(dtbReportDirector.Rows(intRow).Item("Designation")) = True, "", dtbReportDirector.Rows(intRow).Item("Designation"))
-            SprDirecorReport_Sheet1.Cells(intRow, 4).Text = IIf(IsDBNull(dtbReportDirector.Rows(intRow).Item("DIN")) = True, "", dtbReportDirector.Rows(intRow).Item("DIN"))
+            SprDirecorReport_Sheet1.Cells(intRow, 0).Text = IIf(IsDBNull(dtDirectorDetails.Rows(intRow).Item("FirstName")) = True, "", dtDirectorDetails.Rows(intRow).Item("FirstName"))
+            SprDirecorReport_Sheet1.Cells(intRow, 1).Text = IIf(IsDBNull(dtDirectorDetails.Rows(intRow).Item("MiddleName")) = True, "", dtDirectorDetails.Rows(intRow).Item("MiddleName"))
+            SprDirecorReport_Sheet1.Cells(intRow, 2).Text = IIf(IsDBNull(dtDirectorDetails.Rows(intRow).Item("LastName")) = True, "", dtDirectorDetails.Rows(intRow).Item("LastName"))
+            SprDirecorReport_Sheet1.Cells(intRow, 3).Text = IIf(IsDBNull(dtDirectorDetails.Rows(intRow).Item("Designation")) = True, "", dtDirectorDetails.Rows(intRow).Item("Designation"))
+            SprDirecorReport_Sheet1.Cells(intRow, 4).Text = IIf(IsDBNull(dtDirectorDetails.Rows(intRow).Item("DIN")) = True, "", dtDirectorDetails.Rows(intRow).Item("DIN"))
         Next intRow
 L0:
         Exit Sub
