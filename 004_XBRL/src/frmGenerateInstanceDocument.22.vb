@@ -27,8 +27,8 @@ Partial Public Class frmGenerateInstanceDocument
     Private Sub WriteScheduleDetailsIntangibleAssetAddinfo(ByVal strTableName As String, ByRef textWriter As XmlTextWriter, ByRef lnTAG As Long, ByVal strDecimals As String, ByVal strStartElement As String, ByVal strYearDetail As String, Optional ByVal intRowRef As Integer = 0, Optional ByVal strConitionElement As String = "")
 
         On Error GoTo ErrProc
-        Dim dsExcel As New DataSet
-        Dim dtExcel As New DataTable
+        Dim dsTable As New DataSet
+        Dim dtTable As New DataTable
         Dim blnColumn As Boolean
         Dim drTaging As DataRow
         Dim strColumnName As String
@@ -58,13 +58,13 @@ Partial Public Class frmGenerateInstanceDocument
         ' Doubling "]" keeps the table name a single bracketed identifier. Ordering by ID fixes
         ' the order in which TAG numbers are handed out.
         StrSql = "Select * From [" & Microsoft.VisualBasic.Replace(strTableName, "]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail Order by ID"
-        Dim daDRALETIX1 As New SqlDataAdapter(StrSql, cnDraleTix)
-        daDRALETIX1.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        daDRALETIX1.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strYearDetail, ""))
+        Dim daTable As New SqlDataAdapter(StrSql, cnDraleTix)
+        daTable.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daTable.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strYearDetail, ""))
         ' The DataSet table is named with the literal text "strTableName", and the next line reads
         ' it back by that same literal.
-        daDRALETIX1.Fill(dsExcel, "strTableName")
-        dtExcel = dsExcel.Tables("strTableName")
+        daTable.Fill(dsTable, "strTableName")
+        dtTable = dsTable.Tables("strTableName")
 
         strAxisElementName = "ClassesOfIntangibleAssetsAxis"
         ' If the taxonomy has no row for the axis, indexing (0) raises an error and nothing in
@@ -75,21 +75,21 @@ Partial Public Class frmGenerateInstanceDocument
         End If
         strMemberElementName = "SubClassesOfIntangibleAssetsAxis"
 
-        For lnRow = 0 To dtExcel.Rows.Count - 1
+        For lnRow = 0 To dtTable.Rows.Count - 1
             strIndexContext = ""
             ' Null cells read as empty text.
-            strTotalMember = IIf(IsDBNull(dtExcel.Rows(lnRow).Item("CompanyTotalIntangibleAssetsMember")), "", dtExcel.Rows(lnRow).Item("CompanyTotalIntangibleAssetsMember"))
-            strAxisElementValue = IIf(IsDBNull(dtExcel.Rows(lnRow).Item("SubMember")), "", dtExcel.Rows(lnRow).Item("SubMember"))
-            strMemberElementValue = IIf(IsDBNull(dtExcel.Rows(lnRow).Item("MemberName")), "", dtExcel.Rows(lnRow).Item("MemberName"))
+            strTotalMember = IIf(IsDBNull(dtTable.Rows(lnRow).Item("CompanyTotalIntangibleAssetsMember")), "", dtTable.Rows(lnRow).Item("CompanyTotalIntangibleAssetsMember"))
+            strAxisElementValue = IIf(IsDBNull(dtTable.Rows(lnRow).Item("SubMember")), "", dtTable.Rows(lnRow).Item("SubMember"))
+            strMemberElementValue = IIf(IsDBNull(dtTable.Rows(lnRow).Item("MemberName")), "", dtTable.Rows(lnRow).Item("MemberName"))
             strRowName = strMemberElementValue
             ' Asterisks are removed before the name goes into contexts and into the member
             ' comparison further down.
             strRowName = strRowName.Replace("*", "").Trim
-            If strConitionElement = "" OrElse IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strConitionElement)), "", dtExcel.Rows(lnRow).Item(strConitionElement)) <> "" Then
-                For lnColumn = 0 To dtExcel.Columns.Count - 1
+            If strConitionElement = "" OrElse IIf(IsDBNull(dtTable.Rows(lnRow).Item(strConitionElement)), "", dtTable.Rows(lnRow).Item(strConitionElement)) <> "" Then
+                For lnColumn = 0 To dtTable.Columns.Count - 1
                     isRowMandatory = False
                     strElementName = ""
-                    strColumnName = dtExcel.Columns(lnColumn).ColumnName
+                    strColumnName = dtTable.Columns(lnColumn).ColumnName
                     strColumnName = strColumnName.Replace("*", "").Trim
                     ' The suffix is cut by its exact length: "-Opening" and "-Closing" are 8
                     ' characters, "-Brought Forward" is 16 and "-Carried to Balance Sheet" is 25.
@@ -106,7 +106,7 @@ Partial Public Class frmGenerateInstanceDocument
                     Else
                         strElementName = strColumnName
                     End If
-                    strColumnName = dtExcel.Columns(lnColumn).ColumnName
+                    strColumnName = dtTable.Columns(lnColumn).ColumnName
                     ' In the first year of filing, opening values for the current year are not
                     ' written.
                     If strColumnName.Replace("*", "").Trim.EndsWith("-Opening") And strYearDetail = strFY And chkFirstYearOfFiling.Checked Then
@@ -129,11 +129,11 @@ Partial Public Class frmGenerateInstanceDocument
                                     isRowMandatory = True
                                 End If
                                 If isRowMandatory = False Then
-                                    If IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName)).ToString <> "" Then
+                                    If IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName)).ToString <> "" Then
 
                                         Select Case dtTaxonomy.Select("ElementName='" & strElementName & "'")(0)("DataType")
                                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "num:perShareItemType", "num:pershareitemtype", "xbrli:sharesItemType", "xbrli:sharesitemtype", "num:percentItemType", "num:percentitemtype", "xbrli:decimalItemType", "xbrli:decimalitemtype", "pure", "xbrli:pureItemType", "xbrli:pureitemtype"
-                                                If Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))) <> 0 Then
+                                                If Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName))) <> 0 Then
                                                     isRowMandatory = True
                                                 End If
                                             Case Else
@@ -232,36 +232,36 @@ Partial Public Class frmGenerateInstanceDocument
                                                 textWriter.WriteAttributeString("unitRef", "INR")
                                                 ' Monetary amounts are scaled by the company's level
                                                 ' of rounding before writing.
-                                                textWriter.WriteString(ConvertToActualAmount(strCompanyLevelsOfRounding, Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), 0, dtExcel.Rows(lnRow).Item(strColumnName)))))
+                                                textWriter.WriteString(ConvertToActualAmount(strCompanyLevelsOfRounding, Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), 0, dtTable.Rows(lnRow).Item(strColumnName)))))
                                             Case "xbrli:decimalItemType", "xbrli:decimalitemtype"
                                                 textWriter.WriteAttributeString("unitRef", "INR")
-                                                textWriter.WriteString(Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), 0, dtExcel.Rows(lnRow).Item(strColumnName))))
+                                                textWriter.WriteString(Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), 0, dtTable.Rows(lnRow).Item(strColumnName))))
                                             Case "num:perShareItemType", "num:pershareitemtype"
                                                 textWriter.WriteAttributeString("unitRef", "INRPerShare")
-                                                textWriter.WriteString(Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), 0, dtExcel.Rows(lnRow).Item(strColumnName))))
+                                                textWriter.WriteString(Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), 0, dtTable.Rows(lnRow).Item(strColumnName))))
                                             Case "num:percentItemType", "num:percentitemtype"
                                                 textWriter.WriteAttributeString("unitRef", "Pure")
                                                 ' Percentages are stored as whole percents and
                                                 ' written as fractions with six places, no digit
                                                 ' grouping and a leading zero, so 12.5 becomes
                                                 ' 0.125000.
-                                                textWriter.WriteString(FormatNumber(Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), 0, dtExcel.Rows(lnRow).Item(strColumnName))) * 0.01, 6, TriState.True, TriState.False, TriState.False))
+                                                textWriter.WriteString(FormatNumber(Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), 0, dtTable.Rows(lnRow).Item(strColumnName))) * 0.01, 6, TriState.True, TriState.False, TriState.False))
                                             Case "xbrli:pureItemType", "xbrli:pureitemtype"
                                                 textWriter.WriteAttributeString("unitRef", "Pure")
-                                                textWriter.WriteString(FormatNumber(Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), 0, dtExcel.Rows(lnRow).Item(strColumnName))) * 0.01, 6, TriState.True, TriState.False, TriState.False))
+                                                textWriter.WriteString(FormatNumber(Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), 0, dtTable.Rows(lnRow).Item(strColumnName))) * 0.01, 6, TriState.True, TriState.False, TriState.False))
                                             Case "xbrli:sharesItemType", "xbrli:sharesitemtype"
                                                 textWriter.WriteAttributeString("unitRef", "Shares")
-                                                textWriter.WriteString(Val(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), 0, dtExcel.Rows(lnRow).Item(strColumnName))))
+                                                textWriter.WriteString(Val(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), 0, dtTable.Rows(lnRow).Item(strColumnName))))
                                             Case "xbrli:dateItemType", "xbrli:dateitemtype"
-                                                If IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName)) <> "" Then
-                                                    textWriter.WriteString(CDate(CStr(dtExcel.Rows(lnRow).Item(strColumnName))).ToString("yyyy-MM-dd"))
+                                                If IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName)) <> "" Then
+                                                    textWriter.WriteString(CDate(CStr(dtTable.Rows(lnRow).Item(strColumnName))).ToString("yyyy-MM-dd"))
                                                 End If
                                             Case "xbrli:booleanItemType", "xbrli:booleanitemtype"
                                                 Dim strvalues As String
                                                 ' After trimming and ignoring case, TRUE, 1, YES and
                                                 ' Y give "true". Anything else, including empty,
                                                 ' gives "false".
-                                                Select Case UCase(CStr(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))).Trim())
+                                                Select Case UCase(CStr(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName))).Trim())
                                                     Case "TRUE", "1", "YES", "Y"
                                                         strvalues = "true"
                                                     Case Else
@@ -273,10 +273,10 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' Text that starts with "{\" is loaded as RTF and
                                                 ' anything else as plain text, so both reach the
                                                 ' converter as RTF.
-                                                If IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName)).ToString().StartsWith("{\") Then
-                                                    rDisclosure.Rtf = IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))
+                                                If IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName)).ToString().StartsWith("{\") Then
+                                                    rDisclosure.Rtf = IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName))
                                                 Else
-                                                    rDisclosure.Text = IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))
+                                                    rDisclosure.Text = IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName))
                                                 End If
                                                 ' An empty disclosure still produces an element,
                                                 ' with no content.
@@ -317,7 +317,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             Case Else
                                                 ' Remaining types are written as trimmed text passed
                                                 ' through ReplaceSpecialCharacter.
-                                                textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtExcel.Rows(lnRow).Item(strColumnName)), "", dtExcel.Rows(lnRow).Item(strColumnName))).Trim))
+                                                textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName))).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
                                         blnColumn = False
