@@ -271,7 +271,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End Select
                                             textWriter.WriteString(strAns)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim rtfTemp As New System.Windows.Forms.WebBrowser
+                                            Dim wbDisclosure As New System.Windows.Forms.WebBrowser
                                             Dim strCleanedHtml As String
 
                                             ' A value starting with "{\" is loaded as RTF. Any
@@ -293,28 +293,28 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' hidden browser loads. lnDisclosure gives each temp
                                                 ' file a distinct name.
                                                 If strCleanedHtml = "" Then
-                                                    Dim rtfString As New RTFtoHTML
-                                                    rtfString.rtf = rDisclosure.Rtf
-                                                    File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", rtfString.html)
-                                                    rtfTemp.Visible = False
-                                                    rtfTemp.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
+                                                    Dim objRTFtoHTML As New RTFtoHTML
+                                                    objRTFtoHTML.rtf = rDisclosure.Rtf
+                                                    File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
+                                                    wbDisclosure.Visible = False
+                                                    wbDisclosure.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
 
                                                     ' DocumentText can only be read once loading is
                                                     ' complete, so messages are pumped until then.
-                                                    While rtfTemp.ReadyState <> WebBrowserReadyState.Complete
+                                                    While wbDisclosure.ReadyState <> WebBrowserReadyState.Complete
                                                         Application.DoEvents()
                                                     End While
-                                                    textWriter.WriteString(rtfTemp.DocumentText)
+                                                    textWriter.WriteString(wbDisclosure.DocumentText)
                                                     DRALETIX.lnDisclosure = DRALETIX.lnDisclosure + 1
-                                                    rtfTemp.Stop()
-                                                    rtfTemp.Dispose()
+                                                    wbDisclosure.Stop()
+                                                    wbDisclosure.Dispose()
                                                 Else
                                                     strCleanedHtml = DRALETIX.CleanHtml(strCleanedHtml, chkIncludeBorder.Checked)
                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strCleanedHtml), rDisclosure.Text, strCleanedHtml).ToString)
 
                                                 End If
                                             End If
-                                            rtfTemp.Dispose()
+                                            wbDisclosure.Dispose()
                                         Case Else
                                             textWriter.WriteString(DRALETIX.ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRowCount)(strAttribute)), "", dtTable.Rows(intRowCount)(strAttribute))).Trim))
                                     End Select
