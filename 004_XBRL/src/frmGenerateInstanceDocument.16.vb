@@ -377,12 +377,12 @@ Partial Public Class frmGenerateInstanceDocument
                                                         Dim strConvertedDisc As String = ConvertToHTML.ConvertToHTMLFile(rDisclosure.Rtf.Trim, chkIncludeBorder.Checked, chkWriteDisclosureWithoutMSWord.Checked)
                                                         strConvertedDisc = strConvertedDisc.Trim
                                                         If strConvertedDisc = "" Then
-                                                            Dim rtbTemp As New RTFtoHTML
-                                                            rtbTemp.rtf = rDisclosure.Rtf
+                                                            Dim objRTFtoHTML As New RTFtoHTML
+                                                            objRTFtoHTML.rtf = rDisclosure.Rtf
                                                             ' The file name carries lnDisclosure, which rises
                                                             ' after each use, so each fallback disclosure gets
                                                             ' its own file.
-                                                            System.IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", rtbTemp.html)
+                                                            System.IO.File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
 
                                                             myBrowser = New WebBrowser
                                                             myBrowser.Visible = False

@@ -224,9 +224,9 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' or the write throws into ErrLine.
                                                 If html1 = "" Then
                                                     wbDisclosure = New WebBrowser
-                                                    Dim r As New RTFtoHTML()
-                                                    r.rtf = rDisclosure.Rtf
-                                                    File.WriteAllText(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", r.html)
+                                                    Dim objRTFtoHTML As New RTFtoHTML()
+                                                    objRTFtoHTML.rtf = rDisclosure.Rtf
+                                                    File.WriteAllText(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
                                                     wbDisclosure.Visible = False
                                                     wbDisclosure.Navigate(System.Windows.Forms.Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                                     ' Pumps messages until the page has loaded, because

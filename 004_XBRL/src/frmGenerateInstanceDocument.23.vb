@@ -259,9 +259,9 @@ Partial Public Class frmGenerateInstanceDocument
                                     ' file its own name.
                                     Dim strText As String = ConvertToHTML.ConvertToHTMLFile(rDisclosure.Rtf.Trim, chkIncludeBorder.Checked, chkWriteDisclosureWithoutMSWord.Checked).Trim
                                     If strText = "" Then
-                                        Dim objRich As New RTFtoHTML
-                                        objRich.rtf = rDisclosure.Rtf
-                                        File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", (objRich.html))
+                                        Dim objRTFtoHTML As New RTFtoHTML
+                                        objRTFtoHTML.rtf = rDisclosure.Rtf
+                                        File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm", (objRTFtoHTML.html))
                                         wbTemp.Visible = False
                                         wbTemp.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & lnDisclosure.ToString & ".htm")
                                         While wbTemp.ReadyState <> WebBrowserReadyState.Complete
