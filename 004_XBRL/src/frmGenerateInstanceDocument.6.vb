@@ -67,103 +67,103 @@ Partial Public Class frmGenerateInstanceDocument
         Dim iCategory, iLoops As Integer
 
         For iCategory = 0 To dtShareCapital.Rows.Count - 1
-            Dim obj As Object = dtShareCapital.Rows(iCategory).Item("ScheduleName")
+            Dim objScheduleName As Object = dtShareCapital.Rows(iCategory).Item("ScheduleName")
             strTable = ""
             ' Each schedule is recognised either by its bracketed numbered title or by its bare
             ' name. The first matching branch sets the table to read.
-            If obj = "[100100] Balance sheet" OrElse obj = "BalanceSheet" Then
+            If objScheduleName = "[100100] Balance sheet" OrElse objScheduleName = "BalanceSheet" Then
                 strTable = "BalanceSheetFY12"
-            ElseIf obj = "[100200] Statement of profit and loss" OrElse obj = "StatementOfProfitAndLoss" Then
+            ElseIf objScheduleName = "[100200] Statement of profit and loss" OrElse objScheduleName = "StatementOfProfitAndLoss" Then
                 strTable = "IncomeStatementMain"
-            ElseIf obj = "[100300] Cash flow statement, direct" OrElse obj = "CashFlowStatementDirect" Then
+            ElseIf objScheduleName = "[100300] Cash flow statement, direct" OrElse objScheduleName = "CashFlowStatementDirect" Then
                 strTable = "CashFlowDirectMethod"
-            ElseIf obj = "[100400] Cash flow statement, indirect" OrElse obj = "CashFlowStatementIndirect" Then
+            ElseIf objScheduleName = "[100400] Cash flow statement, indirect" OrElse objScheduleName = "CashFlowStatementIndirect" Then
                 strTable = "CashFlowIndirectMethod"
-            ElseIf (obj = "[200100] Notes - Share capital" OrElse obj = "ShareCapital") Then
+            ElseIf (objScheduleName = "[200100] Notes - Share capital" OrElse objScheduleName = "ShareCapital") Then
                 strTable = "Share Capital"
-            ElseIf (obj = "[200200] Notes - Reserves and surplus" OrElse obj = "ReservesAndSurplus") Then
+            ElseIf (objScheduleName = "[200200] Notes - Reserves and surplus" OrElse objScheduleName = "ReservesAndSurplus") Then
                 strTable = "ReservsAndSurplus"
-            ElseIf (obj = "[200300] Notes - Borrowings" OrElse obj = "Borrowings") Then
+            ElseIf (objScheduleName = "[200300] Notes - Borrowings" OrElse objScheduleName = "Borrowings") Then
                 strTable = "NotesBorrowingFY12"
-            ElseIf (obj = "[200400] Notes - Non-current investments" OrElse obj = "NoncurrentInvestments") Then
+            ElseIf (objScheduleName = "[200400] Notes - Non-current investments" OrElse objScheduleName = "NoncurrentInvestments") Then
                 strTable = "NotesNonCurrentInvestmentFY12"
-            ElseIf (obj = "[200500] Notes - Current investments" OrElse obj = "CurrentInvestments") Then
+            ElseIf (objScheduleName = "[200500] Notes - Current investments" OrElse objScheduleName = "CurrentInvestments") Then
                 strTable = "NotesCurrentInvestmentFY12"
-            ElseIf (obj = "[200600] Notes - Subclassification and notes on liabilities and assets" OrElse obj = "SubclassificationAndNotesOnLiabilitiesAndAssets") Then
+            ElseIf (objScheduleName = "[200600] Notes - Subclassification and notes on liabilities and assets" OrElse objScheduleName = "SubclassificationAndNotesOnLiabilitiesAndAssets") Then
                 strTable = "NotesSubclassificationFY12"
-            ElseIf (obj = "[200700] Notes - Additional disclosures on balance sheet" OrElse obj = "AdditionalDisclosuresOnBalanceSheet") Then
+            ElseIf (objScheduleName = "[200700] Notes - Additional disclosures on balance sheet" OrElse objScheduleName = "AdditionalDisclosuresOnBalanceSheet") Then
                 strTable = "AdditionalDetailsBalanceSheet"
-            ElseIf (obj = "[200800] Notes - Disclosure of accounting policies, changes in accounting policies and estimates" OrElse obj = "DisclosureOfAccountingPoliciesChangesInAccountingPoliciesAndEstimates") Then
+            ElseIf (objScheduleName = "[200800] Notes - Disclosure of accounting policies, changes in accounting policies and estimates" OrElse objScheduleName = "DisclosureOfAccountingPoliciesChangesInAccountingPoliciesAndEstimates") Then
                 strTable = "NotesChangesInAccountingPolicies"
-            ElseIf (obj = "[200900] Notes - Events occurring after balance sheet date" OrElse obj = "EventsOccurringAfterBalanceSheetDate") Then
+            ElseIf (objScheduleName = "[200900] Notes - Events occurring after balance sheet date" OrElse objScheduleName = "EventsOccurringAfterBalanceSheetDate") Then
                 strTable = "NotesEventsOccuringAfterBalanceSheetDate"
-            ElseIf (obj = "[201000] Notes - Tangible assets" OrElse obj = "TangibleAssets") Then
+            ElseIf (objScheduleName = "[201000] Notes - Tangible assets" OrElse objScheduleName = "TangibleAssets") Then
                 strTable = "NotesTangibleAssetsFY12"
-            ElseIf (obj = "[201100] Notes - Intangible assets" OrElse obj = "IntangibleAssets") Then
+            ElseIf (objScheduleName = "[201100] Notes - Intangible assets" OrElse objScheduleName = "IntangibleAssets") Then
                 strTable = "NotesIntangibleAssets"
-            ElseIf (obj = "[201200] Notes - Employee benefits" OrElse obj = "EmployeeBenefits") Then
+            ElseIf (objScheduleName = "[201200] Notes - Employee benefits" OrElse objScheduleName = "EmployeeBenefits") Then
                 strTable = "NotesEmployeeBenefits"
-            ElseIf (obj = "[201300] Notes - Segments" OrElse obj = "Segments") Then
+            ElseIf (objScheduleName = "[201300] Notes - Segments" OrElse objScheduleName = "Segments") Then
                 strTable = "NotesSegmentReporting"
-            ElseIf (obj = "[201400] Notes - Leases" OrElse obj = "Leases") Then
+            ElseIf (objScheduleName = "[201400] Notes - Leases" OrElse objScheduleName = "Leases") Then
                 strTable = "NotesLeases"
-            ElseIf (obj = "[201500] Notes - Impairment" OrElse obj = "Impairment") Then
+            ElseIf (objScheduleName = "[201500] Notes - Impairment" OrElse objScheduleName = "Impairment") Then
                 strTable = "NotesImpairmentAssets"
-            ElseIf (obj = "[201600] Notes - Related party" OrElse obj = "RelatedParty") Then
+            ElseIf (objScheduleName = "[201600] Notes - Related party" OrElse objScheduleName = "RelatedParty") Then
                 strTable = "NotesRelatedParty"
-            ElseIf (obj = "[201700] Notes - Government grants" OrElse obj = "GovernmentGrants") Then
+            ElseIf (objScheduleName = "[201700] Notes - Government grants" OrElse objScheduleName = "GovernmentGrants") Then
                 strTable = "NotesGovernmentGrantAndSubsidies"
-            ElseIf (obj = "[201800] Notes - Borrowing cost" OrElse obj = "BorrowingCost") Then
+            ElseIf (objScheduleName = "[201800] Notes - Borrowing cost" OrElse objScheduleName = "BorrowingCost") Then
                 strTable = "NotesBorrowingCostFY12"
-            ElseIf (obj = "[201900] Notes - Income taxes" OrElse obj = "IncomeTaxes") Then
+            ElseIf (objScheduleName = "[201900] Notes - Income taxes" OrElse objScheduleName = "IncomeTaxes") Then
                 strTable = "NotesProvisionsAndContingencies"
-            ElseIf (obj = "[202000] Notes - Discontinuing operations" OrElse obj = "DiscontinuingOperations") Then
+            ElseIf (objScheduleName = "[202000] Notes - Discontinuing operations" OrElse objScheduleName = "DiscontinuingOperations") Then
                 strTable = "NotesDiscontinuingOperations"
-            ElseIf (obj = "[202100] Notes - Other provisions, contingent liabilities and contingent assets" OrElse obj = "OtherProvisionsContingentLiabilitiesAndContingentAssets") Then
+            ElseIf (objScheduleName = "[202100] Notes - Other provisions, contingent liabilities and contingent assets" OrElse objScheduleName = "OtherProvisionsContingentLiabilitiesAndContingentAssets") Then
                 strTable = "NotesOtherProvisionsContingentLiabilitiesandContingentAssetsFY12"
-            ElseIf (obj = "[202200] Notes - Effects of changes in foreign exchange rates" OrElse obj = "EffectsOfChangesInForeignExchangeRates") Then
+            ElseIf (objScheduleName = "[202200] Notes - Effects of changes in foreign exchange rates" OrElse objScheduleName = "EffectsOfChangesInForeignExchangeRates") Then
                 strTable = "NotesForeignExchangeTransactions"
-            ElseIf (obj = "[202300] Notes - Amalgamation" OrElse obj = "Amalgamation") Then
+            ElseIf (objScheduleName = "[202300] Notes - Amalgamation" OrElse objScheduleName = "Amalgamation") Then
                 strTable = "NotesAmalgamationFY12"
-            ElseIf (obj = "[202400] Notes - Investments in associates" OrElse obj = "InvestmentsInAssociates") Then
+            ElseIf (objScheduleName = "[202400] Notes - Investments in associates" OrElse objScheduleName = "InvestmentsInAssociates") Then
                 strTable = ""
-            ElseIf (obj = "[202500] Notes - Financial reporting of interests in joint ventures" OrElse obj = "FinancialReportingOfInterestsInJointVentures") Then
+            ElseIf (objScheduleName = "[202500] Notes - Financial reporting of interests in joint ventures" OrElse objScheduleName = "FinancialReportingOfInterestsInJointVentures") Then
                 strTable = ""
-            ElseIf (obj = "[202600] Notes - Consolidated financial statements" OrElse obj = "ConsolidatedFinancialStatements") Then
+            ElseIf (objScheduleName = "[202600] Notes - Consolidated financial statements" OrElse objScheduleName = "ConsolidatedFinancialStatements") Then
                 strTable = "NotesConsolidatedFinancialStatementsFY12"
-            ElseIf (obj = "[202700] Notes - Cash flow statements" OrElse obj = "CashFlowStatements") Then
+            ElseIf (objScheduleName = "[202700] Notes - Cash flow statements" OrElse objScheduleName = "CashFlowStatements") Then
                 strTable = "NotesCashFlowStatementAndBalance"
-            ElseIf (obj = "[202800] Notes - Subsidiary information" OrElse obj = "SubsidiaryInformation") Then
+            ElseIf (objScheduleName = "[202800] Notes - Subsidiary information" OrElse objScheduleName = "SubsidiaryInformation") Then
                 strTable = ""
-            ElseIf (obj = "[300100] Notes - Revenue" OrElse obj = "Revenue") Then
+            ElseIf (objScheduleName = "[300100] Notes - Revenue" OrElse objScheduleName = "Revenue") Then
                 strTable = "NotesRevenueFY12"
-            ElseIf (obj = "[300200] Notes - Construction contracts" OrElse obj = "ConstructionContracts") Then
+            ElseIf (objScheduleName = "[300200] Notes - Construction contracts" OrElse objScheduleName = "ConstructionContracts") Then
                 strTable = "NotesConstructionContractsFY12"
-            ElseIf (obj = "[300300] Notes - Earnings per share" OrElse obj = "EarningsPerShare") Then
+            ElseIf (objScheduleName = "[300300] Notes - Earnings per share" OrElse objScheduleName = "EarningsPerShare") Then
                 strTable = "NotesEarningPerShare"
-            ElseIf (obj = "[300400] Notes - Employee share-based payments" OrElse obj = "EmployeeSharebasedPayments") Then
+            ElseIf (objScheduleName = "[300400] Notes - Employee share-based payments" OrElse objScheduleName = "EmployeeSharebasedPayments") Then
                 strTable = "NotesEmployeeSharebasedPaymentsFY12"
-            ElseIf (obj = "[300500] Notes - Subclassification and notes on income and expenses" OrElse obj = "SubclassificationAndNotesOnIncomeAndExpenses") Then
+            ElseIf (objScheduleName = "[300500] Notes - Subclassification and notes on income and expenses" OrElse objScheduleName = "SubclassificationAndNotesOnIncomeAndExpenses") Then
                 strTable = "NotesSubclassificationAndNotesOnIncomeAndExpensesFY12"
-            ElseIf (obj = "[300600] Notes - Additional information statement of profit and loss" OrElse obj = "AdditionalInformationStatementOfProfitAndLoss") Then
+            ElseIf (objScheduleName = "[300600] Notes - Additional information statement of profit and loss" OrElse objScheduleName = "AdditionalInformationStatementOfProfitAndLoss") Then
                 strTable = "AdditionalDetailsIncomeStatement"
-            ElseIf (obj = "[300700] Notes - Director remuneration and other information" OrElse obj = "KeyManagerialPersonnelsAndDirectorsRemunerationAndOtherInformation") Then
+            ElseIf (objScheduleName = "[300700] Notes - Director remuneration and other information" OrElse objScheduleName = "KeyManagerialPersonnelsAndDirectorsRemunerationAndOtherInformation") Then
                 strTable = ""
-            ElseIf (obj = "[300800] Notes - Disclosures pertaining to real estate enterprises" OrElse obj = "DisclosuresPertainingToRealEstateEnterprises") Then
+            ElseIf (objScheduleName = "[300800] Notes - Disclosures pertaining to real estate enterprises" OrElse objScheduleName = "DisclosuresPertainingToRealEstateEnterprises") Then
                 strTable = "NotesDisclosurespertainingtorealestateFY12"
-            ElseIf (obj = "[300900] Notes - Financial instruments" OrElse obj = "FinancialInstruments") Then
+            ElseIf (objScheduleName = "[300900] Notes - Financial instruments" OrElse objScheduleName = "FinancialInstruments") Then
                 strTable = "NotesFinancialinstrumentsFY12"
-            ElseIf (obj = "[400100] Disclosure of general information about company" OrElse obj = "") Then
+            ElseIf (objScheduleName = "[400100] Disclosure of general information about company" OrElse objScheduleName = "") Then
                 strTable = ""   'Ignore the element. Not required for Footnote collection
-            ElseIf (obj = "[400200] Disclosures - Auditors report" OrElse obj = "AuditorsReport") Then
+            ElseIf (objScheduleName = "[400200] Disclosures - Auditors report" OrElse objScheduleName = "AuditorsReport") Then
                 strTable = "DisclosuresAuditorsReport"
-            ElseIf (obj = "[400300] Disclosures - Signatories of balance sheet" OrElse obj = "SignatoriesOfBalanceSheet") Then
+            ElseIf (objScheduleName = "[400300] Disclosures - Signatories of balance sheet" OrElse objScheduleName = "SignatoriesOfBalanceSheet") Then
                 strTable = ""   'Ignore the element. Not required for Footnote collection
-            ElseIf (obj = "[400400] Disclosures - Directors report" OrElse obj = "DirectorsReport") Then
+            ElseIf (objScheduleName = "[400400] Disclosures - Directors report" OrElse objScheduleName = "DirectorsReport") Then
                 strTable = "DisclosuresDirectorReport"
-            ElseIf obj = "SecretarialAuditReport" Then
+            ElseIf objScheduleName = "SecretarialAuditReport" Then
                 strTable = "SecretarialAuditReport"
-            ElseIf obj = "CorporateSocialResponsibility" Then
+            ElseIf objScheduleName = "CorporateSocialResponsibility" Then
                 strTable = "NotesCorporateSocialResponsibility"
             End If
 
