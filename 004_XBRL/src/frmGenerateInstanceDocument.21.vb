@@ -21,7 +21,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim dsTable As DataSet
         Dim adpTable As SqlDataAdapter
         Dim dr As DataRow
-        Dim bolRecordFound As Boolean
+        Dim blnElementOpen As Boolean
         Dim strAttribute As String
         Dim strColumnName As String
         Dim strTemp1 As String
@@ -32,7 +32,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         dsTable = New DataSet
         dtTable = New DataTable
-        bolRecordFound = False
+        blnElementOpen = False
 
         ' A closed or broken shared connection is replaced and reopened before the query runs.
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
@@ -195,7 +195,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strPrefix & ":" & strColumnName)
-                                    bolRecordFound = True
+                                    blnElementOpen = True
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strColumnName
                                     ' This lets the status label repaint during a long write.
                                     Application.DoEvents()
@@ -319,7 +319,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(DRALETIX.ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRowCount)(strAttribute)), "", dtTable.Rows(intRowCount)(strAttribute))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
-                                    bolRecordFound = False
+                                    blnElementOpen = False
                                     ' Each written fact is recorded with the same TAG id and
                                     ' context so it can be cross-referenced later. That id must
                                     ' stay equal to the id attribute written above.
@@ -346,7 +346,7 @@ L0:
         Exit Sub
 L1:
         MsgBox(Err.Description)
-        If bolRecordFound = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " + strTableName + vbCrLf + "Error : " + Err.Description, MsgBoxStyle.Information)

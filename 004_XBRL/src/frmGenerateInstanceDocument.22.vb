@@ -29,7 +29,7 @@ Partial Public Class frmGenerateInstanceDocument
         On Error GoTo ErrProc
         Dim dsTable As New DataSet
         Dim dtTable As New DataTable
-        Dim blnColumn As Boolean
+        Dim blnElementOpen As Boolean
         Dim drTaging As DataRow
         Dim strColumnName As String
         Dim strElementName As String = ""
@@ -47,7 +47,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim strMemberElementValue As String
         Dim strTotalMember As String
 
-        blnColumn = False
+        blnElementOpen = False
         lblStatus2.Text = ""
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -199,7 +199,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContext & "'").Length <= 0 Then
                                         lnTAG = lnTAG + 1
                                         textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                        blnColumn = True
+                                        blnElementOpen = True
                                         lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                         ' DoEvents lets the status label repaint during a long
                                         ' write, and it also lets other form events run in the
@@ -320,7 +320,7 @@ Partial Public Class frmGenerateInstanceDocument
                                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(lnRow).Item(strColumnName)), "", dtTable.Rows(lnRow).Item(strColumnName))).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
-                                        blnColumn = False
+                                        blnElementOpen = False
                                         ' Recording the element, context, table and company lets
                                         ' later rows and schedules detect a repeat.
                                         drTaging = dtElementTaging.NewRow
@@ -346,7 +346,7 @@ ExitProc:
 ' written stay in the output.
 ErrProc:
         MsgBox(Err.Description)
-        If blnColumn Then
+        If blnElementOpen Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

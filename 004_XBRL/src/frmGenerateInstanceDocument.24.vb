@@ -10,10 +10,10 @@ Partial Public Class frmGenerateInstanceDocument
                                                               Optional ByVal intRowRef As Integer = 0, Optional strConitionElement As String = "")
         On Error GoTo ErrorHandler
 
-        Dim bIsDuration As Boolean
+        Dim blnElementOpen As Boolean
         Dim dsClass As New DataSet
         Dim dtClass As New DataTable
-        bIsDuration = False
+        blnElementOpen = False
 
         ' The shared connection is reopened only when it is closed or broken. An open connection
         ' is reused as is.
@@ -152,7 +152,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strELePrifix & ":" & strEleName)
-                                    bIsDuration = True
+                                    blnElementOpen = True
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
                                     Select Case dtTaxonomy.Select("ElementName='" & strEleName & "'")(0)("DataType")
                                         Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype"
@@ -264,7 +264,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtClass.Rows(intCount)(strELeLabel)), "", dtClass.Rows(intCount)(strELeLabel))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
-                                    bIsDuration = False
+                                    blnElementOpen = False
                                     ' Every written fact is logged with its element, tag id,
                                     ' context, table and company. dtElementTaging must already
                                     ' have these columns.
@@ -294,7 +294,7 @@ ExitProcedure:
 ' stay in the output.
 ErrorHandler:    ' Error-handling routine.
         MsgBox(Err.Description)
-        If bIsDuration Then textWriter.WriteEndElement()
+        If blnElementOpen Then textWriter.WriteEndElement()
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)
         Resume ExitProcedure
     End Sub

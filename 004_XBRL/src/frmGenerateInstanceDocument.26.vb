@@ -16,7 +16,7 @@ Partial Public Class frmGenerateInstanceDocument
         On Error GoTo ErrHandlers
         Dim dsTable As New DataSet
         Dim dtTable As New DataTable
-        Dim blnIsAxis As Boolean
+        Dim blnElementOpen As Boolean
         Dim drElementTaging As DataRow
         Dim strElementName As String
         Dim strColumnName As String
@@ -31,7 +31,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim strActualElement As String
         Dim strPrefix1 As String
         Dim intCol As Integer
-        blnIsAxis = False
+        blnElementOpen = False
         ' Replaces the shared connection object when it is closed or broken, so later calls reuse
         ' the reopened one.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -202,7 +202,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' strPrefix1 is the element's own prefix. strPrefix belongs to the
                             ' axis and is used only for contexts.
                             textWriter.WriteStartElement(strPrefix1 & ":" & strActualElement)
-                            blnIsAxis = True
+                            blnElementOpen = True
                             lblStatus2.Text = "Writing Taxonomy Element : " & strActualElement
                             Application.DoEvents()
                             textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
@@ -319,7 +319,7 @@ Partial Public Class frmGenerateInstanceDocument
                                     textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRow).Item(strColumnName)), "", dtTable.Rows(intRow).Item(strColumnName))).Trim))
                             End Select
                             textWriter.WriteEndElement()
-                            blnIsAxis = False
+                            blnElementOpen = False
                             ' Records every written fact with its TAG id and context. The
                             ' duplicate check above reads these records.
                             drElementTaging = dtElementTaging.NewRow()
@@ -341,7 +341,7 @@ ExitHandlers:
         Exit Sub
 ErrHandlers:
         MsgBox(Err.Description)
-        If blnIsAxis Then textWriter.WriteEndElement()
+        If blnElementOpen Then textWriter.WriteEndElement()
 
         ' Resume clears the error and the sub returns normally, so the caller goes on to the next
         ' table.
