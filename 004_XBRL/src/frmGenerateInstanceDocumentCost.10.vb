@@ -21,7 +21,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Dim da As System.Data.SqlClient.SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim blnStartBusinessTag As Boolean = False
+        Dim blnElementOpen As Boolean = False
         Dim drnewrowTagging As DataRow
         Dim strMemberName As String
         Dim strtaxonomyElement As String
@@ -248,7 +248,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                         ' element and context. A repeat is dropped silently, so
                                         ' the first value written wins.
                                         textWriter.WriteStartElement(strElementPrefix & ":" & strColumnName)
-                                        blnStartBusinessTag = True
+                                        blnElementOpen = True
                                         textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString())
                                         ' Precision depends on the data type: percent 4, decimal
                                         ' and pure 3, per-share INF. Monetary, integer and share
@@ -375,7 +375,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i).Item(strtaxonomyElement)), "", dt.Rows(i).Item(strtaxonomyElement))).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
-                                        blnStartBusinessTag = False
+                                        blnElementOpen = False
                                         ' Recording the fact lets later calls skip the same
                                         ' element in the same context.
                                         drnewrowTagging = dtElementTaging.NewRow
@@ -399,7 +399,7 @@ PROC_EXIT:
 
 PROC_ERR:
         MsgBox(Err.Description)
-        If blnStartBusinessTag = True Then
+        If blnElementOpen = True Then
             'Close Business Tag
             textWriter.WriteEndElement()
         End If

@@ -46,7 +46,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
         Dim strElementName As String = ""
         Dim strPrefix As String
-        Dim blnNamespace As Boolean
+        Dim blnElementOpen As Boolean
 
         Dim i As Integer
         Dim strContextRef As String = ""
@@ -225,12 +225,12 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     ' period wins, and later rows for the same pair write nothing.
                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                        blnNamespace = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
                         If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))).Trim))
                         textWriter.WriteEndElement()
-                        blnNamespace = False
+                        blnElementOpen = False
                         Dim dNewRow As DataRow
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
@@ -266,7 +266,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                        blnNamespace = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
                         ' Decimals depend on the data type. Monetary, integer and shares facts use
                         ' strDecimals. Percent uses 4. Decimal and pure use 2. Per-share uses INF.
@@ -383,7 +383,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         End Select
 
                         textWriter.WriteEndElement()
-                        blnNamespace = False
+                        blnElementOpen = False
                         Dim dNewRow As DataRow
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
@@ -446,7 +446,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
 
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                        blnNamespace = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
                             Case "xbrli:monetaryItemType", "xbrli:monetaryitemtype", "xbrli:nonNegativeIntegerItemType", "xbrli:integerItemType"
@@ -536,7 +536,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         End Select
 
                         textWriter.WriteEndElement()
-                        blnNamespace = False
+                        blnElementOpen = False
                         Dim dNewRow As DataRow
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
@@ -579,7 +579,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                                    blnNamespace = True
+                                    blnElementOpen = True
                                     textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
 
                                     ' Only per-share and shares types reach this branch and still
@@ -660,7 +660,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                             textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("CYAmount")), "", dt.Rows(i)("CYAmount"))))
                                     End Select
                                     textWriter.WriteEndElement()
-                                    blnNamespace = False
+                                    blnElementOpen = False
 
                                     Dim dNewRow As DataRow
                                     dNewRow = dtElementTaging.NewRow
@@ -708,14 +708,14 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                        blnNamespace = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
 
                         If strContextRef <> "" Then textWriter.WriteAttributeString("contextRef", strContextRef)
 
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount"))).Trim))
                         textWriter.WriteEndElement()
-                        blnNamespace = False
+                        blnElementOpen = False
 
                         Dim dNewRow As DataRow
                         dNewRow = dtElementTaging.NewRow
@@ -751,7 +751,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
 
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                        blnNamespace = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
 
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
@@ -806,7 +806,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         End Select
 
                         textWriter.WriteEndElement()
-                        blnNamespace = False
+                        blnElementOpen = False
                         Dim dNewRow As DataRow
                         dNewRow = dtElementTaging.NewRow
                         dNewRow("ElementName") = strElementName
@@ -849,7 +849,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                     If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                         textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                        blnNamespace = True
+                        blnElementOpen = True
                         textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
 
                         Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
@@ -940,7 +940,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         End Select
 
                         textWriter.WriteEndElement()
-                        blnNamespace = False
+                        blnElementOpen = False
 
                         Dim dNewRow As DataRow
                         dNewRow = dtElementTaging.NewRow
@@ -972,7 +972,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
 
                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix + ":" & strElementName)
-                                    blnNamespace = True
+                                    blnElementOpen = True
                                     textWriter.WriteAttributeString("id", "TAG" + lnTAG.ToString)
 
                                     Select Case dtTaxonomyCost.Select("ElementName='" & strElementName & "'")(0)("DataType")
@@ -1049,7 +1049,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                             textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dt.Rows(i)("PYAmount")), "", dt.Rows(i)("PYAmount"))))
                                     End Select
                                     textWriter.WriteEndElement()
-                                    blnNamespace = False
+                                    blnElementOpen = False
 
                                     Dim dNewRow As DataRow
                                     dNewRow = dtElementTaging.NewRow
@@ -1078,9 +1078,9 @@ ExitWriteSchedule:
 
 
 ErrHandler:
-        ' blnNamespace is True only while an element is open. Closing it keeps the writer's
+        ' blnElementOpen is True only while an element is open. Closing it keeps the writer's
         ' nesting back at the schedule level.
-        If blnNamespace = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox(Err.Description, MsgBoxStyle.Critical)

@@ -25,7 +25,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
       Dim EntityIdentifierElementPrefix As String, ScenarioElementPrefix As String
       Dim i As Integer, j As Integer
       Dim blnContextWritten As Boolean
-      Dim blnFlag As Boolean = False
+      Dim blnElementOpen As Boolean = False
 
       ' Reopens the shared connection when it is closed or broken, so the query below has a live
       ' connection.
@@ -204,7 +204,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                   If dtElementTaging.Select("ElementName ='" & strCurrentElement & "' And ContextRefence ='" & strContextReference & "'").Length > 0 Then GoTo NextFld
 
                   textWriter.WriteStartElement(strElement & ":" & strCurrentElement)
-                  blnFlag = True
+                  blnElementOpen = True
                   textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
 
                   ' Types not listed here, such as date, text and boolean, get no decimals
@@ -315,7 +315,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                         textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i)(strColumnName)), "", dt.Rows(i)(strColumnName))).Trim))
                   End Select
                   textWriter.WriteEndElement()
-                  blnFlag = False
+                  blnElementOpen = False
                   ' Records the fact so a later write of the same element and context is skipped.
                   dtr = dtElementTaging.NewRow
                   dtr("ElementName") = strCurrentElement
@@ -336,7 +336,7 @@ ExitPoint:
 ' Any failure ends the whole schedule. Facts already written stay in the document.
 ErrorHandler:
       MsgBox(Err.Description)
-      If blnFlag Then
+      If blnElementOpen Then
          textWriter.WriteEndElement()
       End If
       MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)
