@@ -259,17 +259,17 @@ Partial Public Class frmGenerateInstanceDocument
                                         textWriter.WriteString(CDate(CStr(dtTable.Rows(intRow).Item(strColumnName))).ToString("yyyy-MM-dd"))
                                     End If
                                 Case "xbrli:booleanItemType", "xbrli:booleanitemtype"
-                                    Dim strXbrlValueFromExcel As String
+                                    Dim strXbrlBoolean As String
                                     ' After trimming, "TRUE", "1", "YES" or "Y" in any case give
                                     ' true. Everything else, including empty, gives false.
                                     Dim strXbrlValue As String = UCase(CStr(IIf(IsDBNull(dtTable.Rows(intRow).Item(strColumnName)), "", dtTable.Rows(intRow).Item(strColumnName))).Trim)
                                     Select Case strXbrlValue
                                         Case "TRUE", "1", "YES", "Y"
-                                            strXbrlValueFromExcel = "true"
+                                            strXbrlBoolean = "true"
                                         Case Else
-                                            strXbrlValueFromExcel = "false"
+                                            strXbrlBoolean = "false"
                                     End Select
-                                    textWriter.WriteString(strXbrlValueFromExcel)
+                                    textWriter.WriteString(strXbrlBoolean)
                                 Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
                                     Dim strValueFromDB As String
                                     Dim strValueFromHTML As String
