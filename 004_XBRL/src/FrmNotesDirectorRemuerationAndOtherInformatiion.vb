@@ -229,13 +229,13 @@ L1:
 
     Private Sub ClearSpread(ByRef Spread As SheetView) 'This will clear the Spreadsheet
         Dim intRow As Integer
-        Dim intChannel As Integer
+        Dim intCol As Integer
         With Spread
             ' Only rows up to the last non-empty row are blanked. The row count and cell formats
             ' stay as they are.
             For intRow = 0 To .NonEmptyRowCount - 1
-                For intChannel = 0 To .ColumnCount - 1
-                    .Cells(intRow, intChannel).Text = ""
+                For intCol = 0 To .ColumnCount - 1
+                    .Cells(intRow, intCol).Text = ""
                 Next
             Next
         End With
