@@ -124,9 +124,9 @@ L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
     End Function
 
     ''' <summary>
-    ''' introw is the first spread column to fill. Each record, in ID order, fills the next column.
+    ''' intCol is the first spread column to fill. Each record, in ID order, fills the next column.
     ''' </summary>
-    Public Sub LoadVerticleSpreadSubTableDetail(ByRef Spread As SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal introw As Int32)
+    Public Sub LoadVerticleSpreadSubTableDetail(ByRef Spread As SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal intCol As Int32)
         On Error GoTo L1
 
         Dim DataSetToLoadData As New DataSet
@@ -164,7 +164,7 @@ L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
             row = LoadDataTable.Rows(LoopRow)
             ' A new column is added when records outrun the sheet. It takes the width and label of
             ' the column before it, and its cells are then cleared.
-            If introw > Spread.ColumnCount - 1 Then
+            If intCol > Spread.ColumnCount - 1 Then
                 Spread.ColumnCount = Spread.ColumnCount + 1
                 Spread.CopyRange(0, 1, 0, Spread.ColumnCount - 1, Spread.RowCount, 1, False)
                 Spread.Columns(Spread.ColumnCount - 1).Width = Spread.Columns(Spread.ColumnCount - 2).Width
@@ -174,29 +174,29 @@ L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
                 Next
             End If
 
-            Dim strDefiantionToFind As String
+            Dim strColumnName As String
             ' Row 0 is never loaded, and grey or (192,192,255) cells are skipped. A DBNull value
             ' is shown as an empty string.
             For SpreadRow = 1 To Spread.RowCount - 1
-                If Not Spread.Cells(SpreadRow, introw).BackColor = Color.FromArgb(224, 224, 224) Then
-                    If Not Spread.Cells(SpreadRow, introw).BackColor = Color.FromArgb(192, 192, 255) Then
-                        strDefiantionToFind = Spread.RowHeader.Rows(SpreadRow).Tag.Trim
-                        If TypeOf Spread.Cells(SpreadRow, introw).CellType Is CellType.RichTextCellType Then
-                            Spread.Cells(SpreadRow, introw).Value = IIf(IsDBNull(row.Item(strDefiantionToFind)), "", row.Item(strDefiantionToFind))
+                If Not Spread.Cells(SpreadRow, intCol).BackColor = Color.FromArgb(224, 224, 224) Then
+                    If Not Spread.Cells(SpreadRow, intCol).BackColor = Color.FromArgb(192, 192, 255) Then
+                        strColumnName = Spread.RowHeader.Rows(SpreadRow).Tag.Trim
+                        If TypeOf Spread.Cells(SpreadRow, intCol).CellType Is CellType.RichTextCellType Then
+                            Spread.Cells(SpreadRow, intCol).Value = IIf(IsDBNull(row.Item(strColumnName)), "", row.Item(strColumnName))
                         Else
-                            Spread.Cells(SpreadRow, introw).Text = IIf(IsDBNull(row.Item(strDefiantionToFind)), "", row.Item(strDefiantionToFind))
+                            Spread.Cells(SpreadRow, intCol).Text = IIf(IsDBNull(row.Item(strColumnName)), "", row.Item(strColumnName))
                         End If
                     End If
                 End If
             Next
 
             LoopRow = LoopRow + 1
-            introw = introw + 1
+            intCol = intCol + 1
         End While
         blnLoadFromSave = True
 L0:     Exit Sub
 L1:
-        MessageBox.Show("Row- " & introw & " Col - " & SpreadRow)
+        MessageBox.Show("Row- " & intCol & " Col - " & SpreadRow)
         LogError(Err.Description, "LoadHorizontalSpreadDetails")
         Resume L0
     End Sub
