@@ -11,7 +11,7 @@ Partial Module XBRLCostAudit
         On Error GoTo L1
         Dim SaveAdapter As SqlDataAdapter
         Dim SaveDataSet As New DataSet
-        Dim AuditFeesDataTable As New DataTable
+        Dim SaveDataTable As New DataTable
         Dim row As DataRow
         Dim SaveTransaction As SqlTransaction = Nothing
 
@@ -42,14 +42,14 @@ Partial Module XBRLCostAudit
         ' column added below becomes an insert.
         SaveAdapter.Fill(SaveDataSet, TableNameToSave)
 
-        AuditFeesDataTable = SaveDataSet.Tables(TableNameToSave)
+        SaveDataTable = SaveDataSet.Tables(TableNameToSave)
 
         ' Only columns before the first all-blank column are saved. For example, with five
         ' non-empty columns and column 3 blank, columns intcol to 2 are stored.
         intSpreadColumnCount = CheckTotalNoOfColumnWithData(Spread)
 
         For col = intcol To intSpreadColumnCount - 1
-            row = AuditFeesDataTable.NewRow
+            row = SaveDataTable.NewRow
             row("CompanyID") = intCompanyID
             row("FY") = strFY
             row("ReportType") = intNatureOfReport
@@ -74,7 +74,7 @@ Partial Module XBRLCostAudit
                     End If
                 End If
             Next
-            AuditFeesDataTable.Rows.Add(row)
+            SaveDataTable.Rows.Add(row)
         Next
 
         Dim c_s As New SqlCommandBuilder
@@ -84,7 +84,7 @@ Partial Module XBRLCostAudit
         SaveAdapter.InsertCommand = c_s.GetInsertCommand()
         SaveAdapter.InsertCommand.Transaction = SaveTransaction
 
-        SaveAdapter.Update(AuditFeesDataTable)
+        SaveAdapter.Update(SaveDataTable)
         SaveTransaction.Commit()
 
         blnSaved = True
