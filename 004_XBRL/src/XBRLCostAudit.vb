@@ -17,7 +17,7 @@ Partial Module XBRLCostAudit
 
         ' This stays False if any step fails, because the error handler exits without setting it.
         blnSaved = False
-        Dim RowCount As Integer = 0
+        Dim intRow As Integer = 0
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -58,19 +58,19 @@ Partial Module XBRLCostAudit
             ' database field for that row.
             row("MemberName") = Spread.ColumnHeader.Columns.Item(col).Label.ToString
 
-            For RowCount = 0 To Spread.RowCount - 1
+            For intRow = 0 To Spread.RowCount - 1
                 ' Grey cells are not written, so their fields keep the table default.
-                If Not Spread.Cells(RowCount, col).BackColor = Color.FromArgb(224, 224, 224) Then
-                    If TypeOf Spread.Cells(RowCount, col).CellType Is CellType.RichTextCellType Then
+                If Not Spread.Cells(intRow, col).BackColor = Color.FromArgb(224, 224, 224) Then
+                    If TypeOf Spread.Cells(intRow, col).CellType Is CellType.RichTextCellType Then
                         ' A blank rich-text cell is stored as an empty string rather than its
                         ' Value.
-                        If Spread.Cells(RowCount, col).Text.Trim = "" Then
-                            row.Item(Spread.RowHeader.Rows(RowCount).Tag) = Spread.Cells(RowCount, col).Text.Trim
+                        If Spread.Cells(intRow, col).Text.Trim = "" Then
+                            row.Item(Spread.RowHeader.Rows(intRow).Tag) = Spread.Cells(intRow, col).Text.Trim
                         Else
-                            row.Item(Spread.RowHeader.Rows(RowCount).Tag) = Spread.Cells(RowCount, col).Value
+                            row.Item(Spread.RowHeader.Rows(intRow).Tag) = Spread.Cells(intRow, col).Value
                         End If
                     Else
-                        row.Item(Spread.RowHeader.Rows(RowCount).Tag) = Spread.Cells(RowCount, col).Text
+                        row.Item(Spread.RowHeader.Rows(intRow).Tag) = Spread.Cells(intRow, col).Text
                     End If
                 End If
             Next
