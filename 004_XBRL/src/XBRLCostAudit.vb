@@ -77,11 +77,11 @@ Partial Module XBRLCostAudit
             SaveDataTable.Rows.Add(row)
         Next
 
-        Dim c_s As New SqlCommandBuilder
+        Dim cmdBuilder As New SqlCommandBuilder
         ' The builder supplies the insert command that Update needs, so it must exist before
         ' Update runs.
-        c_s = New SqlCommandBuilder(SaveAdapter)
-        SaveAdapter.InsertCommand = c_s.GetInsertCommand()
+        cmdBuilder = New SqlCommandBuilder(SaveAdapter)
+        SaveAdapter.InsertCommand = cmdBuilder.GetInsertCommand()
         SaveAdapter.InsertCommand.Transaction = SaveTransaction
 
         SaveAdapter.Update(SaveDataTable)
