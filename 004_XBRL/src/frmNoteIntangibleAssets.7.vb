@@ -10,8 +10,8 @@ Partial Public Class frmNoteIntangibleAssets
     ''' </summary>
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         If blnValidateData Then
-            Dim intObj As Object = frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value
-            If (intObj >= 0 AndAlso intObj <= 3) OrElse intObj = 8 OrElse intObj = 9 OrElse intObj = 12 OrElse intObj = 13 OrElse (intObj >= 22 AndAlso intObj <= 32) OrElse (intObj >= 38 AndAlso intObj <= 43) Then
+            Dim objReportedRow As Object = frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value
+            If (objReportedRow >= 0 AndAlso objReportedRow <= 3) OrElse objReportedRow = 8 OrElse objReportedRow = 9 OrElse objReportedRow = 12 OrElse objReportedRow = 13 OrElse (objReportedRow >= 22 AndAlso objReportedRow <= 32) OrElse (objReportedRow >= 38 AndAlso objReportedRow <= 43) Then
                 ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(195, 215, 215)
             Else
                 ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.White
