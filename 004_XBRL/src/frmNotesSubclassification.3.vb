@@ -329,16 +329,16 @@ Partial Public Class frmNotesSubclassification
         Dim intRow As Integer
         Dim intCol As Integer
         Dim strLabel As String
-        Dim srtIndentation As String = ""
+        Dim strIndentation As String = ""
         Dim intSearchedElementRow As Integer = -1
         ' Counts the label's leading spaces so GetLabel can keep the same indentation. For
         ' example, "   Foo" gives three spaces.
         For intRow = 0 To sprNotesSubclassification_Sheet1.NonEmptyRowCount - 1
-            srtIndentation = ""
+            strIndentation = ""
             strLabel = sprNotesSubclassification_Sheet1.Cells(intRow, 0).Text
             For intCol = 0 To strLabel.Length - 1
                 If strLabel.Substring(intCol, 1) = " " Then
-                    srtIndentation = srtIndentation & " "
+                    strIndentation = strIndentation & " "
                 Else
                     Exit For
                 End If
@@ -353,7 +353,7 @@ Partial Public Class frmNotesSubclassification
                 intSearchedElementRow = intRow
             End If
 
-            sprNotesSubclassification_Sheet1.Cells(intRow, 0).Text = GetLabel(strLabel.Trim, srtIndentation, False)
+            sprNotesSubclassification_Sheet1.Cells(intRow, 0).Text = GetLabel(strLabel.Trim, strIndentation, False)
             ' Elements listed in dtMandatory get a " -  (Mandatory)" suffix and a blue colour.
             If dtMandatory.Select("ElementName ='" & strLabel.Trim & "'").Length > 0 Then
                 sprNotesSubclassification_Sheet1.Cells(intRow, 0).Text = sprNotesSubclassification_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
