@@ -130,19 +130,19 @@ Partial Public Class frmNotesReservesAndSurplus
 
     Private Sub sprReservesAndSurplus_EnterCell(sender As Object, e As FarPoint.Win.Spread.EnterCellEventArgs) Handles sprReservesAndSurplus.EnterCell
         Dim nCol As Integer
-        Dim s As String
+        Dim strElementName As String
         ' Row -1 is the header area, which has no element tag.
         If e.Row = -1 Then
             Exit Sub
         End If
         nCol = sprReservesAndSurplus_Sheet1.ActiveColumnIndex
-        s = ""
-        s = sprReservesAndSurplus_Sheet1.Cells(e.Row, 0).Tag.Trim()
+        strElementName = ""
+        strElementName = sprReservesAndSurplus_Sheet1.Cells(e.Row, 0).Tag.Trim()
 
         ' With an empty tag the rule and definition boxes keep the previous element's text.
-        If s <> "" Then
-            txtRule.Text = LoadRule(s, False, "ReservesAndSurplus")
-            txtDefination.Text = DRALETIX.LoadLabelDefination(s, False)
+        If strElementName <> "" Then
+            txtRule.Text = LoadRule(strElementName, False, "ReservesAndSurplus")
+            txtDefination.Text = DRALETIX.LoadLabelDefination(strElementName, False)
         End If
         ' The note box is emptied on every cell entry and refilled only for PeachPuff cells in
         ' columns 1 and 2.
