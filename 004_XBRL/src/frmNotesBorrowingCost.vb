@@ -291,7 +291,7 @@ L1:     LogError(Err.Description, "frmBorrowingCost - btnDelete_Click")
             ' Column 4 of the selected validation row is used as this sheet's row index. That
             ' row's label colour goes back to the standard shade before the sheet is validated
             ' again.
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = System.Drawing.Color.FromArgb(192, 192, 255)
         End If
         frmValidation.Close()
         ValidateOtherSheet(sprNotes_Sheet1)
