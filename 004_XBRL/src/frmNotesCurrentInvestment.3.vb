@@ -49,7 +49,7 @@ Partial Public Class frmNotesCurrentInvestment
         For intRowIndex = introw To Spread.NonEmptyRowCount - 1
             ' Rows whose column 1 is shaded gray (224,224,224) are skipped and not saved; every
             ' other row from introw up to the last non-empty row becomes one database row.
-            If Spread.Cells.Item(intRowIndex, 1).BackColor <> Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer)) Then
+            If Spread.Cells.Item(intRowIndex, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                 Dr = dt.NewRow
                 Dr("CompanyID") = intCompanyID
                 Dr("FY") = FY
@@ -228,7 +228,7 @@ Err_Handler:
         If blnValidateData Then
             ' Column 4 of the active validation row holds the sheet row index. Column 0 of that
             ' row is recolored before validation runs again.
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         ' The validation form is closed before validating and shown again afterwards, so it
         ' displays the new results.
