@@ -71,7 +71,7 @@ Partial Public Class frmNotesNonCurrentInvestment
         ' in the middle ends the range early.
         For I = introw To Spread.NonEmptyRowCount - 1
             ' Rows whose column 1 has the (224,224,224) background are skipped and not written.
-            If Spread.Cells(I, 1).BackColor <> Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer)) Then
+            If Spread.Cells(I, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                 dr = dt.NewRow
                 dr.Item("CompanyID") = intCompanyID
                 dr.Item("FY") = FY
@@ -239,7 +239,7 @@ Err_Handler:
         ' This resets the cell flagged by the previous validation run. It must happen before
         ' frmValidation is closed, because the row comes from column 4 of its sheet.
         If blnValidateData = True Then
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         frmValidation.Close()
         ValidateSheet(sprNonCurrentInvestment_Sheet1)
