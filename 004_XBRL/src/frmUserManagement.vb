@@ -38,7 +38,7 @@ Public Class frmUserManagement
             End While
         End If
         sqlReaderDRALETIX.Close()
-        UserTab.BackColor = Color.FromArgb(CType(CType(218, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(254, Byte), Integer))
+        UserTab.BackColor = Color.FromArgb(218, 245, 254)
     End Sub
 
     Private Sub btnSaveUserInfo_Click(sender As Object, e As EventArgs) Handles btnSaveUserInfo.Click
