@@ -157,7 +157,7 @@ Err1:
 Exit1:
         Exit Sub
 Err1:
-        LogError(Err.Description, Me.Name + " - " + System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString)
+        LogError(Err.Description, Me.Name + " - " + System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Resume Exit1
     End Sub
 
