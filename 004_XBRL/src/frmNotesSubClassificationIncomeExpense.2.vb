@@ -31,8 +31,8 @@ Err_Handler:
 
     Private Sub frmNotesSubClassificationIncomeExpense_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange AndAlso btnSave.Enabled Then
-            Dim intCancel As Integer = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
-            If intCancel = vbYes Then
+            Dim intAns As Integer = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
+            If intAns = vbYes Then
                 ' The form closes whatever the save result, and the status entry is removed even
                 ' when No is chosen.
                 btnSave_Click(sender, e)
@@ -181,8 +181,8 @@ Err_Handler:
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
-        Dim intCancel As Integer = MsgBox("This will assign the text to specified Cell! Are you sure you want to assign the changed text.", MsgBoxStyle.OkCancel)
-        If intCancel = vbCancel Then Exit Sub
+        Dim intAns As Integer = MsgBox("This will assign the text to specified Cell! Are you sure you want to assign the changed text.", MsgBoxStyle.OkCancel)
+        If intAns = vbCancel Then Exit Sub
         ' The edited text is written back only to a PeachPuff cell; other cells are left unchanged
         ' even after OK.
         If sprNotes_Sheet1.Cells(sprNotes_Sheet1.ActiveRowIndex, sprNotes_Sheet1.ActiveColumnIndex).BackColor = Color.PeachPuff Then
