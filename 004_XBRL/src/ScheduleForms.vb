@@ -13,10 +13,10 @@ Module ScheduleForms
     ''' Blanks the text of every filled row, labels included.
     ''' </summary>
     Sub ClearScheduleGrid(ByRef Spread As SheetView)
-        Dim X, Y As Integer
-        For X = 0 To Spread.NonEmptyRowCount - 1
-            For Y = 0 To Spread.ColumnCount - 1
-                Spread.Cells(X, Y).Text = ""
+        Dim intRow, intCol As Integer
+        For intRow = 0 To Spread.NonEmptyRowCount - 1
+            For intCol = 0 To Spread.ColumnCount - 1
+                Spread.Cells(intRow, intCol).Text = ""
             Next
         Next
     End Sub
