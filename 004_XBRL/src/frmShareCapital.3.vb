@@ -194,7 +194,7 @@ ErrHand:
         cmd.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         cmd.ExecuteNonQuery()
 
-        Dim m, j, k As Integer
+        Dim j As Integer
 
         ' This select runs right after the delete, so it returns an empty table. It is filled to
         ' get the column layout that the command builder needs to write the inserts.
