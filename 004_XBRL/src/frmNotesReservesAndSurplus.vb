@@ -42,7 +42,7 @@ Partial Public Class frmNotesReservesAndSurplus
                     sprStatemetofChangesInReserves.Height = grpDetailsOfChangesinReserves.Height - 100
 
 
-                    Dim nRow, nCol, nL As Integer
+                    Dim nRow, nL As Integer
                     Dim strActLabel As String
 
                     Dim strIdent As String = ""
