@@ -20,7 +20,6 @@ Partial Public Class frmNotesTangibleAssests
         Dim vspreadView As New FarPoint.Win.Spread.FpSpread
         Dim vSheet As FarPoint.Win.Spread.FpSpread
         Dim vRow As Integer
-        Dim vCol As Integer
         vRow = e.Row
         ' Only rows 3 and 6 set the year. Column 1 picks the current year and shows Validate,
         ' column 2 picks the previous year and hides it. Any other click keeps the year from the
