@@ -19,15 +19,15 @@ Partial Public Class frmNotesSubclassification
 
         Dim dstGetElementDetails As New DataSet
         Dim dtbGetElementDetails As New DataTable
-        Dim drowGetElementDetials As DataRow
+        Dim drowGetElementDetails As DataRow
         Dim intRowCounter As Integer = 0
         Dim ErrorMismatch As Boolean
 
         StrSql = "Select [ProducingProperties-Closing] From [NotesSubclassificationFY12-DetailProducingProertiesFY12] Where FY = @FY And CompanyID = @CompanyID And YearDetail = @YearDetail And ReportType = @ReportType Order by ID"
 
-        Dim adpGetElementDetils As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        AddYearFilterParameters(adpGetElementDetils.SelectCommand, strPreviousYear)
-        adpGetElementDetils.Fill(dstGetElementDetails, "[NotesSubclassificationFY12-DetailProducingProertiesFY12]")
+        Dim adpGetElementDetails As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        AddYearFilterParameters(adpGetElementDetails.SelectCommand, strPreviousYear)
+        adpGetElementDetails.Fill(dstGetElementDetails, "[NotesSubclassificationFY12-DetailProducingProertiesFY12]")
         dtbGetElementDetails = dstGetElementDetails.Tables("[NotesSubclassificationFY12-DetailProducingProertiesFY12]")
         ReDim dblProducingClosing(0 To sprDetailProducingProerties_Sheet1.NonEmptyRowCount - 2)
 
@@ -40,9 +40,9 @@ Partial Public Class frmNotesSubclassification
             ' check stops after the last stored row and the result message still appears.
             For intRowCounter = 0 To sprDetailProducingProerties_Sheet1.NonEmptyRowCount - 2
                 If intRowCounter >= dtbGetElementDetails.Rows.Count Then Exit For
-                drowGetElementDetials = dtbGetElementDetails.Rows(intRowCounter)
+                drowGetElementDetails = dtbGetElementDetails.Rows(intRowCounter)
 
-                dblProducingClosing(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetials("ProducingProperties-Closing")), 0, drowGetElementDetials("ProducingProperties-Closing")))
+                dblProducingClosing(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetails("ProducingProperties-Closing")), 0, drowGetElementDetails("ProducingProperties-Closing")))
 
                 ' Only the previous-year closing is rounded to 2 decimals before the compare. A
                 ' closing of 100.004 is compared as 100.00, while the cell value is compared as it
@@ -79,15 +79,15 @@ Err_Handler:
 
         Dim dstGetElementDetails As New DataSet
         Dim dtbGetElementDetails As New DataTable
-        Dim drowGetElementDetials As DataRow
+        Dim drowGetElementDetails As DataRow
         Dim intRowCounter As Integer = 0
         Dim ErrorMismatch As Boolean
 
         StrSql = "Select [GrossPreproducingProperties-Closing], [DepletionPreproducingProperties-Closing] From [NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12] Where FY = @FY And CompanyID = @CompanyID And YearDetail = @YearDetail And ReportType = @ReportType Order by ID"
 
-        Dim adpGetElementDetils As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        AddYearFilterParameters(adpGetElementDetils.SelectCommand, strPreviousYear)
-        adpGetElementDetils.Fill(dstGetElementDetails, "[NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12]")
+        Dim adpGetElementDetails As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        AddYearFilterParameters(adpGetElementDetails.SelectCommand, strPreviousYear)
+        adpGetElementDetails.Fill(dstGetElementDetails, "[NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12]")
         dtbGetElementDetails = dstGetElementDetails.Tables("[NotesSubclassificationFY12-DisclosurePreproducingPropertiesFY12]")
         ReDim dblPreProducingClosingGross(0 To SprDisclosurePreproducingPropertiesThird_Sheet1.NonEmptyRowCount - 1)
         ReDim dblPreProducingClosingDepletion(0 To SprDisclosurePreproducingPropertiesThird_Sheet1.NonEmptyRowCount - 1)
@@ -98,9 +98,9 @@ Err_Handler:
             ' producing check.
             For intRowCounter = 0 To SprDisclosurePreproducingPropertiesThird_Sheet1.NonEmptyRowCount - 1
                 If intRowCounter >= dtbGetElementDetails.Rows.Count Then Exit For
-                drowGetElementDetials = dtbGetElementDetails.Rows(intRowCounter)
-                dblPreProducingClosingGross(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetials("GrossPreproducingProperties-Closing")), 0, drowGetElementDetials("GrossPreproducingProperties-Closing")))
-                dblPreProducingClosingDepletion(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetials("DepletionPreproducingProperties-Closing")), 0, drowGetElementDetials("DepletionPreproducingProperties-Closing")))
+                drowGetElementDetails = dtbGetElementDetails.Rows(intRowCounter)
+                dblPreProducingClosingGross(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetails("GrossPreproducingProperties-Closing")), 0, drowGetElementDetails("GrossPreproducingProperties-Closing")))
+                dblPreProducingClosingDepletion(intRowCounter) = Val(IIf(IsDBNull(drowGetElementDetails("DepletionPreproducingProperties-Closing")), 0, drowGetElementDetails("DepletionPreproducingProperties-Closing")))
 
                 If SprDisclosurePreproducingPropertiesThird_Sheet1.Cells(intRowCounter, 1).Value <> Math.Round(dblPreProducingClosingGross(intRowCounter), 2) Then
                     SprDisclosurePreproducingPropertiesThird_Sheet1.Cells(intRowCounter, 1).BackColor = Color.Red
