@@ -16,7 +16,7 @@ Partial Public Class frmImportFromExcellNew
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim i As Integer
-        Dim Objdr As SqlClient.SqlCommand
+        Dim cmdDelete As SqlClient.SqlCommand
         Dim serverColName As String
         Dim row As DataRow
         Dim j As Int32
@@ -42,18 +42,18 @@ Partial Public Class frmImportFromExcellNew
                         "YearDetail = @PreviousYear And " & _
                         "FY = @FY And " & _
                         "ReportType = @ReportType"
-        Objdr = New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
-        Objdr.Transaction = tx
-        Objdr.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
+        cmdDelete = New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
+        cmdDelete.Transaction = tx
+        cmdDelete.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' Nothing is turned into an empty string because a parameter given Nothing is not sent,
         ' and the command then fails for lack of a value.
-        Objdr.Parameters.AddWithValue("@PreviousYear", If(DRALETIX.strPreviousYear, ""))
-        Objdr.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
-        Objdr.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
+        cmdDelete.Parameters.AddWithValue("@PreviousYear", If(DRALETIX.strPreviousYear, ""))
+        cmdDelete.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
+        cmdDelete.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         ' The delete runs before any row is read, inside a transaction committed only after the
         ' final Update. If reading the sheet or the final Update fails, the delete is rolled back
         ' and the earlier rows for this company, year and report type remain.
-        Objdr.ExecuteNonQuery()
+        cmdDelete.ExecuteNonQuery()
 
         ' These tables list their columns explicitly so that the order lines up with the sheet
         ' layout. They fetch rows where YearDetail equals the current FY. Those rows are left
