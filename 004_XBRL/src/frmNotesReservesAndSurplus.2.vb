@@ -342,12 +342,12 @@ L1:
         ' Otherwise the validation list is closed above and not shown again.
         If DiscloserFY = strFY Then
             StrSql = "Select [Reserves-Closing],MemberName  From [Notes ResurveAndSurplus - ChangesInReserveFY12] Where FY = @FY And CompanyID = @CompanyID And YearDetail = @YearDetail And ReportType = @ReportType"
-            Dim com2 As SqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
-            com2.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-            com2.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
-            com2.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
-            com2.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-            com2.Fill(Ds, "ChangesInReserveFY12")
+            Dim daChangesInReserve As SqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+            daChangesInReserve.Fill(Ds, "ChangesInReserveFY12")
             Dt = Ds.Tables("ChangesInReserveFY12")
 
 
