@@ -23,16 +23,16 @@ Partial Public Class frmNoteIntangibleAssets
 
         Dim dsIntangibleAddInfo As New DataSet
         Dim dtIntangibleAddInfo As New DataTable
-        Dim ddInfo As SqlDataAdapter
+        Dim daIntangibleAddInfo As SqlDataAdapter
 
         Dim drowAddInfo As DataRow
 
         Dim intRow As Integer
 
         StrSql = "Select * From [Notes - Intangible assets - DisclosureOfAdditionalInformationIntangibleAssets] Where CompanyID=@CompanyID And FY=@FY And YearDetail=@YearDetail And ReportType=@ReportType Order By ID"
-        ddInfo = New SqlDataAdapter(StrSql, cnDraleTix)
-        AddIntangibleFilterParameters(ddInfo.SelectCommand)
-        ddInfo.Fill(dsIntangibleAddInfo, "Intangible")
+        daIntangibleAddInfo = New SqlDataAdapter(StrSql, cnDraleTix)
+        AddIntangibleFilterParameters(daIntangibleAddInfo.SelectCommand)
+        daIntangibleAddInfo.Fill(dsIntangibleAddInfo, "Intangible")
         dtIntangibleAddInfo = dsIntangibleAddInfo.Tables("Intangible")
 
         Dim strMember As String
