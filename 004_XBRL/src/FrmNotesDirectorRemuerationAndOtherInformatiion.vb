@@ -76,7 +76,7 @@ Public Class FrmNotesDirectorRemuerationAndOtherInformatiion
         Dim CB6 As New SqlCommandBuilder
         ' The command builder must be attached to the adapter before Update. Without it the
         ' adapter has no insert command for the added row.
-        Dim CMD6 As SqlCommandBuilder = New SqlCommandBuilder(DAnotesdirectorsremunerationandotherinformation)
+        Dim cmdBuilder As SqlCommandBuilder = New SqlCommandBuilder(DAnotesdirectorsremunerationandotherinformation)
         Call DAnotesdirectorsremunerationandotherinformation.Update(DTNotesDirectorsRemunerationAndOtherInformationupd)
 
 
