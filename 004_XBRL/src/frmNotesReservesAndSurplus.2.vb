@@ -295,7 +295,6 @@ L1:
                 txt = sprStatemetofChangesInReserves_Sheet1.Cells(e.Row, 1).Note
 
 
-                Dim objAlphaPattern As New System.Text.RegularExpressions.Regex(" ")
                 ' The pattern keeps only digits, minus signs, points and '^' from the note. The note has
                 ' no other digits or points, so only the amount appended after its colon survives. A note
                 ' ending ":-1500" becomes "-1500", then "-1500.00".
@@ -356,7 +355,6 @@ L1:
                 ' read at each index, so no more rows than the query returned are compared.
                 For i = 0 To Math.Min(26, Dt.Rows.Count - 1)
 
-                    Dim objAlphaPattern As New System.Text.RegularExpressions.Regex(" ")
                     CYText = Trim(sprStatemetofChangesInReserves_Sheet1.Cells(i, 0).Text)
                     ' Spaces and punctuation other than '^' are removed so the label can be
                     ' compared with the stored MemberName.
