@@ -417,7 +417,6 @@ ErrHand:
         If sprShareDetails_Sheet1.Cells(51, e.Column).BackColor = Color.Red And e.Row = 51 Then
             Dim str As String
             str = sprShareDetails_Sheet1.Cells(51, e.Column).Note
-            Dim str1 As New Regex(" ")
             str = Regex.Replace(str, "[^0-9^.-]|\.(?![0-9])", "")
             If Not str.Contains(".") Then str = str & ".00"
             sprShareDetails_Sheet1.Cells(51, e.Column).Text = str
@@ -431,7 +430,6 @@ ErrHand:
         If sprShareDetails_Sheet1.Cells(27, e.Column).BackColor = Color.Red And e.Row = 27 Then
             Dim str As String
             str = sprShareDetails_Sheet1.Cells(27, e.Column).Note
-            Dim str1 As New Regex(" ")
             str = Regex.Replace(str, "[^0-9^.-]|\.(?![0-9])", "")
             If Not str.Contains(".") Then str = str & ".00"
             sprShareDetails_Sheet1.Cells(27, e.Column).Text = str
