@@ -511,8 +511,6 @@ Partial Public Class frmImportFromExcellNew
                             If dtLabelDefination.Select("StandardLabel ='" & excelColName.Trim & "'").Length > 0 Then
                                 excelColName = dtLabelDefination.Select("StandardLabel ='" & excelColName.Trim & "'")(0).Item("ElementName")
                             Else
-                                Dim SpaceRegExp As New Regex("\s")
-                                Dim SpaceString As New Regex(" ")
                                 excelColName = excelColName.Trim
                             End If
                             ' These sheet columns are not written to the table on these sheets.
