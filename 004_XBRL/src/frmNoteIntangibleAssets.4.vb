@@ -14,7 +14,6 @@ Partial Public Class frmNoteIntangibleAssets
         Dim DtRowFixed As DataRow
         Dim ColIndex As Integer
         Dim cmdDeleteTangible As New SqlCommand
-        Dim cmdTangible As New SqlCommand
         Dim trnSave As SqlTransaction = Nothing
 
         ' Cleared first so that any error before the update finishes leads to the "Data not Saved"
@@ -99,7 +98,6 @@ Partial Public Class frmNoteIntangibleAssets
                 DtTableFixed.Rows.Add(DtRowFixed)
             Next
         End With
-        Dim cbFixed As New SqlCommandBuilder
         ' Attaching the builder to the adapter gives Update the insert command, since the adapter
         ' was created with only a select.
         Dim cb As New SqlCommandBuilder(DaFixed)
@@ -139,7 +137,6 @@ ErrHandler1:
         Dim DtRowFixed As DataRow
         Dim ColIndex As Integer
         Dim cmdDeleteFixed As New SqlCommand
-        Dim cmdFixed As New SqlCommand
         Dim trnSave As SqlTransaction = Nothing
 
         DRALETIX.blnSaved = False
@@ -185,7 +182,6 @@ ErrHandler1:
                 DtTableFixed.Rows.Add(DtRowFixed)
             Next
         End With
-        Dim cbFixed As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(DaFixed)
         DaFixed.InsertCommand = cb.GetInsertCommand()
         DaFixed.InsertCommand.Transaction = trnSave
