@@ -7,7 +7,6 @@ Partial Public Class frmNoteIntangibleAssets
         ' On any error the details are logged and the routine exits. Rows filled before the error
         ' keep their new values.
         On Error GoTo ErrHandler
-        Dim daIntangible As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim dRow As DataRow
