@@ -288,7 +288,6 @@ CheckError:
         Dim intValue1CY, intValue1Py As Double
         Dim intValue2CY, intValue2Py As Double
 
-        Dim cmd As SqlCommand = New SqlCommand()
         Dim rd As SqlDataReader
 
         DRALETIX.StrSql = "select * from CashFlowIndirectMethod where CompanyID = @CompanyID and FY = @FY and ReportType = @ReportType and ElementName = 'CashAndCashEquivalentsCashFlowStatement-Closing'"
