@@ -73,7 +73,6 @@ Public Class FrmNotesDirectorRemuerationAndOtherInformatiion
         DRNotesDirectorsRemunerationAndOtherInformationupd("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock") = rtxtDisclosure.Rtf
         DRNotesDirectorsRemunerationAndOtherInformationupd("ReportType") = intNatureOfReport
         DTNotesDirectorsRemunerationAndOtherInformationupd.Rows.Add(DRNotesDirectorsRemunerationAndOtherInformationupd)
-        Dim CB6 As New SqlCommandBuilder
         ' The command builder must be attached to the adapter before Update. Without it the
         ' adapter has no insert command for the added row.
         Dim cmdBuilder As SqlCommandBuilder = New SqlCommandBuilder(DAnotesdirectorsremunerationandotherinformation)
