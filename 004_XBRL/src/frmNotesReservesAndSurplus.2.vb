@@ -316,7 +316,6 @@ L1:
 
 
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
-        Dim cmd As New SqlCommand
         Dim Ds As New DataSet
         Dim Dt As New DataTable
         Dim j As Integer
