@@ -371,7 +371,6 @@ ErrHand:
         Dim dt As New DataTable
         Dim dr As DataRow
         Dim intRow As Integer
-        Dim cmd As New SqlClient.SqlCommand
         blnSaved = False
         ' Removes the saved rows for this company, FY, YearDetail and report type before the grid
         ' is written back. The delete and the later Update are separate statements, so if Update
