@@ -15,7 +15,6 @@ Partial Public Class frmNotesTangibleAssests
         Dim CmdTangibleForAdd As New SqlClient.SqlDataAdapter
         Dim dsTangibleForAdd As New DataSet
         Dim dtTangibleForAdd As New DataTable
-        Dim cmdTangibleAdd As New SqlCommand
 
         ' Rows whose member is ComputerEquipmentsMember but are filed under the
         ' OfficeEquipmentMember axis are moved to the ComputerEquipmentsMember axis before the
