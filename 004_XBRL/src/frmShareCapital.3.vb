@@ -280,7 +280,6 @@ ErrHand:
         Next
 
         'add any records to the data adapter
-        Dim cmdb As New SqlClient.SqlCommandBuilder
 
         ' The builder creates the insert command for Update. Every row in the table is new, so
         ' Update only inserts.
