@@ -15,7 +15,6 @@ Partial Public Class frmShareCapital
     ''' </summary>
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
 
-        Dim SqlCmd As New SqlClient.SqlCommand
         Dim DS As New DataSet
         Dim DT As New DataTable
 
