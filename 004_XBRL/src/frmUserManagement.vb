@@ -19,9 +19,6 @@ Public Class frmUserManagement
     End Sub
 
     Private Sub frmUserManagement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim sqlDatAdap As New SqlDataAdapter()
-        Dim datSet As New DataSet()
-        Dim datTable As New DataTable()
         I = 0
         StrSql = "Select Distinct UserID,Password From [Login Details] Where UserID Is Not Null And UserID <> '' Order By UserID"
         sqlCmdTPForms = New SqlClient.SqlCommand(StrSql, cnDraleTix)
