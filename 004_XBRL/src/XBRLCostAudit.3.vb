@@ -20,12 +20,12 @@ Partial Module XBRLCostAudit
         Dim J As Integer
         Dim strElementName As String
         Dim dblValue As Double
-        Dim str1 As String
-        Dim str2 As String
+        Dim strCurrentYearText As String
+        Dim strPreviousYearText As String
         Dim blnHeader As Boolean
         Dim cr As SqlDataReader
-        str1 = "Current Year"
-        str2 = "Previous Year"
+        strCurrentYearText = "Current Year"
+        strPreviousYearText = "Previous Year"
         i = 0
         J = 0
 
@@ -78,7 +78,7 @@ Partial Module XBRLCostAudit
                                 ' in column 4. Some entries add the source column in column 5.
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 ' The row height is reset to fit the rule text, which is often
                                 ' long.
@@ -94,7 +94,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -110,7 +110,7 @@ Partial Module XBRLCostAudit
                                         End If
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                         frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                         DRALETIX.ValidationRow += 1
@@ -126,7 +126,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -142,7 +142,7 @@ Partial Module XBRLCostAudit
                                         End If
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                         frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                         DRALETIX.ValidationRow += 1
@@ -164,7 +164,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -178,7 +178,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -193,7 +193,7 @@ Partial Module XBRLCostAudit
                                         End If
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                         frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                         DRALETIX.ValidationRow += 1
@@ -209,7 +209,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -220,7 +220,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -261,7 +261,7 @@ Partial Module XBRLCostAudit
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -276,7 +276,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -308,7 +308,7 @@ Partial Module XBRLCostAudit
                                                 End If
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(frmCostProductActivityGroup.sprDetailsProductORActivity_Sheet1.Columns.Get(iColumn).Tag, "", True)
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = "It is Mandatory"
-                                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                                 ' Columns 4 and 5 of these entries locate the cell
                                                 ' on the product grid, not on Spread.
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = iRow.ToString
@@ -328,7 +328,7 @@ Partial Module XBRLCostAudit
                                                 frmValidation.sprvalidation_Sheet1.Columns.Get(2).Label = "ProductOrActivityGroupTable"
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(frmCostProductActivityGroup.sprDetailsProductORActivity_Sheet1.Columns.Get(iColumn).Tag, "", True)
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(frmCostProductActivityGroup.sprDetailsProductORActivity_Sheet1.Columns.Get(iColumn).Tag, True, "")
-                                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = iRow.ToString
                                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = iColumn.ToString
                                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
@@ -378,7 +378,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                     DRALETIX.ValidationRow += 1
@@ -400,7 +400,7 @@ Partial Module XBRLCostAudit
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -414,7 +414,7 @@ Partial Module XBRLCostAudit
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -447,7 +447,7 @@ Partial Module XBRLCostAudit
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                     DRALETIX.ValidationRow += 1
@@ -462,7 +462,7 @@ Partial Module XBRLCostAudit
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -481,7 +481,7 @@ Partial Module XBRLCostAudit
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                         frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                         DRALETIX.ValidationRow += 1
@@ -499,7 +499,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -509,7 +509,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -526,7 +526,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -542,7 +542,7 @@ Partial Module XBRLCostAudit
                                 End If
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                 frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                 DRALETIX.ValidationRow += 1
@@ -563,7 +563,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "") & " and PAN Should be valid as per Income_tax_PAN  format."
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     If Spread.Cells(i, 1).Text = "" And Spread.Cells(i, 2).Text = "" Then
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = 1.ToString
@@ -588,7 +588,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = 9.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
@@ -606,7 +606,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = 10.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
@@ -623,7 +623,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = 14.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
@@ -642,7 +642,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = 15.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
@@ -665,14 +665,14 @@ Partial Module XBRLCostAudit
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                     DRALETIX.ValidationRow += 1
                                 End If
 
                                 ' Sheets with a third visible column carry previous-year values.
-                                ' Blanks there are reported under str2 rather than str1.
+                                ' Blanks there are reported under "Previous Year" rather than "Current Year".
                                 If Spread.ColumnCount = 3 And Spread.Columns.Get(2).Visible = True Then
                                     ' The header change is made once per call, on the first
                                     ' three-column row, because blnHeader starts False on each
@@ -694,7 +694,7 @@ Partial Module XBRLCostAudit
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).ForeColor = Color.Blue
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = LoadRule(strElementName, True, "")
-                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str2
+                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strPreviousYearText
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                         frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
                                         DRALETIX.ValidationRow += 1
@@ -746,7 +746,7 @@ Partial Module XBRLCostAudit
                                         End If
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = "It is Mandatory"
-                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                        frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                         frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = (J - 1).ToString
                                         frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
@@ -765,7 +765,7 @@ Partial Module XBRLCostAudit
                                     End If
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 0).Text = GetLabel(strElementName, "", True)
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 1).Text = "It is Mandatory"
-                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = str1
+                                    frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 2).Text = strCurrentYearText
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 4).Text = i.ToString
                                     frmValidation.sprvalidation_Sheet1.Cells(DRALETIX.ValidationRow, 5).Text = (J - 1).ToString
                                     frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(DRALETIX.ValidationRow).GetPreferredHeight
