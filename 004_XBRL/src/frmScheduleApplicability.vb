@@ -21,9 +21,9 @@ Public Class frmScheduleApplicability
         ' deleted first, then one row per grid row is inserted.
         oTran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString
-        Dim oCmdDeleteAuditReportDetail As New SqlClient.SqlCommand(StrSql, cnDraleTix, oTran)
-        oCmdDeleteAuditReportDetail.Parameters.AddWithValue("@FY", If(strFY, ""))
-        oCmdDeleteAuditReportDetail.ExecuteNonQuery()
+        Dim oCmdDeleteScheduleApplicability As New SqlClient.SqlCommand(StrSql, cnDraleTix, oTran)
+        oCmdDeleteScheduleApplicability.Parameters.AddWithValue("@FY", If(strFY, ""))
+        oCmdDeleteScheduleApplicability.ExecuteNonQuery()
         ' This runs after the delete only to get an empty table with the real column schema, which
         ' NewRow and the command builder need.
         StrSql = "Select * From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString
