@@ -73,9 +73,9 @@ ErrorHandler:
             cnDraleTix.Open()
         End If
         StrSql = "Select * From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " Order by ID"
-        Dim oDAApplibility As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        oDAApplibility.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        oDAApplibility.Fill(oDSSchedule, "Applicability Of Schedule")
+        Dim oDASchedule As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        oDASchedule.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        oDASchedule.Fill(oDSSchedule, "Applicability Of Schedule")
         oDTSchedule = oDSSchedule.Tables("Applicability Of Schedule")
         ' With nothing saved, the designer defaults in column 1 stay as they are.
         If oDTSchedule.Rows.Count <= 0 Then Exit Sub
