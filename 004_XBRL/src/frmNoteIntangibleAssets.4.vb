@@ -13,7 +13,7 @@ Partial Public Class frmNoteIntangibleAssets
         Dim DtTableFixed As New DataTable
         Dim DtRowFixed As DataRow
         Dim ColIndex As Integer
-        Dim cmdDeleteTangible As New SqlCommand
+        Dim cmdDeleteIntangible As New SqlCommand
         Dim trnSave As SqlTransaction = Nothing
 
         ' Cleared first so that any error before the update finishes leads to the "Data not Saved"
@@ -25,12 +25,12 @@ Partial Public Class frmNoteIntangibleAssets
             & " And YearDetail =@YearDetail" _
             & " And ReportType =" & DRALETIX.intNatureOfReport.ToString
         trnSave = DRALETIX.cnDraleTix.BeginTransaction()
-        cmdDeleteTangible = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trnSave)
-        cmdDeleteTangible.Parameters.AddWithValue("@FY", DRALETIX.strFY)
-        cmdDeleteTangible.Parameters.AddWithValue("@YearDetail", lblFY.Text)
+        cmdDeleteIntangible = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trnSave)
+        cmdDeleteIntangible.Parameters.AddWithValue("@FY", DRALETIX.strFY)
+        cmdDeleteIntangible.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         ' The delete runs before the select, so the fill below returns no matching rows and every
         ' grid row is saved as a new row.
-        cmdDeleteTangible.ExecuteNonQuery()
+        cmdDeleteIntangible.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [Notes - Intangible assets - DisclosureOfAdditionalInformationIntangibleAssets]" _
             & " Where CompanyID=" & DRALETIX.intCompanyID.ToString & " And FY=@FY" _
