@@ -135,7 +135,7 @@ FunErr:
         Dim dadpt As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim drTangible As DataRow
+        Dim drIntangible As DataRow
         Dim i As Integer
         Dim Command As SqlCommand = New SqlCommand
         Dim trnSave As SqlTransaction = Nothing
@@ -164,50 +164,50 @@ FunErr:
         ' The loop stops at NonEmptyRowCount - 2, so the last non-empty row of the grid is never
         ' written. A grid with 5 non-empty rows saves rows 0 to 3.
         For i = 0 To sprInTangibleAssetsDetails_Sheet1.NonEmptyRowCount - 2
-            drTangible = dt.NewRow
-            drTangible("CompanyID") = intCompanyID
-            drTangible("FY") = strFY
-            drTangible("YearDetail") = lblFY.Text
-            drTangible("ReportType") = intNatureOfReport
-            drTangible("CompanyTotalIntangibleAssetsMember") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 0).Text
-            drTangible("SubMember") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 1).Text
-            drTangible("MemberName") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 2).Text
-            drTangible("NatureOfOtherIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 3).Text
-            drTangible("GrossIntangibleAssets-Opening") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 4).Text
-            drTangible("GrossAdditionsThroughInternalDevelopment") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 5).Text
-            drTangible("GrossAdditionsOtherThanThroughBusinessCombinationsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 6).Text
-            drTangible("GrossAcquisitionsThroughBusinessCombinationsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 7).Text
-            drTangible("GrossAdditionsToIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 8).Text
-            drTangible("GrossRevaluationIncreaseDecreaseIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 9).Text
-            drTangible("GrossDisposalsIntangibleAssetsThroughDemergers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 10).Text
-            drTangible("GrossDisposalsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 11).Text
-            drTangible("GrossDisposalsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 12).Text
-            drTangible("GrossRetirementsOfIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 13).Text
-            drTangible("GrossIncreaseDecreaseThroughNetExchangeDifferencesIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 14).Text
-            drTangible("GrossOtherAdjustmentsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 15).Text
-            drTangible("GrossOtherAdjustmentsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 16).Text
-            drTangible("GrossChangesInIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 17).Text
-            drTangible("GrossIntangibleAssets-Closing") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 18).Text
+            drIntangible = dt.NewRow
+            drIntangible("CompanyID") = intCompanyID
+            drIntangible("FY") = strFY
+            drIntangible("YearDetail") = lblFY.Text
+            drIntangible("ReportType") = intNatureOfReport
+            drIntangible("CompanyTotalIntangibleAssetsMember") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 0).Text
+            drIntangible("SubMember") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 1).Text
+            drIntangible("MemberName") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 2).Text
+            drIntangible("NatureOfOtherIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 3).Text
+            drIntangible("GrossIntangibleAssets-Opening") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 4).Text
+            drIntangible("GrossAdditionsThroughInternalDevelopment") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 5).Text
+            drIntangible("GrossAdditionsOtherThanThroughBusinessCombinationsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 6).Text
+            drIntangible("GrossAcquisitionsThroughBusinessCombinationsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 7).Text
+            drIntangible("GrossAdditionsToIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 8).Text
+            drIntangible("GrossRevaluationIncreaseDecreaseIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 9).Text
+            drIntangible("GrossDisposalsIntangibleAssetsThroughDemergers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 10).Text
+            drIntangible("GrossDisposalsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 11).Text
+            drIntangible("GrossDisposalsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 12).Text
+            drIntangible("GrossRetirementsOfIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 13).Text
+            drIntangible("GrossIncreaseDecreaseThroughNetExchangeDifferencesIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 14).Text
+            drIntangible("GrossOtherAdjustmentsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 15).Text
+            drIntangible("GrossOtherAdjustmentsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 16).Text
+            drIntangible("GrossChangesInIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 17).Text
+            drIntangible("GrossIntangibleAssets-Closing") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 18).Text
 
-            drTangible("AmortIntangibleAssets-Opening") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 19).Text
-            drTangible("AmortAmortizationIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 20).Text
-            drTangible("AmortImpairmentLossRecognisedInProfitOrLossIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 21).Text
-            drTangible("AmortReversalOfImpairmentLossRecognisedInProfitOrLossIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 22).Text
-            drTangible("AmortRevaluationIncreaseDecreaseIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 23).Text
-            drTangible("AmortDisposalsIntangibleAssetsThroughDemergers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 24).Text
-            drTangible("AmortDisposalsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 25).Text
-            drTangible("AmortDisposalsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 26).Text
-            drTangible("AmortRetirementsOfIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 27).Text
-            drTangible("AmortIncreaseDecreaseThroughNetExchangeDifferencesIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 28).Text
-            drTangible("AmortOtherAdjustmentsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 29).Text
-            drTangible("AmortOtherAdjustmentsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 30).Text
-            drTangible("AmortChangesInIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 31).Text
-            drTangible("AmortIntangibleAssets-Closing") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 32).Text
+            drIntangible("AmortIntangibleAssets-Opening") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 19).Text
+            drIntangible("AmortAmortizationIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 20).Text
+            drIntangible("AmortImpairmentLossRecognisedInProfitOrLossIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 21).Text
+            drIntangible("AmortReversalOfImpairmentLossRecognisedInProfitOrLossIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 22).Text
+            drIntangible("AmortRevaluationIncreaseDecreaseIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 23).Text
+            drIntangible("AmortDisposalsIntangibleAssetsThroughDemergers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 24).Text
+            drIntangible("AmortDisposalsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 25).Text
+            drIntangible("AmortDisposalsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 26).Text
+            drIntangible("AmortRetirementsOfIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 27).Text
+            drIntangible("AmortIncreaseDecreaseThroughNetExchangeDifferencesIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 28).Text
+            drIntangible("AmortOtherAdjustmentsIntangibleAssetsOthers") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 29).Text
+            drIntangible("AmortOtherAdjustmentsIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 30).Text
+            drIntangible("AmortChangesInIntangibleAssets") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 31).Text
+            drIntangible("AmortIntangibleAssets-Closing") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 32).Text
 
-            drTangible("NetCarrying-Opening") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 33).Text
+            drIntangible("NetCarrying-Opening") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 33).Text
 
-            drTangible("NetCarrying-Closing") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 34).Text
-            dt.Rows.Add(drTangible)
+            drIntangible("NetCarrying-Closing") = sprInTangibleAssetsDetails_Sheet1.Cells.Get(i, 34).Text
+            dt.Rows.Add(drIntangible)
         Next
 
         Dim daCommand As New SqlCommandBuilder
