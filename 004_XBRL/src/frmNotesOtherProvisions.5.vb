@@ -6,22 +6,22 @@ Partial Public Class frmNotesOtherProvisions
 
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         On Error GoTo PROC_ERR
-        Dim dsCashFlow As DataSet = New DataSet
-        Dim daCashFlow As SqlClient.SqlDataAdapter
-        Dim dtCashFlow As DataTable = New DataTable
-        Dim drCashFlow As DataRow
+        Dim dsProvision As DataSet = New DataSet
+        Dim daProvision As SqlClient.SqlDataAdapter
+        Dim dtProvision As DataTable = New DataTable
+        Dim drProvision As DataRow
         Dim intCount As Integer = 0
 
         Dim blnMissing As Boolean
 
         StrSql = "Select [OtherProvisions-Closing] From [NotesOtherProvisionDiscloserFY12]" & " Where FY = @FY And CompanyID = @CompanyID And YearDetail = @YearDetail And ReportType = @ReportType Order by ID"
-        daCashFlow = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@FY", strFY)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-        daCashFlow.Fill(dsCashFlow, "[NotesOtherProvisionDiscloserFY12]")
-        dtCashFlow = dsCashFlow.Tables("[NotesOtherProvisionDiscloserFY12]")
+        daProvision = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daProvision.SelectCommand.Parameters.AddWithValue("@FY", strFY)
+        daProvision.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
+        daProvision.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
+        daProvision.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+        daProvision.Fill(dsProvision, "[NotesOtherProvisionDiscloserFY12]")
+        dtProvision = dsProvision.Tables("[NotesOtherProvisionDiscloserFY12]")
 
         intCount = 0
         ' dblClosing is indexed like the sheet rows, so entry n holds the closing value for sheet
@@ -30,7 +30,7 @@ Partial Public Class frmNotesOtherProvisions
 
         ' With no previous-year rows the method exits silently: no message is shown and cell
         ' colours stay as they were.
-        If dtCashFlow.Rows.Count <= 0 Then
+        If dtProvision.Rows.Count <= 0 Then
             Exit Sub
         End If
 
@@ -38,10 +38,10 @@ Partial Public Class frmNotesOtherProvisions
         ' fewer rows than the sheet, Rows(intCount) raises, and the handler logs, shows a message
         ' and exits.
         For intCount = 1 To sprOtherProvisionsDiscloser_Sheet1.NonEmptyRowCount - 1
-            drCashFlow = dtCashFlow.Rows(intCount)
+            drProvision = dtProvision.Rows(intCount)
 
             ' A NULL closing value counts as 0.
-            dblClosing(intCount) = Val(IIf(IsDBNull(drCashFlow("OtherProvisions-Closing")), 0, drCashFlow("OtherProvisions-Closing")))
+            dblClosing(intCount) = Val(IIf(IsDBNull(drProvision("OtherProvisions-Closing")), 0, drProvision("OtherProvisions-Closing")))
 
             ' The stored closing value is rounded to 2 decimals but the cell value is not, so the
             ' cell must hold exactly 2 decimals to match. For example, 100.005 stored is compared
@@ -77,29 +77,29 @@ PROC_ERR:
 
     Private Sub PopulateOpeningElement()
         On Error GoTo PROC_ERR
-        Dim dsCashFlow As DataSet = New DataSet
-        Dim daCashFlow As SqlClient.SqlDataAdapter
-        Dim dtCashFlow As DataTable = New DataTable
-        Dim drCashFlow As DataRow
+        Dim dsProvision As DataSet = New DataSet
+        Dim daProvision As SqlClient.SqlDataAdapter
+        Dim dtProvision As DataTable = New DataTable
+        Dim drProvision As DataRow
         Dim intCount As Integer = 0
 
         StrSql = "Select [OtherProvisions-Closing] From [NotesOtherProvisionDiscloserFY12]" & " Where FY = @FY And CompanyID = @CompanyID And YearDetail = @YearDetail And ReportType = @ReportType Order by ID"
-        daCashFlow = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@FY", strFY)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
-        daCashFlow.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-        daCashFlow.Fill(dsCashFlow, "[NotesOtherProvisionDiscloserFY12]")
-        dtCashFlow = dsCashFlow.Tables("[NotesOtherProvisionDiscloserFY12]")
+        daProvision = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daProvision.SelectCommand.Parameters.AddWithValue("@FY", strFY)
+        daProvision.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
+        daProvision.SelectCommand.Parameters.AddWithValue("@YearDetail", strPreviousYear)
+        daProvision.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+        daProvision.Fill(dsProvision, "[NotesOtherProvisionDiscloserFY12]")
+        dtProvision = dsProvision.Tables("[NotesOtherProvisionDiscloserFY12]")
 
-        If dtCashFlow.Rows.Count <= 0 Then
+        If dtProvision.Rows.Count <= 0 Then
             Exit Sub
         End If
 
         ' This overwrites the opening cells with the stored closing value, unrounded.
         For intCount = 1 To sprOtherProvisionsDiscloser_Sheet1.NonEmptyRowCount - 1
-            drCashFlow = dtCashFlow.Rows(intCount)
-            sprOtherProvisionsDiscloser_Sheet1.Cells(intCount, 1).Value = Val(IIf(IsDBNull(drCashFlow("OtherProvisions-Closing")), 0, drCashFlow("OtherProvisions-Closing")))
+            drProvision = dtProvision.Rows(intCount)
+            sprOtherProvisionsDiscloser_Sheet1.Cells(intCount, 1).Value = Val(IIf(IsDBNull(drProvision("OtherProvisions-Closing")), 0, drProvision("OtherProvisions-Closing")))
         Next
 
 PROC_EXIT:
