@@ -302,10 +302,10 @@ Err_Handler:
     ''' </summary>
     Private Sub LoadClassOfShareCapital()
         On Error GoTo Err_Handler
-        Dim dtsContact As New DataSet
-        Dim dtContact As New DataTable
+        Dim dsShareClasses As New DataSet
+        Dim dtShareClasses As New DataTable
 
-        Dim drContactDetails As DataRow
+        Dim drShareClass As DataRow
         Dim _Index As Integer = 0
 
         Dim intColumIndex As Integer
@@ -318,12 +318,12 @@ Err_Handler:
         End If
         StrSql = "Select * From [DetailsOfClassesOfShareCapitalFY12] Where CompanyID =" & intCompanyID.ToString() & " And FY = @FY And ReportType = " & intNatureOfReport.ToString() & " And YearDetail = @YearDetail Order by ID"
 
-        Dim daContact As New SqlDataAdapter(StrSql, cnDraleTix)
-        daContact.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        daContact.SelectCommand.Parameters.AddWithValue("@YearDetail", If(lblFY.Text, ""))
-        daContact.Fill(dtsContact, "DetailsOfClassesOfShareCapitalFY12")
-        dtContact = dtsContact.Tables("DetailsOfClassesOfShareCapitalFY12")
-        If dtContact.Rows.Count > 0 Then
+        Dim daShareClasses As New SqlDataAdapter(StrSql, cnDraleTix)
+        daShareClasses.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daShareClasses.SelectCommand.Parameters.AddWithValue("@YearDetail", If(lblFY.Text, ""))
+        daShareClasses.Fill(dsShareClasses, "DetailsOfClassesOfShareCapitalFY12")
+        dtShareClasses = dsShareClasses.Tables("DetailsOfClassesOfShareCapitalFY12")
+        If dtShareClasses.Rows.Count > 0 Then
             _Index = 0
             ' Rows whose column 1 is grey (224, 224, 224) are skipped, so they are never
             ' overwritten from the table.
@@ -335,31 +335,31 @@ Err_Handler:
                 ' Rows match on ElementName and only the first match is used. Each match
                 ' overwrites cboEquity1/cboPreference1, so the last matching grid row wins until
                 ' the caller resets them.
-                If dtContact.Select("ElementName='" & strElementName & "'").Length > 0 Then
-                    drContactDetails = dtContact.Select("ElementName='" & strElementName & "'")(0)
-                    Me.cboEquity1.Text = Trim(IIf(IsDBNull(drContactDetails("NoOfEquityShare")) = True, "", drContactDetails("NoOfEquityShare")))
-                    Me.cboPreference1.Text = Trim(IIf(IsDBNull(drContactDetails("NoOfPreferenceShare")) = True, "", drContactDetails("NoOfPreferenceShare")))
+                If dtShareClasses.Select("ElementName='" & strElementName & "'").Length > 0 Then
+                    drShareClass = dtShareClasses.Select("ElementName='" & strElementName & "'")(0)
+                    Me.cboEquity1.Text = Trim(IIf(IsDBNull(drShareClass("NoOfEquityShare")) = True, "", drShareClass("NoOfEquityShare")))
+                    Me.cboPreference1.Text = Trim(IIf(IsDBNull(drShareClass("NoOfPreferenceShare")) = True, "", drShareClass("NoOfPreferenceShare")))
                     ' Rows 90 and 103 are fixed positions that are filled through Value. Every
                     ' other row is filled through Text. Inserting rows above them in the sheet
                     ' changes which rows get this treatment.
                     If _Index = 90 OrElse _Index = 103 Then
                         For intColumIndex = 1 To 10 Step 1
-                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
+                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
 
                         Next
                         ' Grid column c maps to field PreferenceShares(c - 10)Member. For example,
                         ' column 13 reads PreferenceShares3Member.
                         For intColumIndex = 11 To 20 Step 1
-                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
+                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
 
                         Next
                     Else
                         For intColumIndex = 1 To 10 Step 1
-                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
+                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
 
                         Next
                         For intColumIndex = 11 To 20 Step 1
-                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
+                            sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
 
                         Next
                     End If
@@ -368,26 +368,26 @@ Err_Handler:
                     ' suffix. For example, AggregateNumberOfSharesBoughtBackDuringLastFiveYears is
                     ' looked up as AggregateNumberOfSharesBoughtBack.
                     strElementName = Replace(strElementName, "DuringLastFiveYears", "")
-                    If dtContact.Select("ElementName='" & strElementName & "'").Length > 0 Then
-                        drContactDetails = dtContact.Select("ElementName='" & strElementName & "'")(0)
-                        Me.cboEquity1.Text = Trim(IIf(IsDBNull(drContactDetails("NoOfEquityShare")) = True, "", drContactDetails("NoOfEquityShare")))
-                        Me.cboPreference1.Text = Trim(IIf(IsDBNull(drContactDetails("NoOfPreferenceShare")) = True, "", drContactDetails("NoOfPreferenceShare")))
+                    If dtShareClasses.Select("ElementName='" & strElementName & "'").Length > 0 Then
+                        drShareClass = dtShareClasses.Select("ElementName='" & strElementName & "'")(0)
+                        Me.cboEquity1.Text = Trim(IIf(IsDBNull(drShareClass("NoOfEquityShare")) = True, "", drShareClass("NoOfEquityShare")))
+                        Me.cboPreference1.Text = Trim(IIf(IsDBNull(drShareClass("NoOfPreferenceShare")) = True, "", drShareClass("NoOfPreferenceShare")))
                         If _Index = 90 OrElse _Index = 103 Then
                             For intColumIndex = 1 To 10 Step 1
-                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
+                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
 
                             Next
                             For intColumIndex = 11 To 20 Step 1
-                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
+                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Value = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
 
                             Next
                         Else
                             For intColumIndex = 1 To 10 Step 1
-                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
+                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("EquityShares" & intColumIndex.ToString() & "Member"))
 
                             Next
                             For intColumIndex = 11 To 20 Step 1
-                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtContact.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
+                                sprShareDetails_Sheet1.Cells(_Index, intColumIndex).Text = IIf(IsDBNull(dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member")) = True, "", dtShareClasses.Select("ElementName='" & strElementName & "'")(0)("PreferenceShares" & (intColumIndex - 10).ToString() & "Member"))
 
                             Next
                         End If
