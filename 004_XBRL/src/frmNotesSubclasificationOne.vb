@@ -208,15 +208,15 @@ Partial Public Class frmNotesSubclasificationOne
     ''' </summary>
     Private Sub SaveBreakupOfProvision(introw As Integer)
         On Error GoTo L1
-        Dim dtsInv As System.Data.DataSet
-        Dim dtaInv As System.Data.SqlClient.SqlDataAdapter
-        Dim dtrInv As DataRow
-        Dim dttLedger As DataTable
+        Dim dsProvision As System.Data.DataSet
+        Dim daProvision As System.Data.SqlClient.SqlDataAdapter
+        Dim drProvision As DataRow
+        Dim dtProvision As DataTable
         Dim iRow As Integer
         Dim trans As SqlClient.SqlTransaction = Nothing
 
-        dtsInv = New DataSet
-        dttLedger = New DataTable
+        dsProvision = New DataSet
+        dtProvision = New DataTable
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
@@ -238,12 +238,12 @@ Partial Public Class frmNotesSubclasificationOne
         ' After the delete, this query returns no rows. It supplies the table schema for NewRow,
         ' and SqlCommandBuilder derives the INSERT command from it.
         StrSql = "Select * From [NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
-        dtaInv = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        dtaInv.SelectCommand.Transaction = trans
-        dtaInv.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        dtaInv.SelectCommand.Parameters.AddWithValue("@YearDetail", If(frmDiscloserFY, ""))
-        dtaInv.Fill(dtsInv, "[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
-        dttLedger = dtsInv.Tables("[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
+        daProvision = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daProvision.SelectCommand.Transaction = trans
+        daProvision.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daProvision.SelectCommand.Parameters.AddWithValue("@YearDetail", If(frmDiscloserFY, ""))
+        daProvision.Fill(dsProvision, "[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
+        dtProvision = dsProvision.Tables("[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
 
         ' RowCount covers every grid row, including blank ones at the bottom, so blank rows are
         ' saved as rows with empty member values.
@@ -254,28 +254,28 @@ Partial Public Class frmNotesSubclasificationOne
             ' be made in both places.
             If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                 With sprDisclosureBreakupofProvisionsFirst_Sheet1
-                    dtrInv = dttLedger.NewRow
-                    dtrInv.Item("CompanyID") = intCompanyID
-                    dtrInv.Item("FY") = strFY
-                    dtrInv.Item("YearDetail") = frmDiscloserFY
-                    dtrInv.Item("ElementName") = CStr(.Cells(iRow, 0).Tag).Trim
-                    dtrInv.Item("ReportType") = intNatureOfReport
-                    dtrInv.Item("LongTermMember") = .Cells(iRow, 1).Text
-                    dtrInv.Item("ShortTermMember") = .Cells(iRow, 2).Text
+                    drProvision = dtProvision.NewRow
+                    drProvision.Item("CompanyID") = intCompanyID
+                    drProvision.Item("FY") = strFY
+                    drProvision.Item("YearDetail") = frmDiscloserFY
+                    drProvision.Item("ElementName") = CStr(.Cells(iRow, 0).Tag).Trim
+                    drProvision.Item("ReportType") = intNatureOfReport
+                    drProvision.Item("LongTermMember") = .Cells(iRow, 1).Text
+                    drProvision.Item("ShortTermMember") = .Cells(iRow, 2).Text
 
 
-                    dttLedger.Rows.Add(dtrInv)
+                    dtProvision.Rows.Add(drProvision)
                 End With
 
             End If
         Next iRow
 
         Dim cmdBuilder As New SqlClient.SqlCommandBuilder
-        cmdBuilder = New SqlClient.SqlCommandBuilder(dtaInv)
-        dtaInv.InsertCommand = cmdBuilder.GetInsertCommand()
-        dtaInv.InsertCommand.Transaction = trans
+        cmdBuilder = New SqlClient.SqlCommandBuilder(daProvision)
+        daProvision.InsertCommand = cmdBuilder.GetInsertCommand()
+        daProvision.InsertCommand.Transaction = trans
         ' Only new rows are in the table, so Update issues INSERTs only.
-        dtaInv.Update(dttLedger)
+        daProvision.Update(dtProvision)
         trans.Commit()
 
         MsgBox("Saved Successfully")
@@ -298,13 +298,13 @@ L1:     LogError(Err.Description, "frmNotesSubclassification _ SaveBreakupOfProv
     ''' </summary>
     Private Sub LoadBreakupOfProvision(introw As Integer)
         On Error GoTo L1
-        Dim dtsTB As DataSet, dttTB As DataTable
-        Dim dtaTB As SqlClient.SqlDataAdapter
+        Dim dsProvision As DataSet, dtProvision As DataTable
+        Dim daProvision As SqlClient.SqlDataAdapter
         Dim strTag As String
         Dim iRow As Integer = 0
 
-        dtsTB = New DataSet
-        dttTB = New DataTable
+        dsProvision = New DataSet
+        dtProvision = New DataTable
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
@@ -314,11 +314,11 @@ L1:     LogError(Err.Description, "frmNotesSubclassification _ SaveBreakupOfProv
         ' Rows are ordered by ID, so when an ElementName occurs more than once, the row with the
         ' lowest ID fills the grid.
         StrSql = "Select * From [NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail Order by ID"
-        dtaTB = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        dtaTB.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        dtaTB.SelectCommand.Parameters.AddWithValue("@YearDetail", If(frmDiscloserFY, ""))
-        dtaTB.Fill(dtsTB, "[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
-        dttTB = dtsTB.Tables("[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
+        daProvision = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        daProvision.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daProvision.SelectCommand.Parameters.AddWithValue("@YearDetail", If(frmDiscloserFY, ""))
+        daProvision.Fill(dsProvision, "[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
+        dtProvision = dsProvision.Tables("[NotesSubclassificationFY12-DetailsBreakUpOfProvisionFY12]")
 
         ' NonEmptyRowCount stops the loop at the last row that holds data, so trailing blank rows
         ' are never looked up.
@@ -326,10 +326,10 @@ L1:     LogError(Err.Description, "frmNotesSubclassification _ SaveBreakupOfProv
 
             If sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).BackColor <> Color.FromArgb(224, 224, 224) Then
                 strTag = CStr(sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 0).Tag).Trim
-                If dttTB.Select("ElementName='" & strTag & "'").Length > 0 Then
+                If dtProvision.Select("ElementName='" & strTag & "'").Length > 0 Then
                     ' A NULL in the database is shown as an empty cell, not as the text of DBNull.
-                    sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).Text = IIf(IsDBNull(dttTB.Select("ElementName='" & strTag & "'")(0).Item("LongTermMember")), "", dttTB.Select("ElementName='" & strTag & "'")(0).Item("LongTermMember"))
-                    sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 2).Text = IIf(IsDBNull(dttTB.Select("ElementName='" & strTag & "'")(0).Item("ShortTermMember")), "", dttTB.Select("ElementName='" & strTag & "'")(0).Item("ShortTermMember"))
+                    sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 1).Text = IIf(IsDBNull(dtProvision.Select("ElementName='" & strTag & "'")(0).Item("LongTermMember")), "", dtProvision.Select("ElementName='" & strTag & "'")(0).Item("LongTermMember"))
+                    sprDisclosureBreakupofProvisionsFirst_Sheet1.Cells(iRow, 2).Text = IIf(IsDBNull(dtProvision.Select("ElementName='" & strTag & "'")(0).Item("ShortTermMember")), "", dtProvision.Select("ElementName='" & strTag & "'")(0).Item("ShortTermMember"))
                 End If
             End If
         Next iRow
