@@ -306,33 +306,33 @@ L1:     LogError(Err.Description, "frmNoteLeases - btnDelete_Click")
     ''' </summary>
     Private Sub LoadDetailsOfFinanceLeaseByLessee()
         On Error GoTo L1
-        Dim dsPP As New DataSet
-        Dim dtPP As New DataTable
+        Dim dsLease As New DataSet
+        Dim dtLease As New DataTable
         Dim intRow As Integer = 0
-        Dim daPP As SqlDataAdapter
+        Dim daLease As SqlDataAdapter
 
-        dsPP.Clear()
+        dsLease.Clear()
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
         StrSql = "Select * From [Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And YearDetail = @YearDetail And ReportType = " & intNatureOfReport.ToString & " Order by ID"
-        dsPP.Clear()
-        daPP = New SqlDataAdapter(StrSql, cnDraleTix)
-        daPP.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        daPP.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
-        daPP.Fill(dsPP, "DetailsOfFinanceLeaseByLesseeFY12")
-        dtPP = dsPP.Tables("DetailsOfFinanceLeaseByLesseeFY12")
-        If dtPP.Rows.Count > 0 Then
+        dsLease.Clear()
+        daLease = New SqlDataAdapter(StrSql, cnDraleTix)
+        daLease.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daLease.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
+        daLease.Fill(dsLease, "DetailsOfFinanceLeaseByLesseeFY12")
+        dtLease = dsLease.Tables("DetailsOfFinanceLeaseByLesseeFY12")
+        If dtLease.Rows.Count > 0 Then
             ' Shown when any saved row is found, so the user knows the values came from stored
             ' data.
             Me.lblFillFrom.Visible = True
             For intRow = 1 To 3
                 ' A DBNull value shows as an empty cell. Sheet row intRow takes data row intRow -
                 ' 1.
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 1).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayable")), "", dtPP.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayable"))
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 2).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayableAtPresentValue")), "", dtPP.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayableAtPresentValue"))
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 3).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("FutureFinanceChargeOnFinanceLease")), "", dtPP.Rows(intRow - 1)("FutureFinanceChargeOnFinanceLease"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 1).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayable")), "", dtLease.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayable"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 2).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayableAtPresentValue")), "", dtLease.Rows(intRow - 1)("MinimumFinanceLeasePaymentsPayableAtPresentValue"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 3).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("FutureFinanceChargeOnFinanceLease")), "", dtLease.Rows(intRow - 1)("FutureFinanceChargeOnFinanceLease"))
             Next intRow
 
         End If
@@ -340,62 +340,62 @@ L1:     LogError(Err.Description, "frmNoteLeases - btnDelete_Click")
         ' The same DataSet table name is reused for all four queries. Clearing its rows first
         ' stops rows from the previous query being counted and read back as rows 0 to 2 of this
         ' one.
-        dsPP.Clear()
+        dsLease.Clear()
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
         StrSql = "Select * From [Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And YearDetail = @YearDetail And ReportType = " & intNatureOfReport.ToString & " Order by ID"
-        dsPP.Clear()
-        daPP = New SqlDataAdapter(StrSql, cnDraleTix)
-        daPP.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        daPP.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
-        daPP.Fill(dsPP, "DetailsOfFinanceLeaseByLesseeFY12")
-        dtPP = dsPP.Tables("DetailsOfFinanceLeaseByLesseeFY12")
-        If dtPP.Rows.Count > 0 Then
+        dsLease.Clear()
+        daLease = New SqlDataAdapter(StrSql, cnDraleTix)
+        daLease.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daLease.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
+        daLease.Fill(dsLease, "DetailsOfFinanceLeaseByLesseeFY12")
+        dtLease = dsLease.Tables("DetailsOfFinanceLeaseByLesseeFY12")
+        If dtLease.Rows.Count > 0 Then
             Me.lblFillFrom.Visible = True
             For intRow = 1 To 3
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 4).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("MinimumOperatingLeasePaymentsPayable")), "", dtPP.Rows(intRow - 1)("MinimumOperatingLeasePaymentsPayable"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 4).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("MinimumOperatingLeasePaymentsPayable")), "", dtLease.Rows(intRow - 1)("MinimumOperatingLeasePaymentsPayable"))
             Next intRow
         End If
 
-        dsPP.Clear()
+        dsLease.Clear()
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
         StrSql = "Select * From [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And YearDetail = @YearDetail And ReportType = " & intNatureOfReport.ToString & " Order by ID"
-        dsPP.Clear()
-        daPP = New SqlDataAdapter(StrSql, cnDraleTix)
-        daPP.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        daPP.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
-        daPP.Fill(dsPP, "DetailsOfFinanceLeaseByLesseeFY12")
-        dtPP = dsPP.Tables("DetailsOfFinanceLeaseByLesseeFY12")
-        If dtPP.Rows.Count > 0 Then
+        dsLease.Clear()
+        daLease = New SqlDataAdapter(StrSql, cnDraleTix)
+        daLease.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daLease.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
+        daLease.Fill(dsLease, "DetailsOfFinanceLeaseByLesseeFY12")
+        dtLease = dsLease.Tables("DetailsOfFinanceLeaseByLesseeFY12")
+        If dtLease.Rows.Count > 0 Then
             Me.lblFillFrom.Visible = True
             For intRow = 1 To 3
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 5).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("GrossInvestmentInFinanceLease")), "", dtPP.Rows(intRow - 1)("GrossInvestmentInFinanceLease"))
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 6).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("UnearnedFinanceIncomeOnFinanceLease")), "", dtPP.Rows(intRow - 1)("UnearnedFinanceIncomeOnFinanceLease"))
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 7).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("MinimumFinanceLeasePaymentsReceivableAtPresentValue")), "", dtPP.Rows(intRow - 1)("MinimumFinanceLeasePaymentsReceivableAtPresentValue"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 5).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("GrossInvestmentInFinanceLease")), "", dtLease.Rows(intRow - 1)("GrossInvestmentInFinanceLease"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 6).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("UnearnedFinanceIncomeOnFinanceLease")), "", dtLease.Rows(intRow - 1)("UnearnedFinanceIncomeOnFinanceLease"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 7).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("MinimumFinanceLeasePaymentsReceivableAtPresentValue")), "", dtLease.Rows(intRow - 1)("MinimumFinanceLeasePaymentsReceivableAtPresentValue"))
             Next intRow
         End If
 
-        dsPP.Clear()
+        dsLease.Clear()
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
         StrSql = "Select * From [Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And YearDetail = @YearDetail And ReportType = " & intNatureOfReport.ToString & " Order by ID"
-        dsPP.Clear()
-        daPP = New SqlDataAdapter(StrSql, cnDraleTix)
-        daPP.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        daPP.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
-        daPP.Fill(dsPP, "DetailsOfFinanceLeaseByLesseeFY12")
-        dtPP = dsPP.Tables("DetailsOfFinanceLeaseByLesseeFY12")
-        If dtPP.Rows.Count > 0 Then
+        dsLease.Clear()
+        daLease = New SqlDataAdapter(StrSql, cnDraleTix)
+        daLease.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        daLease.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DiscloserFY, ""))
+        daLease.Fill(dsLease, "DetailsOfFinanceLeaseByLesseeFY12")
+        dtLease = dsLease.Tables("DetailsOfFinanceLeaseByLesseeFY12")
+        If dtLease.Rows.Count > 0 Then
             Me.lblFillFrom.Visible = True
             For intRow = 1 To 3
-                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 8).Text = IIf(IsDBNull(dtPP.Rows(intRow - 1)("MinimumOperatingLeasePaymentsReceivable")), "", dtPP.Rows(intRow - 1)("MinimumOperatingLeasePaymentsReceivable"))
+                Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 8).Text = IIf(IsDBNull(dtLease.Rows(intRow - 1)("MinimumOperatingLeasePaymentsReceivable")), "", dtLease.Rows(intRow - 1)("MinimumOperatingLeasePaymentsReceivable"))
             Next intRow
         End If
 
