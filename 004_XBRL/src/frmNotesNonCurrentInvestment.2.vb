@@ -34,18 +34,18 @@ Err_Handler:
             cnDraleTix.Open()
         End If
         StrSql = "Delete From  NotesNonCurrentInvestmentFY12 Where CompanyID =" + intCompanyID.ToString + " And FY =@FY And ReportType = " + intNatureOfReport.ToString
-        Dim cmdCompanyID As New SqlClient.SqlCommand(StrSql, cnDraleTix)
-        cmdCompanyID.Parameters.AddWithValue("@FY", If(strFY, ""))
-        cmdCompanyID.ExecuteNonQuery()
+        Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
+        cmdDelete.ExecuteNonQuery()
         StrSql = "Delete From NotesDetailsNonCurrentInvestmentFY12 Where CompanyID =" + intCompanyID.ToString + " And FY =@FY And ReportType = " + intNatureOfReport.ToString
-        cmdCompanyID = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-        cmdCompanyID.Parameters.AddWithValue("@FY", If(strFY, ""))
-        cmdCompanyID.ExecuteNonQuery()
+        cmdDelete = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Delete From NotesDetailsNonCurrentInvestmentInPartnershipFY12 Where CompanyID =" + intCompanyID.ToString + " And FY =@FY And ReportType = " + intNatureOfReport.ToString
-        cmdCompanyID = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-        cmdCompanyID.Parameters.AddWithValue("@FY", If(strFY, ""))
-        cmdCompanyID.ExecuteNonQuery()
+        cmdDelete = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
+        cmdDelete.ExecuteNonQuery()
 
 
         DRALETIX.ClearSpread(sprNonCurrentInvestment_Sheet1, 0)
@@ -137,13 +137,13 @@ Err_Handler:
         ' rather than adding to them. The delete and the later Update run in one transaction, so an
         ' error between them leaves the saved set as it was.
         StrSql = "Delete From " + TableNameToSave + " Where CompanyID =" + intCompanyID.ToString + " And YearDetail =@YearDetail And FY =@FY And ReportType = " + intNatureOfReport.ToString + " And RelatedID =@RelatedID"
-        Dim cmdCompanyID As New SqlClient.SqlCommand(StrSql, cnDraleTix, tranSave)
-        cmdCompanyID.Parameters.AddWithValue("@YearDetail", If(FY, ""))
-        cmdCompanyID.Parameters.AddWithValue("@FY", If(strFY, ""))
+        Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix, tranSave)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(FY, ""))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, ""))
         ' lblRowId.Text is the RelatedID for both save and load, so it must hold the intended
         ' parent row's id before either runs.
-        cmdCompanyID.Parameters.AddWithValue("@RelatedID", lblRowId.Text)
-        cmdCompanyID.ExecuteNonQuery()
+        cmdDelete.Parameters.AddWithValue("@RelatedID", lblRowId.Text)
+        cmdDelete.ExecuteNonQuery()
 
         ' After the delete this select returns no rows. It is still needed because it gives the
         ' table schema for the new rows and the SELECT the command builder derives the INSERT
