@@ -113,11 +113,11 @@ Err_Handler:
             End If
             ' Only rows for the current company, financial year and report type are removed.
             StrSql = "Delete From [NotesConstructionContractsFY12] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-            Dim cmdCompanyInfo As New SqlClient.SqlCommand(StrSql, cnDraleTix)
-            cmdCompanyInfo.Parameters.AddWithValue("@CompanyID", intCompanyID)
-            cmdCompanyInfo.Parameters.AddWithValue("@FY", strFY)
-            cmdCompanyInfo.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-            cmdCompanyInfo.ExecuteNonQuery()
+            Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+            cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
+            cmdDelete.Parameters.AddWithValue("@FY", strFY)
+            cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+            cmdDelete.ExecuteNonQuery()
             ' The range starts at column 1 and spans ColumnCount - 1 columns, so element names
             ' stay. For 9 rows and 3 columns, this clears 9 x 2 value cells.
             sprConstruction_Sheet1.ClearRange(0, 1, sprConstruction_Sheet1.NonEmptyRowCount, sprConstruction_Sheet1.ColumnCount - 1, True)
