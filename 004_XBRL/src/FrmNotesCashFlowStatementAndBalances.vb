@@ -61,16 +61,16 @@ CheckError:
 
         Dim intI As Integer, intJ As Integer
         Dim strElementName As String
-        Dim strBuff As String = ""
+        Dim strIndentation As String = ""
 
         Dim intSearchedRow As Integer = -1
         For intI = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
-            strBuff = ""
+            strIndentation = ""
             strElementName = sprNotes_Sheet1.Cells(intI, 0).Text
             ' Counts leading spaces so the label keeps the element name's indentation.
             For intJ = 0 To strElementName.Length - 1
                 If strElementName.Substring(intJ, 1) <> " " Then Exit For
-                strBuff = strBuff & " "
+                strIndentation = strIndentation & " "
             Next
 
             ' The raw element name, indentation included, is kept in the Tag because the cell text
@@ -82,7 +82,7 @@ CheckError:
                 sprNotes_Sheet1.Cells(intI, 0).BackColor = Color.Yellow
                 intSearchedRow = intI
             End If
-            sprNotes_Sheet1.Cells(intI, 0).Text = DRALETIX.GetLabel(strElementName.Trim, strBuff, False)
+            sprNotes_Sheet1.Cells(intI, 0).Text = DRALETIX.GetLabel(strElementName.Trim, strIndentation, False)
 
             '------------Check Mandatory
             If DRALETIX.dtMandatory.Select("ElementName ='" & (strElementName.Trim) & "'").Length > 0 Then
