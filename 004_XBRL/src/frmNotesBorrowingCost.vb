@@ -61,7 +61,7 @@ L1:     LogError(Err.Description, "frmBorrowingCost _ LoadBorrowingCost")
         Me.BackColor = System.Drawing.Color.FromArgb(intRed, intGreen, intBlue)
         sprNotes_Sheet1.GrayAreaBackColor = System.Drawing.Color.FromArgb(intRed, intGreen, intBlue)
         Dim lngRowCtr As Integer
-        Dim lngLen As Integer
+        Dim intChar As Integer
         Dim StrName As String
         Dim strSpace As String = ""
         Dim intActiveRow As Integer = -1
@@ -70,8 +70,8 @@ L1:     LogError(Err.Description, "frmBorrowingCost _ LoadBorrowingCost")
         For lngRowCtr = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
             strSpace = ""
             StrName = sprNotes_Sheet1.Cells(lngRowCtr, 0).Text
-            For lngLen = 0 To StrName.Length - 1
-                If StrName.Substring(lngLen, 1) = " " Then
+            For intChar = 0 To StrName.Length - 1
+                If StrName.Substring(intChar, 1) = " " Then
                     strSpace = strSpace & " "
                 Else
                     Exit For
