@@ -46,15 +46,15 @@ Err_Handler:
         Dim i As Integer
         Dim K As Integer
         Dim lbl As String
-        Dim strDispName As String = ""
+        Dim strIndentation As String = ""
         ' Column 0 holds the raw element name with leading spaces for indentation. The spaces are
         ' counted so the display label keeps the same indent.
         For i = 0 To sprConstruction_Sheet1.NonEmptyRowCount - 1
-            strDispName = ""
+            strIndentation = ""
             lbl = sprConstruction_Sheet1.Cells(i, 0).Text
             For K = 0 To lbl.Length - 1
                 If lbl.Substring(K, 1) = " " Then
-                    strDispName = strDispName & " "
+                    strIndentation = strIndentation & " "
                 Else
                     Exit For
                 End If
@@ -65,7 +65,7 @@ Err_Handler:
             If strSearchedElement = lbl.Trim Then
                 sprConstruction_Sheet1.Cells(i, 0).BackColor = Color.Yellow
             End If
-            sprConstruction_Sheet1.Cells(i, 0).Text = GetLabel(lbl.Trim, strDispName, False)
+            sprConstruction_Sheet1.Cells(i, 0).Text = GetLabel(lbl.Trim, strIndentation, False)
             ' An element listed in dtMandatory gets a suffix and blue text. Because Text now
             ' differs from the element name, lookups must use Tag.
             If dtMandatory.Select("ElementName ='" & lbl.Trim & "'").Length > 0 Then
