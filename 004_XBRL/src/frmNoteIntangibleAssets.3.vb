@@ -29,19 +29,19 @@ Partial Public Class frmNoteIntangibleAssets
         Dim introw1 As Integer
         Dim strChildName As String
 
-        Dim strJ As String = ""
+        Dim strIndentation As String = ""
         Dim updatedRowIndex As Integer = -1
         Dim blnStatusChecked As Boolean = False
         ' Each non-empty row of column 0 starts out holding an element name indented with spaces.
         ' The loop turns it into a label but keeps the same indentation.
         For introw = 0 To sprIntangibleAssets_Sheet1.NonEmptyRowCount - 1
-            strJ = ""
+            strIndentation = ""
             strChildName = sprIntangibleAssets_Sheet1.Cells(introw, 0).Text
             ' Counts only the leading spaces and stops at the first other character. For example,
-            ' "  Goodwill" gives strJ = "  ", which GetLabel receives with the trimmed name.
+            ' "  Goodwill" gives strIndentation = "  ", which GetLabel receives with the trimmed name.
             For introw1 = 0 To strChildName.Length - 1
                 If strChildName.Substring(introw1, 1) = " " Then
-                    strJ = strJ + " "
+                    strIndentation = strIndentation + " "
                 Else
                     Exit For
                 End If
@@ -55,7 +55,7 @@ Partial Public Class frmNoteIntangibleAssets
                 updatedRowIndex = introw
             End If
 
-            sprIntangibleAssets_Sheet1.Cells(introw, 0).Text = GetLabel(strChildName.Trim, strJ, False)
+            sprIntangibleAssets_Sheet1.Cells(introw, 0).Text = GetLabel(strChildName.Trim, strIndentation, False)
 
 
             ' dtMandatory is matched on the trimmed element name. A match appends " -
