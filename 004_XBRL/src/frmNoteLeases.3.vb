@@ -217,27 +217,27 @@ L1:     LogError(Err.Description, "frmNoteLeases - btnDelete_Click")
 
             Me.LblFY.Text = DiscloserFY
             If blnLoadLabel = False Then
-                Dim strNote As String = ""
+                Dim strIndentation As String = ""
                 Dim strTemp As String = ""
                 Dim intJ As Integer
                 ' Counts the leading spaces of each element name to keep the indent. For example,
-                ' "   ElementX" gives strNote of three spaces, which GetLabel receives along with
+                ' "   ElementX" gives strIndentation of three spaces, which GetLabel receives along with
                 ' the trimmed name.
                 For intRow = 0 To Me.sprOfLeasesExplanatory_Sheet1.NonEmptyRowCount - 1
-                    strNote = ""
+                    strIndentation = ""
                     strTemp = Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).Text
                     For intJ = 0 To strTemp.Length - 1
                         If strTemp.Substring(intJ, 1) <> " " Then
                             Exit For
                         End If
-                        strNote = strNote & " "
+                        strIndentation = strIndentation & " "
                     Next
                     Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).Tag = strTemp.Trim
                     ' Highlights the element the user searched for.
                     If strSearchedElement = strTemp.Trim Then
                         Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).BackColor = Color.Yellow
                     End If
-                    Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).Text = GetLabel(strTemp.Trim, strNote, False)
+                    Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).Text = GetLabel(strTemp.Trim, strIndentation, False)
                     ' Elements listed in dtMandatory get a "(Mandatory)" suffix on their label.
                     If dtMandatory.Select("ElementName ='" & strTemp.Trim & "'").Length > 0 Then
                         Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).Text = Me.sprOfLeasesExplanatory_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
