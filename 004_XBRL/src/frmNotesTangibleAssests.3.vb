@@ -123,7 +123,7 @@ ErrHand:
         Dim intRow As Integer
         Dim intCol As Integer
         Dim strElementName As String
-        Dim strLabel As String = ""
+        Dim strIndentation As String = ""
         Dim lngRow As Integer = -1
 
         frmMainForm.pnlMain.Visible = True
@@ -137,14 +137,14 @@ ErrHand:
         sprTangibleAdditionalInfo_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprTangibleAssets_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
 
-        ' The leading spaces of each element name are counted into strLabel, so the label shown
+        ' The leading spaces of each element name are counted into strIndentation, so the label shown
         ' keeps the same indent.
         For intRow = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
-            strLabel = ""
+            strIndentation = ""
             strElementName = sprNotes_Sheet1.Cells(intRow, 0).Text
             For intCol = 0 To strElementName.Length - 1
                 If strElementName.Substring(intCol, 1) = " " Then
-                    strLabel = strLabel & " "
+                    strIndentation = strIndentation & " "
                 Else
                     Exit For
                 End If
@@ -158,7 +158,7 @@ ErrHand:
                 sprNotes_Sheet1.Cells(intRow, 0).BackColor = Color.Yellow
                 lngRow = intRow
             End If
-            sprNotes_Sheet1.Cells(intRow, 0).Text = GetLabel(strElementName.Trim, strLabel, False)
+            sprNotes_Sheet1.Cells(intRow, 0).Text = GetLabel(strElementName.Trim, strIndentation, False)
             If dtMandatory.Select("ElementName ='" & strElementName.Trim & "'").Length > 0 Then
                 sprNotes_Sheet1.Cells(intRow, 0).Text = sprNotes_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
                 sprNotes_Sheet1.Cells(intRow, 0).ForeColor = Color.Blue
