@@ -70,20 +70,20 @@ ErrorHandler:
         Me.sprNotes_Sheet1.GrayAreaBackColor = System.Drawing.Color.FromArgb(intRed, intGreen, intBlue)
 
         Dim strName As String
-        Dim strReq As String = ""
+        Dim strIndentation As String = ""
         Dim i As Integer, j As Integer
         Dim intindex As Integer = -1
         ' Tag receives the raw, space-indented element name before Text is replaced by its label,
         ' so EnterCell and the footnote panel can still read the element name. Reversing these
         ' steps would put the label into Tag.
         For i = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
-            strReq = ""
+            strIndentation = ""
             strName = sprNotes_Sheet1.Cells(i, 0).Text
             ' Counts the leading spaces so the label keeps the same indentation. For example, 16
             ' leading spaces become a 16-space prefix passed to GetLabel.
             For j = 0 To strName.Length - 1
                 If strName.Substring(j, 1) = " " Then
-                    strReq = strReq & " "
+                    strIndentation = strIndentation & " "
                 Else
                     Exit For
                 End If
@@ -93,7 +93,7 @@ ErrorHandler:
                 sprNotes_Sheet1.Cells(i, 0).BackColor = Color.Yellow
                 intindex = i
             End If
-            sprNotes_Sheet1.Cells(i, 0).Text = GetLabel(strName.Trim, strReq, False)
+            sprNotes_Sheet1.Cells(i, 0).Text = GetLabel(strName.Trim, strIndentation, False)
             ' Mandatory elements get a suffix and blue text. This changes only Text, so Tag still
             ' holds the bare name.
             If dtMandatory.Select("ElementName ='" & strName.Trim & "'").Length > 0 Then
