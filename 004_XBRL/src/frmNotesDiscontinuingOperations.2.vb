@@ -57,19 +57,19 @@ ErrHand:
         Dim i As Integer
         Dim j As Integer
         Dim strElement As String
-        Dim strStart As String = ""
+        Dim strIndentation As String = ""
         Dim intSearchedElementRowIndex As Integer = -1
         ' NonEmptyRowCount stops at the last row holding data, so blank rows after it are never
         ' labelled.
         For i = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
-            strStart = ""
+            strIndentation = ""
             strElement = sprNotes_Sheet1.Cells(i, 0).Text
             ' Counts only the leading spaces of the element name, for example "  Revenue" gives a
             ' two-space prefix. GetLabel receives that prefix so the label keeps the row's
             ' indentation.
             For j = 0 To strElement.Length - 1
                 If Not strElement.Substring(j, 1) = " " Then Exit For
-                strStart += " "
+                strIndentation += " "
             Next
             ' Keeps the raw element text, indent included, in Tag, because the lines below
             ' overwrite Text with the display label.
@@ -80,7 +80,7 @@ ErrHand:
                 sprNotes_Sheet1.Cells(i, 0).BackColor = Drawing.Color.Yellow
                 intSearchedElementRowIndex = i
             End If
-            sprNotes_Sheet1.Cells(i, 0).Text = GetLabel(strElement.Trim, strStart, False)
+            sprNotes_Sheet1.Cells(i, 0).Text = GetLabel(strElement.Trim, strIndentation, False)
             If dtMandatory.Select("ElementName ='" & strElement.Trim & "'").Length > 0 Then
                 sprNotes_Sheet1.Cells(i, 0).Text &= " -  (Mandatory)"
                 sprNotes_Sheet1.Cells(i, 0).ForeColor = Drawing.Color.Blue
