@@ -420,20 +420,20 @@ L1:
 
         Dim intRows As Integer
         Dim intCols As Integer
-        Dim strIndentName As String = ""
+        Dim strIndentation As String = ""
         Dim strValue As String
         Dim intIndex As Integer = -1
 
         ' Column 0 arrives holding element names, with leading spaces marking indent. Each raw
         ' name is kept in the Tag before the visible text is replaced by its label.
         For intRows = 0 To sprCurrentInvestment_Sheet1.NonEmptyRowCount - 1
-            strIndentName = ""
+            strIndentation = ""
             strValue = sprCurrentInvestment_Sheet1.Cells(intRows, 0).Text
             ' Counts leading spaces only. For example, "  CurrentInvestments" gives a two-space
             ' indent and the lookup key "CurrentInvestments".
             For intCols = 0 To strValue.Length - 1
                 If strValue.Substring(intCols, 1) = " " Then
-                    strIndentName = strIndentName + " "
+                    strIndentation = strIndentation + " "
                 Else
                     Exit For
                 End If
@@ -445,7 +445,7 @@ L1:
                 sprCurrentInvestment_Sheet1.Cells(intRows, 0).BackColor = Color.Yellow
                 intIndex = intRows
             End If
-            sprCurrentInvestment_Sheet1.Cells(intRows, 0).Text = DRALETIX.GetLabel(strValue.Trim, strIndentName, False)
+            sprCurrentInvestment_Sheet1.Cells(intRows, 0).Text = DRALETIX.GetLabel(strValue.Trim, strIndentation, False)
             If dtMandatory.Select("ElementName ='" & strValue.Trim & "'").Length > 0 Then
                 sprCurrentInvestment_Sheet1.Cells(intRows, 0).Text = sprCurrentInvestment_Sheet1.Cells(intRows, 0).Text & " -  (Mandatory)"
                 sprCurrentInvestment_Sheet1.Cells(intRows, 0).ForeColor = Color.Blue
