@@ -59,23 +59,23 @@ L1:     LogError(Err.Description, "frmNotesEmployeeShare_btnSave_Click")
         Dim intRowIndex As Integer
         Dim intCount As Integer
         Dim strElementname As String
-        Dim str As String = ""
+        Dim strIndentation As String = ""
         Dim intSearchedElemRowIndex As Integer = -1
         ' Column 0 arrives holding the raw element name, possibly indented with leading spaces.
         ' Each row keeps that raw name in Tag and swaps the cell text for its label, keeping the
         ' same indent. Later handlers read the element name from Tag, because Text then holds only
         ' the label.
         For intRowIndex = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
-            str = ""
+            strIndentation = ""
             strElementname = sprNotes_Sheet1.Cells(intRowIndex, 0).Text
             ' This counts only the leading spaces and stops at the first other character. For
-            ' example, "   ShareOptions" gives str = 3 spaces. An empty name skips the loop and
-            ' gives str = "".
+            ' example, "   ShareOptions" gives strIndentation = 3 spaces. An empty name skips the loop and
+            ' gives strIndentation = "".
             For intCount = 0 To strElementname.Length - 1
                 If strElementname.Substring(intCount, 1) <> " " Then
                     Exit For
                 End If
-                str = str & " "
+                strIndentation = strIndentation & " "
             Next
             ' Tag must be written before Text is replaced below; once Text holds the label, the
             ' element name can no longer be read from it.
@@ -86,7 +86,7 @@ L1:     LogError(Err.Description, "frmNotesEmployeeShare_btnSave_Click")
                 sprNotes_Sheet1.Cells(intRowIndex, 0).BackColor = Color.Yellow
                 intSearchedElemRowIndex = intRowIndex
             End If
-            sprNotes_Sheet1.Cells(intRowIndex, 0).Text = GetLabel(strElementname.Trim(), str, False)
+            sprNotes_Sheet1.Cells(intRowIndex, 0).Text = GetLabel(strElementname.Trim(), strIndentation, False)
             If dtMandatory.Select("ElementName ='" & strElementname.Trim() & "'").Length > 0 Then
                 sprNotes_Sheet1.Cells(intRowIndex, 0).Text = sprNotes_Sheet1.Cells(intRowIndex, 0).Text & " -  (Mandatory)"
                 sprNotes_Sheet1.Cells(intRowIndex, 0).ForeColor = Color.Blue
@@ -161,18 +161,18 @@ L1:     LogError(Err.Description, "frmDiscontinuingOperations_Load")
                                 Dim intRowIndex As Integer
                                 Dim intCount As Integer
                                 Dim strElementname As String
-                                Dim str As String = ""
+                                Dim strIndentation As String = ""
                                 For intRowIndex = 0 To sprAverageWeight_Sheet1.NonEmptyRowCount - 1
-                                    str = ""
+                                    strIndentation = ""
                                     strElementname = sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text
                                     For intCount = 0 To strElementname.Length - 1
                                         If strElementname.Substring(intCount, 1) <> " " Then
                                             Exit For
                                         End If
-                                        str = str & " "
+                                        strIndentation = strIndentation & " "
                                     Next
                                     sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Tag = strElementname
-                                    sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text = GetLabel(strElementname.Trim(), str, False)
+                                    sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text = GetLabel(strElementname.Trim(), strIndentation, False)
                                     If dtMandatory.Select("ElementName ='" & strElementname.Trim() & "'").Length > 0 Then
                                         sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text = sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text & " -  (Mandatory)"
                                     End If
@@ -231,18 +231,18 @@ L1:     LogError(Err.Description, "frmDiscontinuingOperations_Load")
                                 Dim intRowIndex As Integer
                                 Dim intCount As Integer
                                 Dim strElementname As String
-                                Dim str As String = ""
+                                Dim strIndentation As String = ""
                                 For intRowIndex = 0 To sprAverageWeight_Sheet1.NonEmptyRowCount - 1
-                                    str = ""
+                                    strIndentation = ""
                                     strElementname = sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text
                                     For intCount = 0 To strElementname.Length - 1
                                         If strElementname.Substring(intCount, 1) <> " " Then
                                             Exit For
                                         End If
-                                        str = str & " "
+                                        strIndentation = strIndentation & " "
                                     Next
                                     sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Tag = strElementname
-                                    sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text = GetLabel(strElementname.Trim(), str, False)
+                                    sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text = GetLabel(strElementname.Trim(), strIndentation, False)
                                     If dtMandatory.Select("ElementName ='" & strElementname.Trim & "'").Length > 0 Then
                                         sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text = sprAverageWeight_Sheet1.Cells(intRowIndex, 0).Text & " -  (Mandatory)"
                                     End If
