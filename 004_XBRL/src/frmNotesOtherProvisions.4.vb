@@ -27,15 +27,15 @@ Partial Public Class frmNotesOtherProvisions
 
         ' Indentation Level for Elements
         Dim blnMandatory As Boolean
-        Dim strTemp As String = ""
+        Dim strIndentation As String = ""
 
         For intRow = 0 To sprOtherProvisions_Sheet1.NonEmptyRowCount - 1
-            strTemp = ""
+            strIndentation = ""
 
             strCoaCode = sprOtherProvisions_Sheet1.Cells(intRow, 0).Text
             For intCol = 0 To strCoaCode.Length - 1
                 If strCoaCode.Substring(intCol, 1) <> " " Then Exit For
-                strTemp = strTemp & " "
+                strIndentation = strIndentation & " "
             Next
             sprOtherProvisions_Sheet1.Cells(intRow, 0).Tag = strCoaCode
 
@@ -44,7 +44,7 @@ Partial Public Class frmNotesOtherProvisions
                 sprOtherProvisions_Sheet1.Cells(intRow, 0).BackColor = Color.Yellow
             End If
 
-            sprOtherProvisions_Sheet1.Cells(intRow, 0).Text = GetLabel(strCoaCode.Trim, strTemp, False)
+            sprOtherProvisions_Sheet1.Cells(intRow, 0).Text = GetLabel(strCoaCode.Trim, strIndentation, False)
 
             ' Change for Mandatory Element
             blnMandatory = False
@@ -115,7 +115,7 @@ L1:
         Dim intRow As Integer
         Dim intCol As Integer
         Dim strCoaCode As String
-        Dim strTemp As String
+        Dim strIndentation As String
 
         ' Only rows 3 and 6 open a detail table. Column 1 selects the current year and column 2
         ' the previous year.
@@ -145,16 +145,16 @@ L1:
                     ' Run only once per form. After this pass, column 0 holds labels instead of
                     ' element names, so a second pass would feed labels to GetLabel.
                     If blnLoadLabel1 = False Then
-                        strTemp = ""
+                        strIndentation = ""
                         For intRow = 0 To sprProvision.ActiveSheet.NonEmptyRowCount - 1
-                            strTemp = ""
+                            strIndentation = ""
                             strCoaCode = sprProvision.ActiveSheet.Cells(intRow, 0).Text
                             For intCol = 0 To strCoaCode.Length - 1
                                 If strCoaCode.Substring(intCol, 1) <> " " Then Exit For
-                                strTemp = strTemp & " "
+                                strIndentation = strIndentation & " "
                             Next
                             sprProvision.ActiveSheet.Cells(intRow, 0).Tag = strCoaCode
-                            sprProvision.ActiveSheet.Cells(intRow, 0).Text = GetLabel(strCoaCode.Trim, strTemp, False)
+                            sprProvision.ActiveSheet.Cells(intRow, 0).Text = GetLabel(strCoaCode.Trim, strIndentation, False)
                         Next
                         blnLoadLabel1 = True
                     End If
@@ -195,16 +195,16 @@ L1:
                     ' Same one-time rule as the discloser grid. Column 0 text is already a label
                     ' after the first pass.
                     If blnloadlabel2 = False Then
-                        strTemp = ""
+                        strIndentation = ""
                         For intRow = 0 To sprProvision.ActiveSheet.NonEmptyRowCount - 1
-                            strTemp = ""
+                            strIndentation = ""
                             strCoaCode = sprProvision.ActiveSheet.Cells(intRow, 0).Text
                             For intCol = 0 To strCoaCode.Length - 1
                                 If strCoaCode.Substring(intCol, 1) <> " " Then Exit For
-                                strTemp = strTemp & " "
+                                strIndentation = strIndentation & " "
                             Next
                             sprProvision.ActiveSheet.Cells(intRow, 0).Tag = strCoaCode
-                            sprProvision.ActiveSheet.Cells(intRow, 0).Text = GetLabel(strCoaCode.Trim, strTemp, False)
+                            sprProvision.ActiveSheet.Cells(intRow, 0).Text = GetLabel(strCoaCode.Trim, strIndentation, False)
                         Next
                         blnloadlabel2 = True
                     End If
