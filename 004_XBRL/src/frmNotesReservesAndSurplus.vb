@@ -45,13 +45,13 @@ Partial Public Class frmNotesReservesAndSurplus
                     Dim nRow, nL As Integer
                     Dim strActLabel As String
 
-                    Dim strIdent As String = ""
+                    Dim strIndentation As String = ""
                     For nRow = 0 To sprTemp.ActiveSheet.NonEmptyRowCount - 1
 
                         ' An empty Tag marks a label not yet converted. Storing the raw label in
                         ' Tag below makes later openings skip rows already done.
                         If sprTemp.ActiveSheet.Cells(nRow, 0).Tag = "" Then
-                            strIdent = ""
+                            strIndentation = ""
                             strActLabel = sprTemp.ActiveSheet.Cells(nRow, 0).Text
 
                             ' The scan starts at index 1, so the first character is never counted.
@@ -61,14 +61,14 @@ Partial Public Class frmNotesReservesAndSurplus
                                 If strActLabel.Substring(nL, 1) <> " " Then
                                     Exit For
                                 Else
-                                    strIdent = strIdent + " "
+                                    strIndentation = strIndentation + " "
                                 End If
                             Next
 
                             sprTemp.ActiveSheet.Cells(nRow, 0).Tag = strActLabel
                             ' The trimmed label is looked up and shown with the rebuilt indent,
                             ' while Tag keeps the original text.
-                            sprTemp.ActiveSheet.Cells(nRow, 0).Text = GetLabel(strActLabel.Trim, strIdent, False)
+                            sprTemp.ActiveSheet.Cells(nRow, 0).Text = GetLabel(strActLabel.Trim, strIndentation, False)
                         End If
 
                     Next
