@@ -85,18 +85,18 @@ Err_Handler:
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(intRed, Byte), Integer), CType(CType(intGreen, Byte), Integer), CType(CType(intBlue, Byte), Integer))
         sprNotes_Sheet1.GrayAreaBackColor = System.Drawing.Color.FromArgb(CType(CType(intRed, Byte), Integer), CType(CType(intGreen, Byte), Integer), CType(CType(intBlue, Byte), Integer))
 
-        Dim intTabSpace As String = ""
-        Dim intRowCount As Integer = -1
+        Dim strSpace As String = ""
+        Dim intSearchedRow As Integer = -1
         ' Column 0 of every filled row holds an element name. Its leading spaces mark how deeply
         ' it is indented, and that indent is passed to GetLabel. For example, row 1 starts with 8
-        ' spaces, so intTabSpace becomes 8 spaces.
+        ' spaces, so strSpace becomes 8 spaces.
         For i As Integer = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
             Dim k As Integer
-            intTabSpace = ""
+            strSpace = ""
             Dim strLabel As String = sprNotes_Sheet1.Cells(i, 0).Text
             For k = 0 To strLabel.Length - 1
                 If strLabel.Substring(k, 1) = " " Then
-                    intTabSpace = intTabSpace & " "
+                    strSpace = strSpace & " "
                 Else
                     Exit For
                 End If
@@ -107,9 +107,9 @@ Err_Handler:
             ' that, once loading is done, the cursor is placed in its Current Year cell.
             If strSearchedElement = strLabel.Trim Then
                 sprNotes_Sheet1.cells(i, 0).BackColor = Color.Yellow
-                intRowCount = i
+                intSearchedRow = i
             End If
-            sprNotes_Sheet1.Cells(i, 0).Text = DRALETIX.GetLabel(strLabel.Trim, intTabSpace, False)
+            sprNotes_Sheet1.Cells(i, 0).Text = DRALETIX.GetLabel(strLabel.Trim, strSpace, False)
             ' Elements listed in dtMandatory get " -  (Mandatory)" added to the label and turn
             ' blue. Only the Text changes; the Tag keeps the plain element name.
             If DRALETIX.dtMandatory.Select("ElementName ='" & strLabel.Trim & "'").Length > 0 Then
@@ -127,8 +127,8 @@ Err_Handler:
         ' Saved data is loaded only after the labels and Tags are set up. The searched row is then
         ' activated after loading.
         LoadEventsOccuringAfterBalanceSheetDate()
-        If intRowCount <> -1 Then
-            sprNotes_Sheet1.SetActiveCell(intRowCount, 1)
+        If intSearchedRow <> -1 Then
+            sprNotes_Sheet1.SetActiveCell(intSearchedRow, 1)
         End If
 
         ' If this form is already marked open elsewhere, this copy becomes read-only because Save
