@@ -19,31 +19,31 @@ Partial Public Class frmNoteEmployeeBenefits
         Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprNotes_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprEmployeeBenefits_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
-        Dim intRow As Integer, I As Integer, strSheetToLoad As String
-        Dim strDummy As String = "", intSrlCount As Integer = -1
+        Dim intRow As Integer, I As Integer, strLabel As String
+        Dim strSpace As String = "", intSearchedRow As Integer = -1
         ' Leading spaces give each row's indentation level, for example "   Element" gives three
         ' spaces, and that indentation is passed on to the label.
         For intRow = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
-            strDummy = ""
-            strSheetToLoad = sprNotes_Sheet1.Cells(intRow, 0).Text
-            For I = 0 To strSheetToLoad.Length - 1
-                If strSheetToLoad.Substring(I, 1) <> " " Then
+            strSpace = ""
+            strLabel = sprNotes_Sheet1.Cells(intRow, 0).Text
+            For I = 0 To strLabel.Length - 1
+                If strLabel.Substring(I, 1) <> " " Then
                     Exit For
                 Else
-                    strDummy = strDummy + " "
+                    strSpace = strSpace + " "
                 End If
             Next
             ' The Tag keeps the raw element name, spaces included, because the next lines replace
             ' the cell text with a display label. Later handlers read the element from the Tag.
-            sprNotes_Sheet1.Cells(intRow, 0).Tag = strSheetToLoad
-            If strSearchedElement = strSheetToLoad.Trim Then
+            sprNotes_Sheet1.Cells(intRow, 0).Tag = strLabel
+            If strSearchedElement = strLabel.Trim Then
                 sprNotes_Sheet1.Cells(intRow, 0).BackColor = Color.Yellow
-                intSrlCount = intRow
+                intSearchedRow = intRow
             End If
-            sprNotes_Sheet1.Cells(intRow, 0).Text = GetLabel(strSheetToLoad.Trim, strDummy, False)
+            sprNotes_Sheet1.Cells(intRow, 0).Text = GetLabel(strLabel.Trim, strSpace, False)
             ' A matching row in dtMandatory marks the element as mandatory, and it is then shown
             ' in blue with a suffix.
-            If dtMandatory.Select("ElementName ='" & strSheetToLoad.Trim & "'").Length > 0 Then sprNotes_Sheet1.Cells(intRow, 0).Text = sprNotes_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)" : sprNotes_Sheet1.Cells(intRow, 0).ForeColor = Color.Blue
+            If dtMandatory.Select("ElementName ='" & strLabel.Trim & "'").Length > 0 Then sprNotes_Sheet1.Cells(intRow, 0).Text = sprNotes_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)" : sprNotes_Sheet1.Cells(intRow, 0).ForeColor = Color.Blue
 
 
         Next
@@ -61,8 +61,8 @@ Partial Public Class frmNoteEmployeeBenefits
 
         ' Column 1 of the searched element's row becomes active, and this happens only when a row
         ' matched.
-        If intSrlCount <> -1 Then
-            sprNotes_Sheet1.SetActiveCell(intSrlCount, 1)
+        If intSearchedRow <> -1 Then
+            sprNotes_Sheet1.SetActiveCell(intSearchedRow, 1)
         End If
         ' When the form is reported as open elsewhere, saving and deleting are disabled. Otherwise
         ' this instance registers itself.
@@ -105,31 +105,31 @@ Partial Public Class frmNoteEmployeeBenefits
             grpDetailsOfEmployeeBenefits.Visible = True
             grpDetailsOfEmployeeBenefits.BringToFront()
             grpDetailsOfEmployeeBenefits.Width = frmMainForm.Width
-            Dim intRow As Integer, I As Integer, strSheetToLoad As String
-            Dim strDummy As String
+            Dim intRow As Integer, I As Integer, strLabel As String
+            Dim strSpace As String
 
             ' Labels are converted only once, because after the first pass column 0 holds display
             ' labels rather than element names, and a second pass would look up labels as if they
             ' were elements.
             If Not blnLoadLabel Then
-                strDummy = ""
+                strSpace = ""
                 For intRow = 0 To sprEmployeeBenefits_Sheet1.NonEmptyRowCount - 1
-                    strDummy = ""
-                    strSheetToLoad = sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text
-                    For I = 0 To strSheetToLoad.Length - 1
-                        If strSheetToLoad.Substring(I, 1) <> " " Then
+                    strSpace = ""
+                    strLabel = sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text
+                    For I = 0 To strLabel.Length - 1
+                        If strLabel.Substring(I, 1) <> " " Then
                             Exit For
                         Else
-                            strDummy = strDummy + " "
+                            strSpace = strSpace + " "
                         End If
                     Next
 
-                    sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Tag = strSheetToLoad
-                    If strSearchedElement = strSheetToLoad.Trim Then
+                    sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Tag = strLabel
+                    If strSearchedElement = strLabel.Trim Then
                         sprEmployeeBenefits_Sheet1.Cells(intRow, 0).BackColor = Color.Yellow
                     End If
-                    sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text = GetLabel(strSheetToLoad.Trim, strDummy, False)
-                    If dtMandatory.Select("ElementName ='" & strSheetToLoad.Trim & "'").Length > 0 Then sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text = sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
+                    sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text = GetLabel(strLabel.Trim, strSpace, False)
+                    If dtMandatory.Select("ElementName ='" & strLabel.Trim & "'").Length > 0 Then sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text = sprEmployeeBenefits_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
                 Next
                 blnLoadLabel = True
             End If
