@@ -59,8 +59,7 @@ ErrGrid:
     Private Sub frmNoteIntangibleAssets_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If blnDataChange = True AndAlso btnSave.Enabled Then
             ' Answering No discards the changes; a save that fails keeps the form open.
-            Dim msg As MsgBoxResult = MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo)
-            If msg = vbYes Then
+            If MsgBox("Do you want to Save the Changes Made in " & Me.Text & "?", vbQuestion + vbYesNo) = vbYes Then
                 ' The save handler uses neither sender nor e, so passing the closing arguments is
                 ' harmless.
                 btnSave_Click(sender, e)
