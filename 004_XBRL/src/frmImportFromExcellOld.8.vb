@@ -67,8 +67,8 @@ Partial Public Class frmImportFromExcellOld
             ' Doubling single quotes keeps the DataTable.Select filter valid, so a label such as
             ' A'B becomes 'A''B'. A matching label is replaced by the ElementName of its first
             ' match; anything else is stored as typed.
-            If (CType(dtLabelDefination.Select("StandardLabel ='" & NameOfJonitVenture.Trim.Replace("'", "''") & "'"), DataRow()).Length > 0) Then
-                ElementName = CType(dtLabelDefination.Select("StandardLabel ='" & NameOfJonitVenture.Trim.Replace("'", "''") & "'"), DataRow())(0).Item("ElementName")
+            If (dtLabelDefination.Select("StandardLabel ='" & NameOfJonitVenture.Trim.Replace("'", "''") & "'").Length > 0) Then
+                ElementName = dtLabelDefination.Select("StandardLabel ='" & NameOfJonitVenture.Trim.Replace("'", "''") & "'")(0).Item("ElementName")
             Else
                 ElementName = NameOfJonitVenture.Trim
             End If
@@ -162,8 +162,8 @@ Err_Renamed:
         For row = 4 To TotalRows
             NameOfForeignBank = Trim(CType(Sheet.Cells.Item(row, 1).Text, String))
 
-            If (CType(dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'"), DataRow()).Length > 0) Then
-                ElementName = CType(dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'"), DataRow())(0).Item("ElementName")
+            If (dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'").Length > 0) Then
+                ElementName = dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'")(0).Item("ElementName")
             Else
                 ElementName = NameOfForeignBank.Trim
             End If
@@ -238,8 +238,8 @@ Err_Renamed:
         For row = 4 To TotalRows
             NameOfForeignBank = Trim(CType(Sheet.Cells.Item(row, 1).Text, String))
 
-            If (CType(dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'"), DataRow()).Length > 0) Then
-                ElementName = CType(dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'"), DataRow())(0).Item("ElementName")
+            If (dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'").Length > 0) Then
+                ElementName = dtLabelDefination.Select("StandardLabel ='" & NameOfForeignBank.Trim.Replace("'", "''") & "'")(0).Item("ElementName")
             Else
                 ElementName = NameOfForeignBank.Trim
             End If
@@ -317,8 +317,8 @@ Err_Renamed:
         For row = 4 To TotalRows
             NameOfMicroMedSmallEnt = Trim(CType(Sheet.Cells.Item(row, 1).Text, String))
 
-            If (CType(dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'"), DataRow()).Length > 0) Then
-                ElementName = CType(dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'"), DataRow())(0).Item("ElementName")
+            If (dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'").Length > 0) Then
+                ElementName = dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'")(0).Item("ElementName")
             Else
                 ElementName = NameOfMicroMedSmallEnt.Trim
             End If
@@ -390,8 +390,8 @@ Err_Renamed:
         For row = 4 To TotalRows
             NameOfMicroMedSmallEnt = Trim(CType(Sheet.Cells.Item(row, 1).Text, String))
 
-            If (CType(dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'"), DataRow()).Length > 0) Then
-                ElementName = CType(dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'"), DataRow())(0).Item("ElementName")
+            If (dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'").Length > 0) Then
+                ElementName = dtLabelDefination.Select("StandardLabel ='" & NameOfMicroMedSmallEnt.Trim.Replace("'", "''") & "'")(0).Item("ElementName")
             Else
                 ElementName = NameOfMicroMedSmallEnt.Trim
             End If
