@@ -149,7 +149,7 @@ Partial Public Class frmImportFromExcellOld
                                     ' Text is the cell's displayed string. For the sheets below,
                                     ' an empty Text with a non-empty Value falls back to
                                     ' Value.ToString.
-                                    dRow(strFieldName) = CStr(Sheet.Cells.Item(CNT, CNT3).Text.ToString)
+                                    dRow(strFieldName) = Sheet.Cells.Item(CNT, CNT3).Text.ToString
                                     If Sheet.Name = "Loans And Advances" And dRow(strFieldName) = "" Then
                                         If Not IsNothing(Sheet.Cells.Item(CNT, CNT3).Value) Then
                                             dRow(strFieldName) = CType(Sheet.Cells.Item(CNT, CNT3), Excel.Range).Value.ToString
@@ -182,7 +182,7 @@ Partial Public Class frmImportFromExcellOld
                                     End If
 
                                 Else
-                                    dRow(strDBFieldName) = CStr(Sheet.Cells.Item(CNT, CNT3).Text.ToString)
+                                    dRow(strDBFieldName) = Sheet.Cells.Item(CNT, CNT3).Text.ToString
                                     If Sheet.Name = "Loans And Advances" And dRow(strDBFieldName) = "" Then
                                         If Not IsNothing(Sheet.Cells.Item(CNT, CNT3).Value) Then
                                             dRow(strDBFieldName) = CType(Sheet.Cells.Item(CNT, CNT3), Excel.Range).Value.ToString
