@@ -88,7 +88,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                 If UCase(Strings.Right(StrColumnFieldName, 4)) = "AXIS" Then blnIsAxis = True
                 ' On this sheet, row 127 counts as an axis only when its cells B to D are locked.
-                If CBool(Sheet.Name = "AbgdCostStntOfPrdctOrActvtyGrp" And lngRow = 127) = True Then blnIsAxis = Sheet.Range("B" & lngRow, "D" & lngRow).Locked
+                If Sheet.Name = "AbgdCostStntOfPrdctOrActvtyGrp" And lngRow = 127 Then blnIsAxis = Sheet.Range("B" & lngRow, "D" & lngRow).Locked
 
                 ' Rows ending in ABSTRACT or flagged as an axis take no column and do not advance
                 ' the index.
