@@ -293,9 +293,8 @@ ErrLabel:
         Try
             Dim apiResponse As String = ""
             Using client As New System.Net.WebClient
-                ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting applies to the whole
-                ' process, not only to this client.
-                System.Net.ServicePointManager.SecurityProtocol = 3072
+                ' TLS 1.2. The setting applies to the whole process, not only to this client.
+                System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Using reader As New StreamReader(client.OpenRead("https://updates.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=Update"))
                     apiResponse = reader.ReadToEnd()
                 End Using
