@@ -316,10 +316,10 @@ ErrLabel:
                 ' becomes "7".
                 Revision = CStr(Val(ProductVerion(2)))
                 DRALETIX.strRevision = Revision
-                strOnlineVersion = (Major & "." & Minor & "." & "0" & "." & Revision).ToString
+                strOnlineVersion = Major & "." & Minor & "." & "0" & "." & Revision
                 Dim strVersion() As String = Application.ProductVersion.Split(".")
                 If Val(DRALETIX.strMajor) > Val(strVersion(0)) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) > Val(strVersion(1))) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) = Val(strVersion(1)) And Val(DRALETIX.strRevision) > Val(strVersion(3))) Then
-                    DRALETIX.strRevision = (DRALETIX.strMajor & "." & DRALETIX.strMinor & "." & "0" & "." & DRALETIX.strRevision).ToString()
+                    DRALETIX.strRevision = DRALETIX.strMajor & "." & DRALETIX.strMinor & "." & "0" & "." & DRALETIX.strRevision
                     clsAutoUpdate.CheckUpdateXBRL(DRALETIX.strRevision)
                 End If
                 If Not String.IsNullOrEmpty(objProductDetails.UpdateDetails) Then
