@@ -169,8 +169,8 @@ Partial Public Class frmMainForm
         objShell = CreateObject("Shell.Application")
         Dim objShellOutput As Object
         Dim objShellZipFile As Object
-        objShellOutput = objShell.NameSpace(Output.ToString)
-        objShellZipFile = objShell.NameSpace(ZipFile.ToString)
+        objShellOutput = objShell.NameSpace(Output)
+        objShellZipFile = objShell.NameSpace(ZipFile)
         Dim Item As Object
         For Each Item In objShellZipFile.Items
             objShellOutput.MoveHere(Item)
