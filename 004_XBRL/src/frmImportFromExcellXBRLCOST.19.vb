@@ -24,11 +24,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Removing this year's rows first means a re-import replaces them instead of adding
         ' duplicates.
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim cmdtemp = New SqlCommand(StrSql, cnDraleTix)
-        cmdtemp.Transaction = trn
-        cmdtemp.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
-        cmdtemp.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdtemp.ExecuteNonQuery()
+        Dim cmdDelete = New SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Transaction = trn
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         dAdpt = New SqlDataAdapter(StrSql, cnDraleTix)
