@@ -6,7 +6,7 @@ Partial Public Class frmImportFromExcellNew
     Private Sub ImportDirector(ByVal strTableName As String, ByVal intIndex As Short)
         Dim adp As SqlDataAdapter
         Dim ds As New DataSet
-        Dim dtPayment As New DataTable
+        Dim dtTable As New DataTable
         Dim drTable As DataRow
         ' Any other state, such as Open, reuses the existing connection.
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
@@ -30,7 +30,7 @@ Partial Public Class frmImportFromExcellNew
         adp.SelectCommand.Transaction = trnImport
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.Fill(ds, strTableName)
-        dtPayment = ds.Tables(strTableName)
+        dtTable = ds.Tables(strTableName)
         ' Rows.Count covers the whole worksheet, not the used range, so the first blank name is
         ' what ends the import.
         For j = intIndex To Sheet.Rows.Count
@@ -39,7 +39,7 @@ Partial Public Class frmImportFromExcellNew
             If strName.Trim = "" Then
                 Exit For
             End If
-            drTable = dtPayment.NewRow()
+            drTable = dtTable.NewRow()
             drTable.Item("CompanyID") = intCompanyID
             drTable.Item("FY") = strFY
             drTable.Item("ReportType") = intNatureOfReport
@@ -47,13 +47,13 @@ Partial Public Class frmImportFromExcellNew
             ' Value gives the raw cell content, unlike Text. Trim converts it to a string, so a
             ' date cell is stored in its string form.
             drTable.Item("DateOfSigning") = Trim(CType(Sheet.Cells(j, 2), Microsoft.Office.Interop.Excel.Range).Value)
-            dtPayment.Rows.Add(drTable)
+            dtTable.Rows.Add(drTable)
         Next
-        Dim cmdPayment As New SqlCommandBuilder()
+        Dim cbTable As New SqlCommandBuilder()
         ' Builds the insert command from the adapter's select, which Update then uses for the
         ' added rows.
-        cmdPayment = New SqlCommandBuilder(adp)
-        adp.Update(dtPayment)
+        cbTable = New SqlCommandBuilder(adp)
+        adp.Update(dtTable)
         trnImport.Commit()
         Catch
             trnImport.Rollback()
@@ -65,7 +65,7 @@ Partial Public Class frmImportFromExcellNew
     Private Sub ImportManager(ByVal strTableName As String, ByVal intIndex As Short)
         Dim adp As SqlDataAdapter
         Dim ds As New DataSet
-        Dim dtPayment As New DataTable
+        Dim dtTable As New DataTable
         Dim drTable As DataRow
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -83,7 +83,7 @@ Partial Public Class frmImportFromExcellNew
         adp.SelectCommand.Transaction = trnImport
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.Fill(ds, strTableName)
-        dtPayment = ds.Tables(strTableName)
+        dtTable = ds.Tables(strTableName)
         For j = intIndex To Sheet.Rows.Count
             Dim strName As String = ""
             Dim strMiddleName As String = ""
@@ -103,7 +103,7 @@ Partial Public Class frmImportFromExcellNew
             If strFullName.Trim = "" Then
                 Exit For
             End If
-            drTable = dtPayment.NewRow()
+            drTable = dtTable.NewRow()
             drTable.Item("CompanyID") = intCompanyID
             drTable.Item("FY") = strFY
             drTable.Item("ReportType") = intNatureOfReport
@@ -112,11 +112,11 @@ Partial Public Class frmImportFromExcellNew
             drTable.Item("LastName") = strLastName.Trim
             drTable.Item("PAN") = Trim(CType(Sheet.Cells(j, 9), Microsoft.Office.Interop.Excel.Range).Value)
             drTable.Item("DateOfSigning") = Trim(CType(Sheet.Cells(j, 10), Microsoft.Office.Interop.Excel.Range).Value)
-            dtPayment.Rows.Add(drTable)
+            dtTable.Rows.Add(drTable)
         Next
-        Dim cmdPayment As New SqlCommandBuilder()
-        cmdPayment = New SqlCommandBuilder(adp)
-        adp.Update(dtPayment)
+        Dim cbTable As New SqlCommandBuilder()
+        cbTable = New SqlCommandBuilder(adp)
+        adp.Update(dtTable)
         trnImport.Commit()
         Catch
             trnImport.Rollback()
@@ -128,7 +128,7 @@ Partial Public Class frmImportFromExcellNew
     Private Sub ImportDirectorMaster(ByVal strTableName As String, ByVal intIndex As Short)
         Dim adp As SqlDataAdapter
         Dim ds As New DataSet
-        Dim dtPayment As New DataTable
+        Dim dtTable As New DataTable
         Dim drTable As DataRow
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -143,7 +143,7 @@ Partial Public Class frmImportFromExcellNew
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString
         adp = New SqlDataAdapter(StrSql, cnDraleTix)
         adp.Fill(ds, strTableName)
-        dtPayment = ds.Tables(strTableName)
+        dtTable = ds.Tables(strTableName)
         ' Starts at row 4 whatever intIndex is passed.
         For j = 4 To Sheet.Rows.Count
             Dim strName As String = ""
@@ -161,7 +161,7 @@ Partial Public Class frmImportFromExcellNew
             If strFullName.Trim = "" Then
                 Exit For
             End If
-            drTable = dtPayment.NewRow()
+            drTable = dtTable.NewRow()
             drTable.Item("CompanyID") = intCompanyID
             drTable.Item("FirstName") = strName.Trim
             drTable.Item("MiddleName") = strMiddleName.Trim
@@ -170,18 +170,18 @@ Partial Public Class frmImportFromExcellNew
             drTable.Item("FullName") = strFullName.Trim
             drTable.Item("Designation") = Trim(CType(Sheet.Cells(j, 4), Microsoft.Office.Interop.Excel.Range).Value)
             drTable.Item("DIN") = Trim(CType(Sheet.Cells(j, 5), Microsoft.Office.Interop.Excel.Range).Value)
-            dtPayment.Rows.Add(drTable)
+            dtTable.Rows.Add(drTable)
         Next
-        Dim cmdPayment As New SqlCommandBuilder()
-        cmdPayment = New SqlCommandBuilder(adp)
-        adp.Update(dtPayment)
+        Dim cbTable As New SqlCommandBuilder()
+        cbTable = New SqlCommandBuilder(adp)
+        adp.Update(dtTable)
         blnUploadStatus = True
     End Sub
 
     Private Sub ImportCompanySecretory(ByVal strTableName As String, ByVal intIndex As Short)
         Dim adp As SqlDataAdapter
         Dim ds As New DataSet
-        Dim dtPayment As New DataTable
+        Dim dtTable As New DataTable
         Dim drTable As DataRow
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -199,10 +199,10 @@ Partial Public Class frmImportFromExcellNew
         adp.SelectCommand.Transaction = trnImport
         adp.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
         adp.Fill(ds, strTableName)
-        dtPayment = ds.Tables(strTableName)
+        dtTable = ds.Tables(strTableName)
         ' One row is built before the loop, and each name row overwrites its fields, so only the
         ' last filled row before the first blank name is saved.
-        drTable = dtPayment.NewRow()
+        drTable = dtTable.NewRow()
         drTable.Item("CompanyID") = intCompanyID
         drTable.Item("FY") = strFY
         drTable.Item("ReportType") = intNatureOfReport
@@ -229,10 +229,10 @@ Partial Public Class frmImportFromExcellNew
         Next
         ' The row is added even when the first sheet row has no name, leaving NameOfCS, PAN and
         ' DateOfSigning unset.
-        dtPayment.Rows.Add(drTable)
-        Dim cmdPayment As New SqlCommandBuilder()
-        cmdPayment = New SqlCommandBuilder(adp)
-        adp.Update(dtPayment)
+        dtTable.Rows.Add(drTable)
+        Dim cbTable As New SqlCommandBuilder()
+        cbTable = New SqlCommandBuilder(adp)
+        adp.Update(dtTable)
         trnImport.Commit()
         Catch
             trnImport.Rollback()
