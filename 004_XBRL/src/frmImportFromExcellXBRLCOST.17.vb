@@ -214,9 +214,9 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
         ' The builder must be attached to the adapter before Update so that the added rows get an
         ' insert command. dt held no filled rows, so only inserts are sent.
-        Dim strBuilder As New SqlCommandBuilder()
-        strBuilder = New SqlCommandBuilder(adapter)
-        strBuilder.GetInsertCommand().Transaction = trn
+        Dim cmdBuilder As New SqlCommandBuilder()
+        cmdBuilder = New SqlCommandBuilder(adapter)
+        cmdBuilder.GetInsertCommand().Transaction = trn
         adapter.Update(dt)
         trn.Commit()
         ' This is set only when Update completes. Any error skips it.
@@ -376,9 +376,9 @@ ErrorHandler:
             End If
         Next
 
-        Dim strBuilder As New SqlCommandBuilder()
-        strBuilder = New SqlCommandBuilder(adapter)
-        strBuilder.GetInsertCommand().Transaction = trn
+        Dim cmdBuilder As New SqlCommandBuilder()
+        cmdBuilder = New SqlCommandBuilder(adapter)
+        cmdBuilder.GetInsertCommand().Transaction = trn
         adapter.Update(dt)
         trn.Commit()
         blnUploadStatus = True
