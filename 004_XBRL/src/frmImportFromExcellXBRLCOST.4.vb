@@ -114,8 +114,8 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim sqlCommand1 As New SqlCommandBuilder
         ' Builds the insert command from the adapter's select. It must exist before Update is
         ' called.
-        Dim sqlCommand2 As New SqlCommandBuilder(DbDataAdapter)
-        sqlCommand2.GetInsertCommand().Transaction = trn
+        Dim cmdBuilder As New SqlCommandBuilder(DbDataAdapter)
+        cmdBuilder.GetInsertCommand().Transaction = trn
         ' Every row added in the loop is in the Added state and is sent as an insert.
         DbDataAdapter.Update(dtblData)
         trn.Commit()
@@ -206,8 +206,8 @@ Errorhandler:
         Next
 
         Dim sqlCommand1 As New SqlCommandBuilder
-        Dim sqlCommand2 As New SqlCommandBuilder(DbDataAdapter)
-        sqlCommand2.GetInsertCommand().Transaction = trn
+        Dim cmdBuilder As New SqlCommandBuilder(DbDataAdapter)
+        cmdBuilder.GetInsertCommand().Transaction = trn
         DbDataAdapter.Update(dtblData)
         trn.Commit()
         blnUploadStatus = True
@@ -295,8 +295,8 @@ Errorhandler:
         Next
 
         Dim sqlCommand1 As New SqlCommandBuilder
-        Dim sqlCommand2 As New SqlCommandBuilder(DbDataAdapter)
-        sqlCommand2.GetInsertCommand().Transaction = trn
+        Dim cmdBuilder As New SqlCommandBuilder(DbDataAdapter)
+        cmdBuilder.GetInsertCommand().Transaction = trn
         DbDataAdapter.Update(dtblData)
         trn.Commit()
         blnUploadStatus = True
