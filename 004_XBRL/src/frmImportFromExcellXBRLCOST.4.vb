@@ -111,7 +111,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
             dtblData.Rows.Add(NewRow)
         Next
 
-        Dim sqlCommand1 As New SqlCommandBuilder
         ' Builds the insert command from the adapter's select. It must exist before Update is
         ' called.
         Dim cmdBuilder As New SqlCommandBuilder(DbDataAdapter)
@@ -205,7 +204,6 @@ Errorhandler:
             dtblData.Rows.Add(NewRow)
         Next
 
-        Dim sqlCommand1 As New SqlCommandBuilder
         Dim cmdBuilder As New SqlCommandBuilder(DbDataAdapter)
         cmdBuilder.GetInsertCommand().Transaction = trn
         DbDataAdapter.Update(dtblData)
@@ -294,7 +292,6 @@ Errorhandler:
             dtblData.Rows.Add(NewRow)
         Next
 
-        Dim sqlCommand1 As New SqlCommandBuilder
         Dim cmdBuilder As New SqlCommandBuilder(DbDataAdapter)
         cmdBuilder.GetInsertCommand().Transaction = trn
         DbDataAdapter.Update(dtblData)
