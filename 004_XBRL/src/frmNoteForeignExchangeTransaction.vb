@@ -93,7 +93,7 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction _ LoadForei
         sprNotes_Sheet1.GrayAreaBackColor = System.Drawing.Color.FromArgb(CType(intRed, Byte), CType(intGreen, Byte), CType(intBlue, Byte))
 
         LockFormulaFields(sprNotes, 1, 2)
-        Dim i As Integer, j As Integer, strStr As String
+        Dim i As Integer, j As Integer, strLabel As String
         Dim strSpace As String = ""
         Dim IntActiveRow As Integer = -1
 
@@ -102,29 +102,29 @@ L1:     LogError(Err.Description, "frmNoteForeignExchangeTransaction _ LoadForei
         ' EnterCell and the footnote box read the element name back from Tag.
         For i = 0 To sprNotes_Sheet1.NonEmptyRowCount - 1
             strSpace = ""
-            strStr = sprNotes_Sheet1.Cells(i, 0).Text
+            strLabel = sprNotes_Sheet1.Cells(i, 0).Text
             ' This counts leading spaces up to the first non-space. For example, ten spaces before
             ' the name yields a ten-space indent for GetLabel.
-            For j = 0 To strStr.Length - 1
-                If strStr.Substring(j, 1) = " " Then
+            For j = 0 To strLabel.Length - 1
+                If strLabel.Substring(j, 1) = " " Then
                     strSpace = strSpace + " "
                 Else
                     Exit For
                 End If
             Next
 
-            sprNotes_Sheet1.Cells(i, 0).Tag = strStr
+            sprNotes_Sheet1.Cells(i, 0).Tag = strLabel
 
 
-            If strSearchedElement = strStr.Trim() Then
+            If strSearchedElement = strLabel.Trim() Then
                 sprNotes_Sheet1.Cells(i, 0).BackColor = Color.Yellow
                 IntActiveRow = i
             End If
 
-            sprNotes_Sheet1.Cells(i, 0).Text = GetLabel(strStr.Trim, strSpace, False)
+            sprNotes_Sheet1.Cells(i, 0).Text = GetLabel(strLabel.Trim, strSpace, False)
             ' Rows whose trimmed element name appears in dtMandatory get " -  (Mandatory)"
             ' appended and are shown in blue.
-            If dtMandatory.Select("ElementName ='" & strStr.Trim() & "'").Length > 0 Then
+            If dtMandatory.Select("ElementName ='" & strLabel.Trim() & "'").Length > 0 Then
                 sprNotes_Sheet1.Cells(i, 0).Text = sprNotes_Sheet1.Cells(i, 0).Text & " -  (Mandatory)"
                 sprNotes_Sheet1.Cells(i, 0).ForeColor = Color.Blue
             End If
