@@ -62,22 +62,22 @@ L1:
         Me.BackColor = Color.FromArgb(intRed, intGreen, intBlue)
         sprFinancialinstruments_Sheet1.GrayAreaBackColor = Color.FromArgb(intRed, intGreen, intBlue)
         Dim intRow As Integer
-        Dim intCol As Integer
+        Dim intChar As Integer
         Dim strText As String
-        Dim strElementName As String = ""
+        Dim strSpace As String = ""
         Dim intFindRow As Integer = -1
         ' Column 0 text is read before it is replaced by the label below.
         For intRow = 0 To sprFinancialinstruments_Sheet1.NonEmptyRowCount - 1
-            strElementName = ""
+            strSpace = ""
             strText = sprFinancialinstruments_Sheet1.Cells(intRow, 0).Text
 
             ' Counts leading spaces as indentation. For example, eight spaces before
             ' DescriptionOfTypeOfHedge give an eight-space prefix for GetLabel.
-            For intCol = 0 To strText.Length - 1
-                If strText.Substring(intCol, 1) <> " " Then
+            For intChar = 0 To strText.Length - 1
+                If strText.Substring(intChar, 1) <> " " Then
                     Exit For
                 End If
-                strElementName = strElementName & " "
+                strSpace = strSpace & " "
             Next
 
             ' Tag keeps the raw, untrimmed element name. Later handlers trim it for the rule,
@@ -89,7 +89,7 @@ L1:
                 ' data loads.
                 intFindRow = intRow
             End If
-            sprFinancialinstruments_Sheet1.Cells(intRow, 0).Text = GetLabel(strText.Trim, strElementName, False)
+            sprFinancialinstruments_Sheet1.Cells(intRow, 0).Text = GetLabel(strText.Trim, strSpace, False)
             If dtMandatory.Select("ElementName ='" & strText.Trim & "'").Length > 0 Then
                 sprFinancialinstruments_Sheet1.Cells(intRow, 0).Text = sprFinancialinstruments_Sheet1.Cells(intRow, 0).Text & " -  (Mandatory)"
                 sprFinancialinstruments_Sheet1.Cells(intRow, 0).ForeColor = Color.Blue
