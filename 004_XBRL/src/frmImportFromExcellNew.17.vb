@@ -204,8 +204,8 @@ Partial Public Class frmImportFromExcellNew
         Dim XMlbuilder As New SqlCommandBuilder
         ' The builder attached to da generates the INSERT used by Update. All rows were added
         ' after an empty fill, so Update issues only inserts.
-        Dim Xmlda As New SqlCommandBuilder(da)
-        da.InsertCommand = Xmlda.GetInsertCommand()
+        Dim cmdBuilder As New SqlCommandBuilder(da)
+        da.InsertCommand = cmdBuilder.GetInsertCommand()
         da.InsertCommand.Transaction = tran
 
         da.Update(dt)
@@ -352,8 +352,8 @@ Partial Public Class frmImportFromExcellNew
         Next intRowCounter
 
         Dim XMlbuilder As New SqlCommandBuilder
-        Dim Xmlda As New SqlCommandBuilder(da)
-        da.InsertCommand = Xmlda.GetInsertCommand()
+        Dim cmdBuilder As New SqlCommandBuilder(da)
+        da.InsertCommand = cmdBuilder.GetInsertCommand()
         da.InsertCommand.Transaction = tran
 
         da.Update(dt)
@@ -376,16 +376,16 @@ Partial Public Class frmImportFromExcellNew
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdXML As New SqlCommand
+        Dim cmdDelete As New SqlCommand
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
         Try
-        cmdXML = New SqlCommand(StrSql, cnDraleTix, tran)
-        cmdXML.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
-        cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdXML.ExecuteNonQuery()
+        cmdDelete = New SqlCommand(StrSql, cnDraleTix, tran)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -433,7 +433,7 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next
         Dim bindXML As New SqlCommandBuilder
-        Dim daXML As New SqlCommandBuilder(da)
+        Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
         Catch
@@ -451,16 +451,16 @@ Partial Public Class frmImportFromExcellNew
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdXML As New SqlCommand
+        Dim cmdDelete As New SqlCommand
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
         Try
-        cmdXML = New SqlCommand(StrSql, cnDraleTix, tran)
-        cmdXML.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
-        cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdXML.ExecuteNonQuery()
+        cmdDelete = New SqlCommand(StrSql, cnDraleTix, tran)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -502,7 +502,7 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next
         Dim bindXML As New SqlCommandBuilder
-        Dim daXML As New SqlCommandBuilder(da)
+        Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
         Catch
@@ -520,14 +520,14 @@ Partial Public Class frmImportFromExcellNew
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdXML As New SqlCommand
+        Dim cmdDelete As New SqlCommand
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmdXML = New SqlCommand(StrSql, cnDraleTix)
-        cmdXML.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
-        cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdXML.ExecuteNonQuery()
+        cmdDelete = New SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -575,7 +575,7 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next
         Dim bindXML As New SqlCommandBuilder
-        Dim daXML As New SqlCommandBuilder(da)
+        Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
 
     End Sub
