@@ -201,7 +201,6 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next intRowCounter
 
-        Dim XMlbuilder As New SqlCommandBuilder
         ' The builder attached to da generates the INSERT used by Update. All rows were added
         ' after an empty fill, so Update issues only inserts.
         Dim cmdBuilder As New SqlCommandBuilder(da)
@@ -351,7 +350,6 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next intRowCounter
 
-        Dim XMlbuilder As New SqlCommandBuilder
         Dim cmdBuilder As New SqlCommandBuilder(da)
         da.InsertCommand = cmdBuilder.GetInsertCommand()
         da.InsertCommand.Transaction = tran
@@ -432,7 +430,6 @@ Partial Public Class frmImportFromExcellNew
 
             dt.Rows.Add(dr)
         Next
-        Dim bindXML As New SqlCommandBuilder
         Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
@@ -501,7 +498,6 @@ Partial Public Class frmImportFromExcellNew
 
             dt.Rows.Add(dr)
         Next
-        Dim bindXML As New SqlCommandBuilder
         Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
@@ -574,7 +570,6 @@ Partial Public Class frmImportFromExcellNew
             End If
             dt.Rows.Add(dr)
         Next
-        Dim bindXML As New SqlCommandBuilder
         Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
 
