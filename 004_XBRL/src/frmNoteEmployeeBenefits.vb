@@ -60,9 +60,8 @@ L1:     LogError(Err.Description, "frmNoteEmployeeBenefits _ LoadEmployeeBenefit
         ' The flag is reset before anything else, so a failed or empty load never keeps the
         ' previous load's True.
         blnLoadFromSave = False
-        ' ConnectionState Closed (0) or Broken (16) means the shared connection is rebuilt and
-        ' opened before use.
-        If cnDraleTix.State = 0 Or cnDraleTix.State = 16 Then
+        ' A closed or broken shared connection is rebuilt and opened before use.
+        If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
