@@ -21,7 +21,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
         ' A closed connection is replaced by a new one from strRegConnectionString rather than
         ' reopened.
-        If cnDraleTix.State = 0 Or cnDraleTix.State = 3 Then
+        If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = 3 Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
@@ -137,7 +137,7 @@ L1:
         Dim datarws1 As DataRow
 
 
-        If cnDraleTix.State = 0 Or cnDraleTix.State = 3 Then
+        If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = 3 Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
@@ -239,7 +239,7 @@ L1:
         Dim StrParticular As String
 
 
-        If cnDraleTix.State = 0 Or cnDraleTix.State = 3 Then
+        If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = 3 Then
             cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
             cnDraleTix.Open()
         End If
