@@ -51,8 +51,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
             intLastRowIndex = Sheet.UsedRange.Row + Sheet.UsedRange.Rows.Count - 1
         End If
 
-        Dim intLastColIndex As Integer = intLastCol
-        For lngCol = intColumnIndex To intLastColIndex
+        For lngCol = intColumnIndex To intLastCol
             drw = dtData.NewRow
             drw.Item("CompanyID") = intCompanyID
             drw.Item("FY") = strFY
