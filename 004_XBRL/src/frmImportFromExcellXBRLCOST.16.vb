@@ -108,7 +108,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                 ' Row 24 of this sheet is always skipped.
                 If Sheet.Name = "DisclOfSecondaryReportableSeg" And i = 24 Then
-                    Dim intUnlockedColumns As Int16 = CShort(i)
                     blnCheckLocked = True
                 End If
 
@@ -341,7 +340,6 @@ Err_Handler:
                 End If
 
                 If Sheet.Name = "DisclOfSecondaryReportableSeg" And i = 24 Then
-                    Dim intUnlockedColumns As Int16 = CShort(i)
                     blnCheckLocked = True
                 End If
 
