@@ -236,8 +236,6 @@ Partial Public Class frmImportFromExcellNew
                             If DRALETIX.dtLabelDefination.Select("StandardLabel ='" & strLastColHeaderText.Trim & "'").Length > 0 Then
                                 strLastColHeaderText = DRALETIX.dtLabelDefination.Select("StandardLabel ='" & strLastColHeaderText.Trim & "'")(0).Item("ElementName")
                             Else
-                                Dim delimeter As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("\s")
-                                Dim withDash As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex(" ")
                                 strLastColHeaderText = strLastColHeaderText.Trim
                             End If
                             ' And binds tighter than Or, so this reads as sheet "Subsidiary
@@ -437,7 +435,6 @@ Partial Public Class frmImportFromExcellNew
             End If
         Next
 
-        Dim cb As SqlClient.SqlCommandBuilder = New SqlClient.SqlCommandBuilder()
         ' The builder attached to adp generates the INSERT from the select statement, so only the
         ' selected columns are written, and the other table columns are left to the database. It
         ' needs the select to read from a single table.
