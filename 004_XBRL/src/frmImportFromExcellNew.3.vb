@@ -92,7 +92,6 @@ Partial Public Class frmImportFromExcellNew
                     strName = strElementname.Substring(0, strElementname.Length - 25)
                 Else
                     strName = strElementname
-                    Dim rg As New Regex(" ")
                     ' These four sheets keep the mapped name with its spaces and punctuation.
                     If Sheet.Name = "Impairment" Then
                         strElementname = strName
@@ -375,7 +374,6 @@ Partial Public Class frmImportFromExcellNew
 
 
 
-        Dim cmdbd As New SqlCommandBuilder
         ' Every row is in the Added state, so Update issues only inserts. The builder derives them
         ' from the adapter's select.
         Dim cmdbd2 As New SqlCommandBuilder(Objad)
