@@ -81,7 +81,6 @@ Partial Public Class frmImportFromExcellOld
                     strColumn = strColumn1.Substring(0, strColumn1.Length - 25)
                 Else
                     strColumn = strColumn1
-                    Dim rgx As New Regex(" ")
 
                     ' Keeps only letters (and "^"). For example, "Profit (loss) 2" becomes
                     ' "Profitloss".
@@ -202,7 +201,6 @@ Partial Public Class frmImportFromExcellOld
                 row = row + 1
             End While
         End If
-        Dim daBalanceSheet As New SqlCommandBuilder
         ' Generates the insert command from the select. It must exist before Update, which only
         ' inserts because every row is new.
         Dim cmd As New SqlCommandBuilder(daSchedule)
