@@ -351,7 +351,6 @@ Err_Handler:
                 ' SubClassesOfTangibleAssetsAxis, stripped to letters, digits and carets. The
                 ' other table columns still start at ordinal 5.
                 If Sheet.Name = "DisclOfAdinalInfoTangibleAsset" Then
-                    Dim dd As New Regex(" ")
 
                     strClassesOfTangibleAssetsAxis = TRIM(CType(Sheet.Cells.Item(i, 1), Microsoft.Office.Interop.Excel.Range).Text.ToString())
                     strMember = TRIM(CType(Sheet.Cells.Item(i, 2), Microsoft.Office.Interop.Excel.Range).Text.ToString())
