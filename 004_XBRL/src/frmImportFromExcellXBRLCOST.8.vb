@@ -108,7 +108,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
         Next
 
-        Dim daSwitchWFB As New SqlCommandBuilder
         ' Builds the INSERT command from the select. It must exist before Update, and every row in
         ' the table is new, so Update only inserts.
         Dim cbSwitchWFB As New SqlCommandBuilder(adpWFB)
@@ -205,7 +204,6 @@ Err:
 
         Next
 
-        Dim daSwitchAPP As New SqlCommandBuilder
         Dim cbSwitchAPP As New SqlCommandBuilder(adpAPP)
         cbSwitchAPP.GetInsertCommand().Transaction = trnAPP
 
@@ -291,7 +289,6 @@ Err:
 
         Next
 
-        Dim daSwitchAPP As New SqlCommandBuilder
         Dim cbSwitchAPP As New SqlCommandBuilder(adpAPP)
         cbSwitchAPP.GetInsertCommand().Transaction = trnAPP
 
