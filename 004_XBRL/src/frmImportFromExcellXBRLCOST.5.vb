@@ -198,8 +198,6 @@ ex_Renamed:
         Dim da As SqlDataAdapter
         Dim ds As DataSet = New DataSet
         Dim dt As DataTable = New DataTable
-        Dim ds1 As DataSet = New DataSet
-        Dim dt1 As DataTable = New DataTable
         Dim cb As SqlCommandBuilder
         Dim oRow As DataRow
         Dim strElementName, strTemp As String
