@@ -226,7 +226,6 @@ Partial Public Class frmImportFromExcellNew
         Dim strColName As String
         Dim strColHead As String
         Dim iCount As Integer
-        Dim strTemp As String
         Dim ClassesOfTangibleAssetsAxis, MemberName As String
         Dim drnew As DataRow
         Dim cntRow, iRow, iCol As Integer
