@@ -216,7 +216,6 @@ ErrP:
     End Sub
     Private Sub ImportDocumentInfo(ByVal strTableName As String, ByVal intIndex As Int16)
         On Error GoTo ErrP
-        Dim strDate As String
         Dim cmSave As SqlCommandBuilder
         Dim ds As New DataSet
         Dim dt As New DataTable
