@@ -490,8 +490,8 @@ private   Sub GenerateInstanceDocumentToolStripMenuItem_Click(ByVal sender As Sy
     Private Sub FindAuditorNameFromMemberShipNoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FindAuditorNameFromMemberShipNoToolStripMenuItem.Click
         On Error Resume Next
         On Error Resume Next
-        Dim StrPdfPath As String = "http://112.133.194.254/lom.asp"
-        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & StrPdfPath, AppWinStyle.MaximizedFocus)
+        Dim strUrl As String = "http://112.133.194.254/lom.asp"
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & strUrl, AppWinStyle.MaximizedFocus)
     End Sub
 
     Private Sub AGeneralDetailsOfCostAuditorForPeriodPriorToToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
