@@ -489,7 +489,6 @@ private   Sub GenerateInstanceDocumentToolStripMenuItem_Click(ByVal sender As Sy
 
     Private Sub FindAuditorNameFromMemberShipNoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FindAuditorNameFromMemberShipNoToolStripMenuItem.Click
         On Error Resume Next
-        On Error Resume Next
         Dim strUrl As String = "http://112.133.194.254/lom.asp"
         Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & strUrl, AppWinStyle.MaximizedFocus)
     End Sub
