@@ -21,7 +21,7 @@ Partial Public Class frmImportFromExcellNew
         For intCtr = 0 To intRow
             ' Locked rows are left unchanged by select-all.
             If sprSchedule_Sheet1.Cells(intCtr, 0).Locked = False Then
-                sprSchedule_Sheet1.Cells(intCtr, 0).Value = IIf(chkSelectAll.Checked = True, True, False)
+                sprSchedule_Sheet1.Cells(intCtr, 0).Value = chkSelectAll.Checked
             End If
         Next
         ' Set for both checking and unchecking.
