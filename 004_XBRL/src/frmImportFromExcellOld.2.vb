@@ -20,7 +20,7 @@ Partial Public Class frmImportFromExcellOld
         Dim i As Short
         For i = 0 To sprSchedule_Sheet1.NonEmptyRowCount - 1
             ' Only rows up to the last non-empty one are ticked or cleared in column 0.
-            sprSchedule_Sheet1.Cells(i, 0).Value = IIf(chkSelectAll.Checked = True, True, False)
+            sprSchedule_Sheet1.Cells(i, 0).Value = chkSelectAll.Checked
         Next
         ' This is set on both tick and untick.
         blnApplicableSchedule = True
