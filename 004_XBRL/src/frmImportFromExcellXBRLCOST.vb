@@ -29,7 +29,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim i As Int16
         ' Only rows up to NonEmptyRowCount are changed; column 0 holds the selection checkbox.
         For i = 0 To sprSchedule_Sheet1.NonEmptyRowCount - 1
-            sprSchedule_Sheet1.Cells(i, 0).Value = IIf(chkSelectAll.Checked = True, True, False)
+            sprSchedule_Sheet1.Cells(i, 0).Value = chkSelectAll.Checked
         Next i
         ' Set whether the box was checked or cleared.
         blnApplicableSchedule = True
