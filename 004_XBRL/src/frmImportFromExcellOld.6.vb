@@ -159,9 +159,9 @@ ErrHandler:
     Private Sub ImportDetailsOfNotesAmalgamation()
         On Error GoTo ErrHandler
         Dim adp As SqlDataAdapter
-        Dim ds1, ds2 As New DataSet
-        Dim dt1, dt2 As New DataTable
-        Dim i, j As Integer
+        Dim ds1 As New DataSet
+        Dim dt1 As New DataTable
+        Dim i As Integer
         Dim strElementName As String
         Dim strLabel As String
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
