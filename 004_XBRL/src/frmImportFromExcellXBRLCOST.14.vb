@@ -187,7 +187,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         oDt = oDS.Tables(strTableName)
 
         Dim i, j As Integer
-        Dim strFieldNameInDatabase, strFieldName, strValue, strColumnName As String
+        Dim strFieldNameInDatabase, strFieldName, strColumnName As String
         Dim intLastRowIndex As Integer = 0
 
         If intLastRow > 0 Then
