@@ -22,9 +22,8 @@ Partial Public Class frmImportFromExcellNew
         Dim dt As New DataTable
 
         Dim dr As DataRow
-        Dim intRowCounter, intColCounter, intColNo As Integer
-        Dim strProductRowIndex, strRowMember, strHeader, strHeaderField, strFieldName As String
-        Dim intLastRowIndex As Integer
+        Dim intRowCounter, intColNo As Integer
+        Dim strRowMember, strHeader, strHeaderField, strFieldName As String
         Dim regularExpressionMatch As Regex = New Regex("\s") 'Patch for XBRL Space Elimination Requirement
 
         Dim regularExpressionMatch1 As Regex = New Regex(" ")
@@ -231,9 +230,8 @@ Partial Public Class frmImportFromExcellNew
         Dim dt As New DataTable
 
         Dim dr As DataRow
-        Dim intRowCounter, intColCounter, intColNo As Integer
-        Dim strProductRowIndex, strRowMember, strHeader, strHeaderField, strFieldName As String
-        Dim intLastRowIndex As Integer
+        Dim intRowCounter, intColNo As Integer
+        Dim strRowMember, strHeader, strHeaderField, strFieldName As String
         Dim regularExpressionMatch As Regex = New Regex("\s") 'Patch for XBRL Space Elimination Requirement
 
         Dim regularExpressionMatch1 As Regex = New Regex(" ")
