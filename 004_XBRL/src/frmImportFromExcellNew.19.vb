@@ -194,7 +194,6 @@ Partial Public Class frmImportFromExcellNew
         Next
         ' The builder derives the insert command from the select. Every row here is newly added,
         ' so Update only inserts.
-        Dim cmd As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
@@ -249,7 +248,6 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(rowDoc)
         Next
 
-        Dim cmd As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(da)
         da.Update(dt)
     End Sub
