@@ -116,7 +116,6 @@ Partial Public Class frmImportFromExcellNew
             dtFact.Rows.Add(drExcel)
 
         Next
-        Dim CmdBuilder As New SqlCommandBuilder
         ' The builder derives the INSERT from the single-table SELECT above. It must exist before
         ' Update, or the adapter has no command for the added rows.
         Dim C_Builder As New SqlCommandBuilder(cmdExcel)
@@ -195,7 +194,6 @@ Partial Public Class frmImportFromExcellNew
             dtFact.Rows.Add(drExcel)
 
         Next
-        Dim CmdBuilder As New SqlCommandBuilder
         Dim C_Builder As New SqlCommandBuilder(cmdExcel)
         cmdExcel.Update(dtFact)
         blnUploadStatus = True
@@ -267,7 +265,6 @@ Partial Public Class frmImportFromExcellNew
             dtFact.Rows.Add(drExcel)
 
         Next
-        Dim CmdBuilder As New SqlCommandBuilder
         Dim C_Builder As New SqlCommandBuilder(cmdExcel)
         cmdExcel.Update(dtFact)
         blnUploadStatus = True
