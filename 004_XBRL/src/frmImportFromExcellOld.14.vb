@@ -60,7 +60,6 @@ Partial Public Class frmImportFromExcellOld
             row("DateOfSigning") = Trim(CStr(CType(Sheet.Cells.Item(i, 2), Excel.Range).Value))
             objDataTable.Rows.Add(row)
         Next
-        Dim builder As SqlCommandBuilder = New SqlCommandBuilder
         ' Binding the builder to the adapter generates the INSERT that Update uses. Every row here
         ' is in the Added state, so Update inserts each one.
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSqlDataAdapter)
@@ -139,7 +138,6 @@ err_Renamed:
             row("DateOfSigning") = Trim(CStr(CType(Sheet.Cells.Item(i, 10), Excel.Range).Value))
             objDataTable.Rows.Add(row)
         Next
-        Dim builder As SqlCommandBuilder = New SqlCommandBuilder
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSQLDataAdapter)
         builder1.GetInsertCommand().Transaction = trans
         objSQLDataAdapter.Update(objDataTable)
@@ -209,7 +207,6 @@ err_Renamed:
             row("DIN") = Trim(CStr(CType(Sheet.Cells.Item(i, 5), Excel.Range).Value))
             objDataTable.Rows.Add(row)
         Next
-        Dim builder As SqlCommandBuilder = New SqlCommandBuilder
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSQLDataAdapter)
         objSQLDataAdapter.Update(objDataTable)
         blnUploadStatus = True
@@ -276,7 +273,6 @@ err_Renamed:
         ' Exactly one row is inserted, even when the first name cell is blank; in that case it
         ' carries only CompanyID, FY and ReportType.
         objDataTable.Rows.Add(row)
-        Dim builder As SqlCommandBuilder = New SqlCommandBuilder
         Dim builder1 As SqlCommandBuilder = New SqlCommandBuilder(objSqlDataAdapter)
         builder1.GetInsertCommand().Transaction = trans
         objSqlDataAdapter.Update(objDataTable)
