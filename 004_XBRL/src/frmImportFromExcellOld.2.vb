@@ -116,7 +116,6 @@ L1:
             End If
         Next
 L4:
-        Dim cmdTable As New SqlCommandBuilder
         ' Built from the adapter, this supplies the insert and update commands that Update needs.
         ' Its update command needs a primary key or unique column in the selected table.
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
@@ -197,7 +196,6 @@ L5:
 
         Next
 L0:
-        Dim cmdTable As New SqlCommandBuilder
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
 
         sdaTable.InsertCommand = cmdTable1.GetInsertCommand()
@@ -317,7 +315,6 @@ L1:
 L25:
         dtbTable.Rows.Add(dtrTable)
 
-        Dim cmdTable As New SqlCommandBuilder
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
 
         sdaTable.InsertCommand = cmdTable1.GetInsertCommand()
