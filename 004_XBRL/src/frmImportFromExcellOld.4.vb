@@ -97,7 +97,6 @@ Partial Public Class frmImportFromExcellOld
             dt.Rows.Add(dr)
         Next i
 
-        Dim cb As New SqlCommandBuilder()
         ' Attaching the builder gives the adapter its InsertCommand. Every row in dt is new, so
         ' Update only inserts.
         Dim cb1 As New SqlCommandBuilder(da)
@@ -176,7 +175,6 @@ Err_Handler:
             dt.Rows.Add(dr)
         Next i
 
-        Dim cb As New SqlCommandBuilder()
         Dim cb1 As New SqlCommandBuilder(da)
         da.Update(dt)
         blnUploadStatus = True
@@ -265,7 +263,6 @@ Err_Handler:
             dt.Rows.Add(dr)
         Next i
 
-        Dim cb As New SqlCommandBuilder()
         Dim cb1 As New SqlCommandBuilder(da)
         da.Update(dt)
         blnUploadStatus = True
