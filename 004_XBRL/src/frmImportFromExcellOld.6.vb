@@ -69,7 +69,6 @@ Partial Public Class frmImportFromExcellOld
             dtrowT("UnitOfMeasurementOfRawMaterialsConsumed") = Sheet.Cells(i, 4).Text.ToString
             dt.Rows.Add(dtrowT)
         Next
-        Dim cbDelegate As New SqlCommandBuilder
         ' The builder attaches to the adapter and builds the insert command that Update needs from
         ' the select. It must exist before Update is called.
         Dim cb As New SqlCommandBuilder(adp)
@@ -140,7 +139,6 @@ ErrHandler:
             dtrowT("UnitOfMeasurementOfRawMaterialsConsumed") = Sheet.Cells(i, 4).Text.ToString
             dt.Rows.Add(dtrowT)
         Next
-        Dim cbDelegate As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt)
         trans.Commit()
@@ -214,7 +212,6 @@ ErrHandler:
             dtrowT("DescriptionOfConsiderationPaidUnderPurchaseMethod") = Sheet.Cells(i, 14).Text.ToString
             dt1.Rows.Add(dtrowT)
         Next
-        Dim cbDelegate As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt1)
         trans.Commit()
@@ -289,7 +286,6 @@ ErrHandler:
             dtrowT("ExpenseRecognisedDuringPeriodForBadAndDoubtfulDebtsForRelatedPartyTransaction") = Val(Sheet.Cells(i, 14).Value)
             dt.Rows.Add(dtrowT)
         Next
-        Dim cbDelegate As New SqlCommandBuilder
         Dim cb As New SqlCommandBuilder(adp)
         adp.Update(dt)
         trans.Commit()
