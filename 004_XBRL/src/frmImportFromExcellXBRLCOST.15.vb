@@ -243,7 +243,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
                 End If
             End If
         Next
-        Dim cb As New SqlCommandBuilder
         ' The builder supplies the insert command that Update needs. Its SQL is generated from the
         ' select above.
         Dim cbC As New SqlCommandBuilder(da)
@@ -392,7 +391,6 @@ L1:
 
             dt.Rows.Add(dr)
         Next
-        Dim cb As New SqlCommandBuilder
         Dim cbC As New SqlCommandBuilder(da)
         da.InsertCommand = cbC.GetInsertCommand()
         da.InsertCommand.Transaction = tran
@@ -528,7 +526,6 @@ L1:
 
             dt.Rows.Add(dr)
         Next
-        Dim cb As New SqlCommandBuilder
         Dim cbC As New SqlCommandBuilder(da)
         da.InsertCommand = cbC.GetInsertCommand()
         da.InsertCommand.Transaction = tran
