@@ -289,7 +289,6 @@ L1:
         Dim dtTaxData As New DataTable
         Dim drTaxData As DataRow
         Dim builderTaxData As SqlCommandBuilder
-        Dim cmdTaxData As New SqlCommand
         Dim i, j As Integer
         Dim MemberName As String
         Dim trnTaxData As SqlTransaction = Nothing
@@ -362,7 +361,6 @@ L1:
         Dim dtTaxData As New DataTable
         Dim drTaxData As DataRow
         Dim builderTaxData As SqlCommandBuilder
-        Dim cmdTaxData As New SqlCommand
         Dim i, j As Integer
         Dim MemberName As String
         Dim trnTaxData As SqlTransaction = Nothing
@@ -432,7 +430,6 @@ L1:
         Dim dtTaxData As New DataTable
         Dim drTaxData As DataRow
         Dim builderTaxData As SqlCommandBuilder
-        Dim cmdTaxData As New SqlCommand
         Dim CompanyTotalIntangibleAssets As String
         Dim i, j As Integer
         Dim k As Integer = 1
@@ -506,7 +503,6 @@ L1:
         Dim dtTaxData As New DataTable
         Dim drTaxData As DataRow
         Dim builderTaxData As SqlCommandBuilder
-        Dim cmdTaxData As New SqlCommand
         Dim CompanyTotalIntangibleAssets As String
         Dim i, j As Integer
         Dim k As Integer = 1
