@@ -44,7 +44,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
             Dim row As DataRow
             Dim LLoop1 As Integer
             Dim strElementValue As String
-            Dim strDefaultEle As String
             Dim strLabel As String
 
             ' Data starts below three header rows. Rows.Count is the full sheet height, so the
@@ -151,7 +150,6 @@ L1:
             Dim row As DataRow
             Dim LLoop1 As Integer
             Dim strElementValue As String
-            Dim strDefaultEle As String
             Dim strLabel As String
 
             ' Data starts below four header rows. Rows.Count is the full sheet height, so the
@@ -273,7 +271,6 @@ L1:
             Dim row As DataRow
             Dim LLoop1 As Integer
             Dim strElementValue As String
-            Dim strDefaultEle As String
             Dim strLabel As String
 
             ' Data starts below three header rows. The first blank label in column A ends the
