@@ -110,8 +110,6 @@ Partial Public Class frmImportFromExcellNew
 		Dim ds As New DataSet
 		Dim dt As New DataTable
 
-		Dim dsTemp As New DataSet
-		Dim dtTemp As New DataTable
 
 		If (cnDraleTix.State = ConnectionState.Closed) Or cnDraleTix.State = ConnectionState.Broken Then
 			cnDraleTix = New SqlClient.SqlConnection(strRegConnectionString)
