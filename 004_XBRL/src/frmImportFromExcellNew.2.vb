@@ -52,7 +52,6 @@ Partial Public Class frmImportFromExcellNew
         DadEntity.Fill(ds, strTableName)
         dt = ds.Tables(strTableName)
 
-        Dim dr As DataRow
         Dim rowIndex As Integer
         Dim strColumnValue As String
         Dim strColumnName As String
