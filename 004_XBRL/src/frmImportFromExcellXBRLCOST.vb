@@ -143,7 +143,7 @@ ErrP:
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim strLabel As String, ExcelRowNo As Integer, strValue As String
+        Dim strLabel As String, ExcelRowNo As Integer
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
