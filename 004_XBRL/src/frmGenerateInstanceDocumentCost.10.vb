@@ -30,15 +30,15 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Dim blnWriteElement As Boolean
         ' The shared connection is reopened from the registered connection string when it is
         ' closed or broken.
-        If cnDraletix.State = System.Data.ConnectionState.Closed Or cnDraletix.State = System.Data.ConnectionState.Broken Then
-            cnDraletix = New SqlConnection(strRegConnectionString)
-            cnDraletix.Open()
+        If cnDraleTix.State = System.Data.ConnectionState.Closed Or cnDraleTix.State = System.Data.ConnectionState.Broken Then
+            cnDraleTix = New SqlConnection(strRegConnectionString)
+            cnDraleTix.Open()
         End If
         ' The table name is bracket-quoted with any "]" doubled; the filters go in as parameters.
         ' Ordering by ID fixes the row order, and the row index (i + 1) is passed into each
         ' context.
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail Order by ID"
-        da = New SqlClient.SqlDataAdapter(StrSql, cnDraletix)
+        da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' A Nothing FY or year detail is sent as an empty string, which matches only rows stored
         ' with an empty value.
