@@ -30,18 +30,18 @@ Partial Public Class frmNoteLeases
         If grpOfLeasesExplanatory.Text = "Disclosure Of Minimum Finance Lease Payments And Present Value By Lessee" Then
             ' The shared connection is rebuilt and reopened only when it is Closed or Broken. An
             ' open connection is reused.
-            If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
-                cnDRALETIX = New SqlConnection(DRALETIX.strRegConnectionString)
-                cnDRALETIX.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
+                cnDraleTix.Open()
             End If
 
             ' Saving replaces rather than merges. All rows for this company, FY, YearDetail and
             ' ReportType are deleted first, so the Select below returns none and every row added
             ' afterwards is inserted.
-            trn = cnDRALETIX.BeginTransaction()
+            trn = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             ' The Delete and the Select must take the same parameters so they match the same rows.
             ' A Nothing year is sent as an empty string.
             AddYearParameters(cmdDRALETIX)
@@ -50,7 +50,7 @@ Partial Public Class frmNoteLeases
 
             StrSql = "Select * From [Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfFinanceLeaseByLesseeFY12")
@@ -81,22 +81,22 @@ Partial Public Class frmNoteLeases
             ' The sheet now matches the database, so the unsaved-changes flag is cleared.
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Minimum Operating Lease Payments By Lessee" Then
-            If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
-                cnDRALETIX = New SqlConnection(DRALETIX.strRegConnectionString)
-                cnDRALETIX.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
+                cnDraleTix.Open()
             End If
 
-            trn = cnDRALETIX.BeginTransaction()
+            trn = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             cmdDRALETIX.ExecuteNonQuery()
 
 
             StrSql = "Select * From [Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfOperatingLeaseByLesseeFY12")
@@ -120,22 +120,22 @@ Partial Public Class frmNoteLeases
             trn.Commit()
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Gross Investment In Lease And Present Value Of Minimum Lease Payments Receivable In Finance Lease By Lessor" Then
-            If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
-                cnDRALETIX = New SqlConnection(DRALETIX.strRegConnectionString)
-                cnDRALETIX.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
+                cnDraleTix.Open()
             End If
 
-            trn = cnDRALETIX.BeginTransaction()
+            trn = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             cmdDRALETIX.ExecuteNonQuery()
 
 
             StrSql = "Select * From [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfFinanceLeaseByLessorFY12")
@@ -161,22 +161,22 @@ Partial Public Class frmNoteLeases
             trn.Commit()
             blnDataChange = False
         ElseIf grpOfLeasesExplanatory.Text = "Disclosure Of Future Minimum Lease Payments Receivable Under Non Cancellable Operating Leases By Lessor" Then
-            If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
-                cnDRALETIX = New SqlConnection(DRALETIX.strRegConnectionString)
-                cnDRALETIX.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(DRALETIX.strRegConnectionString)
+                cnDraleTix.Open()
             End If
 
-            trn = cnDRALETIX.BeginTransaction()
+            trn = cnDraleTix.BeginTransaction()
             StrSql = "Delete From [Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             cmdDRALETIX.ExecuteNonQuery()
 
 
             StrSql = "Select * From [Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12] " & _
                      "Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And YearDetail =@YearDetail And ReportType = " & intNatureOfReport.ToString
-            cmdDRALETIX = New SqlCommand(StrSql, cnDRALETIX, trn)
+            cmdDRALETIX = New SqlCommand(StrSql, cnDraleTix, trn)
             AddYearParameters(cmdDRALETIX)
             da = New SqlDataAdapter(cmdDRALETIX)
             da.Fill(ds, "DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12")
