@@ -39,8 +39,7 @@ Public Class frmBackUp
                 ' The column must be named "Path" because the load code reads Rows(0)("Path").
                 ' btnChangeBackUpPath_Click expects this table at index 0.
                 Dim dtApplicationSetting As New DataTable("BackUpPath")
-                Dim dc As New DataColumn("Path")
-                dtApplicationSetting.Columns.Add(dc)
+                dtApplicationSetting.Columns.Add(New DataColumn("Path"))
                 Dim dr As DataRow
                 dr = dtApplicationSetting.NewRow
                 dr(0) = BackUpPath
@@ -99,7 +98,7 @@ CheckConnection:
         ' Zero means no timeout, so a long backup is not cut off.
         sqlCmdTPForms.CommandTimeout = 0
         sqlCmdTPForms.ExecuteNonQuery()
-        MsgBox("Backup & Restore Manager has successfully backed up database to folder" & vbCrLf & BackUpPath.ToString, MsgBoxStyle.Information)
+        MsgBox("Backup & Restore Manager has successfully backed up database to folder" & vbCrLf & BackUpPath, MsgBoxStyle.Information)
 MsgGoto:
         If cnTpForms.State = ConnectionState.Open Then
             cnTpForms.Close()
@@ -145,7 +144,6 @@ L:
             If Dir(strTempBackUPPath) = "" Then
                 My.Computer.FileSystem.CreateDirectory(strTempBackUPPath)
             End If
-            strTempBackUPPath = strTempBackUPPath
             ' CopyFile without overwrite throws if the target exists, so any earlier temporary
             ' copy is deleted first.
             If My.Computer.FileSystem.FileExists(strTempBackUPPath & "\GalreRen XBRL 2012.Bak") Then

@@ -79,8 +79,7 @@ namespace BridaZo.Chrome.Host
 
             if (string.IsNullOrEmpty(PAN))
             {
-                retData = SelCertByThumbPrintOrShowUI(CertThumbPrint);
-                return retData;
+                return SelCertByThumbPrintOrShowUI(CertThumbPrint);
             }
 
             X509Store store = new X509Store(StoreLocation.CurrentUser);
@@ -91,7 +90,7 @@ namespace BridaZo.Chrome.Host
             {
                 if (collection[i].HasPrivateKey)
                 {
-                    var PANno = "";
+                    var PANHash = "";
                     using (SHA256 sha256Hash = SHA256.Create())
                     {
                         //From String to byte array
@@ -102,11 +101,10 @@ namespace BridaZo.Chrome.Host
                         {
                             builder.Append(bytes[j].ToString("x2"));
                         }
-                        PANno = builder.ToString();
+                        PANHash = builder.ToString();
                     }
 
-                    var SubjectStr = collection[i].Subject;
-                    var ArrCertAttr = SubjectStr.Split(',');
+                    var ArrCertAttr = collection[i].Subject.Split(',');
                     var Sno = "";
                     foreach (var Attr in ArrCertAttr)
                     {
@@ -117,7 +115,7 @@ namespace BridaZo.Chrome.Host
                         }
                     }
 
-                    if (Sno.Equals(PANno, StringComparison.CurrentCultureIgnoreCase))
+                    if (Sno.Equals(PANHash, StringComparison.CurrentCultureIgnoreCase))
                     {
                         retData.SelCertficate = collection[i];
                     }

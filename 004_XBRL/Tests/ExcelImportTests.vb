@@ -19,7 +19,7 @@ Public Class ExcelImportTests
              "CREATE TABLE [NotesChangesInAccountingPolicies] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max), PYAmount nvarchar(max), FootNotesCY nvarchar(max), FootNotesPY nvarchar(max))"}.Concat(TaxonomyTests.TaxonomyTables()).ToArray())
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
         ' The label and taxonomy tables the import looks labels up in, as the program loads them.
         TaxonomyTests.LoadTaxonomy()
     End Sub
@@ -146,7 +146,7 @@ Public Class ExcelImportTests
     Public Sub WebBrowserRoundTripReturnsTheLoadedHtml()
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "Temp"))
         DRALETIX.lnDisclosure = 1
-        Dim convert = GetType(LicenseTool).Assembly.GetType("XBRL.ConvertToHTML").GetMethod("ConvertToHTML2", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim convert = GetType(ConvertToHTML).GetMethod("ConvertToHTML2", BindingFlags.NonPublic Or BindingFlags.Static)
         Dim html = CStr(convert.Invoke(Nothing, {"{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Going concern.\par}"}))
         Assert.That(html, Does.Contain("Going concern."))
         Assert.That(html, Iz.EqualTo(File.ReadAllText(Path.Combine(Windows.Forms.Application.StartupPath, "Temp", "TPDisclosureTemp1.htm"))))

@@ -48,7 +48,7 @@ Public Class TaxonomyTests
         DRALETIX.intCompanyID = 1
         DRALETIX.strFY = "2025-2026"
         DRALETIX.strPreviousYear = "2024-2025"
-        DRALETIX.intNatureOfReport = 0
+        DRALETIX.intNatureOfReport = DRALETIX.enumNatureOfReport.Standalone
     End Sub
 
     ' Answers a window a click opens: a message box is noted and closed with its first button; a
@@ -113,9 +113,9 @@ Public Class TaxonomyTests
         End Try
         Assert.That(seen.Last(), Does.Contain("Created Successfully"))
         Assert.That(seen.Where(Function(s) s.Contains("Index was outside")), Iz.Empty)
-        Dim x = IO.File.ReadAllText(file)
-        StringAssert.Contains("contextRef=""I2026"" unitRef=""INR"">1234567</in-gaap:MoneyReceivedAgainstShareWarrants>", x)
-        StringAssert.Contains("contextRef=""I2025"" unitRef=""INR"">7654321</in-gaap:MoneyReceivedAgainstShareWarrants>", x)
+        Dim text = IO.File.ReadAllText(file)
+        StringAssert.Contains("contextRef=""I2026"" unitRef=""INR"">1234567</in-gaap:MoneyReceivedAgainstShareWarrants>", text)
+        StringAssert.Contains("contextRef=""I2025"" unitRef=""INR"">7654321</in-gaap:MoneyReceivedAgainstShareWarrants>", text)
     End Sub
 
     ' Tools > Find Schedule Name from Element shows the schedule of the element typed.

@@ -13,7 +13,6 @@ Partial Module DRALETIX
         Dim TableLabel As String
         Dim i, j As Integer
         Dim IndividualValidation As String
-        Dim strText As String
         Dim strElementName As String
         Dim NoofEquity As String
         Dim NoofPreference As String
@@ -417,7 +416,7 @@ Partial Module DRALETIX
                         StrSql = "Select NoOfEquityShare,NoOfPreferenceShare From DetailsOfClassesOfShareCapitalFY12 where CompanyID = @CompanyID and YearDetail = @YearDetail"
                         cmdNoOfEquityPrefer = New SqlCommand(StrSql, cnDraleTix)
                         cmdNoOfEquityPrefer.Parameters.AddWithValue("@CompanyID", intCompanyID)
-                        cmdNoOfEquityPrefer.Parameters.AddWithValue("@YearDetail", strYearDetail.ToString)
+                        cmdNoOfEquityPrefer.Parameters.AddWithValue("@YearDetail", strYearDetail)
                         rsNoOfEquityPrefer = cmdNoOfEquityPrefer.ExecuteReader
                         ' Only the first matching row is read. With no row, the two counts stay
                         ' blank.

@@ -73,10 +73,9 @@ Public Class FrmNotesDirectorRemuerationAndOtherInformatiion
         DRNotesDirectorsRemunerationAndOtherInformationupd("DisclosureOfKeyManagerialPersonnelsAndDirectorsAndRemunerationToKeyManagerialPersonnelsAndDirectorsExplanatoryTextBlock") = rtxtDisclosure.Rtf
         DRNotesDirectorsRemunerationAndOtherInformationupd("ReportType") = intNatureOfReport
         DTNotesDirectorsRemunerationAndOtherInformationupd.Rows.Add(DRNotesDirectorsRemunerationAndOtherInformationupd)
-        Dim CB6 As New SqlCommandBuilder
         ' The command builder must be attached to the adapter before Update. Without it the
         ' adapter has no insert command for the added row.
-        Dim CMD6 As SqlCommandBuilder = New SqlCommandBuilder(DAnotesdirectorsremunerationandotherinformation)
+        Dim cmdBuilder As SqlCommandBuilder = New SqlCommandBuilder(DAnotesdirectorsremunerationandotherinformation)
         Call DAnotesdirectorsremunerationandotherinformation.Update(DTNotesDirectorsRemunerationAndOtherInformationupd)
 
 
@@ -229,13 +228,13 @@ L1:
 
     Private Sub ClearSpread(ByRef Spread As SheetView) 'This will clear the Spreadsheet
         Dim intRow As Integer
-        Dim intChannel As Integer
+        Dim intCol As Integer
         With Spread
             ' Only rows up to the last non-empty row are blanked. The row count and cell formats
             ' stay as they are.
             For intRow = 0 To .NonEmptyRowCount - 1
-                For intChannel = 0 To .ColumnCount - 1
-                    .Cells(intRow, intChannel).Text = ""
+                For intCol = 0 To .ColumnCount - 1
+                    .Cells(intRow, intCol).Text = ""
                 Next
             Next
         End With

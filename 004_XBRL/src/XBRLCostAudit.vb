@@ -11,13 +11,13 @@ Partial Module XBRLCostAudit
         On Error GoTo L1
         Dim SaveAdapter As SqlDataAdapter
         Dim SaveDataSet As New DataSet
-        Dim AuditFeesDataTable As New DataTable
+        Dim SaveDataTable As New DataTable
         Dim row As DataRow
         Dim SaveTransaction As SqlTransaction = Nothing
 
         ' This stays False if any step fails, because the error handler exits without setting it.
         blnSaved = False
-        Dim RowCount As Integer = 0
+        Dim intRow As Integer = 0
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -42,14 +42,14 @@ Partial Module XBRLCostAudit
         ' column added below becomes an insert.
         SaveAdapter.Fill(SaveDataSet, TableNameToSave)
 
-        AuditFeesDataTable = SaveDataSet.Tables(TableNameToSave)
+        SaveDataTable = SaveDataSet.Tables(TableNameToSave)
 
         ' Only columns before the first all-blank column are saved. For example, with five
         ' non-empty columns and column 3 blank, columns intcol to 2 are stored.
         intSpreadColumnCount = CheckTotalNoOfColumnWithData(Spread)
 
         For col = intcol To intSpreadColumnCount - 1
-            row = AuditFeesDataTable.NewRow
+            row = SaveDataTable.NewRow
             row("CompanyID") = intCompanyID
             row("FY") = strFY
             row("ReportType") = intNatureOfReport
@@ -58,33 +58,33 @@ Partial Module XBRLCostAudit
             ' database field for that row.
             row("MemberName") = Spread.ColumnHeader.Columns.Item(col).Label.ToString
 
-            For RowCount = 0 To Spread.RowCount - 1
+            For intRow = 0 To Spread.RowCount - 1
                 ' Grey cells are not written, so their fields keep the table default.
-                If Not Spread.Cells(RowCount, col).BackColor = Color.FromArgb(224, 224, 224) Then
-                    If TypeOf Spread.Cells(RowCount, col).CellType Is CellType.RichTextCellType Then
+                If Not Spread.Cells(intRow, col).BackColor = Color.FromArgb(224, 224, 224) Then
+                    If TypeOf Spread.Cells(intRow, col).CellType Is CellType.RichTextCellType Then
                         ' A blank rich-text cell is stored as an empty string rather than its
                         ' Value.
-                        If Spread.Cells(RowCount, col).Text.Trim = "" Then
-                            row.Item(Spread.RowHeader.Rows(RowCount).Tag) = Spread.Cells(RowCount, col).Text.Trim
+                        If Spread.Cells(intRow, col).Text.Trim = "" Then
+                            row.Item(Spread.RowHeader.Rows(intRow).Tag) = Spread.Cells(intRow, col).Text.Trim
                         Else
-                            row.Item(Spread.RowHeader.Rows(RowCount).Tag) = Spread.Cells(RowCount, col).Value
+                            row.Item(Spread.RowHeader.Rows(intRow).Tag) = Spread.Cells(intRow, col).Value
                         End If
                     Else
-                        row.Item(Spread.RowHeader.Rows(RowCount).Tag) = Spread.Cells(RowCount, col).Text
+                        row.Item(Spread.RowHeader.Rows(intRow).Tag) = Spread.Cells(intRow, col).Text
                     End If
                 End If
             Next
-            AuditFeesDataTable.Rows.Add(row)
+            SaveDataTable.Rows.Add(row)
         Next
 
-        Dim c_s As New SqlCommandBuilder
+        Dim cmdBuilder As New SqlCommandBuilder
         ' The builder supplies the insert command that Update needs, so it must exist before
         ' Update runs.
-        c_s = New SqlCommandBuilder(SaveAdapter)
-        SaveAdapter.InsertCommand = c_s.GetInsertCommand()
+        cmdBuilder = New SqlCommandBuilder(SaveAdapter)
+        SaveAdapter.InsertCommand = cmdBuilder.GetInsertCommand()
         SaveAdapter.InsertCommand.Transaction = SaveTransaction
 
-        SaveAdapter.Update(AuditFeesDataTable)
+        SaveAdapter.Update(SaveDataTable)
         SaveTransaction.Commit()
 
         blnSaved = True
@@ -124,9 +124,9 @@ L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
     End Function
 
     ''' <summary>
-    ''' introw is the first spread column to fill. Each record, in ID order, fills the next column.
+    ''' intCol is the first spread column to fill. Each record, in ID order, fills the next column.
     ''' </summary>
-    Public Sub LoadVerticleSpreadSubTableDetail(ByRef Spread As SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal introw As Int32)
+    Public Sub LoadVerticleSpreadSubTableDetail(ByRef Spread As SheetView, ByVal FY As String, ByVal TableNameToSave As String, ByVal intCol As Int32)
         On Error GoTo L1
 
         Dim DataSetToLoadData As New DataSet
@@ -164,7 +164,7 @@ L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
             row = LoadDataTable.Rows(LoopRow)
             ' A new column is added when records outrun the sheet. It takes the width and label of
             ' the column before it, and its cells are then cleared.
-            If introw > Spread.ColumnCount - 1 Then
+            If intCol > Spread.ColumnCount - 1 Then
                 Spread.ColumnCount = Spread.ColumnCount + 1
                 Spread.CopyRange(0, 1, 0, Spread.ColumnCount - 1, Spread.RowCount, 1, False)
                 Spread.Columns(Spread.ColumnCount - 1).Width = Spread.Columns(Spread.ColumnCount - 2).Width
@@ -174,29 +174,29 @@ L1:     LogError(Err.Description, "SaveVerticalSpreadDetails")
                 Next
             End If
 
-            Dim strDefiantionToFind As String
+            Dim strColumnName As String
             ' Row 0 is never loaded, and grey or (192,192,255) cells are skipped. A DBNull value
             ' is shown as an empty string.
             For SpreadRow = 1 To Spread.RowCount - 1
-                If Not Spread.Cells(SpreadRow, introw).BackColor = Color.FromArgb(224, 224, 224) Then
-                    If Not Spread.Cells(SpreadRow, introw).BackColor = Color.FromArgb(192, 192, 255) Then
-                        strDefiantionToFind = Spread.RowHeader.Rows(SpreadRow).Tag.Trim
-                        If TypeOf Spread.Cells(SpreadRow, introw).CellType Is CellType.RichTextCellType Then
-                            Spread.Cells(SpreadRow, introw).Value = IIf(IsDBNull(row.Item(strDefiantionToFind)), "", row.Item(strDefiantionToFind))
+                If Not Spread.Cells(SpreadRow, intCol).BackColor = Color.FromArgb(224, 224, 224) Then
+                    If Not Spread.Cells(SpreadRow, intCol).BackColor = Color.FromArgb(192, 192, 255) Then
+                        strColumnName = Spread.RowHeader.Rows(SpreadRow).Tag.Trim
+                        If TypeOf Spread.Cells(SpreadRow, intCol).CellType Is CellType.RichTextCellType Then
+                            Spread.Cells(SpreadRow, intCol).Value = IIf(IsDBNull(row.Item(strColumnName)), "", row.Item(strColumnName))
                         Else
-                            Spread.Cells(SpreadRow, introw).Text = IIf(IsDBNull(row.Item(strDefiantionToFind)), "", row.Item(strDefiantionToFind))
+                            Spread.Cells(SpreadRow, intCol).Text = IIf(IsDBNull(row.Item(strColumnName)), "", row.Item(strColumnName))
                         End If
                     End If
                 End If
             Next
 
             LoopRow = LoopRow + 1
-            introw = introw + 1
+            intCol = intCol + 1
         End While
         blnLoadFromSave = True
 L0:     Exit Sub
 L1:
-        MessageBox.Show("Row- " & introw & " Col - " & SpreadRow)
+        MessageBox.Show("Row- " & intCol & " Col - " & SpreadRow)
         LogError(Err.Description, "LoadHorizontalSpreadDetails")
         Resume L0
     End Sub

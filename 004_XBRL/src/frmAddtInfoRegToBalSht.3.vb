@@ -60,7 +60,7 @@ Partial Public Class frmAddtInfoRegToBalSht
         If blnValidateData Then
             ' Before the validation list is rebuilt, this recolors the caption cell of the row
             ' last picked in it. That list keeps the target row index in column 4.
-            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, 0).BackColor = Color.FromArgb(192, 192, 255)
         End If
         frmValidation.Close()
         ValidateSheet(Me.sprAdditionalInfoRelBaSheet1_Sheet1)
@@ -124,7 +124,6 @@ Partial Public Class frmAddtInfoRegToBalSht
         Dim drShareHolding As DataRow
         Dim strMemb As String
         Dim strLineMemb As String
-        Dim blnNewRow As Boolean
         Dim intColumn As Integer
         For lngColumn = 1 To sprShareHolding_Sheet1.ColumnCount - 1
             ' Only unlocked cells are cleared, so captions and locked cells keep their content.
@@ -197,11 +196,9 @@ ErrorHandler:
     Private Sub btnSaveShareHolding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveShareHolding.Click
         ' On any error the description is logged and the method exits. blnSaved then stays False.
         On Error GoTo ErrorHandler
-        Dim lngRow As Integer
         Dim lngColumn As Integer
         Dim ds As New DataSet ' Dataset
         Dim cb As SqlCommandBuilder
-        Dim cb1 As SqlCommandBuilder
         Dim dt As New DataTable
         Dim dr As DataRow
         Dim daGalreRen As SqlDataAdapter
@@ -282,11 +279,10 @@ ErrorHandler:
             Next
             dt.Rows.Add(dr)
         Next
-        cb = New SqlCommandBuilder
         ' The builder bound to the adapter generates the insert command that Update uses for the
         ' added rows.
-        cb1 = New SqlCommandBuilder(daGalreRen)
-        daGalreRen.InsertCommand = cb1.GetInsertCommand()
+        cb = New SqlCommandBuilder(daGalreRen)
+        daGalreRen.InsertCommand = cb.GetInsertCommand()
         daGalreRen.InsertCommand.Transaction = trn
         daGalreRen.Update(dt)
         trn.Commit()

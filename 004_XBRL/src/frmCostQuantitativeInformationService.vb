@@ -32,8 +32,6 @@ Public Class frmCostQuantitativeInformationService
             Case 1
                 Select Case e.Column
                     Case 1, 2
-                        Dim ff As Boolean
-                        ff = grpProductOrActivityGroup.Visible
                 End Select
         End Select
 
@@ -62,14 +60,14 @@ L1:
 
         If MsgBox("Do you want to delete All Data saved in the form?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' The shared connection is reopened only when it is Closed or Broken.
-            If cnDRALETIX.State = ConnectionState.Closed Or cnDRALETIX.State = ConnectionState.Broken Then
-                cnDRALETIX = New SqlConnection(strRegConnectionString)
-                cnDRALETIX.Open()
+            If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
+                cnDraleTix = New SqlConnection(strRegConnectionString)
+                cnDraleTix.Open()
             End If
             ' The delete is keyed on strFY, whatever year cboFY currently shows.
             StrSql = "Delete From " & _
                     "[Cost - QuantitativeInformationofServiceDetails2015] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-            Dim cmdTP As New SqlCommand(StrSql, cnDRALETIX)
+            Dim cmdTP As New SqlCommand(StrSql, cnDraleTix)
             cmdTP.Parameters.AddWithValue("@CompanyID", intCompanyID)
             cmdTP.Parameters.AddWithValue("@FY", strFY)
             cmdTP.Parameters.AddWithValue("@ReportType", intNatureOfReport)
@@ -116,13 +114,13 @@ L1:
         Dim j As Integer
         Dim strData As String
         Dim BlankSpace As String = ""
-        Dim lntSearchRow As Integer
+        Dim intSearchedRowIndex As Integer
 
         cboFY.Items.Clear()
         cboFY.Items.Add(strFY)
         cboFY.Items.Add(strPreviousYear)
 
-        lntSearchRow = -1
+        intSearchedRowIndex = -1
 
         For i = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
             BlankSpace = ""
@@ -145,7 +143,7 @@ L1:
             'Change Color Of Searched Element to Yellow
             If strSearchedElement = strData.Trim() Then
                 sprProductOrActivityGroup_Sheet1.Cells(i, 0).BackColor = Color.Yellow
-                lntSearchRow = i
+                intSearchedRowIndex = i
             End If
             If dtTaxonomyCost.Select("ElementName='" & strData.Trim & "'").Length > 0 Then
                 ' Maroon marks monetary elements, matching the maroon legend box beside the
@@ -173,10 +171,10 @@ L1:
             lblFormName.Text = lblFormName.Text & " ( Consolidated )"
         End If
 
-        If lntSearchRow <> -1 Then
+        If intSearchedRowIndex <> -1 Then
             ' The cursor is placed on the first service column of the searched row, not on the
             ' label.
-            sprProductOrActivityGroup_Sheet1.SetActiveCell(lntSearchRow, 1)
+            sprProductOrActivityGroup_Sheet1.SetActiveCell(intSearchedRowIndex, 1)
         End If
 
         'Check This Form Is Opened or not
@@ -250,7 +248,6 @@ L1:
     End Sub
     Private Sub sprProductOrActivityGroup_Advance(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprProductOrActivityGroup.Advance
 
-        Dim i As Short
         Dim j As Short
 
         If e.AdvanceNext Then

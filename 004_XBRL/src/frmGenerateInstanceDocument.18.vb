@@ -21,7 +21,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim dsData As New DataSet, dtData As New DataTable
         Dim dtrFields As DataRow
         Dim dsDataParent As New DataSet, dtDataParent As New DataTable
-        Dim blnDumyContext As Boolean = False
+        Dim blnElementOpen As Boolean = False
         Dim strMemberFullName As String
         Dim strPrefixp As String
         Dim intR As Integer, intCol As Integer
@@ -122,11 +122,11 @@ Partial Public Class frmGenerateInstanceDocument
                     If strYearDetail = strPreviousYear And dtElementTaging.Select("ElementName ='TangibleAssets' And ContextRefence = 'I" + Microsoft.VisualBasic.Left(strFY, 4) + "-Tangible-" + dtData.Rows(intR).Item("MemberName").ToString + "-" + dtData.Rows(intR).Item("SubClassesOfTangibleAssetsAxis") + "-GrossCarryingAmountMember'").Length > 0 Then
                         blnValueChecked = True
                     ElseIf blnParentSummation = False And blnSummation = False Then
-                        Dim strColgs As String
-                        strColgs = "ClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("ClassesOfTangibleAssetsAxis").ToString & "' "
-                        strColgs = strColgs & " And MemberName ='" & dtData.Rows(intR)("MemberName").ToString & "' "
-                        strColgs = strColgs & " And SubClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("SubClassesOfTangibleAssetsAxis").ToString & "'"
-                        If dtDataParent.Select(strColgs).Length > 0 AndAlso (Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("NetCarrying-Opening")), 0, dtDataParent.Select(strColgs)(0)("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("NetCarrying-Closing")), 0, dtDataParent.Select(strColgs)(0)("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Opening")), 0, dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Closing")), 0, dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Opening")), 0, dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Closing")), 0, dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Closing"))) > 0) Then
+                        Dim strParentFilter As String
+                        strParentFilter = "ClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("ClassesOfTangibleAssetsAxis").ToString & "' "
+                        strParentFilter = strParentFilter & " And MemberName ='" & dtData.Rows(intR)("MemberName").ToString & "' "
+                        strParentFilter = strParentFilter & " And SubClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("SubClassesOfTangibleAssetsAxis").ToString & "'"
+                        If dtDataParent.Select(strParentFilter).Length > 0 AndAlso (Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("NetCarrying-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("NetCarrying-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Closing"))) > 0) Then
                             blnValueChecked = True
                         End If
                     End If
@@ -145,25 +145,25 @@ Partial Public Class frmGenerateInstanceDocument
                     ' tests below or is skipped.
                     If Not (blnAllMember = False And blnSummation = False And blnParentSummation = False And strYearDetail = strFY) OrElse Not (IIf(IsDBNull(dtData.Rows(intR).Item("GrossTangibleAssets-Opening")), "", dtData.Rows(intR).Item("GrossTangibleAssets-Opening")).ToString <> "" Or Val(IIf(IsDBNull(dtData.Rows(intR).Item("NetCarrying-Opening")), 0, dtData.Rows(intR).Item("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtData.Rows(intR).Item("NetCarrying-Closing")), 0, dtData.Rows(intR).Item("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtData.Rows(intR).Item("GrossTangibleAssets-Opening")), 0, dtData.Rows(intR).Item("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtData.Rows(intR).Item("GrossTangibleAssets-Closing")), 0, dtData.Rows(intR).Item("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtData.Rows(intR).Item("DeprTangibleAssets-Opening")), 0, dtData.Rows(intR).Item("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtData.Rows(intR).Item("DeprTangibleAssets-Closing")), 0, dtData.Rows(intR).Item("DeprTangibleAssets-Closing"))) > 0) Then
                         If blnSummation = True Then
-                            Dim strColgs As String
-                            strColgs = "ClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("ClassesOfTangibleAssetsAxis").ToString & "' "
-                            strColgs = strColgs & " And MemberName ='" & dtData.Rows(intR)("MemberName").ToString & "' "
-                            strColgs = strColgs & " And SubClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("SubClassesOfTangibleAssetsAxis").ToString & "'"
+                            Dim strParentFilter As String
+                            strParentFilter = "ClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("ClassesOfTangibleAssetsAxis").ToString & "' "
+                            strParentFilter = strParentFilter & " And MemberName ='" & dtData.Rows(intR)("MemberName").ToString & "' "
+                            strParentFilter = strParentFilter & " And SubClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("SubClassesOfTangibleAssetsAxis").ToString & "'"
                             ' Summation rows are kept when the FY-wide totals for the same class
                             ' and sub-class, summed over all year details, have a positive
                             ' balance. A year without figures is therefore still written when
                             ' another year detail has them.
-                            If dtDataParent.Select(strColgs).Length > 0 AndAlso (Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("NetCarrying-Opening")), 0, dtDataParent.Select(strColgs)(0)("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("NetCarrying-Closing")), 0, dtDataParent.Select(strColgs)(0)("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Opening")), 0, dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Closing")), 0, dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Opening")), 0, dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Closing")), 0, dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Closing"))) > 0) Then
+                            If dtDataParent.Select(strParentFilter).Length > 0 AndAlso (Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("NetCarrying-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("NetCarrying-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Closing"))) > 0) Then
                                 blnValueChecked = True
                             End If
                         End If
                         If blnValueChecked = False AndAlso blnParentSummation = True Then
-                            Dim strColgs As String
-                            strColgs = " MemberName ='" & dtData.Rows(intR)("MemberName").ToString & "' "
-                            strColgs = strColgs & " And SubClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("SubClassesOfTangibleAssetsAxis").ToString & "'"
+                            Dim strParentFilter As String
+                            strParentFilter = " MemberName ='" & dtData.Rows(intR)("MemberName").ToString & "' "
+                            strParentFilter = strParentFilter & " And SubClassesOfTangibleAssetsAxis ='" & dtData.Rows(intR)("SubClassesOfTangibleAssetsAxis").ToString & "'"
                             ' Parent-summation rows have no class column, so the match uses only
                             ' the constant member name and the sub-class.
-                            If dtDataParent.Select(strColgs).Length > 0 AndAlso (Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("NetCarrying-Opening")), 0, dtDataParent.Select(strColgs)(0)("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("NetCarrying-Closing")), 0, dtDataParent.Select(strColgs)(0)("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Opening")), 0, dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Closing")), 0, dtDataParent.Select(strColgs)(0)("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Opening")), 0, dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Closing")), 0, dtDataParent.Select(strColgs)(0)("DeprTangibleAssets-Closing"))) > 0) Then
+                            If dtDataParent.Select(strParentFilter).Length > 0 AndAlso (Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("NetCarrying-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("NetCarrying-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("NetCarrying-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("NetCarrying-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("GrossTangibleAssets-Closing"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Opening")), 0, dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Opening"))) > 0 Or Val(IIf(IsDBNull(dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Closing")), 0, dtDataParent.Select(strParentFilter)(0)("DeprTangibleAssets-Closing"))) > 0) Then
                                 blnValueChecked = True
                             End If
                         End If
@@ -568,7 +568,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' across schedules and stay unique in the document.
                         lnTAG += 1
                         textWriter.WriteStartElement(strPrefix & ":" & strElementP)
-                        blnDumyContext = True
+                        blnElementOpen = True
                         lblStatus2.Text = "Writing Taxonomy Element : " & strElementP
                         ' DoEvents lets the status label repaint during long runs.
                         Application.DoEvents()
@@ -806,7 +806,7 @@ Partial Public Class frmGenerateInstanceDocument
                         ' The element is closed before the fact is registered. The registered row
                         ' is what the duplicate check and the previous-year checks read.
                         textWriter.WriteEndElement()
-                        blnDumyContext = False
+                        blnElementOpen = False
                         dtrFields = dtElementTaging.NewRow
                         dtrFields("ElementName") = strElementP
                         dtrFields("TAGName") = "TAG" & lnTAG.ToString
@@ -827,7 +827,7 @@ L55:
 ' stay in the document.
 L56:
         MsgBox(Err.Description)
-        If blnDumyContext = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " & strTableName & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Information)

@@ -21,7 +21,7 @@ Partial Public Class frmGenerateInstanceDocument
         Dim dsTable As DataSet
         Dim adpTable As SqlDataAdapter
         Dim dr As DataRow
-        Dim bolRecordFound As Boolean
+        Dim blnElementOpen As Boolean
         Dim strAttribute As String
         Dim strColumnName As String
         Dim strTemp1 As String
@@ -32,7 +32,7 @@ Partial Public Class frmGenerateInstanceDocument
 
         dsTable = New DataSet
         dtTable = New DataTable
-        bolRecordFound = False
+        blnElementOpen = False
 
         ' A closed or broken shared connection is replaced and reopened before the query runs.
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then
@@ -195,7 +195,7 @@ Partial Public Class frmGenerateInstanceDocument
                                         End If
                                     End If
                                     textWriter.WriteStartElement(strPrefix & ":" & strColumnName)
-                                    bolRecordFound = True
+                                    blnElementOpen = True
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strColumnName
                                     ' This lets the status label repaint during a long write.
                                     Application.DoEvents()
@@ -271,7 +271,7 @@ Partial Public Class frmGenerateInstanceDocument
                                             End Select
                                             textWriter.WriteString(strAns)
                                         Case "nonnum:textBlockItemType", "nonnum:textblockitemtype"
-                                            Dim rtfTemp As New System.Windows.Forms.WebBrowser
+                                            Dim wbDisclosure As New System.Windows.Forms.WebBrowser
                                             Dim strCleanedHtml As String
 
                                             ' A value starting with "{\" is loaded as RTF. Any
@@ -293,33 +293,33 @@ Partial Public Class frmGenerateInstanceDocument
                                                 ' hidden browser loads. lnDisclosure gives each temp
                                                 ' file a distinct name.
                                                 If strCleanedHtml = "" Then
-                                                    Dim rtfString As New RTFtoHTML
-                                                    rtfString.rtf = rDisclosure.Rtf
-                                                    File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", rtfString.html)
-                                                    rtfTemp.Visible = False
-                                                    rtfTemp.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
+                                                    Dim objRTFtoHTML As New RTFtoHTML
+                                                    objRTFtoHTML.rtf = rDisclosure.Rtf
+                                                    File.WriteAllText(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm", objRTFtoHTML.html)
+                                                    wbDisclosure.Visible = False
+                                                    wbDisclosure.Navigate(Application.StartupPath & "\Temp\TPDisclosureCY" & DRALETIX.lnDisclosure.ToString & ".htm")
 
                                                     ' DocumentText can only be read once loading is
                                                     ' complete, so messages are pumped until then.
-                                                    While rtfTemp.ReadyState <> WebBrowserReadyState.Complete
+                                                    While wbDisclosure.ReadyState <> WebBrowserReadyState.Complete
                                                         Application.DoEvents()
                                                     End While
-                                                    textWriter.WriteString(rtfTemp.DocumentText)
+                                                    textWriter.WriteString(wbDisclosure.DocumentText)
                                                     DRALETIX.lnDisclosure = DRALETIX.lnDisclosure + 1
-                                                    rtfTemp.Stop()
-                                                    rtfTemp.Dispose()
+                                                    wbDisclosure.Stop()
+                                                    wbDisclosure.Dispose()
                                                 Else
                                                     strCleanedHtml = DRALETIX.CleanHtml(strCleanedHtml, chkIncludeBorder.Checked)
                                                     textWriter.WriteString(IIf(String.IsNullOrEmpty(strCleanedHtml), rDisclosure.Text, strCleanedHtml).ToString)
 
                                                 End If
                                             End If
-                                            rtfTemp.Dispose()
+                                            wbDisclosure.Dispose()
                                         Case Else
                                             textWriter.WriteString(DRALETIX.ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dtTable.Rows(intRowCount)(strAttribute)), "", dtTable.Rows(intRowCount)(strAttribute))).Trim))
                                     End Select
                                     textWriter.WriteEndElement()
-                                    bolRecordFound = False
+                                    blnElementOpen = False
                                     ' Each written fact is recorded with the same TAG id and
                                     ' context so it can be cross-referenced later. That id must
                                     ' stay equal to the id attribute written above.
@@ -346,7 +346,7 @@ L0:
         Exit Sub
 L1:
         MsgBox(Err.Description)
-        If bolRecordFound = True Then
+        If blnElementOpen = True Then
             textWriter.WriteEndElement()
         End If
         MsgBox("There is some problem in writing the " + strTableName + vbCrLf + "Error : " + Err.Description, MsgBoxStyle.Information)

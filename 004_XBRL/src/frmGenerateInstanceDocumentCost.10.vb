@@ -21,7 +21,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Dim da As System.Data.SqlClient.SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim blnStartBusinessTag As Boolean = False
+        Dim blnElementOpen As Boolean = False
         Dim drnewrowTagging As DataRow
         Dim strMemberName As String
         Dim strtaxonomyElement As String
@@ -30,15 +30,15 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Dim blnWriteElement As Boolean
         ' The shared connection is reopened from the registered connection string when it is
         ' closed or broken.
-        If cnDraletix.State = System.Data.ConnectionState.Closed Or cnDraletix.State = System.Data.ConnectionState.Broken Then
-            cnDraletix = New SqlConnection(strRegConnectionString)
-            cnDraletix.Open()
+        If cnDraleTix.State = System.Data.ConnectionState.Closed Or cnDraleTix.State = System.Data.ConnectionState.Broken Then
+            cnDraleTix = New SqlConnection(strRegConnectionString)
+            cnDraleTix.Open()
         End If
         ' The table name is bracket-quoted with any "]" doubled; the filters go in as parameters.
         ' Ordering by ID fixes the row order, and the row index (i + 1) is passed into each
         ' context.
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail Order by ID"
-        da = New SqlClient.SqlDataAdapter(StrSql, cnDraletix)
+        da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         ' A Nothing FY or year detail is sent as an empty string, which matches only rows stored
         ' with an empty value.
@@ -248,7 +248,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                         ' element and context. A repeat is dropped silently, so
                                         ' the first value written wins.
                                         textWriter.WriteStartElement(strElementPrefix & ":" & strColumnName)
-                                        blnStartBusinessTag = True
+                                        blnElementOpen = True
                                         textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString())
                                         ' Precision depends on the data type: percent 4, decimal
                                         ' and pure 3, per-share INF. Monetary, integer and share
@@ -375,7 +375,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
                                                 textWriter.WriteString(ReplaceSpecialCharacter(CStr(IIf(IsDBNull(dt.Rows(i).Item(strtaxonomyElement)), "", dt.Rows(i).Item(strtaxonomyElement))).Trim))
                                         End Select
                                         textWriter.WriteEndElement()
-                                        blnStartBusinessTag = False
+                                        blnElementOpen = False
                                         ' Recording the fact lets later calls skip the same
                                         ' element in the same context.
                                         drnewrowTagging = dtElementTaging.NewRow
@@ -399,7 +399,7 @@ PROC_EXIT:
 
 PROC_ERR:
         MsgBox(Err.Description)
-        If blnStartBusinessTag = True Then
+        If blnElementOpen = True Then
             'Close Business Tag
             textWriter.WriteEndElement()
         End If

@@ -22,9 +22,8 @@ Partial Public Class frmImportFromExcellNew
         Dim dt As New DataTable
 
         Dim dr As DataRow
-        Dim intRowCounter, intColCounter, intColNo As Integer
-        Dim strProductRowIndex, strRowMember, strHeader, strHeaderField, strFieldName As String
-        Dim intLastRowIndex As Integer
+        Dim intRowCounter, intColNo As Integer
+        Dim strRowMember, strHeader, strHeaderField, strFieldName As String
         Dim regularExpressionMatch As Regex = New Regex("\s") 'Patch for XBRL Space Elimination Requirement
 
         Dim regularExpressionMatch1 As Regex = New Regex(" ")
@@ -201,11 +200,10 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next intRowCounter
 
-        Dim XMlbuilder As New SqlCommandBuilder
         ' The builder attached to da generates the INSERT used by Update. All rows were added
         ' after an empty fill, so Update issues only inserts.
-        Dim Xmlda As New SqlCommandBuilder(da)
-        da.InsertCommand = Xmlda.GetInsertCommand()
+        Dim cmdBuilder As New SqlCommandBuilder(da)
+        da.InsertCommand = cmdBuilder.GetInsertCommand()
         da.InsertCommand.Transaction = tran
 
         da.Update(dt)
@@ -232,9 +230,8 @@ Partial Public Class frmImportFromExcellNew
         Dim dt As New DataTable
 
         Dim dr As DataRow
-        Dim intRowCounter, intColCounter, intColNo As Integer
-        Dim strProductRowIndex, strRowMember, strHeader, strHeaderField, strFieldName As String
-        Dim intLastRowIndex As Integer
+        Dim intRowCounter, intColNo As Integer
+        Dim strRowMember, strHeader, strHeaderField, strFieldName As String
         Dim regularExpressionMatch As Regex = New Regex("\s") 'Patch for XBRL Space Elimination Requirement
 
         Dim regularExpressionMatch1 As Regex = New Regex(" ")
@@ -351,9 +348,8 @@ Partial Public Class frmImportFromExcellNew
             dt.Rows.Add(dr)
         Next intRowCounter
 
-        Dim XMlbuilder As New SqlCommandBuilder
-        Dim Xmlda As New SqlCommandBuilder(da)
-        da.InsertCommand = Xmlda.GetInsertCommand()
+        Dim cmdBuilder As New SqlCommandBuilder(da)
+        da.InsertCommand = cmdBuilder.GetInsertCommand()
         da.InsertCommand.Transaction = tran
 
         da.Update(dt)
@@ -376,16 +372,16 @@ Partial Public Class frmImportFromExcellNew
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdXML As New SqlCommand
+        Dim cmdDelete As New SqlCommand
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
         Try
-        cmdXML = New SqlCommand(StrSql, cnDraleTix, tran)
-        cmdXML.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
-        cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdXML.ExecuteNonQuery()
+        cmdDelete = New SqlCommand(StrSql, cnDraleTix, tran)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -432,8 +428,7 @@ Partial Public Class frmImportFromExcellNew
 
             dt.Rows.Add(dr)
         Next
-        Dim bindXML As New SqlCommandBuilder
-        Dim daXML As New SqlCommandBuilder(da)
+        Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
         Catch
@@ -451,16 +446,16 @@ Partial Public Class frmImportFromExcellNew
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdXML As New SqlCommand
+        Dim cmdDelete As New SqlCommand
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
         Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
         Try
-        cmdXML = New SqlCommand(StrSql, cnDraleTix, tran)
-        cmdXML.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
-        cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdXML.ExecuteNonQuery()
+        cmdDelete = New SqlCommand(StrSql, cnDraleTix, tran)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -501,8 +496,7 @@ Partial Public Class frmImportFromExcellNew
 
             dt.Rows.Add(dr)
         Next
-        Dim bindXML As New SqlCommandBuilder
-        Dim daXML As New SqlCommandBuilder(da)
+        Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
         tran.Commit()
         Catch
@@ -520,14 +514,14 @@ Partial Public Class frmImportFromExcellNew
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim cmdXML As New SqlCommand
+        Dim cmdDelete As New SqlCommand
 
         Label2.Text = "Importing Data " & strTableName & ".........."
         StrSql = "Delete From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        cmdXML = New SqlCommand(StrSql, cnDraleTix)
-        cmdXML.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
-        cmdXML.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdXML.ExecuteNonQuery()
+        cmdDelete = New SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strFY, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         da = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -574,8 +568,7 @@ Partial Public Class frmImportFromExcellNew
             End If
             dt.Rows.Add(dr)
         Next
-        Dim bindXML As New SqlCommandBuilder
-        Dim daXML As New SqlCommandBuilder(da)
+        Dim cmdBuilder As New SqlCommandBuilder(da)
         da.Update(dt)
 
     End Sub

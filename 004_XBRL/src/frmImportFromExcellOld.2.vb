@@ -20,7 +20,7 @@ Partial Public Class frmImportFromExcellOld
         Dim i As Short
         For i = 0 To sprSchedule_Sheet1.NonEmptyRowCount - 1
             ' Only rows up to the last non-empty one are ticked or cleared in column 0.
-            sprSchedule_Sheet1.Cells(i, 0).Value = IIf(chkSelectAll.Checked = True, True, False)
+            sprSchedule_Sheet1.Cells(i, 0).Value = chkSelectAll.Checked
         Next
         ' This is set on both tick and untick.
         blnApplicableSchedule = True
@@ -116,7 +116,6 @@ L1:
             End If
         Next
 L4:
-        Dim cmdTable As New SqlCommandBuilder
         ' Built from the adapter, this supplies the insert and update commands that Update needs.
         ' Its update command needs a primary key or unique column in the selected table.
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
@@ -197,7 +196,6 @@ L5:
 
         Next
 L0:
-        Dim cmdTable As New SqlCommandBuilder
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
 
         sdaTable.InsertCommand = cmdTable1.GetInsertCommand()
@@ -317,7 +315,6 @@ L1:
 L25:
         dtbTable.Rows.Add(dtrTable)
 
-        Dim cmdTable As New SqlCommandBuilder
         Dim cmdTable1 As New SqlCommandBuilder(sdaTable)
 
         sdaTable.InsertCommand = cmdTable1.GetInsertCommand()

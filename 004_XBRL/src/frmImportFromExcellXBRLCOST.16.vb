@@ -108,7 +108,6 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                 ' Row 24 of this sheet is always skipped.
                 If Sheet.Name = "DisclOfSecondaryReportableSeg" And i = 24 Then
-                    Dim intUnlockedColumns As Int16 = CShort(i)
                     blnCheckLocked = True
                 End If
 
@@ -341,7 +340,6 @@ Err_Handler:
                 End If
 
                 If Sheet.Name = "DisclOfSecondaryReportableSeg" And i = 24 Then
-                    Dim intUnlockedColumns As Int16 = CShort(i)
                     blnCheckLocked = True
                 End If
 
@@ -353,7 +351,6 @@ Err_Handler:
                 ' SubClassesOfTangibleAssetsAxis, stripped to letters, digits and carets. The
                 ' other table columns still start at ordinal 5.
                 If Sheet.Name = "DisclOfAdinalInfoTangibleAsset" Then
-                    Dim dd As New Regex(" ")
 
                     strClassesOfTangibleAssetsAxis = TRIM(CType(Sheet.Cells.Item(i, 1), Microsoft.Office.Interop.Excel.Range).Text.ToString())
                     strMember = TRIM(CType(Sheet.Cells.Item(i, 2), Microsoft.Office.Interop.Excel.Range).Text.ToString())

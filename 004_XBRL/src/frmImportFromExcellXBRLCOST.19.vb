@@ -24,11 +24,11 @@ Partial Public Class frmImportFromExcellXBRLCOST
         ' Removing this year's rows first means a re-import replaces them instead of adding
         ' duplicates.
         StrSql = "Delete From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And YearDetail = @YearDetail And FY = @FY And ReportType = " & intNatureOfReport.ToString
-        Dim cmdtemp = New SqlCommand(StrSql, cnDraleTix)
-        cmdtemp.Transaction = trn
-        cmdtemp.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
-        cmdtemp.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
-        cmdtemp.ExecuteNonQuery()
+        Dim cmdDelete = New SqlCommand(StrSql, cnDraleTix)
+        cmdDelete.Transaction = trn
+        cmdDelete.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, String.Empty))
+        cmdDelete.Parameters.AddWithValue("@FY", If(strFY, String.Empty))
+        cmdDelete.ExecuteNonQuery()
 
         StrSql = "Select * From [" & strTableName.Replace("]", "]]") & "] Where CompanyID =" & intCompanyID.ToString & " And FY = @FY And ReportType = " & intNatureOfReport.ToString & " And YearDetail = @YearDetail"
         dAdpt = New SqlDataAdapter(StrSql, cnDraleTix)
@@ -51,8 +51,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
             intLastRowIndex = Sheet.UsedRange.Row + Sheet.UsedRange.Rows.Count - 1
         End If
 
-        Dim intLastColIndex As Integer = intLastCol
-        For lngCol = intColumnIndex To intLastColIndex
+        For lngCol = intColumnIndex To intLastCol
             drw = dtData.NewRow
             drw.Item("CompanyID") = intCompanyID
             drw.Item("FY") = strFY
@@ -88,7 +87,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
 
                 If UCase(Strings.Right(StrColumnFieldName, 4)) = "AXIS" Then blnIsAxis = True
                 ' On this sheet, row 127 counts as an axis only when its cells B to D are locked.
-                If CBool(Sheet.Name = "AbgdCostStntOfPrdctOrActvtyGrp" And lngRow = 127) = True Then blnIsAxis = Sheet.Range("B" & lngRow, "D" & lngRow).Locked
+                If Sheet.Name = "AbgdCostStntOfPrdctOrActvtyGrp" And lngRow = 127 Then blnIsAxis = Sheet.Range("B" & lngRow, "D" & lngRow).Locked
 
                 ' Rows ending in ABSTRACT or flagged as an axis take no column and do not advance
                 ' the index.

@@ -29,7 +29,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
         Dim i As Int16
         ' Only rows up to NonEmptyRowCount are changed; column 0 holds the selection checkbox.
         For i = 0 To sprSchedule_Sheet1.NonEmptyRowCount - 1
-            sprSchedule_Sheet1.Cells(i, 0).Value = IIf(chkSelectAll.Checked = True, True, False)
+            sprSchedule_Sheet1.Cells(i, 0).Value = chkSelectAll.Checked
         Next i
         ' Set whether the box was checked or cleared.
         blnApplicableSchedule = True
@@ -143,7 +143,7 @@ ErrP:
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim strLabel As String, ExcelRowNo As Integer, strValue As String
+        Dim strLabel As String, ExcelRowNo As Integer
 
         If cnDraleTix.State = ConnectionState.Closed Or cnDraleTix.State = ConnectionState.Broken Then
             cnDraleTix = New SqlConnection(strRegConnectionString)
@@ -216,7 +216,6 @@ ErrP:
     End Sub
     Private Sub ImportDocumentInfo(ByVal strTableName As String, ByVal intIndex As Int16)
         On Error GoTo ErrP
-        Dim strDate As String
         Dim cmSave As SqlCommandBuilder
         Dim ds As New DataSet
         Dim dt As New DataTable

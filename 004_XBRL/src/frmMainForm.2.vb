@@ -293,9 +293,8 @@ ErrLabel:
         Try
             Dim apiResponse As String = ""
             Using client As New System.Net.WebClient
-                ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting applies to the whole
-                ' process, not only to this client.
-                System.Net.ServicePointManager.SecurityProtocol = 3072
+                ' TLS 1.2. The setting applies to the whole process, not only to this client.
+                System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Using reader As New StreamReader(client.OpenRead("https://updates.example/api/productversion?productname=GalreRen%20XBRL%20Commercial%20and%20Industrial%20MCA%20filing%20(F.Y.2025-2026)&type=Update"))
                     apiResponse = reader.ReadToEnd()
                 End Using
@@ -317,10 +316,10 @@ ErrLabel:
                 ' becomes "7".
                 Revision = CStr(Val(ProductVerion(2)))
                 DRALETIX.strRevision = Revision
-                strOnlineVersion = (Major & "." & Minor & "." & "0" & "." & Revision).ToString
+                strOnlineVersion = Major & "." & Minor & "." & "0" & "." & Revision
                 Dim strVersion() As String = Application.ProductVersion.Split(".")
                 If Val(DRALETIX.strMajor) > Val(strVersion(0)) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) > Val(strVersion(1))) Or (Val(DRALETIX.strMajor) = Val(strVersion(0)) And Val(DRALETIX.strMinor) = Val(strVersion(1)) And Val(DRALETIX.strRevision) > Val(strVersion(3))) Then
-                    DRALETIX.strRevision = (DRALETIX.strMajor & "." & DRALETIX.strMinor & "." & "0" & "." & DRALETIX.strRevision).ToString()
+                    DRALETIX.strRevision = DRALETIX.strMajor & "." & DRALETIX.strMinor & "." & "0" & "." & DRALETIX.strRevision
                     clsAutoUpdate.CheckUpdateXBRL(DRALETIX.strRevision)
                 End If
                 If Not String.IsNullOrEmpty(objProductDetails.UpdateDetails) Then

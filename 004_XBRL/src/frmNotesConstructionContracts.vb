@@ -46,15 +46,15 @@ Err_Handler:
         Dim i As Integer
         Dim K As Integer
         Dim lbl As String
-        Dim strDispName As String = ""
+        Dim strIndentation As String = ""
         ' Column 0 holds the raw element name with leading spaces for indentation. The spaces are
         ' counted so the display label keeps the same indent.
         For i = 0 To sprConstruction_Sheet1.NonEmptyRowCount - 1
-            strDispName = ""
+            strIndentation = ""
             lbl = sprConstruction_Sheet1.Cells(i, 0).Text
             For K = 0 To lbl.Length - 1
                 If lbl.Substring(K, 1) = " " Then
-                    strDispName = strDispName & " "
+                    strIndentation = strIndentation & " "
                 Else
                     Exit For
                 End If
@@ -65,7 +65,7 @@ Err_Handler:
             If strSearchedElement = lbl.Trim Then
                 sprConstruction_Sheet1.Cells(i, 0).BackColor = Color.Yellow
             End If
-            sprConstruction_Sheet1.Cells(i, 0).Text = GetLabel(lbl.Trim, strDispName, False)
+            sprConstruction_Sheet1.Cells(i, 0).Text = GetLabel(lbl.Trim, strIndentation, False)
             ' An element listed in dtMandatory gets a suffix and blue text. Because Text now
             ' differs from the element name, lookups must use Tag.
             If dtMandatory.Select("ElementName ='" & lbl.Trim & "'").Length > 0 Then
@@ -113,11 +113,11 @@ Err_Handler:
             End If
             ' Only rows for the current company, financial year and report type are removed.
             StrSql = "Delete From [NotesConstructionContractsFY12] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
-            Dim cmdCompanyInfo As New SqlClient.SqlCommand(StrSql, cnDraleTix)
-            cmdCompanyInfo.Parameters.AddWithValue("@CompanyID", intCompanyID)
-            cmdCompanyInfo.Parameters.AddWithValue("@FY", strFY)
-            cmdCompanyInfo.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-            cmdCompanyInfo.ExecuteNonQuery()
+            Dim cmdDelete As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+            cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
+            cmdDelete.Parameters.AddWithValue("@FY", strFY)
+            cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+            cmdDelete.ExecuteNonQuery()
             ' The range starts at column 1 and spans ColumnCount - 1 columns, so element names
             ' stay. For 9 rows and 3 columns, this clears 9 x 2 value cells.
             sprConstruction_Sheet1.ClearRange(0, 1, sprConstruction_Sheet1.NonEmptyRowCount, sprConstruction_Sheet1.ColumnCount - 1, True)

@@ -295,7 +295,6 @@ L1:
                 txt = sprStatemetofChangesInReserves_Sheet1.Cells(e.Row, 1).Note
 
 
-                Dim objAlphaPattern As New System.Text.RegularExpressions.Regex(" ")
                 ' The pattern keeps only digits, minus signs, points and '^' from the note. The note has
                 ' no other digits or points, so only the amount appended after its colon survives. A note
                 ' ending ":-1500" becomes "-1500", then "-1500.00".
@@ -317,7 +316,6 @@ L1:
 
 
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
-        Dim cmd As New SqlCommand
         Dim Ds As New DataSet
         Dim Dt As New DataTable
         Dim j As Integer
@@ -342,12 +340,12 @@ L1:
         ' Otherwise the validation list is closed above and not shown again.
         If DiscloserFY = strFY Then
             StrSql = "Select [Reserves-Closing],MemberName  From [Notes ResurveAndSurplus - ChangesInReserveFY12] Where FY = @FY And CompanyID = @CompanyID And YearDetail = @YearDetail And ReportType = @ReportType"
-            Dim com2 As SqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
-            com2.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-            com2.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
-            com2.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
-            com2.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
-            com2.Fill(Ds, "ChangesInReserveFY12")
+            Dim daChangesInReserve As SqlDataAdapter = New SqlDataAdapter(StrSql, cnDraleTix)
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@YearDetail", If(strPreviousYear, ""))
+            daChangesInReserve.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
+            daChangesInReserve.Fill(Ds, "ChangesInReserveFY12")
             Dt = Ds.Tables("ChangesInReserveFY12")
 
 
@@ -356,7 +354,6 @@ L1:
                 ' read at each index, so no more rows than the query returned are compared.
                 For i = 0 To Math.Min(26, Dt.Rows.Count - 1)
 
-                    Dim objAlphaPattern As New System.Text.RegularExpressions.Regex(" ")
                     CYText = Trim(sprStatemetofChangesInReserves_Sheet1.Cells(i, 0).Text)
                     ' Spaces and punctuation other than '^' are removed so the label can be
                     ' compared with the stored MemberName.

@@ -42,16 +42,16 @@ Partial Public Class frmNotesReservesAndSurplus
                     sprStatemetofChangesInReserves.Height = grpDetailsOfChangesinReserves.Height - 100
 
 
-                    Dim nRow, nCol, nL As Integer
+                    Dim nRow, nL As Integer
                     Dim strActLabel As String
 
-                    Dim strIdent As String = ""
+                    Dim strIndentation As String = ""
                     For nRow = 0 To sprTemp.ActiveSheet.NonEmptyRowCount - 1
 
                         ' An empty Tag marks a label not yet converted. Storing the raw label in
                         ' Tag below makes later openings skip rows already done.
                         If sprTemp.ActiveSheet.Cells(nRow, 0).Tag = "" Then
-                            strIdent = ""
+                            strIndentation = ""
                             strActLabel = sprTemp.ActiveSheet.Cells(nRow, 0).Text
 
                             ' The scan starts at index 1, so the first character is never counted.
@@ -61,14 +61,14 @@ Partial Public Class frmNotesReservesAndSurplus
                                 If strActLabel.Substring(nL, 1) <> " " Then
                                     Exit For
                                 Else
-                                    strIdent = strIdent + " "
+                                    strIndentation = strIndentation + " "
                                 End If
                             Next
 
                             sprTemp.ActiveSheet.Cells(nRow, 0).Tag = strActLabel
                             ' The trimmed label is looked up and shown with the rebuilt indent,
                             ' while Tag keeps the original text.
-                            sprTemp.ActiveSheet.Cells(nRow, 0).Text = GetLabel(strActLabel.Trim, strIdent, False)
+                            sprTemp.ActiveSheet.Cells(nRow, 0).Text = GetLabel(strActLabel.Trim, strIndentation, False)
                         End If
 
                     Next
@@ -130,19 +130,19 @@ Partial Public Class frmNotesReservesAndSurplus
 
     Private Sub sprReservesAndSurplus_EnterCell(sender As Object, e As FarPoint.Win.Spread.EnterCellEventArgs) Handles sprReservesAndSurplus.EnterCell
         Dim nCol As Integer
-        Dim s As String
+        Dim strElementName As String
         ' Row -1 is the header area, which has no element tag.
         If e.Row = -1 Then
             Exit Sub
         End If
         nCol = sprReservesAndSurplus_Sheet1.ActiveColumnIndex
-        s = ""
-        s = sprReservesAndSurplus_Sheet1.Cells(e.Row, 0).Tag.Trim()
+        strElementName = ""
+        strElementName = sprReservesAndSurplus_Sheet1.Cells(e.Row, 0).Tag.Trim()
 
         ' With an empty tag the rule and definition boxes keep the previous element's text.
-        If s <> "" Then
-            txtRule.Text = LoadRule(s, False, "ReservesAndSurplus")
-            txtDefination.Text = DRALETIX.LoadLabelDefination(s, False)
+        If strElementName <> "" Then
+            txtRule.Text = LoadRule(strElementName, False, "ReservesAndSurplus")
+            txtDefination.Text = DRALETIX.LoadLabelDefination(strElementName, False)
         End If
         ' The note box is emptied on every cell entry and refilled only for PeachPuff cells in
         ' columns 1 and 2.

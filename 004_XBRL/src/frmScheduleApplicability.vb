@@ -21,9 +21,9 @@ Public Class frmScheduleApplicability
         ' deleted first, then one row per grid row is inserted.
         oTran = cnDraleTix.BeginTransaction()
         StrSql = "Delete From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString
-        Dim oCmdDeleteAuditReportDetail As New SqlClient.SqlCommand(StrSql, cnDraleTix, oTran)
-        oCmdDeleteAuditReportDetail.Parameters.AddWithValue("@FY", If(strFY, ""))
-        oCmdDeleteAuditReportDetail.ExecuteNonQuery()
+        Dim oCmdDeleteScheduleApplicability As New SqlClient.SqlCommand(StrSql, cnDraleTix, oTran)
+        oCmdDeleteScheduleApplicability.Parameters.AddWithValue("@FY", If(strFY, ""))
+        oCmdDeleteScheduleApplicability.ExecuteNonQuery()
         ' This runs after the delete only to get an empty table with the real column schema, which
         ' NewRow and the command builder need.
         StrSql = "Select * From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString
@@ -73,9 +73,9 @@ ErrorHandler:
             cnDraleTix.Open()
         End If
         StrSql = "Select * From [Applicability Of Schedule] Where CompanyID =" & intCompanyID.ToString & " And FY =@FY And ReportType = " & intNatureOfReport.ToString & " Order by ID"
-        Dim oDAApplibility As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
-        oDAApplibility.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
-        oDAApplibility.Fill(oDSSchedule, "Applicability Of Schedule")
+        Dim oDASchedule As New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        oDASchedule.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
+        oDASchedule.Fill(oDSSchedule, "Applicability Of Schedule")
         oDTSchedule = oDSSchedule.Tables("Applicability Of Schedule")
         ' With nothing saved, the designer defaults in column 1 stay as they are.
         If oDTSchedule.Rows.Count <= 0 Then Exit Sub

@@ -194,7 +194,7 @@ ErrHand:
         cmd.Parameters.AddWithValue("@YearDetail", lblFY.Text)
         cmd.ExecuteNonQuery()
 
-        Dim m, j, k As Integer
+        Dim j As Integer
 
         ' This select runs right after the delete, so it returns an empty table. It is filled to
         ' get the column layout that the command builder needs to write the inserts.
@@ -280,7 +280,6 @@ ErrHand:
         Next
 
         'add any records to the data adapter
-        Dim cmdb As New SqlClient.SqlCommandBuilder
 
         ' The builder creates the insert command for Update. Every row in the table is new, so
         ' Update only inserts.
@@ -417,7 +416,6 @@ ErrHand:
         If sprShareDetails_Sheet1.Cells(51, e.Column).BackColor = Color.Red And e.Row = 51 Then
             Dim str As String
             str = sprShareDetails_Sheet1.Cells(51, e.Column).Note
-            Dim str1 As New Regex(" ")
             str = Regex.Replace(str, "[^0-9^.-]|\.(?![0-9])", "")
             If Not str.Contains(".") Then str = str & ".00"
             sprShareDetails_Sheet1.Cells(51, e.Column).Text = str
@@ -431,7 +429,6 @@ ErrHand:
         If sprShareDetails_Sheet1.Cells(27, e.Column).BackColor = Color.Red And e.Row = 27 Then
             Dim str As String
             str = sprShareDetails_Sheet1.Cells(27, e.Column).Note
-            Dim str1 As New Regex(" ")
             str = Regex.Replace(str, "[^0-9^.-]|\.(?![0-9])", "")
             If Not str.Contains(".") Then str = str & ".00"
             sprShareDetails_Sheet1.Cells(27, e.Column).Text = str

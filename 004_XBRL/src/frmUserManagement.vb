@@ -19,9 +19,6 @@ Public Class frmUserManagement
     End Sub
 
     Private Sub frmUserManagement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim sqlDatAdap As New SqlDataAdapter()
-        Dim datSet As New DataSet()
-        Dim datTable As New DataTable()
         I = 0
         StrSql = "Select Distinct UserID,Password From [Login Details] Where UserID Is Not Null And UserID <> '' Order By UserID"
         sqlCmdTPForms = New SqlClient.SqlCommand(StrSql, cnDraleTix)
@@ -38,7 +35,7 @@ Public Class frmUserManagement
             End While
         End If
         sqlReaderDRALETIX.Close()
-        UserTab.BackColor = Color.FromArgb(CType(CType(218, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(254, Byte), Integer))
+        UserTab.BackColor = Color.FromArgb(218, 245, 254)
     End Sub
 
     Private Sub btnSaveUserInfo_Click(sender As Object, e As EventArgs) Handles btnSaveUserInfo.Click

@@ -220,10 +220,8 @@ namespace FarPoint.Win.Spread
                 g.SetClip(Rectangle.FromLTRB(colsBand.Start, inner.Top, inner.Right, inner.Top + headerH));
                 var hcover = SpanCover(s.HeaderData, s.HeaderRowAxis.Count, s.ColumnCount);
                 var hp = new HashSet<long>();
-                int y = inner.Top;
                 for (int hr = 0; hr < s.HeaderRowAxis.Count; hr++)
                 {
-                    int hh = (int)s.HeaderRowAxis.SizeOf(hr);
                     for (int ci = 0; ci < colsBand.Index.Count; ci++)
                     {
                         int r = hr, c = colsBand.Index[ci];
@@ -239,7 +237,6 @@ namespace FarPoint.Win.Spread
                         bool sel = s.ActiveColumnIndex >= c && s.ActiveColumnIndex < c + (d?.ColumnSpan ?? 1);
                         PaintHeader(g, new Rectangle(x, yy, w, h), s.HeaderText(r, c), d, hdrBack, sel && Focused);
                     }
-                    y += hh;
                 }
             }
 
@@ -333,12 +330,12 @@ namespace FarPoint.Win.Spread
 
             if (type is ButtonCellType bt)
             {
-                var br2 = Rectangle.Inflate(rc, -1, -1);
-                using (var b = new SolidBrush(bt.ButtonColor.IsEmpty ? SystemColors.Control : bt.ButtonColor)) g.FillRectangle(b, br2);
-                ControlPaint.DrawBorder3D(g, br2, Border3DStyle.Raised);
+                var buttonRect = Rectangle.Inflate(rc, -1, -1);
+                using (var b = new SolidBrush(bt.ButtonColor.IsEmpty ? SystemColors.Control : bt.ButtonColor)) g.FillRectangle(b, buttonRect);
+                ControlPaint.DrawBorder3D(g, buttonRect, Border3DStyle.Raised);
                 using (var sf = Format(CellHorizontalAlignment.Center, CellVerticalAlignment.Center, false))
                 using (var b = new SolidBrush(bt.TextColor.IsEmpty ? SystemColors.ControlText : bt.TextColor))
-                    g.DrawString(bt.Text ?? "", font, b, br2, sf);
+                    g.DrawString(bt.Text ?? "", font, b, buttonRect, sf);
             }
             else if (type is CheckBoxCellType)
             {
