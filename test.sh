@@ -7,7 +7,7 @@ ROOT=$PWD
 RUN=$ROOT/run
 export MONO_IOMAP=all SQL_PORT=${SQL_PORT:-14330} LICENCE_PORT=${LICENCE_PORT:-18080}
 SQL_PORT_001=${SQL_PORT_001:-14340}
-rm -rf "$RUN"; mkdir -p "$RUN/sql" "$RUN/sql001"
+rm -rf "$RUN"; mkdir -p "$RUN/sql" "$RUN/sql001" "$RUN/home"
 
 PROJECTS=(
   stubs/SqlServer/SqlServer.csproj
@@ -39,7 +39,7 @@ for port in "$SQL_PORT" "$SQL_PORT_001" "$LICENCE_PORT"; do
 done
 
 NUNIT=$(ls ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe)
-passed=0; failed=0
+passed=0; failed=0; fails=""
 TESTS=(
   001_XBRLDatabseUpdate/Tests/bin/Release/net48/XBRLDatabseUpdate.Tests.dll
   002_PrideTor/Tests/bin/Release/net48/PrideTor.Tests.dll
@@ -50,7 +50,8 @@ for dll in "${TESTS[@]}"; do
   echo "== test $dll"
   port=$SQL_PORT; case $dll in 001_*) port=$SQL_PORT_001;; esac
   for try in 1 2; do  # a run that ends without its summary (the runner itself died) is run once more
-    out=$(cd "$(dirname "$dll")" && SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before --timeout=300000 2>&1)
+    # a home of their own: Mono's file dialog hangs on a last folder, remembered in ~/.mono, that is gone
+    out=$(cd "$(dirname "$dll")" && HOME=$RUN/home SQL_PORT=$port timeout 1200 mono "$NUNIT" "$(basename "$dll")" --noresult --labels=Before --timeout=300000 2>&1)
     echo "$out" | grep -q 'Test Count:' && break
   done
   echo "$out" > "$RUN/$(basename "$dll" .dll).log"
@@ -59,6 +60,9 @@ for dll in "${TESTS[@]}"; do
   if [ -z "$line" ]; then echo "$out" | tail -n 20; failed=$((failed+1)); continue; fi
   p=$(echo "$line" | sed -E 's/.*Passed: ([0-9]+).*/\1/'); f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
   passed=$((passed+p)); failed=$((failed+f))
+  fails+=$(echo "$out" | grep -A1 -E '^[0-9]+\) ' | grep -v '^--$' | sed "s|^|$(basename "$dll" .dll) |")$'\n'
 done
+# each failed test again with its first line of message, in the order they ran, where the end of the output shows them
+echo "$fails" | grep -v '^$' || true
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]
