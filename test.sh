@@ -39,7 +39,7 @@ for port in "$SQL_PORT" "$SQL_PORT_001" "$LICENCE_PORT"; do
 done
 
 NUNIT=$(ls ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe)
-passed=0; failed=0; fails=""
+passed=0; failed=0
 TESTS=(
   001_XBRLDatabseUpdate/Tests/bin/Release/net48/XBRLDatabseUpdate.Tests.dll
   002_PrideTor/Tests/bin/Release/net48/PrideTor.Tests.dll
@@ -60,9 +60,8 @@ for dll in "${TESTS[@]}"; do
   if [ -z "$line" ]; then echo "$out" | tail -n 20; failed=$((failed+1)); continue; fi
   p=$(echo "$line" | sed -E 's/.*Passed: ([0-9]+).*/\1/'); f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
   passed=$((passed+p)); failed=$((failed+f))
-  fails+=$(echo "$out" | grep -A1 -E '^[0-9]+\) ' | grep -v '^--$' | sed "s|^|$(basename "$dll" .dll) |")$'\n'
 done
-# each failed test again with its first line of message, in the order they ran, where the end of the output shows them
-echo "$fails" | grep -v '^$' || true
+# each failed test again with its first line of message, from the logs saved above, where the end of the output shows them
+(cd "$RUN" && grep -A1 -E '^[0-9]+\) ' *.Tests.log | grep -v '^--$')
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]
