@@ -191,6 +191,24 @@ Public Class SessionJobTests
         l.Close()
     End Sub
 
+    ' Tools > Update XBRL Validation utility, Yes, with no way to the MCA site: the failed download
+    ' shows its error and the update stops. Should it wait for the zip instead, a guard puts an
+    ' empty one in its place after 10 s, so the test fails instead of hanging.
+    <Test>
+    Public Sub UpdateXBRLUtilityStopsWhenTheDownloadFails()
+        Dim zip = Windows.Forms.Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip"
+        Using guard As New Threading.Timer(Sub(state) File.WriteAllBytes(zip, {}), Nothing, 10000, Threading.Timeout.Infinite)
+            Try
+                Dim seen = TestSupport.AnswerDialogs(Sub() Main.UpdateXBRLUtility.PerformClick(), "Yes")
+                Assert.That(seen.Last(), Does.StartWith("Error occurred"))
+            Finally
+                guard.Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
+                File.Delete(zip)
+            End Try
+        End Using
+        Assert.That(Main.Cursor, Iz.EqualTo(Cursors.Default))
+    End Sub
+
     ' Tools > User Management as ADMIN: a user typed into the grid and saved can log in, is no
     ' administrator and is refused User Management.
     <Test>

@@ -98,6 +98,7 @@ Partial Public Class frmMainForm
 
     Private Sub UpdateXBRLUtility_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateXBRLUtility.Click
         Dim result As DialogResult
+        Dim downloaded As Boolean
 
         result = MessageBox.Show("Do You want to update XBRL validation utility", "GalreRen XBRL", MessageBoxButtons.YesNo)
         If result = DialogResult.Yes Then
@@ -135,9 +136,15 @@ Partial Public Class frmMainForm
                 If System.IO.Directory.Exists(Application.StartupPath & "\Taxonomies") = True Then
                     System.IO.Directory.Delete(Application.StartupPath & "\Taxonomies", True)
                 End If
-                InternetGetFile("https://www.mca.gov.in/XBRL/XBRL_TOOL/MCA_XBRL_ValidationTool_Version_4.8.zip", Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip", False)
+                downloaded = InternetGetFile("https://www.mca.gov.in/XBRL/XBRL_TOOL/MCA_XBRL_ValidationTool_Version_4.8.zip", Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip", False)
             Else
-                InternetGetFile("https://www.mca.gov.in/XBRL/XBRL_TOOL/MCA_XBRL_ValidationTool_Version_4.8.zip", Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip", False)
+                downloaded = InternetGetFile("https://www.mca.gov.in/XBRL/XBRL_TOOL/MCA_XBRL_ValidationTool_Version_4.8.zip", Application.StartupPath & "\MCA_XBRL_ValidationTool_Version_4.8.zip", False)
+            End If
+            ' A failed download has already shown its error, and the zip will never appear, so
+            ' the update stops here.
+            If Not downloaded Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
             End If
 
             ' Extraction needs the zip on disk, so this waits on the UI thread until the file
