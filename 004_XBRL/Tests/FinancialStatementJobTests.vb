@@ -327,6 +327,29 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 
+    ' Cost value addition: net revenue is the gross revenue less taxes, and the distribution of
+    ' earnings is the earnings available; Validate lists neither when the sheet's own totals hold.
+    <Test>
+    Public Sub CostValueAdditionValidateAcceptsTheSheetsOwnTotals()
+        Dim saved = DRALETIX.dtMandatoryCost
+        DRALETIX.dtMandatoryCost = New DataTable : DRALETIX.dtMandatoryCost.Columns.Add("ElementName")
+        DRALETIX.dtMandatoryCost.Rows.Add("NetRevenueFromOperationsOfCompanyForValueAddition")
+        DRALETIX.dtMandatoryCost.Rows.Add("DistributionOfEarnings")
+        Try
+            Dim f = Opened(Of frmCostValueAdditionAndDistributionOfEarnings)()
+            Dim s = f.sprValueAddition_Sheet1
+            s.Cells(2, 1).Value = 1000.01
+            s.Cells(3, 1).Value = 10.07
+            s.Cells(20, 1).Value = 989.94
+            AnswerDialogs(Sub() Click(f.btnValidate))
+            Assert.That(Listed(0, 4), Iz.Empty, "1000.01 - 10.07 = 989.94, all of it distributed")
+            MyProject.Forms.frmValidation.Close()
+            AnswerDialogs(Sub() f.Close(), "No")
+        Finally
+            DRALETIX.dtMandatoryCost = saved
+        End Try
+    End Sub
+
     ' Compliance reconciliation: the incomes not considered in cost accounts, itemised in their
     ' details form, must add up to the amount saved in the reconciliation statement.
     <Test>

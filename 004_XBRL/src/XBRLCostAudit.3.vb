@@ -490,9 +490,11 @@ Partial Module XBRLCostAudit
                             End If
 
                         Case "NetRevenueFromOperationsOfCompanyForValueAddition"
-                            ' dblValue is shared with other arms, so it is reset before this arm
-                            ' compares against it.
-                            dblValue = 0
+                            ' Net revenue must equal the gross revenue two rows up less the taxes
+                            ' one row up, as the sheet's formula makes it. The difference is
+                            ' rounded to the 8 decimals a cell shows at most, so 1000.01 - 10.07
+                            ' matches the 989.94 shown.
+                            dblValue = Math.Round(Val(Trim(Spread.Cells(i - 2, 1).Text)) - Val(Trim(Spread.Cells(i - 1, 1).Text)), 8)
                             If Trim(Spread.Cells(i, 1).Text) = "" Then
                                 If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
@@ -534,9 +536,10 @@ Partial Module XBRLCostAudit
 
                         Case "DistributionOfEarnings"
 
-                            ' The value must equal the one seven rows up on this sheet. Both are
-                            ' read with Val, so two blank cells pass as 0 = 0.
-                            If Val(Trim(Spread.Cells(i, 1).Text)) <> Val(Trim(Spread.Cells(i - 7, 1).Text)) Then
+                            ' The value must equal the earnings available for distribution, eight
+                            ' rows up on this sheet. Both are read with Val, so two blank cells
+                            ' pass as 0 = 0.
+                            If Val(Trim(Spread.Cells(i, 1).Text)) <> Val(Trim(Spread.Cells(i - 8, 1).Text)) Then
                                 If DRALETIX.ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then
                                     frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 End If
