@@ -350,6 +350,27 @@ Public Class FinancialStatementJobTests
         End Try
     End Sub
 
+    ' A P&L sheet's partnership end date under a start date that is empty (current year) or no
+    ' date (previous year): Validate lists those rows instead of failing.
+    <Test>
+    Public Sub PartnershipEndDateUnderNoStartDateIsListed()
+        Const Tail = "DateOfAccountingPeriodOfPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsInRespectOfWhichProfitOrLossesHaveBeenAccountedInCompanysBooksInCaseWhereYearEndingIsDifferentForPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsAndCompany"
+        Dim saved = DRALETIX.dtMandatory
+        DRALETIX.dtMandatory = New DataTable : DRALETIX.dtMandatory.Columns.Add("ElementName")
+        DRALETIX.dtMandatory.Rows.Add("Start" & Tail) : DRALETIX.dtMandatory.Rows.Add("End" & Tail)
+        Dim s As New SheetView With {.RowCount = 2, .ColumnCount = 3}
+        s.Cells(0, 0).Text = "Start" & Tail : s.Cells(0, 2).Text = "not known"
+        s.Cells(1, 0).Text = "End" & Tail : s.Cells(1, 1).Text = "2024-03-31" : s.Cells(1, 2).Text = "2024-03-31"
+        MyProject.Forms.frmValidation.Close()
+        Try
+            DRALETIX.ValidatePLSheet(s)
+        Finally
+            DRALETIX.dtMandatory = saved
+        End Try
+        Assert.That(Listed(2, 4), Iz.EqualTo({"Previous Year / 0", "Current Year / 1", "Previous Year / 1"}))
+        MyProject.Forms.frmValidation.Close()
+    End Sub
+
     ' Compliance reconciliation: the incomes not considered in cost accounts, itemised in their
     ' details form, must add up to the amount saved in the reconciliation statement.
     <Test>

@@ -193,11 +193,12 @@ Partial Module DRALETIX
                             ValidationRow += 1
                         End If
                     Case "StartDateOfAccountingPeriodOfPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsInRespectOfWhichProfitOrLossesHaveBeenAccountedInCompanysBooksInCaseWhereYearEndingIsDifferentForPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsAndCompany"
-                        ' An empty cell skips the date check. Any filled text is converted with
-                        ' CDate under the current culture, and so is the incorporation date.
+                        ' An empty cell skips the date check. Filled text that is no date is
+                        ' listed; a date is converted with CDate under the current culture, and
+                        ' so is the incorporation date.
                         If Spread.Cells(RowCnt, 1).Text <> "" Then
                             ' Flags a start date that falls after the date of incorporation.
-                            If CDate(Spread.Cells(RowCnt, 1).Text) > CDate(frmCompanyIndex.mskDateOfIncorporation.Text) Then
+                            If Not IsDate(Spread.Cells(RowCnt, 1).Text) OrElse CDate(Spread.Cells(RowCnt, 1).Text) > CDate(frmCompanyIndex.mskDateOfIncorporation.Text) Then
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
@@ -208,11 +209,11 @@ Partial Module DRALETIX
                             End If
                         End If
                         If Spread.Cells(RowCnt, 2).Text <> "" Then
-                            If CDate(Spread.Cells(RowCnt, 2).Text) > CDate(frmCompanyIndex.mskDateOfIncorporation.Text) Then
+                            If Not IsDate(Spread.Cells(RowCnt, 2).Text) OrElse CDate(Spread.Cells(RowCnt, 2).Text) > CDate(frmCompanyIndex.mskDateOfIncorporation.Text) Then
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
@@ -221,10 +222,9 @@ Partial Module DRALETIX
                     Case "EndDateOfAccountingPeriodOfPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsInRespectOfWhichProfitOrLossesHaveBeenAccountedInCompanysBooksInCaseWhereYearEndingIsDifferentForPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsAndCompany"
                         If Spread.Cells(RowCnt, 1).Text <> "" Then
                             ' The end date is compared with the start date in the row directly
-                            ' above, so that row must hold text CDate can parse whenever this cell
-                            ' is filled. An empty or unparseable cell makes CDate throw instead of
-                            ' adding a validation row.
-                            If CDate(Spread.Cells(RowCnt, 1).Text) < CDate(Spread.Cells(RowCnt - 1, 1).Text) Then
+                            ' above. When that row holds no date, the end date cannot be checked
+                            ' and is listed as well.
+                            If Not IsDate(Spread.Cells(RowCnt - 1, 1).Text) OrElse CDate(Spread.Cells(RowCnt, 1).Text) < CDate(Spread.Cells(RowCnt - 1, 1).Text) Then
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
@@ -235,11 +235,11 @@ Partial Module DRALETIX
                             End If
                         End If
                         If Spread.Cells(RowCnt, 2).Text <> "" Then
-                            If CDate(Spread.Cells(RowCnt, 2).Text) < CDate(Spread.Cells(RowCnt - 1, 2).Text) Then
+                            If Not IsDate(Spread.Cells(RowCnt - 1, 2).Text) OrElse CDate(Spread.Cells(RowCnt, 2).Text) < CDate(Spread.Cells(RowCnt - 1, 2).Text) Then
                                 If ValidationRow > frmValidation.sprvalidation_Sheet1.RowCount - 1 Then frmValidation.sprvalidation_Sheet1.RowCount += 1
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 0).Text = GetLabel(ElementName, "", False)
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 1).Text = LoadRule(ElementName, False, "")
-                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strCurrentYearName
+                                frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 2).Text = strPreviousYearName
                                 frmValidation.sprvalidation_Sheet1.Cells(ValidationRow, 4).Text = RowCnt.ToString
                                 frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).Height = frmValidation.sprvalidation_Sheet1.Rows.Get(ValidationRow).GetPreferredHeight()
                                 ValidationRow += 1
