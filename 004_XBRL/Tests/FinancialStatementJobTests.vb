@@ -327,6 +327,50 @@ Public Class FinancialStatementJobTests
         AnswerDialogs(Sub() f.Close(), "No")
     End Sub
 
+    ' Cost value addition: net revenue is the gross revenue less taxes, and the distribution of
+    ' earnings is the earnings available; Validate lists neither when the sheet's own totals hold.
+    <Test>
+    Public Sub CostValueAdditionValidateAcceptsTheSheetsOwnTotals()
+        Dim saved = DRALETIX.dtMandatoryCost
+        DRALETIX.dtMandatoryCost = New DataTable : DRALETIX.dtMandatoryCost.Columns.Add("ElementName")
+        DRALETIX.dtMandatoryCost.Rows.Add("NetRevenueFromOperationsOfCompanyForValueAddition")
+        DRALETIX.dtMandatoryCost.Rows.Add("DistributionOfEarnings")
+        Try
+            Dim f = Opened(Of frmCostValueAdditionAndDistributionOfEarnings)()
+            Dim s = f.sprValueAddition_Sheet1
+            s.Cells(2, 1).Value = 1000.01
+            s.Cells(3, 1).Value = 10.07
+            s.Cells(20, 1).Value = 989.94
+            AnswerDialogs(Sub() Click(f.btnValidate))
+            Assert.That(Listed(0, 4), Iz.Empty, "1000.01 - 10.07 = 989.94, all of it distributed")
+            MyProject.Forms.frmValidation.Close()
+            AnswerDialogs(Sub() f.Close(), "No")
+        Finally
+            DRALETIX.dtMandatoryCost = saved
+        End Try
+    End Sub
+
+    ' A P&L sheet's partnership end date under a start date that is empty (current year) or no
+    ' date (previous year): Validate lists those rows instead of failing.
+    <Test>
+    Public Sub PartnershipEndDateUnderNoStartDateIsListed()
+        Const Tail = "DateOfAccountingPeriodOfPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsInRespectOfWhichProfitOrLossesHaveBeenAccountedInCompanysBooksInCaseWhereYearEndingIsDifferentForPartnershipFirmOrAssociationOfPersonsOrLimitedLiabilityPartnershipsAndCompany"
+        Dim saved = DRALETIX.dtMandatory
+        DRALETIX.dtMandatory = New DataTable : DRALETIX.dtMandatory.Columns.Add("ElementName")
+        DRALETIX.dtMandatory.Rows.Add("Start" & Tail) : DRALETIX.dtMandatory.Rows.Add("End" & Tail)
+        Dim s As New SheetView With {.RowCount = 2, .ColumnCount = 3}
+        s.Cells(0, 0).Text = "Start" & Tail : s.Cells(0, 2).Text = "not known"
+        s.Cells(1, 0).Text = "End" & Tail : s.Cells(1, 1).Text = "2024-03-31" : s.Cells(1, 2).Text = "2024-03-31"
+        MyProject.Forms.frmValidation.Close()
+        Try
+            DRALETIX.ValidatePLSheet(s)
+        Finally
+            DRALETIX.dtMandatory = saved
+        End Try
+        Assert.That(Listed(2, 4), Iz.EqualTo({"Previous Year / 0", "Current Year / 1", "Previous Year / 1"}))
+        MyProject.Forms.frmValidation.Close()
+    End Sub
+
     ' Compliance reconciliation: the incomes not considered in cost accounts, itemised in their
     ' details form, must add up to the amount saved in the reconciliation statement.
     <Test>
