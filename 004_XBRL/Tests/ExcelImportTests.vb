@@ -142,6 +142,39 @@ Public Class ExcelImportTests
         Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [" & Table & "] WHERE MemberName = @p0", "Old"), Iz.EqualTo(0))
     End Sub
 
+    ' Writes wb, hands its first sheet to the form as the sheet being imported and runs routine
+    ' there; returns the text of each message box it shows.
+    Private Function RunImport(frm As Form, wb As HSSFWorkbook, routine As String, ParamArray args() As Object) As List(Of String)
+        Dim file = Path.Combine(Path.GetTempPath(), "sheet-" & Guid.NewGuid().ToString("N") & ".xls")
+        Using fs As New FileStream(file, FileMode.Create)
+            wb.Write(fs)
+        End Using
+        Dim xl As New Microsoft.Office.Interop.Excel.Application
+        Try
+            frm.GetType().GetField("Sheet", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, xl.Workbooks.Open(file).Sheets(1))
+            Return TestSupport.AnswerDialogs(Sub() frm.GetType().GetMethod(routine, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(frm, args))
+        Finally
+            xl.Quit()
+        End Try
+    End Function
+
+    ' Previous-year products go under this FY, tagged by YearDetail; last year's own rows (its
+    ' current year then) stay.
+    <TestCase("frmImportFromExcellOld")>
+    <TestCase("frmImportFromExcellNew")>
+    Public Sub PreviousYearProductsKeepLastYearsOwnRows(form As String)
+        DRALETIX.strPreviousYear = "2024-2025"
+        TestSupport.Exec("DROP TABLE IF EXISTS [DetailsOfGeneralInformation]")
+        TestSupport.Exec("CREATE TABLE [DetailsOfGeneralInformation] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), YearDetail nvarchar(50), ReportType tinyint, ITCNumberOfProduct nvarchar(max), DescriptionOfProductOrServices nvarchar(max), UnitOfMeasurementOfPrincipalProductOrServices nvarchar(max), TurnoverOfPrincipalProductOrServices nvarchar(max), QuantityOfPrincipalProductOrServices nvarchar(max))")
+        TestSupport.Exec("INSERT INTO [DetailsOfGeneralInformation] (CompanyID, FY, YearDetail, ReportType, ITCNumberOfProduct) VALUES (@p0, @p1, @p1, @p2, @p3)", 1, "2024-2025", 0, "Kept")
+        Dim wb As New HSSFWorkbook
+        wb.CreateSheet("Products").CreateRow(3).CreateCell(0).SetCellValue("Widgets")
+        Dim frm = CType(MyProject.Forms.GetType().GetProperty(form).GetValue(MyProject.Forms), Form)
+        Assert.That(RunImport(frm, wb, "ImportPYDetailsOfGeneralInformation"), Iz.Empty)
+        Assert.That(TestSupport.Exec("SELECT ITCNumberOfProduct FROM [DetailsOfGeneralInformation] WHERE FY = @p0", "2024-2025"), Iz.EqualTo("Kept"))
+        Assert.That(TestSupport.Exec("SELECT ITCNumberOfProduct FROM [DetailsOfGeneralInformation] WHERE FY = @p0 AND YearDetail = @p1", "2025-2026", "2024-2025"), Iz.EqualTo("Widgets"))
+    End Sub
+
     <Test>
     Public Sub WebBrowserRoundTripReturnsTheLoadedHtml()
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "Temp"))

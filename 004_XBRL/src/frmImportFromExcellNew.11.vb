@@ -42,7 +42,7 @@ Partial Public Class frmImportFromExcellNew
         Dim trn As SqlTransaction = DRALETIX.cnDraleTix.BeginTransaction()
         Try
         DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID = @CompanyID" & _
-                             " And FY = @FY And ReportType = @ReportType"
+                             " And FY = @FY And ReportType = @ReportType And YearDetail = @FY"
         Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix, trn)
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         ' A Nothing year is sent as an empty string, so the delete and select match rows whose FY
@@ -55,7 +55,7 @@ Partial Public Class frmImportFromExcellNew
         ' because it gives the DataTable its column schema and gives the command builder a
         ' single-table SELECT to derive the INSERT from.
         DRALETIX.StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID = @CompanyID" & _
-                    " And FY = @FY And ReportType = @ReportType"
+                    " And FY = @FY And ReportType = @ReportType And YearDetail = @FY"
         SqlDA = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         SqlDA.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
         SqlDA.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
@@ -123,8 +123,8 @@ Partial Public Class frmImportFromExcellNew
     End Sub
 
     ''' <summary>
-    ''' Same as the current-year import, but rows are deleted and stored with the previous year as
-    ''' both FY and YearDetail.
+    ''' Same as the current-year import, but rows are deleted and stored under the current FY with
+    ''' the previous year as YearDetail.
     ''' </summary>
     Private Sub ImportPYDetailsOfGeneralInformation()
         Dim SqlDA As SqlDataAdapter
@@ -142,18 +142,20 @@ Partial Public Class frmImportFromExcellNew
         End If
 
         DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID = @CompanyID" & _
-                             " And FY = @FY And ReportType = @ReportType"
+                             " And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         Dim cmd As SqlCommand = New SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         cmd.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
-        cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strPreviousYear, ""))
+        cmd.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
+        cmd.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         cmd.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         cmd.ExecuteNonQuery()
 
         DRALETIX.StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID = @CompanyID" & _
-                    " And FY = @FY And ReportType = @ReportType"
+                    " And FY = @FY And ReportType = @ReportType And YearDetail = @YearDetail"
         SqlDA = New SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         SqlDA.SelectCommand.Parameters.AddWithValue("@CompanyID", DRALETIX.intCompanyID)
-        SqlDA.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strPreviousYear, ""))
+        SqlDA.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
+        SqlDA.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         SqlDA.SelectCommand.Parameters.AddWithValue("@ReportType", DRALETIX.intNatureOfReport)
         SqlDA.Fill(ds, "DetailsOfGeneralInformation")
         DtDetailOfGeneralInformation = ds.Tables("DetailsOfGeneralInformation")
@@ -176,7 +178,7 @@ Partial Public Class frmImportFromExcellNew
             DRDetailOfGeneralInformation = DtDetailOfGeneralInformation.NewRow
 
             DRDetailOfGeneralInformation("CompanyID") = DRALETIX.intCompanyID
-            DRDetailOfGeneralInformation("FY") = DRALETIX.strPreviousYear
+            DRDetailOfGeneralInformation("FY") = DRALETIX.strFY
             DRDetailOfGeneralInformation("YearDetail") = DRALETIX.strPreviousYear
             DRDetailOfGeneralInformation("ReportType") = DRALETIX.intNatureOfReport
             DRDetailOfGeneralInformation("ITCNumberOfProduct") = strElementID

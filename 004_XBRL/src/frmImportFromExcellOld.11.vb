@@ -229,12 +229,12 @@ Err_Handler:
         Dim dtDetailsOfGeneralInformation As New DataTable, DrNoteDetails As DataRow, daDetailsOfGeneralInformation As SqlClient.SqlDataAdapter, dsNotes As New DataSet()
 
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then DRALETIX.cnDraleTix = New SqlClient.SqlConnection(DRALETIX.strRegConnectionString) : DRALETIX.cnDraleTix.Open()
-        DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString()
+        DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString() & " And YearDetail = @FY"
         Dim cmdDirector As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         cmdDirector.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         cmdDirector.ExecuteNonQuery()
 
-        DRALETIX.StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString()
+        DRALETIX.StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString() & " And YearDetail = @FY"
         daDetailsOfGeneralInformation = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
         daDetailsOfGeneralInformation.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, ""))
         daDetailsOfGeneralInformation.Fill(dsNotes, "DetailsOfGeneralInformation")
@@ -278,25 +278,24 @@ Err_Handler:
     End Sub
 
     ''' <summary>
-    ''' Previous-year counterpart of the import above. FY and YearDetail both carry strPreviousYear,
-    ''' so these rows are stored under the previous year's own FY rather than the current one.
+    ''' Previous-year counterpart of the import above. Rows are stored under the current FY and
+    ''' tagged by YearDetail = strPreviousYear, so the previous year's own rows are left alone.
     ''' </summary>
     Private Sub ImportPYDetailsOfGeneralInformation()
         On Error GoTo Err_Handler
         Dim dtDetailsOfGeneralInformation As New DataTable, DrNoteDetails As DataRow, daDetailsOfGeneralInformation As SqlClient.SqlDataAdapter, dsNotes As New DataSet()
 
         If DRALETIX.cnDraleTix.State = ConnectionState.Closed Or DRALETIX.cnDraleTix.State = ConnectionState.Broken Then DRALETIX.cnDraleTix = New SqlClient.SqlConnection(DRALETIX.strRegConnectionString) : DRALETIX.cnDraleTix.Open()
-        ' With @FY bound to strPreviousYear, this clears every row whose FY is the previous year
-        ' for this company and report type, including rows ImportCYDetailsOfGeneralInformation
-        ' stored with that FY.
-        DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString()
+        ' This clears only the previous-year rows stored under the current FY for this company and
+        ' report type; rows ImportCYDetailsOfGeneralInformation stored in either year are kept.
+        DRALETIX.StrSql = "Delete From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString() & " And YearDetail = @YearDetail"
         Dim cmdDirector As New SqlClient.SqlCommand(DRALETIX.StrSql, DRALETIX.cnDraleTix)
-        cmdDirector.Parameters.AddWithValue("@FY", If(DRALETIX.strPreviousYear, ""))
+        cmdDirector.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, "")) : cmdDirector.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         cmdDirector.ExecuteNonQuery()
 
-        DRALETIX.StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString()
+        DRALETIX.StrSql = "Select * From [DetailsOfGeneralInformation] Where CompanyID =" & DRALETIX.intCompanyID.ToString & " And FY = @FY And ReportType = " & DRALETIX.intNatureOfReport.ToString() & " And YearDetail = @YearDetail"
         daDetailsOfGeneralInformation = New SqlClient.SqlDataAdapter(DRALETIX.StrSql, DRALETIX.cnDraleTix)
-        daDetailsOfGeneralInformation.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strPreviousYear, ""))
+        daDetailsOfGeneralInformation.SelectCommand.Parameters.AddWithValue("@FY", If(DRALETIX.strFY, "")) : daDetailsOfGeneralInformation.SelectCommand.Parameters.AddWithValue("@YearDetail", If(DRALETIX.strPreviousYear, ""))
         daDetailsOfGeneralInformation.Fill(dsNotes, "DetailsOfGeneralInformation")
         dtDetailsOfGeneralInformation = dsNotes.Tables("DetailsOfGeneralInformation")
 
@@ -312,7 +311,7 @@ Err_Handler:
                 End If
                 If strElementName = "" Then Exit While
                 DrNoteDetails = dtDetailsOfGeneralInformation.NewRow()
-                DrNoteDetails("CompanyID") = DRALETIX.intCompanyID : DrNoteDetails("FY") = DRALETIX.strPreviousYear : DrNoteDetails("YearDetail") = DRALETIX.strPreviousYear : DrNoteDetails("ReportType") = DRALETIX.intNatureOfReport
+                DrNoteDetails("CompanyID") = DRALETIX.intCompanyID : DrNoteDetails("FY") = DRALETIX.strFY : DrNoteDetails("YearDetail") = DRALETIX.strPreviousYear : DrNoteDetails("ReportType") = DRALETIX.intNatureOfReport
                 DrNoteDetails("ITCNumberOfProduct") = strElementName
                 DrNoteDetails("DescriptionOfProductOrServices") = CType(Sheet.Cells(intLoopCounter, 2), Range).Text.ToString()
                 DrNoteDetails("UnitOfMeasurementOfPrincipalProductOrServices") = CType(Sheet.Cells(intLoopCounter, 3), Range).Text.ToString()
