@@ -175,6 +175,23 @@ Public Class ExcelImportTests
         Assert.That(TestSupport.Exec("SELECT ITCNumberOfProduct FROM [DetailsOfGeneralInformation] WHERE FY = @p0 AND YearDetail = @p1", "2025-2026", "2024-2025"), Iz.EqualTo("Widgets"))
     End Sub
 
+    ' A sheet with more rows than the table has columns: the import fails and clears the success
+    ' an earlier import of the same schedule set.
+    <Test>
+    Public Sub FailedRowFieldNameImportShowsAsFailed()
+        TestSupport.Exec("DROP TABLE IF EXISTS [DetailsAuditorOpinionFY12]")
+        TestSupport.Exec("CREATE TABLE [DetailsAuditorOpinionFY12] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), YearDetail nvarchar(50), ReportType tinyint, Opinion nvarchar(max))")
+        Dim wb As New HSSFWorkbook
+        Dim ws = wb.CreateSheet("Opinion")
+        ws.CreateRow(3).CreateCell(0).SetCellValue("Opinion")
+        ws.CreateRow(4).CreateCell(0).SetCellValue("Remark")
+        Dim frm = MyProject.Forms.frmImportFromExcellOld
+        Dim status = frm.GetType().GetField("blnUploadStatus", BindingFlags.NonPublic Or BindingFlags.Instance)
+        status.SetValue(frm, True)
+        Assert.That(RunImport(frm, wb, "ImportCYDetailsOfTableRowFieldName", "DetailsAuditorOpinionFY12", CShort(4), CShort(2), 3, 2, 5).Count, Iz.EqualTo(1))
+        Assert.That(status.GetValue(frm), Iz.False)
+    End Sub
+
     <Test>
     Public Sub WebBrowserRoundTripReturnsTheLoadedHtml()
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "Temp"))

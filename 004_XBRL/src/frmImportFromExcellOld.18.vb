@@ -151,13 +151,14 @@ Partial Public Class frmImportFromExcellOld
         daTaxData.InsertCommand.Transaction = trnTaxData
         daTaxData.Update(dtTaxData)
         trnTaxData.Commit()
-        ' This is set only after a successful Update and is never cleared here. A failed call
-        ' leaves the earlier value in place.
+        ' This is set only after a successful Update. A failed call clears it in the handler, so
+        ' an earlier import's success for the same schedule does not hide this failure.
         blnUploadStatus = True
 L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportCYDetailsOfTableRowFieldName")
+        blnUploadStatus = False
         If trnTaxData IsNot Nothing AndAlso trnTaxData.Connection IsNot Nothing Then trnTaxData.Rollback()
         Resume L0
     End Sub
@@ -274,6 +275,7 @@ L0:
         Exit Sub
 L1:
         LogError(Err.Description, "frmImportFromExcell _ ImportPYDetailsOfShareCapital")
+        blnUploadStatus = False
         If trnTaxData IsNot Nothing AndAlso trnTaxData.Connection IsNot Nothing Then trnTaxData.Rollback()
         Resume L0
     End Sub
