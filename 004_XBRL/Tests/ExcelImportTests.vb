@@ -192,6 +192,20 @@ Public Class ExcelImportTests
         Assert.That(status.GetValue(frm), Iz.False)
     End Sub
 
+    ' A directors' report row whose label is neither a standard label nor a known element is
+    ' stored as text instead of ending the import.
+    <Test>
+    Public Sub DirectorsReportRowWithUnknownLabelImports()
+        TestSupport.Exec("DROP TABLE IF EXISTS [DisclosuresDirectorReport]")
+        TestSupport.Exec("CREATE TABLE [DisclosuresDirectorReport] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(50), ReportType tinyint, ElementName nvarchar(max), CYAmount nvarchar(max))")
+        Dim wb As New HSSFWorkbook
+        Dim row = wb.CreateSheet("DirectorsReport").CreateRow(0)
+        row.CreateCell(0).SetCellValue("Remarks of the board")
+        row.CreateCell(1).SetCellValue("None")
+        RunImport(MyProject.Forms.frmImportFromExcellNew, wb, "ImportDisclosureDirectosReport")
+        Assert.That(TestSupport.Exec("SELECT CYAmount FROM [DisclosuresDirectorReport] WHERE ElementName = @p0", "Remarks of the board"), Iz.EqualTo("None"))
+    End Sub
+
     <Test>
     Public Sub WebBrowserRoundTripReturnsTheLoadedHtml()
         Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, "Temp"))

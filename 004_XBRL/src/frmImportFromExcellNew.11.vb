@@ -583,11 +583,11 @@ Partial Public Class frmImportFromExcellNew
                 DRDisclosureOfAuditorReport("FY") = DRALETIX.strFY
 
                 DRDisclosureOfAuditorReport("ElementName") = strElementID
-                ' Every stored element must have a row in dtBusinessRule. If none matches, (0)
-                ' throws, and because the delete has already run, this period is left empty. A
+                ' An element with no row in dtBusinessRule is stored as for a non-numeric element. A
                 ' decimal or monetary type means the value is treated as a number.
-                If CBool(DRALETIX.dtBusinessRule.Select("ElementName ='" & strElementID & "'")(0)("DataType") = "decimal" Or _
-                    DRALETIX.dtBusinessRule.Select("ElementName ='" & strElementID & "'")(0)("DataType") = "monetary") Then
+                Dim drRule() As DataRow = DRALETIX.dtBusinessRule.Select("ElementName ='" & strElementID.Replace("'", "''") & "'")
+                If drRule.Length > 0 AndAlso (drRule(0)("DataType") = "decimal" Or _
+                    drRule(0)("DataType") = "monetary") Then
                     ' Value2 is the raw cell value, not its formatting. Commas are stripped so
                     ' that a number typed as text, such as "1,25,000", is stored as "125000". A
                     ' numeric cell converts without commas anyway.

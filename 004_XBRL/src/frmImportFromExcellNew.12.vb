@@ -56,9 +56,10 @@ Partial Public Class frmImportFromExcellNew
             drDisclosureDirectorsReport("CompanyID") = intCompanyID
             drDisclosureDirectorsReport("FY") = strFY
             drDisclosureDirectorsReport("ElementName") = strDisclosureElementName
-            ' The element must exist in dtBusinessRule, or indexing the empty result throws. For
+            ' An element missing from dtBusinessRule is stored as for a non-numeric element. For
             ' numeric types "1,250,000" is stored as "1250000".
-            If dtBusinessRule.Select("ElementName='" & strDisclosureElementName.Replace("'", "''") & "'")(0)("DataType") = "decimal" Or dtBusinessRule.Select("ElementName='" & strDisclosureElementName.Replace("'", "''") & "'")(0)("DataType") = "monetary" Then
+            Dim drRule() As DataRow = dtBusinessRule.Select("ElementName='" & strDisclosureElementName.Replace("'", "''") & "'")
+            If drRule.Length > 0 AndAlso (drRule(0)("DataType") = "decimal" Or drRule(0)("DataType") = "monetary") Then
                 drDisclosureDirectorsReport("CYAmount") = Replace(Trim(CType(Sheet.Cells(i, 2), Excel.Range).Value2), ",", "")
             Else
                 drDisclosureDirectorsReport("CYAmount") = Trim(CType(Sheet.Cells(i, 2), Excel.Range).Value2)
