@@ -137,21 +137,41 @@ Public Class TaxonomyTests
     <TestCase("frmImportFromExcellXBRLCOST", 23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 2, "[100400] Financial position and ratio analysis", "Cost - FinancialPositionandRatioAnalysis", "ShareCapital")>
     <TestCase("frmImportFromExcellXBRLCOST", 23, "100400 Fin Posi And Ratio Analy", "ShareCapital", 2, "[100400] Financial position and ratio analysis", "Cost - FinancialPositionandRatioAnalysis", "ShareCapital", "Auditor's remarks")>
     Public Sub TemplateStoresEachAmountInItsYear(form As String, sheets As Integer, sheet As String, label As String, cyColumn As Integer, title As String, table As String, element As String, Optional nextLabel As String = "")
+        Dim file = Template(sheets, sheet,
+            Sub(sh)
+                Dim row = sh.CreateRow(3)
+                row.CreateCell(0).SetCellValue(label)
+                row.CreateCell(cyColumn).SetCellValue(1250.75)
+                row.CreateCell(cyColumn + 1).SetCellValue(980)
+                If nextLabel <> "" Then sh.CreateRow(4).CreateCell(0).SetCellValue(nextLabel)
+            End Sub)
+        Assert.That(ImportSchedule(form, file, title), Iz.EqualTo({"Import Process Completed"}))
+
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT CYAmount, PYAmount FROM [" & table & "] WHERE CompanyID = 1 AND FY = '2025-2026' AND ElementName = @e", DRALETIX.cnDraleTix)
+            da.SelectCommand.Parameters.AddWithValue("@e", element)
+            da.Fill(dt)
+        End Using
+        Assert.That(dt.Rows.Cast(Of DataRow)().Single().ItemArray, Iz.EqualTo({"1250.75", "980"}))
+    End Sub
+
+    ' A workbook of the template's number of sheets, the fifth named sheet and filled by fill.
+    Private Shared Function Template(sheets As Integer, sheet As String, fill As Action(Of NPOI.SS.UserModel.ISheet)) As String
         Dim wb As New HSSFWorkbook
         For i = 1 To sheets
             wb.CreateSheet(If(i = 5, sheet, "Sheet" & i))
         Next
-        Dim row = wb.GetSheet(sheet).CreateRow(3)
-        row.CreateCell(0).SetCellValue(label)
-        row.CreateCell(cyColumn).SetCellValue(1250.75)
-        row.CreateCell(cyColumn + 1).SetCellValue(980)
-        If nextLabel <> "" Then wb.GetSheet(sheet).CreateRow(4).CreateCell(0).SetCellValue(nextLabel)
+        fill(wb.GetSheet(sheet))
         Dim file = Path.GetTempFileName() & ".xls"
         Using fs = IO.File.Create(file)
             wb.Write(fs)
         End Using
+        Return file
+    End Function
 
-        ' The import form as the Forms menu opens it; only this schedule ticked, then Import.
+    ' The import form as the Forms menu opens it; only the schedule titled title ticked, then
+    ' Import. Gives the messages shown.
+    Private Shared Function ImportSchedule(form As String, file As String, title As String) As List(Of String)
         Dim frm = CType(MyProject.Forms.GetType().GetProperty(form).GetValue(MyProject.Forms), Form)
         Dim part = Function(name As String) frm.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
         frm.Show()
@@ -162,14 +182,24 @@ Public Class TaxonomyTests
         list.Cells(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 1).Text.Trim() = title), 0).Value = True
         Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(CType(part("btnImportExcel"), Button)))
         frm.Close()
-        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
+        Return seen
+    End Function
 
-        Dim dt As New DataTable
-        Using da As New SqlDataAdapter("SELECT CYAmount, PYAmount FROM [" & table & "] WHERE CompanyID = 1 AND FY = '2025-2026' AND ElementName = @e", DRALETIX.cnDraleTix)
-            da.SelectCommand.Parameters.AddWithValue("@e", element)
-            da.Fill(dt)
-        End Using
-        Assert.That(dt.Rows.Cast(Of DataRow)().Single().ItemArray, Iz.EqualTo({"1250.75", "980"}))
+    ' Cost template, a table read row by row (incomes not considered in the profit reconciliation):
+    ' a row label only the cost labels know, or a column header only the general labels know, is
+    ' read like any other, and the row is stored under its member.
+    <TestCase("Other comprehensive income", "Particulars")>
+    <TestCase("Interest received", "Revenue")>
+    Public Sub CostTableTakesLabelsOfEitherTaxonomy(label As String, header As String)
+        Dim file = Template(23, "100360a PR-Details of Income",
+            Sub(sh)
+                sh.CreateRow(0).CreateCell(0).SetCellValue(header)
+                sh.GetRow(0).CreateCell(1).SetCellValue("Amount")
+                sh.CreateRow(2).CreateCell(0).SetCellValue(label)
+                sh.GetRow(2).CreateCell(1).SetCellValue(100)
+            End Sub)
+        Assert.That(ImportSchedule("frmImportFromExcellXBRLCOST", file, "[100360a] Profit reconciliation-Details of incomes not considered"), Iz.EqualTo({"Import Process Completed"}))
+        Assert.That(TestSupport.Exec("SELECT AmountOfIncomesNotConsideredInCostAccounts FROM [Cost - ProfitReconciliationDetailsOfIncomesNotConsidered] WHERE MemberName = @p0", label), Iz.EqualTo("100"))
     End Sub
 
     ' Old template, a notes table read row by row (director remuneration): a heading row whose label

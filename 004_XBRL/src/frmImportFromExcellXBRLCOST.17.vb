@@ -87,7 +87,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
             strCell = Replace(strCell, "'", "''")
             If Not strCell = "" Then
                 If dtLabelDefinationCost.Select("StandardLabel ='" & strCell.Trim() & "'").Length > 0 Then
-                    strElementName = dtLabelDefination.Select("StandardLabel ='" & strCell.Trim() & "'")(0)("ElementName")
+                    strElementName = dtLabelDefinationCost.Select("StandardLabel ='" & strCell.Trim() & "'")(0)("ElementName")
                 Else
                     Dim wrx1 As Regex = New Regex("\s")
                     Dim wrx2 As Regex = New Regex(" ")
@@ -125,7 +125,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                         ' Header text keeps letters only, so "Amount (Rs.)" becomes "AmountRs".
                         strCellName = Regex.Replace(strCellName, "[^A-Z^a-z]", "")
 
-                        If dtLabelDefination.Select("StandardLabel ='" & strCellName.Trim() & "'").Length > 0 Then
+                        If dtLabelDefinationCost.Select("StandardLabel ='" & strCellName.Trim() & "'").Length > 0 Then
                             strCellName = dtLabelDefinationCost.Select("StandardLabel ='" & strCellName.Trim() & "'")(0)("ElementName")
                         Else
                             Dim wrx1 As Regex = New Regex("\s")
