@@ -202,6 +202,28 @@ Public Class TaxonomyTests
         Assert.That(TestSupport.Exec("SELECT AmountOfIncomesNotConsideredInCostAccounts FROM [Cost - ProfitReconciliationDetailsOfIncomesNotConsidered] WHERE MemberName = @p0", label), Iz.EqualTo("100"))
     End Sub
 
+    ' Cost template, the subsidiaries note: a subsidiary's row, from row 5, keeps the amount
+    ' guaranteed for it (column 35).
+    <Test>
+    Public Sub CostSubsidiaryRowKeepsAmountGuaranteed()
+        Dim file = Template(5, "Subsidiaries",
+            Sub(sh)
+                Dim row = sh.CreateRow(4)
+                row.CreateCell(0).SetCellValue("Alpha Subsidiary Ltd")
+                row.CreateCell(34).SetCellValue(2500)
+            End Sub)
+        Dim xl As New Microsoft.Office.Interop.Excel.Application
+        Dim frm = MyProject.Forms.frmImportFromExcellXBRLCOST
+        frm.GetType().GetField("Sheet", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, xl.Workbooks.Open(file).Sheets("Subsidiaries"))
+        Try
+            Dim seen = TestSupport.AnswerDialogs(Sub() frm.GetType().GetMethod("ImportDetailsOfNotesSubsidiaryInformation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing))
+            Assert.That(seen, Iz.Empty)
+        Finally
+            xl.Quit()
+        End Try
+        Assert.That(TestSupport.Exec("SELECT AmountGuaranteedSubsidiary FROM [NoteSubsidiaryInformation] WHERE NameOfSubsidiary = @p0", "Alpha Subsidiary Ltd"), Iz.EqualTo("2500"))
+    End Sub
+
     ' Old template, a notes table read row by row (director remuneration): a heading row whose label
     ' ends in "Abstract" is not a data row, so only the director under it is stored.
     <Test>

@@ -208,7 +208,7 @@ L1:
                 row("AmountGuaranteed") = CType(.Cells(LLoop1, 32), Excel.Range).Text.ToString
                 row("NameOfGuaranteedPartySubsidiary") = CType(.Cells(LLoop1, 33), Excel.Range).Text.ToString
                 row("CINOfGuaranteedPartySubsidiary") = CType(.Cells(LLoop1, 34), Excel.Range).Text.ToString
-                row("AmountGuaranteedSuImportDetailsidiary") = CType(.Cells(LLoop1, 35), Excel.Range).Text.ToString
+                row("AmountGuaranteedSubsidiary") = CType(.Cells(LLoop1, 35), Excel.Range).Text.ToString
                 row("AggregateAmountOfProfitLoss") = CType(.Cells(LLoop1, 36), Excel.Range).Text.ToString
                 row("AggregateAmountOfSubsidiaryCurrentYear") = CType(.Cells(LLoop1, 37), Excel.Range).Text.ToString
                 row("AggregateAmountOfSubsidiaryPreviousYear") = CType(.Cells(LLoop1, 38), Excel.Range).Text.ToString

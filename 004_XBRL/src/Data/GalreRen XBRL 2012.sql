@@ -2220,7 +2220,7 @@ CREATE TABLE [dbo].[NoteSubsidiaryInformation] (
     [AggregateAmountOfSubsidiaryCurrentYear] nvarchar(max) NULL,
     [AggregateAmountOfSubsidiaryPreviousYear] nvarchar(max) NULL,
     [AmountGuaranteed] nvarchar(max) NULL,
-    [AmountGuaranteedSuImportDetailsidiary] nvarchar(max) NULL,
+    [AmountGuaranteedSubsidiary] nvarchar(max) NULL,
     [CINOfGuaranteedParty] nvarchar(max) NULL,
     [CINOfGuaranteedPartySubsidiary] nvarchar(max) NULL,
     [CINOfSubsidiaryCompany] nvarchar(max) NULL,
