@@ -102,7 +102,7 @@ Partial Public Class frmImportFromExcellNew
             drExcel("AmountGuaranteed") = CType(Sheet.Cells(intRow, 32), Excel.Range).Text.ToString
             drExcel("NameOfGuaranteedPartySubsidiary") = CType(Sheet.Cells(intRow, 33), Excel.Range).Text.ToString
             drExcel("CINOfGuaranteedPartySubsidiary") = CType(Sheet.Cells(intRow, 34), Excel.Range).Text.ToString
-            drExcel("AmountGuaranteedSuImportDetailsidiary") = CType(Sheet.Cells(intRow, 35), Excel.Range).Text.ToString
+            drExcel("AmountGuaranteedSubsidiary") = CType(Sheet.Cells(intRow, 35), Excel.Range).Text.ToString
             drExcel("AggregateAmountOfProfitLoss") = CType(Sheet.Cells(intRow, 36), Excel.Range).Text.ToString
             drExcel("AggregateAmountOfSubsidiaryCurrentYear") = CType(Sheet.Cells(intRow, 37), Excel.Range).Text.ToString
             drExcel("AggregateAmountOfSubsidiaryPreviousYear") = CType(Sheet.Cells(intRow, 38), Excel.Range).Text.ToString

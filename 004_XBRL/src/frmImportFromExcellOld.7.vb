@@ -202,7 +202,7 @@ L1:
                 dr("AmountGuaranteed") = CType(Sheet.Cells(i, 32), Excel.Range).Text.ToString
                 dr("NameOfGuaranteedPartySubsidiary") = CType(Sheet.Cells(i, 33), Excel.Range).Text.ToString
                 dr("CINOfGuaranteedPartySubsidiary") = CType(Sheet.Cells(i, 34), Excel.Range).Text.ToString
-                dr("AmountGuaranteedSuImportDetailsidiary") = CType(Sheet.Cells(i, 35), Excel.Range).Text.ToString
+                dr("AmountGuaranteedSubsidiary") = CType(Sheet.Cells(i, 35), Excel.Range).Text.ToString
                 dr("AggregateAmountOfProfitLoss") = CType(Sheet.Cells(i, 36), Excel.Range).Text.ToString
                 dr("AggregateAmountOfSubsidiaryCurrentYear") = CType(Sheet.Cells(i, 37), Excel.Range).Text.ToString
                 dr("AggregateAmountOfSubsidiaryPreviousYear") = CType(Sheet.Cells(i, 38), Excel.Range).Text.ToString
