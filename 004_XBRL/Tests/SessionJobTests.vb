@@ -215,18 +215,20 @@ Public Class SessionJobTests
         Assert.That(seen, Iz.EqualTo({"You are not authorised user. Contact your administrator."}))
     End Sub
 
-    ' The Permission button of a user, Grant ticked for a company, Apply.
-    <Test>
-    Public Sub ApplyStoresThePermission()
-        TestSupport.Exec("INSERT INTO [Login Details] (UserID, Password) VALUES (@p0, @p1)", "CLERK2", "pw")
+    ' The Permission button of a user, Grant ticked for a company, Apply; so too by an administrator
+    ' who is read-only, as Save allows.
+    <TestCase("CLERK2", False), TestCase("CLERK3", True)>
+    Public Sub ApplyStoresThePermission(user As String, readOnlyAdmin As Boolean)
+        DRALETIX.blnReadOnly = readOnlyAdmin
+        TestSupport.Exec("INSERT INTO [Login Details] (UserID, Password) VALUES (@p0, @p1)", user, "pw")
         TestSupport.Exec("INSERT INTO [CompanyInfo] (CompanyName) VALUES (@p0)", "Permitted Ltd")
         Dim id = CInt(TestSupport.Exec("SELECT CompanyID FROM [CompanyInfo] WHERE CompanyName = @p0", "Permitted Ltd"))
         Main.UserManagementToolStripMenuItem.PerformClick()
         Dim um = MyProject.Forms.frmUserManagement
-        Press(um.sprUserinfo, Enumerable.Range(0, um.sprUserinfo_Sheet1.RowCount).First(Function(r) um.sprUserinfo_Sheet1.Cells(r, 0).Text = "CLERK2"), 2)
+        Press(um.sprUserinfo, Enumerable.Range(0, um.sprUserinfo_Sheet1.RowCount).First(Function(r) um.sprUserinfo_Sheet1.Cells(r, 0).Text = user), 2)
         Press(um.sprUserPermission, Enumerable.Range(0, um.sprUserPermission_Sheet1.RowCount).First(Function(r) um.sprUserPermission_Sheet1.Cells(r, 0).Text = CStr(id)), 2)
         TestSupport.Click(um.btnApply)
         TestSupport.Click(um.btnCloseUserInfo)
-        Assert.That(TestSupport.Exec("SELECT Permission FROM [User Permissions] WHERE UserID = @p0 AND CompanyID = @p1", "CLERK2", id), Iz.True)
+        Assert.That(TestSupport.Exec("SELECT Permission FROM [User Permissions] WHERE UserID = @p0 AND CompanyID = @p1", user, id), Iz.True)
     End Sub
 End Class

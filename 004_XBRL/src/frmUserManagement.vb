@@ -125,7 +125,7 @@ Public Class frmUserManagement
 
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
         Try
-            If blnReadOnly = True And blnAdminLevel = True Then Exit Sub
+            If blnReadOnly = True And blnAdminLevel = False Then Exit Sub
             If blnUserPermissionChanged = True Then
                 StrSql = "Delete From [User Permissions] Where Upper(UserID)=@UserIDUpper"
                 For I As Integer = 0 To sprUserPermission_Sheet1.NonEmptyRowCount - 1
