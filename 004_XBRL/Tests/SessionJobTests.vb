@@ -156,22 +156,30 @@ Public Class SessionJobTests
         Return CStr(ds.Tables(0).Select("KeyName = '" & key & "'")(0)("KeyValue"))
     End Function
 
-    ' Tools > Application Setting: OK writes the settings file whose connection the next start opens.
-    <Test>
-    Public Sub ApplicationSettingWritesTheSettingsFile()
+    ' Tools > Application Setting: OK writes the settings file whose connection the next start opens;
+    ' so too with Cloud hosted ticked when the settings name no server yet, so no data folder was read.
+    <TestCase(False), TestCase(True)>
+    Public Sub ApplicationSettingWritesTheSettingsFile(cloudHosted As Boolean)
+        If cloudHosted Then DRALETIX.AddUpdateApplicationSetting("SQlServerName", "")
         File.Delete(SettingsFile)
         Main.ServerSettingToolStripMenuItem.PerformClick()
         Dim s = MyProject.Forms.frmApplicationSetting
+        s.chkCloudHosted.Checked = cloudHosted
         s.txtServername.Text = "127.0.0.1," & TestSupport.Port
         s.cboAuthenticationMode.SelectedIndex = 1
         s.txtuserId.Text = "sa"
         s.txtPassword.Text = "sa"
-        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
-        Assert.That(Setting("SQlServerName"), Iz.EqualTo("127.0.0.1," & TestSupport.Port))
-        Using cn As New SqlConnection(Setting("SQLConnectionString"))
-            cn.Open()
-            Assert.That(cn.Database, Iz.EqualTo(DBName))
-        End Using
+        Try
+            Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
+            Assert.That(Setting("SQlServerName"), Iz.EqualTo("127.0.0.1," & TestSupport.Port))
+            Assert.That(Setting("IsCloudHosted"), Iz.EqualTo(If(cloudHosted, "1", "0")))
+            Using cn As New SqlConnection(Setting("SQLConnectionString"))
+                cn.Open()
+                Assert.That(cn.Database, Iz.EqualTo(DBName))
+            End Using
+        Finally
+            DRALETIX.IsCloudHosted = False
+        End Try
     End Sub
 
     <Test>

@@ -314,7 +314,11 @@ L1:
             strConstring = txtConnectionString.Text
             strRegConnectionString = strConstring & " Initial Catalog =" & CloudDatabaseName & "; timeout = 0 "
             If Trim(lblDBPath.Text) = "" Then
-                rdrData.Close()
+                If rdrData IsNot Nothing Then rdrData.Close()
+                If Con Is Nothing Then
+                    Con = New SqlConnection(strConstring + " Initial Catalog = master ; timeout=0 ")
+                    Con.Open()
+                End If
                 Cmd = Nothing
                 strQry = "SELECT  physical_name AS current_file_location FROM sys.master_files Where name=@DatabaseName"
                 Cmd = New SqlCommand(strQry, Con)
