@@ -156,12 +156,8 @@ Public Class SessionJobTests
         Return CStr(ds.Tables(0).Select("KeyName = '" & key & "'")(0)("KeyValue"))
     End Function
 
-    ' Tools > Application Setting: OK writes the settings file whose connection the next start opens;
-    ' so too with Cloud hosted ticked when the settings name no server yet, so no data folder was read.
-    <TestCase(False), TestCase(True)>
-    Public Sub ApplicationSettingWritesTheSettingsFile(cloudHosted As Boolean)
-        If cloudHosted Then DRALETIX.AddUpdateApplicationSetting("SQlServerName", "")
-        File.Delete(SettingsFile)
+    ' Tools > Application Setting, filled in for the stand-in with SQL Server authentication.
+    Private Function OpenApplicationSetting(cloudHosted As Boolean) As frmApplicationSetting
         Main.ServerSettingToolStripMenuItem.PerformClick()
         Dim s = MyProject.Forms.frmApplicationSetting
         s.chkCloudHosted.Checked = cloudHosted
@@ -169,6 +165,16 @@ Public Class SessionJobTests
         s.cboAuthenticationMode.SelectedIndex = 1
         s.txtuserId.Text = "sa"
         s.txtPassword.Text = "sa"
+        Return s
+    End Function
+
+    ' Tools > Application Setting: OK writes the settings file whose connection the next start opens;
+    ' so too with Cloud hosted ticked when the settings name no server yet, so no data folder was read.
+    <TestCase(False), TestCase(True)>
+    Public Sub ApplicationSettingWritesTheSettingsFile(cloudHosted As Boolean)
+        If cloudHosted Then DRALETIX.AddUpdateApplicationSetting("SQlServerName", "")
+        File.Delete(SettingsFile)
+        Dim s = OpenApplicationSetting(cloudHosted)
         Try
             Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
             Assert.That(Setting("SQlServerName"), Iz.EqualTo("127.0.0.1," & TestSupport.Port))
@@ -179,6 +185,23 @@ Public Class SessionJobTests
             End Using
         Finally
             DRALETIX.IsCloudHosted = False
+        End Try
+    End Sub
+
+    ' Cloud hosted with a database the server lists no data file of that name for (as when restored
+    ' under a new name): OK still writes the settings.
+    <Test>
+    Public Sub ApplicationSettingTakesACloudDatabaseWithItsFileNamedOtherwise()
+        DRALETIX.AddUpdateApplicationSetting("SQlServerName", "")
+        Dim s = OpenApplicationSetting(True)
+        s.txtDBName.Text = "Restored Co"
+        Try
+            Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
+            Assert.That(Setting("CloudDatabaseName"), Iz.EqualTo("Restored Co"))
+        Finally
+            DRALETIX.IsCloudHosted = False
+            DRALETIX.AddUpdateApplicationSetting("CloudDatabaseName", DBName)
+            DRALETIX.CloudDatabaseName = DBName
         End Try
     End Sub
 

@@ -324,7 +324,7 @@ L1:
                 Cmd = New SqlCommand(strQry, Con)
                 Cmd.Parameters.AddWithValue("@DatabaseName", If(CloudDatabaseName, ""))
                 lblDBPath.Text = IIf(IsDBNull(Cmd.ExecuteScalar), "", Cmd.ExecuteScalar)
-                lblDBPath.Text = Mid(lblDBPath.Text, 1, lblDBPath.Text.Length - 22)
+                lblDBPath.Text = Mid(lblDBPath.Text, 1, InStrRev(lblDBPath.Text, "\"))
             End If
 
 
