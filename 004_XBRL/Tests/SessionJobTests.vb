@@ -156,22 +156,53 @@ Public Class SessionJobTests
         Return CStr(ds.Tables(0).Select("KeyName = '" & key & "'")(0)("KeyValue"))
     End Function
 
-    ' Tools > Application Setting: OK writes the settings file whose connection the next start opens.
-    <Test>
-    Public Sub ApplicationSettingWritesTheSettingsFile()
-        File.Delete(SettingsFile)
+    ' Tools > Application Setting, filled in for the stand-in with SQL Server authentication.
+    Private Function OpenApplicationSetting(cloudHosted As Boolean) As frmApplicationSetting
         Main.ServerSettingToolStripMenuItem.PerformClick()
         Dim s = MyProject.Forms.frmApplicationSetting
+        s.chkCloudHosted.Checked = cloudHosted
         s.txtServername.Text = "127.0.0.1," & TestSupport.Port
         s.cboAuthenticationMode.SelectedIndex = 1
         s.txtuserId.Text = "sa"
         s.txtPassword.Text = "sa"
-        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
-        Assert.That(Setting("SQlServerName"), Iz.EqualTo("127.0.0.1," & TestSupport.Port))
-        Using cn As New SqlConnection(Setting("SQLConnectionString"))
-            cn.Open()
-            Assert.That(cn.Database, Iz.EqualTo(DBName))
-        End Using
+        Return s
+    End Function
+
+    ' Tools > Application Setting: OK writes the settings file whose connection the next start opens;
+    ' so too with Cloud hosted ticked when the settings name no server yet, so no data folder was read.
+    <TestCase(False), TestCase(True)>
+    Public Sub ApplicationSettingWritesTheSettingsFile(cloudHosted As Boolean)
+        If cloudHosted Then DRALETIX.AddUpdateApplicationSetting("SQlServerName", "")
+        File.Delete(SettingsFile)
+        Dim s = OpenApplicationSetting(cloudHosted)
+        Try
+            Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
+            Assert.That(Setting("SQlServerName"), Iz.EqualTo("127.0.0.1," & TestSupport.Port))
+            Assert.That(Setting("IsCloudHosted"), Iz.EqualTo(If(cloudHosted, "1", "0")))
+            Using cn As New SqlConnection(Setting("SQLConnectionString"))
+                cn.Open()
+                Assert.That(cn.Database, Iz.EqualTo(DBName))
+            End Using
+        Finally
+            DRALETIX.IsCloudHosted = False
+        End Try
+    End Sub
+
+    ' Cloud hosted with a database the server lists no data file of that name for (as when restored
+    ' under a new name): OK still writes the settings.
+    <Test>
+    Public Sub ApplicationSettingTakesACloudDatabaseWithItsFileNamedOtherwise()
+        DRALETIX.AddUpdateApplicationSetting("SQlServerName", "")
+        Dim s = OpenApplicationSetting(True)
+        s.txtDBName.Text = "Restored Co"
+        Try
+            Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(s.btnOk)), Iz.Empty)
+            Assert.That(Setting("CloudDatabaseName"), Iz.EqualTo("Restored Co"))
+        Finally
+            DRALETIX.IsCloudHosted = False
+            DRALETIX.AddUpdateApplicationSetting("CloudDatabaseName", DBName)
+            DRALETIX.CloudDatabaseName = DBName
+        End Try
     End Sub
 
     <Test>
@@ -233,18 +264,20 @@ Public Class SessionJobTests
         Assert.That(seen, Iz.EqualTo({"You are not authorised user. Contact your administrator."}))
     End Sub
 
-    ' The Permission button of a user, Grant ticked for a company, Apply.
-    <Test>
-    Public Sub ApplyStoresThePermission()
-        TestSupport.Exec("INSERT INTO [Login Details] (UserID, Password) VALUES (@p0, @p1)", "CLERK2", "pw")
+    ' The Permission button of a user, Grant ticked for a company, Apply; so too by an administrator
+    ' who is read-only, as Save allows.
+    <TestCase("CLERK2", False), TestCase("CLERK3", True)>
+    Public Sub ApplyStoresThePermission(user As String, readOnlyAdmin As Boolean)
+        DRALETIX.blnReadOnly = readOnlyAdmin
+        TestSupport.Exec("INSERT INTO [Login Details] (UserID, Password) VALUES (@p0, @p1)", user, "pw")
         TestSupport.Exec("INSERT INTO [CompanyInfo] (CompanyName) VALUES (@p0)", "Permitted Ltd")
         Dim id = CInt(TestSupport.Exec("SELECT CompanyID FROM [CompanyInfo] WHERE CompanyName = @p0", "Permitted Ltd"))
         Main.UserManagementToolStripMenuItem.PerformClick()
         Dim um = MyProject.Forms.frmUserManagement
-        Press(um.sprUserinfo, Enumerable.Range(0, um.sprUserinfo_Sheet1.RowCount).First(Function(r) um.sprUserinfo_Sheet1.Cells(r, 0).Text = "CLERK2"), 2)
+        Press(um.sprUserinfo, Enumerable.Range(0, um.sprUserinfo_Sheet1.RowCount).First(Function(r) um.sprUserinfo_Sheet1.Cells(r, 0).Text = user), 2)
         Press(um.sprUserPermission, Enumerable.Range(0, um.sprUserPermission_Sheet1.RowCount).First(Function(r) um.sprUserPermission_Sheet1.Cells(r, 0).Text = CStr(id)), 2)
         TestSupport.Click(um.btnApply)
         TestSupport.Click(um.btnCloseUserInfo)
-        Assert.That(TestSupport.Exec("SELECT Permission FROM [User Permissions] WHERE UserID = @p0 AND CompanyID = @p1", "CLERK2", id), Iz.True)
+        Assert.That(TestSupport.Exec("SELECT Permission FROM [User Permissions] WHERE UserID = @p0 AND CompanyID = @p1", user, id), Iz.True)
     End Sub
 End Class

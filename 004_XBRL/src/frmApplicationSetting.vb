@@ -314,13 +314,17 @@ L1:
             strConstring = txtConnectionString.Text
             strRegConnectionString = strConstring & " Initial Catalog =" & CloudDatabaseName & "; timeout = 0 "
             If Trim(lblDBPath.Text) = "" Then
-                rdrData.Close()
+                If rdrData IsNot Nothing Then rdrData.Close()
+                If Con Is Nothing Then
+                    Con = New SqlConnection(strConstring + " Initial Catalog = master ; timeout=0 ")
+                    Con.Open()
+                End If
                 Cmd = Nothing
                 strQry = "SELECT  physical_name AS current_file_location FROM sys.master_files Where name=@DatabaseName"
                 Cmd = New SqlCommand(strQry, Con)
                 Cmd.Parameters.AddWithValue("@DatabaseName", If(CloudDatabaseName, ""))
                 lblDBPath.Text = IIf(IsDBNull(Cmd.ExecuteScalar), "", Cmd.ExecuteScalar)
-                lblDBPath.Text = Mid(lblDBPath.Text, 1, lblDBPath.Text.Length - 22)
+                lblDBPath.Text = Mid(lblDBPath.Text, 1, InStrRev(lblDBPath.Text, "\"))
             End If
 
 
