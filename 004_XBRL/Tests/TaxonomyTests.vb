@@ -118,6 +118,52 @@ Public Class TaxonomyTests
         StringAssert.Contains("contextRef=""I2025"" unitRef=""INR"">7654321</in-gaap:MoneyReceivedAgainstShareWarrants>", text)
     End Sub
 
+    ' The balance sheet rows given (element, this year, last year) of company 9 written by the
+    ' generator's WriteSchedule inside a root, with its contexts taken as written already; the
+    ' messages it shows go to seen.
+    Private Shared Function BalanceSheetFacts(seen As List(Of String), ParamArray rows As String()()) As Xml.XmlElement
+        For Each r In rows
+            TestSupport.Exec("INSERT INTO BalanceSheetFY12 (CompanyID, FY, ReportType, ElementName, CYAmount, PYAmount) VALUES (9, @p0, 0, @p1, @p2, @p3)", DRALETIX.strFY, r(0), r(1), r(2))
+        Next
+        DRALETIX.intCompanyID = 9
+        DRALETIX.LoadMandatoryElement()
+        Dim gen As New frmGenerateInstanceDocument
+        Call New SqlDataAdapter("Select * From ElementTagging Where CompanyID = 9", DRALETIX.cnDraleTix).Fill(gen.dsElementTaging, "ElementTagging")
+        Call New SqlDataAdapter("Select * From ContextReference Where CompanyID = 9", DRALETIX.cnDraleTix).Fill(gen.dsContextReference, "ContextReference")
+        gen.dtElementTaging = gen.dsElementTaging.Tables("ElementTagging")
+        gen.dtContextReference = gen.dsContextReference.Tables("ContextReference")
+        For Each c In {"I2026", "D2026", "I2025", "D2025"}
+            Dim row = gen.dtContextReference.NewRow()
+            row("ContextReference") = c
+            gen.dtContextReference.Rows.Add(row)
+        Next
+        Dim sw As New StringWriter
+        Dim w As New Xml.XmlTextWriter(sw)
+        w.WriteStartElement("xbrli:xbrl")
+        Try
+            seen.AddRange(TestSupport.AnswerDialogs(Sub() GetType(frmGenerateInstanceDocument).GetMethod("WriteSchedule", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(gen, New Object() {"BalanceSheetFY12", w, 0L, "0"})))
+            w.WriteEndElement()
+        Finally
+            DRALETIX.intCompanyID = 1
+            TestSupport.Exec("DELETE FROM BalanceSheetFY12 WHERE CompanyID = 9")
+            gen.Dispose()
+            MyProject.Forms.frmCompanyIndex = Nothing
+        End Try
+        Dim doc As New Xml.XmlDocument
+        doc.Load(New Xml.XmlTextReader(New StringReader(sw.ToString())) With {.Namespaces = False})
+        Return doc.DocumentElement
+    End Function
+
+    ' A row with this year's amount, then a row with both years' amounts, make three facts, each
+    ' with an id of its own.
+    <Test>
+    Public Sub BalanceSheetFactsEachHaveTheirOwnId()
+        Dim root = BalanceSheetFacts(New List(Of String), {"MoneyReceivedAgainstShareWarrants", "100", ""}, {"TradePayables", "200", "180"})
+        Dim ids = root.ChildNodes.Cast(Of Xml.XmlElement)().Select(Function(x) x.GetAttribute("id")).ToList()
+        Assert.That(ids.Count, Iz.EqualTo(3))
+        Assert.That(ids, Iz.Unique)
+    End Sub
+
     ' Tools > Find Schedule Name from Element shows the schedule of the element typed.
     <Test>
     Public Sub FindScheduleNameShowsTheElementsSchedule()

@@ -338,6 +338,7 @@ Partial Public Class frmGenerateInstanceDocument
                             ' neither empty nor "0".
                             If blnTagElement = True Then
                                 ' Tagging Element  CY 
+                                lnTAG += 1
                                 strContextRef = ""
                                 ' Duration facts take strFY. An opening or brought-forward instant
                                 ' takes the end of strPreviousYear, and any other instant takes
@@ -541,6 +542,7 @@ Partial Public Class frmGenerateInstanceDocument
                                 End If
                             ElseIf IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")).ToString <> "" And IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount")).ToString <> "0" Then
                                 ' Tagging Element  CY 
+                                lnTAG += 1
                                 strContextRef = ""
                                 If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("PeriodType") = "duration" Then
                                     CreateContextReferenceCYPY("D", Strings.Right(strFY, 4), textWriter)
