@@ -164,6 +164,15 @@ Public Class TaxonomyTests
         Assert.That(ids, Iz.Unique)
     End Sub
 
+    ' A date that cannot be read is reported; the fact after it still goes inside the root.
+    <Test>
+    Public Sub UnreadableDateLeavesTheNextFactInsideTheRoot()
+        Dim seen As New List(Of String)
+        Dim root = BalanceSheetFacts(seen, {"DateOfStartOfReportingPeriod", "not a date", ""}, {"MoneyReceivedAgainstShareWarrants", "100", ""})
+        Assert.That(seen, Has.Some.Contains("DateOfStartOfReportingPeriod"))
+        Assert.That(root.ChildNodes.Cast(Of Xml.XmlNode)().Select(Function(x) x.Name), Iz.EqualTo({"in-gaap:DateOfStartOfReportingPeriod", "in-gaap:MoneyReceivedAgainstShareWarrants"}))
+    End Sub
+
     ' Tools > Find Schedule Name from Element shows the schedule of the element typed.
     <Test>
     Public Sub FindScheduleNameShowsTheElementsSchedule()

@@ -300,8 +300,8 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' The element is written as prefix:name using the stored name,
                                 ' suffix included.
                                 textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                ' blnStartElementWritten tells the handler at L17 that an element
-                                ' is open and must be closed before resuming.
+                                ' blnStartElementWritten is True while an element is open. The
+                                ' handler at L17 leaves it open, as Resume Next reaches its close.
                                 blnStartElementWritten = True
                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                 ' DoEvents lets the status label repaint during a long run. It
@@ -1467,9 +1467,8 @@ L16:
         ' Keeps the normal path from running into the error handler.
         Exit Sub
 L17:
-        ' An element left open by the failure is closed first, so facts written after resuming do
-        ' not end up nested inside it.
-        If blnStartElementWritten = True Then textWriter.WriteEndElement()
+        ' An element left open by the failure is not closed here: Resume Next goes on inside it to
+        ' its own WriteEndElement, so a second close here would close its parent as well.
         MsgBox(Err.Description, MsgBoxStyle.Critical)
         ' The second message names the element and table so the failing row can be traced. Both
         ' boxes wait for the user before the run goes on.
