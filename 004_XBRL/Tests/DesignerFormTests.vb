@@ -173,6 +173,37 @@ Public Class DesignerFormTests
         f.Close()
     End Sub
 
+    ' General information without the reporting period: the generator reports the failure, claims no
+    ' success and leaves the company's tagging rows as they were.
+    <Test>
+    Public Sub CostGeneratorReportsAMissingPeriodInsteadOfSuccess()
+        TestSupport.Exec("INSERT INTO [Cost - GeneralInfo] (CompanyID, FY, ElementName, CYAmount, ReportType) VALUES (8, '2024-2025', 'NameOfCompany', 'Gamma Co', 0)")
+        TestSupport.Exec("INSERT INTO ElementTagging (CompanyID, ElementName) VALUES (8, 'Kept')")
+        Dim licence = DRALETIX.LicenseType
+        DRALETIX.intCompanyID = 8
+        DRALETIX.LicenseType = License_Type.LIC_GOLD
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "cost-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim seen As New List(Of String)
+        Dim f As New frmGenerateInstanceDocumentCost
+        Try
+            Open(f)
+            TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnGenerateCostAudit), answerWindow:=
+                Sub(d)
+                    Dim text = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    If text IsNot Nothing Then seen.Add(CStr(text.GetValue(d))) : d.Close() : Return
+                    TestSupport.AllControls(d).OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                    TestSupport.AllControls(d).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = "Save").PerformClick()
+                End Sub)
+        Finally
+            DRALETIX.intCompanyID = 7
+            DRALETIX.LicenseType = licence
+            f.Close()
+        End Try
+        Assert.That(seen, Has.None.Contains("Created Successfully"))
+        Assert.That(seen, Has.Some.StartsWith("There is some problem in writing the Cost Audit document"))
+        Assert.That(CInt(TestSupport.Exec("SELECT COUNT(*) FROM ElementTagging WHERE CompanyID = 8")), Iz.EqualTo(1))
+    End Sub
+
     ' A fact whose date fails to convert, and a previous-year related-party context, leave no element
     ' open: the root written around each still closes last.
     <Test>

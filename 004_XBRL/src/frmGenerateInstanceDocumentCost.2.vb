@@ -26,10 +26,9 @@ Partial Public Class frmGenerateInstanceDocumentCost
     Dim intServiceStartSrNo As Integer
 
     Private Sub btnGenerateCostAudit_Click(sender As System.Object, e As System.EventArgs) Handles btnGenerateCostAudit.Click
-        ' Any statement that fails below is skipped and the next one runs, so a missing row, a
-        ' failed query or a failed write does not stop the routine, and the completion message is
-        ' still shown.
-        On Error Resume Next
+        ' Any statement that fails below stops the routine at ErrHandler, so a missing row, a
+        ' failed query or a failed write is reported and the completion message is not shown.
+        On Error GoTo ErrHandler
 
         ' The license checks come before any file or table change, so a blocked or demo run leaves
         ' everything as it was.
@@ -64,7 +63,7 @@ Partial Public Class frmGenerateInstanceDocumentCost
         Next
 
         ' Each Select takes row (0), so a row must exist for every element name read here. Without
-        ' one, the indexing fails and the field stays empty. A DBNull
+        ' one, the indexing fails and the routine stops at ErrHandler. A DBNull
         ' amount becomes an empty string.
         strCYStartDate = ""
         strCYEndDate = ""
@@ -429,13 +428,20 @@ Partial Public Class frmGenerateInstanceDocumentCost
         ' WriteEndDocument closes every element still open, including the xbrli:xbrl root.
         XMLTextWriter.WriteEndDocument()
         XMLTextWriter.Flush()
-        ' The file is complete only after Close. The status text and message box follow regardless
-        ' of earlier errors.
+        ' The file is complete only after Close. The status text and message box follow only when
+        ' no statement above failed.
         XMLTextWriter.Close()
         lblStatus.Text = "File Writing Completed"
 
 
         MsgBox("XBRL Instance Document for Cost Audit Created Successfully", MsgBoxStyle.Information)
+        Exit Sub
 
+ErrHandler:
+        ' The file, if opened, is closed so it is not left locked, and the failure is shown instead
+        ' of the completion message.
+        If XMLTextWriter IsNot Nothing Then XMLTextWriter.Close()
+        lblStatus.Text = ""
+        MsgBox("There is some problem in writing the Cost Audit document" & vbCrLf & "Error : " & Err.Description, MsgBoxStyle.Critical)
     End Sub
 End Class
