@@ -105,7 +105,7 @@ namespace SqlServerStandIn
             }
             if (rows.Count == 0) return;
             int n = rows[0].Length;
-            using var tx = c.BeginTransaction();
+            using var tx = SQLitePCL.raw.sqlite3_get_autocommit(c.Handle) != 0 ? c.BeginTransaction() : null;   // inside a session's transaction, its own
             using var cmd = c.CreateCommand();
             cmd.Transaction = tx;
             cmd.CommandText = $"INSERT INTO temp.{TSql.Q(name)} VALUES ({string.Join(",", Enumerable.Range(0, n).Select(i => "$p" + i))})";
@@ -115,7 +115,7 @@ namespace SqlServerStandIn
                 for (int i = 0; i < n; i++) cmd.Parameters[i].Value = r[i] ?? DBNull.Value;
                 cmd.ExecuteNonQuery();
             }
-            tx.Commit();
+            tx?.Commit();
         }
 
         static string D(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture);

@@ -79,6 +79,7 @@ namespace SqlServerStandIn
     {
         public string Database, LoginDatabase;
         public bool FmtOnly, NoBrowse, NoCount;
+        public SqliteConnection Tx; public string TxDb;   // the open transaction's connection and database, kept across batches
     }
 
     /// <summary>Runs one batch or one sp_executesql call for a session and writes the reply tokens.</summary>
@@ -179,6 +180,7 @@ namespace SqlServerStandIn
         {
             get
             {
+                if (s.Tx != null && s.TxDb == s.Database) return s.Tx;
                 if (conn != null && connDb == s.Database) return conn;
                 CloseConn();
                 var d = Registry.Find(s.Database) ?? throw new SqlError(911, $"Database '{s.Database}' does not exist. Make sure that the name is entered correctly.");
@@ -188,6 +190,23 @@ namespace SqlServerStandIn
             }
         }
         void CloseConn() { conn?.Dispose(); conn = null; attached.Clear(); }
+
+        /// <summary>A transaction manager request: BEGIN (5) opens a connection that later batches of the session
+        /// use until COMMIT (7) or ROLLBACK (8) ends it; other requests are accepted and do nothing.</summary>
+        public static void Transaction(Session s, int request)
+        {
+            if (request == 5 && s.Tx == null)
+            {
+                var d = Registry.Find(s.Database);
+                s.Tx = Open(d.Path, () => s.Database); s.TxDb = s.Database;
+                Exec1(s.Tx, "BEGIN");
+            }
+            else if ((request == 7 || request == 8) && s.Tx != null)
+            {
+                Exec1(s.Tx, request == 7 ? "COMMIT" : "ROLLBACK");
+                s.Tx.Dispose(); s.Tx = null;
+            }
+        }
 
         void Prepare(TSql.Ctx ctx)
         {

@@ -98,12 +98,12 @@ namespace SqlServerStandIn
 
         static void Serve(TcpClient client)
         {
+            Session s = null;
             try
             {
                 using (client)
                 {
                     var tds = new TdsStream(client.GetStream());
-                    Session s = null;
                     while (true)
                     {
                         byte type = tds.ReadMessage(out var payload, out byte status);
@@ -114,6 +114,7 @@ namespace SqlServerStandIn
                         {
                             s.FmtOnly = s.NoBrowse = s.NoCount = false;
                             s.Database = s.LoginDatabase;
+                            if ((status & 0x08) != 0) lock (Gate) { s.Tx?.Dispose(); s.Tx = null; }   // a reset connection's transaction is rolled back
                         }
                         var w = new TokenWriter();
                         if (type == 0x06) { w.Done(0xFD, TokenWriter.DONE_ATTN, 0, 0); w.Finish(); tds.WriteMessage(0x04, w.ToArray()); continue; }
@@ -126,7 +127,7 @@ namespace SqlServerStandIn
                             w.Finish();
                         }
                         else if (type == 0x03) Rpc(s, w, payload, hdr);
-                        else if (type == 0x0E) { w.Done(0xFD, 0, 0, 0); w.Finish(); } // transaction manager requests: accepted
+                        else if (type == 0x0E) { lock (Gate) Engine.Transaction(s, BitConverter.ToUInt16(payload, hdr)); w.Done(0xFD, 0, 0, 0); w.Finish(); } // transaction manager requests
                         else return;
                         tds.WriteMessage(0x04, w.ToArray());
                     }
@@ -135,6 +136,7 @@ namespace SqlServerStandIn
             catch (EndOfStreamException) { }
             catch (IOException) { }
             catch (Exception e) { Console.Error.WriteLine(e); }
+            finally { if (s?.Tx != null) lock (Gate) s.Tx.Dispose(); }   // a transaction left open is rolled back
         }
 
         static void Rpc(Session s, TokenWriter w, byte[] payload, int hdr)
