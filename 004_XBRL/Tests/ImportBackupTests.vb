@@ -32,8 +32,12 @@ Public Class ImportBackupTests
         Return dt
     End Function
 
-    <Test>
-    Public Sub ImportPutsBackTheBackedUpBalanceSheetWithoutDoubling()
+    ' The stand-in's folder that the program's C: stands for.
+    Private data As String
+
+    ' A fresh database whose company's Balance Sheet is saved, backed up (with whatever beforeBackup
+    ' adds) to C:\backup.bak and saved again with other amounts; returns the backed-up rows.
+    Private Function SaveAndBackUp(Optional beforeBackup As Action = Nothing) As DataTable
         TestSupport.OpenFreshDatabase(DBName, File.ReadAllText(Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "src", "Data", "GalreRen XBRL 2012.sql")))
         TestSupport.Exec("INSERT INTO [CompanyInfo] (CompanyName, PAN) VALUES (@p0, @p1)", "Alpha Traders Private Limited", "AAACA1234A")
         DRALETIX.intCompanyID = 1
@@ -49,17 +53,23 @@ Public Class ImportBackupTests
         ' is the stand-in's drive C. Under Mono File.Exists misses an earlier copy there, so none is left.
         Dim master As New SqlConnection(TestSupport.ConnStr("master"))
         master.Open()
-        Dim data = Path.GetDirectoryName(New SqlCommand("SELECT filename FROM sysdatabases WHERE name = '" & DBName & "'", master).ExecuteScalar().ToString())
+        data = Path.GetDirectoryName(New SqlCommand("SELECT filename FROM sysdatabases WHERE name = '" & DBName & "'", master).ExecuteScalar().ToString())
         If Directory.Exists(Path.Combine(data, "C", "TempBackUp")) Then Directory.Delete(Path.Combine(data, "C", "TempBackUp"), True)
         Directory.CreateDirectory(Path.Combine(data, "C"))
         Process.Start("ln", "-sfn """ & Path.Combine(data, "C") & """ C:").WaitForExit()
 
         SaveBalanceSheet("5000", "4000", "300")
         Dim saved = BalanceSheet()
+        If beforeBackup IsNot Nothing Then beforeBackup()
         Call New SqlCommand("BACKUP DATABASE [" & DBName & "] TO DISK = N'C:\backup.bak'", master).ExecuteNonQuery()
         master.Close()
         SaveBalanceSheet("1", "2", "3")
+        Return saved
+    End Function
 
+    ' Imports the company's standalone 2025-2026 data from C:\backup.bak as Tools > Import Data
+    ' from Backup does; returns the messages the import shows.
+    Private Function ImportFromBackup() As List(Of String)
         Dim frm = MyProject.Forms.frmImportDataFromBackup
         TestSupport.Open(frm)
         Dim seen As New List(Of String)
@@ -83,13 +93,31 @@ Public Class ImportBackupTests
         frm.sprAssesseeImport_Sheet1.SetActiveCell(0, 1)
         PressKey(frm.sprAssesseeImport, Keys.Right)
         seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportStandaloneDataFromBackup), "Yes")
-        Assert.That(seen.Last(), Iz.EqualTo("Data Imported Successfully."))
         frm.Close()
+        Return seen
+    End Function
+
+    <Test>
+    Public Sub ImportPutsBackTheBackedUpBalanceSheetWithoutDoubling()
+        Dim saved = SaveAndBackUp()
+        Assert.That(ImportFromBackup().Last(), Iz.EqualTo("Data Imported Successfully."))
 
         Dim back = BalanceSheet()
         Assert.That(back.Rows.Count, Iz.EqualTo(saved.Rows.Count), "no row doubled")
         For Each element In {"MoneyReceivedAgainstShareWarrants", "MinorityInterest"}
             Assert.That(back.Select("ElementName = '" & element & "'")(0).ItemArray, Iz.EqualTo(saved.Select("ElementName = '" & element & "'")(0).ItemArray), element)
         Next
+    End Sub
+
+    <Test>
+    Public Sub FailedImportKeepsTheWorkingRows()
+        SaveAndBackUp(Sub() TestSupport.Exec("CREATE TABLE [Remarks] (CompanyID bigint NULL, FY nvarchar(10) NULL, ReportType bit NULL, Remark nvarchar(50) NULL)" & vbCrLf &
+                                             "INSERT INTO [Remarks] (CompanyID, FY, ReportType) VALUES (1, '2025-2026', 0)"))
+        ' The working database now requires the Remark that the backed-up row lacks, so its insert fails.
+        TestSupport.Exec("DROP TABLE [Remarks]")
+        TestSupport.Exec("CREATE TABLE [Remarks] (CompanyID bigint NULL, FY nvarchar(10) NULL, ReportType bit NULL, Remark nvarchar(50) NOT NULL)" & vbCrLf &
+                         "INSERT INTO [Remarks] VALUES (1, '2025-2026', 0, 'kept')")
+        Assert.That(ImportFromBackup().Last(), Iz.Not.EqualTo("Data Imported Successfully."))
+        Assert.That(TestSupport.Exec("SELECT Remark FROM [Remarks]"), Iz.EqualTo("kept"))
     End Sub
 End Class

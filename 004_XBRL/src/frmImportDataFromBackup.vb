@@ -229,6 +229,12 @@ L1:
             ad.Fill(dtH)
             Dim daBackup As New SqlDataAdapter
             Dim daWorking As New SqlDataAdapter
+            ' Getsqlvalue above closed cnDraleTix; the adapters reopen it themselves, a command and
+            ' a transaction do not.
+            If cnDraleTix.State <> ConnectionState.Open Then cnDraleTix.Open()
+            ' Every table's delete and insert share one transaction: a failed step ends the loop and
+            ' rolls them all back, so no working row is lost.
+            Dim tran As SqlTransaction = cnDraleTix.BeginTransaction()
             For j = 0 To dtH.Rows.Count - 1
                 Dim dtBackupTable As New DataTable
                 Dim dtWorkingTable As New DataTable
@@ -238,16 +244,15 @@ L1:
                 daBackup = New SqlDataAdapter(StrSql, cnTemp)
                 daBackup.Fill(dtBackupTable)
                 ' Existing rows are deleted before the copy so the import replaces them instead of
-                ' adding duplicates. The delete and the later insert share no transaction.
+                ' adding duplicates.
                 StrSql = "Delete from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=" & intWorkingCompanyID.ToString & " and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
-                Dim c As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix)
-                ' Getsqlvalue above closed cnDraleTix; the adapters reopen it themselves, a command does not.
-                If cnDraleTix.State <> ConnectionState.Open Then cnDraleTix.Open()
+                Dim c As SqlClient.SqlCommand = New SqlClient.SqlCommand(StrSql, cnDraleTix, tran)
                 c.ExecuteNonQuery()
                 ' CompanyID=-1 returns no rows, only the working table's schema, so only columns
                 ' present in both databases are copied.
                 StrSql = "select * from [" & dtH.Rows(j)("name").ToString & "] where CompanyID=-1 and FY='" & strImportFY & "' And ReportType =" & intImportNatureOfReport.ToString
                 daWorking = New SqlDataAdapter(StrSql, cnDraleTix)
+                daWorking.SelectCommand.Transaction = tran
                 daWorking.Fill(dtWorkingTable)
                 Dim i1 As Integer
                 For i1 = 0 To dtBackupTable.Rows.Count - 1
@@ -274,11 +279,20 @@ L1:
                 ' StrSql still holds the CompanyID=-1 select, from which the command builder
                 ' derives the INSERT used for every new row.
                 aadapter = New SqlDataAdapter(StrSql, cnDraleTix)
+                aadapter.SelectCommand.Transaction = tran
                 Dim builder As SqlCommandBuilder = New SqlCommandBuilder(aadapter)
                 aadapter.Update(dtWorkingTable)
+                If Err.Number <> 0 Then Exit For
             Next
-            MsgBox("Data Imported Successfully.")
-            lblImport.Text = "Data Imported Successfully."
+            If Err.Number <> 0 Then
+                tran.Rollback()
+                MsgBox(Err.Description, MsgBoxStyle.Information)
+                lblImport.Text = ""
+            Else
+                tran.Commit()
+                MsgBox("Data Imported Successfully.")
+                lblImport.Text = "Data Imported Successfully."
+            End If
         Else
             Me.Cursor = Cursors.Default
             Exit Sub
