@@ -105,9 +105,8 @@ namespace SqlServerStandIn
             }
             if (rows.Count == 0) return;
             int n = rows[0].Length;
-            using var tx = c.BeginTransaction();
+            Run(c, "SAVEPOINT catalog"); // within a session's open transaction as well
             using var cmd = c.CreateCommand();
-            cmd.Transaction = tx;
             cmd.CommandText = $"INSERT INTO temp.{TSql.Q(name)} VALUES ({string.Join(",", Enumerable.Range(0, n).Select(i => "$p" + i))})";
             for (int i = 0; i < n; i++) cmd.Parameters.Add(new SqliteParameter("$p" + i, null));
             foreach (var r in rows)
@@ -115,7 +114,7 @@ namespace SqlServerStandIn
                 for (int i = 0; i < n; i++) cmd.Parameters[i].Value = r[i] ?? DBNull.Value;
                 cmd.ExecuteNonQuery();
             }
-            tx.Commit();
+            Run(c, "RELEASE catalog");
         }
 
         static string D(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture);

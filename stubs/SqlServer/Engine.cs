@@ -79,6 +79,8 @@ namespace SqlServerStandIn
     {
         public string Database, LoginDatabase;
         public bool FmtOnly, NoBrowse, NoCount;
+        public SqliteConnection Tx;   // while a SqlTransaction is open: the connection holding it
+        public string TxDb;
     }
 
     /// <summary>Runs one batch or one sp_executesql call for a session and writes the reply tokens.</summary>
@@ -181,13 +183,38 @@ namespace SqlServerStandIn
             {
                 if (conn != null && connDb == s.Database) return conn;
                 CloseConn();
+                if (s.Tx != null && string.Equals(s.TxDb, s.Database, StringComparison.OrdinalIgnoreCase)) { conn = s.Tx; connDb = s.Database; return conn; }
                 var d = Registry.Find(s.Database) ?? throw new SqlError(911, $"Database '{s.Database}' does not exist. Make sure that the name is entered correctly.");
                 if (d.Id > 4 && !File.Exists(d.Path)) throw new SqlError(945, $"Database '{d.Name}' cannot be opened due to inaccessible files or insufficient memory or disk space.  See the SQL Server errorlog for details.", 14);
                 conn = Open(d.Path, () => s.Database); connDb = s.Database;
                 return conn;
             }
         }
-        void CloseConn() { conn?.Dispose(); conn = null; attached.Clear(); }
+        void CloseConn() { if (conn != s.Tx) conn?.Dispose(); conn = null; attached.Clear(); }
+
+        /// <summary>A transaction manager request (the TM_ request type): begin (5) makes the session's batches
+        /// run on one connection holding a transaction until commit (7) or rollback (8) ends it.</summary>
+        public static void Transaction(Session s, TokenWriter w, int request)
+        {
+            try
+            {
+                if (request == 5)
+                {
+                    var d = Registry.Find(s.Database) ?? throw new SqlError(911, $"Database '{s.Database}' does not exist. Make sure that the name is entered correctly.");
+                    s.Tx?.Dispose();
+                    s.Tx = Open(d.Path, () => s.Database); s.TxDb = s.Database;
+                    Exec1(s.Tx, "BEGIN");
+                }
+                else if ((request == 7 || request == 8) && s.Tx != null)
+                {
+                    var c = s.Tx; s.Tx = null;
+                    using (c) Exec1(c, request == 7 ? "COMMIT" : "ROLLBACK");
+                }
+                w.Done(0xFD, 0, 0, 0);
+            }
+            catch (SqlError e) { w.Error(e.Number, e.Class, e.Message); w.Done(0xFD, TokenWriter.DONE_ERROR, 0, 0); }
+            catch (SqliteException e) { var m = Map(e); w.Error(m.Number, m.Class, m.Message); w.Done(0xFD, TokenWriter.DONE_ERROR, 0, 0); }
+        }
 
         void Prepare(TSql.Ctx ctx)
         {

@@ -98,12 +98,12 @@ namespace SqlServerStandIn
 
         static void Serve(TcpClient client)
         {
+            Session s = null;
             try
             {
                 using (client)
                 {
                     var tds = new TdsStream(client.GetStream());
-                    Session s = null;
                     while (true)
                     {
                         byte type = tds.ReadMessage(out var payload, out byte status);
@@ -126,7 +126,7 @@ namespace SqlServerStandIn
                             w.Finish();
                         }
                         else if (type == 0x03) Rpc(s, w, payload, hdr);
-                        else if (type == 0x0E) { w.Done(0xFD, 0, 0, 0); w.Finish(); } // transaction manager requests: accepted
+                        else if (type == 0x0E) { lock (Gate) Engine.Transaction(s, w, payload.Length >= hdr + 2 ? BitConverter.ToUInt16(payload, hdr) : 0); w.Finish(); }
                         else return;
                         tds.WriteMessage(0x04, w.ToArray());
                     }
@@ -135,6 +135,7 @@ namespace SqlServerStandIn
             catch (EndOfStreamException) { }
             catch (IOException) { }
             catch (Exception e) { Console.Error.WriteLine(e); }
+            finally { if (s?.Tx != null) lock (Gate) s.Tx.Dispose(); } // a transaction left open is rolled back
         }
 
         static void Rpc(Session s, TokenWriter w, byte[] payload, int hdr)
