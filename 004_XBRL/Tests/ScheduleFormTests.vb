@@ -137,6 +137,20 @@ Public Class ScheduleFormTests
         g.Close()
     End Sub
 
+    ' A detail save that fails after its delete (a cell tag naming no column) keeps the stored rows.
+    <Test>
+    Public Sub CurrentInvestmentDetailsSurviveAFailedSave()
+        TestSupport.Exec("INSERT INTO NotesDetailsCurrentInvestmentFY12 (CompanyID, FY, YearDetail, ReportType, CurrentInvestments) VALUES (9, @p0, @p0, 0, 'Stored')", DRALETIX.strFY)
+        Dim s As New SheetView With {.RowCount = 1, .ColumnCount = 2}
+        s.Cells(0, 0).Text = "New"
+        s.Cells(0, 0).Tag = "NoSuchColumn"
+        Dim f As New frmNotesCurrentInvestment
+        TestSupport.AnswerDialogs(Sub() GetType(frmNotesCurrentInvestment).GetMethod("SaveHoriZontalSpreadDetailsCurrentInvestment", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {s, DRALETIX.strFY, DRALETIX.strFY, "NotesDetailsCurrentInvestmentFY12", 0}))
+        f.Dispose()
+        Assert.That(DRALETIX.blnSaved, Iz.False)
+        Assert.That(TestSupport.Exec("SELECT CurrentInvestments FROM NotesDetailsCurrentInvestmentFY12 WHERE CompanyID = 9"), Iz.EqualTo("Stored"))
+    End Sub
+
     <Test>
     Public Sub CostRelatedPartyTransactionRowComesBack()
         Dim g = SaveAndReopen(Function() New frmCostRelatedPartyTransactions, Function(f) f.sprRelatedPartyTransactions_Sheet1, Function(f) f.btnSave,

@@ -13,6 +13,7 @@ Partial Public Class frmNotesCurrentInvestment
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim Dr As DataRow
+        Dim tr As SqlClient.SqlTransaction = Nothing
 
         ' This is set True only after Update succeeds; any error jumps to the handler and leaves
         ' it False.
@@ -25,10 +26,12 @@ Partial Public Class frmNotesCurrentInvestment
             cnDraleTix.Open()
         End If
 
+        tr = cnDraleTix.BeginTransaction()
         ' All rows for this company, year detail, FY and report type are deleted first, so a save
-        ' replaces the stored set rather than merging with it.
+        ' replaces the stored set rather than merging with it. The delete and the later Update run
+        ' in one transaction, so an error between them leaves the stored set as it was.
         StrSql = "Delete From " & TableNameToSave & " Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
-        Dim cmd As New SqlClient.SqlCommand(StrSql, cnDraleTix)
+        Dim cmd As New SqlClient.SqlCommand(StrSql, cnDraleTix, tr)
         cmd.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmd.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
@@ -39,6 +42,7 @@ Partial Public Class frmNotesCurrentInvestment
         ' for the table schema that NewRow and the command builder need.
         StrSql = "Select * From " & TableNameToSave & " Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType"
         da = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
+        da.SelectCommand.Transaction = tr
         da.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         da.SelectCommand.Parameters.AddWithValue("@YearDetail", If(FYDetail, ""))
         da.SelectCommand.Parameters.AddWithValue("@FY", If(strFY, ""))
@@ -69,13 +73,17 @@ Partial Public Class frmNotesCurrentInvestment
         ' The builder creates the insert command from the select, and da.Update uses it to write
         ' the rows added above.
         builder = New SqlClient.SqlCommandBuilder(da)
+        da.InsertCommand = builder.GetInsertCommand()
+        da.InsertCommand.Transaction = tr
         da.Update(dt)
+        tr.Commit()
 
         blnSaved = True
 
 Exit_Err_Handler:
         Exit Sub
 ErrHandler:
+        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
         LogError(Err.Description, "SaveHoriZontalSpreadDetails")
         Resume Exit_Err_Handler
 
