@@ -151,6 +151,19 @@ Public Class ScheduleFormTests
         Assert.That(TestSupport.Exec("SELECT CurrentInvestments FROM NotesDetailsCurrentInvestmentFY12 WHERE CompanyID = 9"), Iz.EqualTo("Stored"))
     End Sub
 
+    ' A stored disclosure record is appended to the other provisions disclosure grid as a new row.
+    <Test>
+    Public Sub OtherProvisionsDisclosureRecordLoadsIntoANewRow()
+        TestSupport.Exec("INSERT INTO NotesOtherProvisionDiscloserFY12 (CompanyID, FY, YearDetail, ReportType, [OtherProvisions-Opening]) VALUES (9, @p0, @p0, 0, '125')", DRALETIX.strFY)
+        Dim f As New frmNotesOtherProvisions
+        Dim s = f.sprOtherProvisionsDiscloser_Sheet1
+        Dim rows = s.RowCount
+        Assert.That(TestSupport.AnswerDialogs(Sub() GetType(frmNotesOtherProvisions).GetMethod("LoadDiscloserDetails", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {s, DRALETIX.strFY, "NotesOtherProvisionDiscloserFY12"})), Iz.Empty)
+        Assert.That(s.RowCount, Iz.EqualTo(rows + 1))
+        Assert.That(s.Cells(rows, 1).Text, Does.StartWith("125"))
+        f.Dispose()
+    End Sub
+
     <Test>
     Public Sub CostRelatedPartyTransactionRowComesBack()
         Dim g = SaveAndReopen(Function() New frmCostRelatedPartyTransactions, Function(f) f.sprRelatedPartyTransactions_Sheet1, Function(f) f.btnSave,

@@ -240,16 +240,17 @@ L1:
         Dim intNewRow As Integer = 0
 
         Do While DbRead.Read
-            ' Each record appends one row. Every cell's Tag must hold the matching column name of
-            ' the record.
+            ' Each record appends one row. The appended cells carry no Tag, so every column's Tag
+            ' must hold the matching column name of the record.
             intNewRow = Spread.RowCount
             Spread.RowCount = Spread.RowCount + 1
-            For intcol = 0 To Spread.NonEmptyColumnCount
+            For intcol = 0 To Spread.ColumnCount - 1
 
-                ' Grey (224,224,224) cells are not filled from the record.
-                If Spread.Cells(intNewRow, intcol).BackColor <> Color.FromArgb(224, 224, 224) Then
+                ' Grey (224,224,224) cells and the member column (192,192,255), which has no Tag,
+                ' are not filled from the record.
+                If Spread.Cells(intNewRow, intcol).BackColor <> Color.FromArgb(224, 224, 224) AndAlso Spread.Columns.Get(intcol).BackColor <> Color.FromArgb(192, 192, 255) Then
                     ' A database null is shown as an empty cell.
-                    Spread.Cells(intNewRow, intcol).Text = IIf(IsDBNull(DbRead.Item(Spread.Cells(intNewRow, intcol).Tag)) = True, "", DbRead.Item(Spread.Cells(intNewRow, intcol).Tag))
+                    Spread.Cells(intNewRow, intcol).Text = IIf(IsDBNull(DbRead.Item(Spread.Columns.Get(intcol).Tag)) = True, "", DbRead.Item(Spread.Columns.Get(intcol).Tag))
                 End If
 
             Next
