@@ -107,6 +107,26 @@ Public Class GridLayoutTests
         g.Close()
     End Sub
 
+    ' The MSMED grid open for this year, its previous-year button pressed: the grid shows last
+    ' year's rows, and Save keeps them as they were.
+    <Test>
+    Public Sub MsmedPreviousYearButtonOnTheOpenGridLoadsLastYear()
+        TestSupport.Exec("INSERT INTO NotesDetailsMSMEDFY12 (CompanyID, FY, YearDetail, ReportType, NameSupplierBeingMicroSmallMediumEnterprises) VALUES (18, @p0, @p1, 0, 'Supplier PY')", DRALETIX.strFY, DRALETIX.strPreviousYear)
+        ' Shown in a window of its own, so that the open grid reads as visible.
+        Dim host As New Form With {.IsMdiContainer = True}
+        host.Show()
+        Dim f As New frmAddtInfoRegToBalSht With {.MdiParent = host}
+        TestSupport.Open(f)
+        ClickButtonCell(f, "sprAdditionalInfoRelBaSheet1_ButtonClicked", f.sprAdditionalInfoRelBaSheet1, 28, 1)
+        f.sprMSMED_Sheet1.Cells(0, 9).Text = "Supplier CY"
+        ClickButtonCell(f, "sprAdditionalInfoRelBaSheet1_ButtonClicked", f.sprAdditionalInfoRelBaSheet1, 28, 2)
+        Assert.That(f.sprMSMED_Sheet1.Cells(0, 9).Text, Iz.EqualTo("Supplier PY"))
+        Assert.That(AnswerDialogs(Sub() Click(f.btnSaveMSMED)), Iz.EqualTo({"Saved Successfully"}))
+        Assert.That(TestSupport.Exec("SELECT NameSupplierBeingMicroSmallMediumEnterprises FROM NotesDetailsMSMEDFY12 WHERE CompanyID = 18 AND YearDetail = @p0", DRALETIX.strPreviousYear), Iz.EqualTo("Supplier PY"))
+        AnswerDialogs(Sub() f.Close(), "No")
+        host.Close()
+    End Sub
+
     <Test>
     Public Sub RawMaterialsOpenFromTheirRowButton()
         Dim g = SaveAndReopen(Of frmAdditionalDetIncomeTaxStmt)(Function(f) f.sprRawMaterial_Sheet1, Function(f) f.btnSaveDetailsOfRawMaterial,

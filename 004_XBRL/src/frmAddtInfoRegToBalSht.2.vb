@@ -18,8 +18,9 @@ Partial Public Class frmAddtInfoRegToBalSht
     ''' <summary>
     ''' Rows 28, 46 and 120 hold the buttons that open the sub-grids. Column 1 picks the current
     ''' year (strFY) and column 2 the previous year (strPreviousYear). DiscloserFY is set before the
-    ''' visibility check, so it changes even when the group is already open. The sub-grid Save
-    ''' buttons use this value.
+    ''' visibility check, so it changes even when the group is already open; an open MSMED or
+    ''' acquisition grid is then loaded again when its year label differs. Each sub-grid's Save and
+    ''' Delete use the year label of its own group.
     ''' </summary>
     Private Sub sprAdditionalInfoRelBaSheet1_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprAdditionalInfoRelBaSheet1.ButtonClicked
         Select Case e.Row
@@ -31,7 +32,7 @@ Partial Public Class frmAddtInfoRegToBalSht
                     Case 2
                         DiscloserFY = strPreviousYear
                 End Select
-                If grpMSMED.Visible = False Then
+                If grpMSMED.Visible = False OrElse lblFY2.Text <> DiscloserFY Then
                     grpMSMED.Visible = True
                     grpMSMED.Left = 5
                     grpMSMED.Top = 70
@@ -43,7 +44,7 @@ Partial Public Class frmAddtInfoRegToBalSht
                     sprMSMED.Width = grpMSMED.Width - 40
                     grpMSMED.BringToFront()
                     grpMSMED.Text = "Details of disclosures required under MSMED Act 2006  For FY : " & DiscloserFY
-                    lblFY.Text = DiscloserFY
+                    lblFY2.Text = DiscloserFY
                     ' Clear first so that rows from a previously loaded year do not survive when
                     ' the new load fills fewer rows.
                     ClearSpread1(sprMSMED_Sheet1)
@@ -79,7 +80,7 @@ Partial Public Class frmAddtInfoRegToBalSht
                         DiscloserFY = strPreviousYear
                 End Select
 
-                If grpAcquisition.Visible = False Then
+                If grpAcquisition.Visible = False OrElse lblFY.Text <> DiscloserFY Then
                     grpAcquisition.Visible = True
                     grpAcquisition.Width = (frmMainForm.Width) - 20
                     sprAcquisition.Width = grpAcquisition.Width - 40
@@ -403,8 +404,8 @@ ErrHandler:
     End Sub
 
     Private Sub btnSaveAcquisition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAcquisition.Click
-        ' Saves under DiscloserFY from the last row button clicked, not necessarily strFY.
-        SaveHoriZontalSpreadDetailsWithHeader(sprAcquisition_Sheet1, DiscloserFY, "NotesAcquisitionDisposalInvestmentsFY12", -1)
+        ' Saves under the year the grid was loaded for (lblFY), not necessarily strFY.
+        SaveHoriZontalSpreadDetailsWithHeader(sprAcquisition_Sheet1, lblFY.Text, "NotesAcquisitionDisposalInvestmentsFY12", -1)
         If blnSaved = True Then
             MsgBox("Saved Successfully")
         Else
@@ -421,8 +422,8 @@ ErrHandler:
     End Sub
 
     Private Sub btnSaveMSMED_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveMSMED.Click
-        ' Saves under DiscloserFY from the last row button clicked, not necessarily strFY.
-        SaveHoriZontalSpreadDetailsWithHeader(sprMSMED_Sheet1, DiscloserFY, "NotesDetailsMSMEDFY12", -1)
+        ' Saves under the year the grid was loaded for (lblFY2), not necessarily strFY.
+        SaveHoriZontalSpreadDetailsWithHeader(sprMSMED_Sheet1, lblFY2.Text, "NotesDetailsMSMEDFY12", -1)
         If blnSaved = True Then
             MsgBox("Saved Successfully")
         Else

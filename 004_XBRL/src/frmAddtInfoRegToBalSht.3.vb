@@ -49,11 +49,11 @@ Partial Public Class frmAddtInfoRegToBalSht
     End Sub
 
     Private Sub btnDeleteMSMED_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteMSMED.Click
-        DeleteTableDetails(Me.sprMSMED_Sheet1, DiscloserFY, "NotesDetailsMSMEDFY12", 0)
+        DeleteTableDetails(Me.sprMSMED_Sheet1, lblFY2.Text, "NotesDetailsMSMEDFY12", 0)
     End Sub
 
     Private Sub btnDeleteAcquisition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteAcquisition.Click
-        DeleteTableDetails(Me.sprAcquisition_Sheet1, DiscloserFY, "NotesAcquisitionDisposalInvestmentsFY12", 0)
+        DeleteTableDetails(Me.sprAcquisition_Sheet1, lblFY.Text, "NotesAcquisitionDisposalInvestmentsFY12", 0)
     End Sub
 
     Private Sub btnValidateData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidateData.Click
