@@ -31,7 +31,7 @@ Partial Class frmCostAbridgedCostStatement
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 1).Formula = "R[-4]C+R[-3]C+R[-2]C+R[-1]C"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 1).Locked = True
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 1).Tag = "CostPerUnitOfInterestAndFinancingCharges"
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 1).Tag = "CostPerUnitOfSalesBeforeInterest"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 1).Value = 0.0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
         NumberCellType92.DecimalPlaces = 6
@@ -41,7 +41,7 @@ Partial Class frmCostAbridgedCostStatement
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).Formula = "R[-4]C+R[-3]C+R[-2]C+R[-1]C"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).Locked = True
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).Tag = "CostPerUnitOfInterestAndFinancingCharges"
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).Tag = "CostPerUnitOfSalesBeforeInterest"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 2).Value = 0.0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
         NumberCellType93.DecimalPlaces = 6
@@ -51,7 +51,7 @@ Partial Class frmCostAbridgedCostStatement
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).Formula = "R[-4]C+R[-3]C+R[-2]C+R[-1]C"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).Locked = True
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).Tag = "CostPerUnitOfInterestAndFinancingCharges"
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).Tag = "CostPerUnitOfSalesBeforeInterest"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(73, 3).Value = 0.0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(74, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(74, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -236,7 +236,7 @@ Partial Class frmCostAbridgedCostStatementService
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 1).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 1).Formula = "R[-3]C+R[-2]C+R[-1]C"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 1).Locked = True
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 1).Tag = "CostPerUnitOfInterestAndFinancingCharges"
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 1).Tag = "PerUnitCostOfServicesSoldBeforeInterest"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 1).Value = 0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
         NumberCellType38.DecimalPlaces = 6
@@ -246,7 +246,7 @@ Partial Class frmCostAbridgedCostStatementService
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).Formula = "R[-3]C+R[-2]C+R[-1]C"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).Locked = True
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).Tag = "CostPerUnitOfInterestAndFinancingCharges"
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).Tag = "PerUnitCostOfServicesSoldBeforeInterest"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 2).Value = 0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(255, Byte), Integer))
         NumberCellType39.DecimalPlaces = 6
@@ -256,7 +256,7 @@ Partial Class frmCostAbridgedCostStatementService
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).Formula = "R[-3]C+R[-2]C+R[-1]C"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).Locked = True
-        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).Tag = "CostPerUnitOfInterestAndFinancingCharges"
+        Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).Tag = "PerUnitCostOfServicesSoldBeforeInterest"
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(60, 3).Value = 0R
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(61, 0).BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.sprTypeOfIndirectTaxesOfCompany_Sheet1.Cells.Get(61, 0).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
