@@ -24,7 +24,6 @@ Partial Public Class frmGenerateInstanceDocument
         Dim blnTagElement As Boolean
         Dim blnStringData As Boolean
         Dim strPrefix As String
-        Dim blnStartElementWritten As Boolean
         Dim strContextRef As String
 
         ' Cleared for each schedule. It later shows the element currently being written.
@@ -300,9 +299,6 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' The element is written as prefix:name using the stored name,
                                 ' suffix included.
                                 textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                ' blnStartElementWritten is True while an element is open. The
-                                ' handler at L17 leaves it open, as Resume Next reaches its close.
-                                blnStartElementWritten = True
                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                 ' DoEvents lets the status label repaint during a long run. It
                                 ' also lets other form events run in the middle of writing.
@@ -321,7 +317,6 @@ Partial Public Class frmGenerateInstanceDocument
                                 textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("CYAmount")), "", dtSchedule.Rows(lnCounter)("CYAmount"))).Trim())
 
                                 textWriter.WriteEndElement()
-                                blnStartElementWritten = False
 
                                 Dim drNewApplicable As DataRow
                                 drNewApplicable = dtElementTaging.NewRow
@@ -367,7 +362,6 @@ Partial Public Class frmGenerateInstanceDocument
 
                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                    blnStartElementWritten = True
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                     Application.DoEvents()
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
@@ -528,7 +522,6 @@ Partial Public Class frmGenerateInstanceDocument
                                     End If
 
                                     textWriter.WriteEndElement()
-                                    blnStartElementWritten = False
 
                                     Dim drNewApplicable As DataRow
                                     drNewApplicable = dtElementTaging.NewRow
@@ -568,7 +561,6 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' Same duplicate check by stored name and context as above.
                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                    blnStartElementWritten = True
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                     Application.DoEvents()
                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
@@ -665,7 +657,6 @@ Partial Public Class frmGenerateInstanceDocument
                                     End If
 
                                     textWriter.WriteEndElement()
-                                    blnStartElementWritten = False
 
                                     Dim drNewApplicable As DataRow
                                     drNewApplicable = dtElementTaging.NewRow
@@ -712,7 +703,6 @@ Partial Public Class frmGenerateInstanceDocument
 
                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                    blnStartElementWritten = True
 
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                     Application.DoEvents()
@@ -725,7 +715,6 @@ Partial Public Class frmGenerateInstanceDocument
                                     textWriter.WriteString(ReplaceSpecialCharacter(IIf(IsDBNull(dtSchedule.Rows(lnCounter)("PYAmount")), "", dtSchedule.Rows(lnCounter)("PYAmount"))).Trim())
 
                                     textWriter.WriteEndElement()
-                                    blnStartElementWritten = False
 
                                     Dim drNewApplicable As DataRow
                                     drNewApplicable = dtElementTaging.NewRow
@@ -771,7 +760,6 @@ Partial Public Class frmGenerateInstanceDocument
                                 ' already written.
                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                    blnStartElementWritten = True
 
                                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                     Application.DoEvents()
@@ -831,7 +819,6 @@ Partial Public Class frmGenerateInstanceDocument
                                     End If
 
                                     textWriter.WriteEndElement()
-                                    blnStartElementWritten = False
 
                                     Dim drNewApplicable As DataRow
                                     drNewApplicable = dtElementTaging.NewRow
@@ -904,7 +891,6 @@ Partial Public Class frmGenerateInstanceDocument
                                             ' from repeating a fact from the first pass.
                                             If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                                 textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                                blnStartElementWritten = True
 
                                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                                 Application.DoEvents()
@@ -994,7 +980,6 @@ Partial Public Class frmGenerateInstanceDocument
                                                 End If
 
                                                 textWriter.WriteEndElement()
-                                                blnStartElementWritten = False
 
                                                 Dim drNewApplicable As DataRow
                                                 drNewApplicable = dtElementTaging.NewRow
@@ -1057,7 +1042,6 @@ Partial Public Class frmGenerateInstanceDocument
                                             ' already in dtElementTaging.
                                             If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                                 textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                                blnStartElementWritten = True
 
                                                 lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                                 Application.DoEvents()
@@ -1155,7 +1139,6 @@ Partial Public Class frmGenerateInstanceDocument
                                                 End If
 
                                                 textWriter.WriteEndElement()
-                                                blnStartElementWritten = False
 
                                                 Dim drNewApplicable As DataRow
                                                 drNewApplicable = dtElementTaging.NewRow
@@ -1193,7 +1176,6 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                                    blnStartElementWritten = True
 
                                                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                                     Application.DoEvents()
@@ -1280,7 +1262,6 @@ Partial Public Class frmGenerateInstanceDocument
                                                     End If
 
                                                     textWriter.WriteEndElement()
-                                                    blnStartElementWritten = False
 
                                                     Dim drNewApplicable As DataRow
                                                     drNewApplicable = dtElementTaging.NewRow
@@ -1339,7 +1320,6 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                 If dtElementTaging.Select("ElementName ='" & strElementName & "' And ContextRefence ='" & strContextRef & "'").Length = 0 Then
                                                     textWriter.WriteStartElement(strPrefix & ":" & strElementName)
-                                                    blnStartElementWritten = True
 
                                                     lblStatus2.Text = "Writing Taxonomy Element : " & strElementName
                                                     Application.DoEvents()
@@ -1436,7 +1416,6 @@ Partial Public Class frmGenerateInstanceDocument
                                                     End If
 
                                                     textWriter.WriteEndElement()
-                                                    blnStartElementWritten = False
 
                                                     Dim drNewApplicable As DataRow
                                                     drNewApplicable = dtElementTaging.NewRow
