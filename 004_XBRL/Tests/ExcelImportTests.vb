@@ -125,19 +125,7 @@ Public Class ExcelImportTests
         TestSupport.Exec("INSERT INTO [" & Table & "] (CompanyID, FY, YearDetail, ReportType, MemberName) VALUES (@p0, @p1, @p2, @p3, @p4)", 1, "2025-2026", yearDetail, 0, "Old")
         Dim wb As New HSSFWorkbook
         wb.CreateSheet("IntangibleAssets").CreateRow(firstRow - 2).CreateCell(3).SetCellValue("Carrying amount")
-        Dim file = Path.Combine(Path.GetTempPath(), "intangible-" & Guid.NewGuid().ToString("N") & ".xls")
-        Using fs As New FileStream(file, FileMode.Create)
-            wb.Write(fs)
-        End Using
-        Dim xl As New Microsoft.Office.Interop.Excel.Application
-        Dim frm = MyProject.Forms.frmImportFromExcellNew
-        frm.GetType().GetField("Sheet", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, xl.Workbooks.Open(file).Sheets("IntangibleAssets"))
-        Try
-            Dim import = frm.GetType().GetMethod(routine, BindingFlags.NonPublic Or BindingFlags.Instance)
-            Assert.DoesNotThrow(Sub() import.Invoke(frm, {Table, CShort(firstRow), CShort(4), firstRow - 1, 6, lastRow, 2}))
-        Finally
-            xl.Quit()
-        End Try
+        Assert.That(RunImport(MyProject.Forms.frmImportFromExcellNew, wb, routine, Table, CShort(firstRow), CShort(4), firstRow - 1, 6, lastRow, 2), Iz.Empty)
         Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [" & Table & "] WHERE YearDetail = @p0", yearDetail), Iz.EqualTo(lastRow - firstRow + 1))
         Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [" & Table & "] WHERE MemberName = @p0", "Old"), Iz.EqualTo(0))
     End Sub
