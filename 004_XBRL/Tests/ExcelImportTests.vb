@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports NPOI.HSSF.UserModel
 Imports XBRL
 Imports XBRL.My
@@ -178,6 +179,25 @@ Public Class ExcelImportTests
         status.SetValue(frm, True)
         Assert.That(RunImport(frm, wb, "ImportCYDetailsOfTableRowFieldName", "DetailsAuditorOpinionFY12", CShort(4), CShort(2), 3, 2, 5).Count, Iz.EqualTo(1))
         Assert.That(status.GetValue(frm), Iz.False)
+    End Sub
+
+    ' The program's own CREATE TABLE of table, from the database script.
+    Private Sub CreateTable(table As String)
+        TestSupport.Exec("DROP TABLE IF EXISTS [" & table & "]")
+        TestSupport.Exec(Regex.Match(TaxonomyTests.Script("GalreRen XBRL 2012.sql"), "CREATE TABLE \[dbo\]\.\[" & Regex.Escape(table) & "\] \(.*?\n\)", RegexOptions.Singleline).Value)
+    End Sub
+
+    ' Cost template, the subsidiaries note imported for the standalone report: the consolidated
+    ' report's subsidiaries of the same year stay.
+    <Test>
+    Public Sub CostSubsidiaryImportKeepsTheOtherReportsRows()
+        CreateTable("NoteSubsidiaryInformation")
+        TestSupport.Exec("INSERT INTO [NoteSubsidiaryInformation] (CompanyID, FY, ReportType, NameOfSubsidiary) VALUES (@p0, @p1, @p2, @p3)", 1, "2025-2026", 1, "Consolidated Sub Ltd")
+        Dim wb As New HSSFWorkbook
+        wb.CreateSheet("Subsidiaries").CreateRow(4).CreateCell(0).SetCellValue("Alpha Subsidiary Ltd")
+        Assert.That(RunImport(MyProject.Forms.frmImportFromExcellXBRLCOST, wb, "ImportDetailsOfNotesSubsidiaryInformation"), Iz.Empty)
+        Assert.That(TestSupport.Exec("SELECT NameOfSubsidiary FROM [NoteSubsidiaryInformation] WHERE ReportType = 0"), Iz.EqualTo("Alpha Subsidiary Ltd"))
+        Assert.That(TestSupport.Exec("SELECT NameOfSubsidiary FROM [NoteSubsidiaryInformation] WHERE ReportType = 1"), Iz.EqualTo("Consolidated Sub Ltd"))
     End Sub
 
     ' A directors' report row whose label is neither a standard label nor a known element is

@@ -128,21 +128,23 @@ L1:
             cnDraleTix.Open()    ' Open Database Connection
         End If
 
-        ' Unlike the other two imports, this clears rows of every ReportType for the company and
-        ' year, while new rows carry only the current ReportType.
-        StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY"
+        ' Like the other two imports, this clears only the current ReportType's rows for the
+        ' company and year, the ones the new rows replace.
+        StrSql = "Delete From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         Dim trn As SqlTransaction = cnDraleTix.BeginTransaction()
         Dim cmdDelete As New SqlCommand(StrSql, cnDraleTix, trn)
         cmdDelete.Parameters.AddWithValue("@CompanyID", intCompanyID)
         cmdDelete.Parameters.AddWithValue("@FY", strFY)
+        cmdDelete.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmdDelete.ExecuteNonQuery()
 
         ' Same filter as the delete above, so the filled table starts empty.
-        StrSql = "Select * From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY"
+        StrSql = "Select * From [NoteSubsidiaryInformation] Where CompanyID = @CompanyID And FY = @FY And ReportType = @ReportType"
         sqlAdp = New SqlClient.SqlDataAdapter(StrSql, cnDraleTix)
         sqlAdp.SelectCommand.Transaction = trn
         sqlAdp.SelectCommand.Parameters.AddWithValue("@CompanyID", intCompanyID)
         sqlAdp.SelectCommand.Parameters.AddWithValue("@FY", strFY)
+        sqlAdp.SelectCommand.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         sqlAdp.Fill(dsXBRL, "SubsidiaryInformation")
         dtXBRL = dsXBRL.Tables("SubsidiaryInformation")
 
