@@ -181,6 +181,47 @@ Public Class ExcelImportTests
         Assert.That(status.GetValue(frm), Iz.False)
     End Sub
 
+    ' Cost template, a table import failing after its delete (a row with more amounts than the
+    ' table has columns), run after the row's text-block import succeeded as in [100320]: the
+    ' stored rows come back and the import reports failure.
+    <Test>
+    Public Sub FailedCostTableImportKeepsRowsAndShowsAsFailed()
+        TestSupport.Exec("DROP TABLE IF EXISTS [Cost - Groups]")
+        TestSupport.Exec("CREATE TABLE [Cost - Groups] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(10), YearDetail nvarchar(10), ReportType bit, MemberName nvarchar(max))")
+        TestSupport.Exec("INSERT INTO [Cost - Groups] (CompanyID, FY, YearDetail, ReportType, MemberName) VALUES (@p0, @p1, @p1, @p2, @p3)", 1, "2025-2026", 0, "Kept")
+        Dim wb As New HSSFWorkbook
+        wb.CreateSheet("Groups").CreateRow(0).CreateCell(0).SetCellValue("Product or activity group")
+        Dim row = wb.GetSheet("Groups").CreateRow(3)
+        row.CreateCell(0).SetCellValue("Steel")
+        row.CreateCell(1).SetCellValue("A")
+        row.CreateCell(2).SetCellValue("B")
+        Dim frm = MyProject.Forms.frmImportFromExcellXBRLCOST
+        Dim status = frm.GetType().GetField("blnUploadStatus", BindingFlags.NonPublic Or BindingFlags.Instance)
+        status.SetValue(frm, True)
+        Assert.That(RunImport(frm, wb, "ImportCYDetailsOfTableXBRLCOST", "Cost - Groups", CShort(4), CShort(2), 3, 3, 0, 1).Count, Iz.EqualTo(2))
+        Assert.That(status.GetValue(frm), Iz.False)
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [Cost - Groups] WHERE MemberName = @p0", "Kept"), Iz.EqualTo(1))
+    End Sub
+
+    ' Old template, last year's tangible assets block with a blank first class cell, after the
+    ' schedule note of the same row succeeded: the stored rows stay and the import reports failure.
+    <Test>
+    Public Sub FailedOldTangibleAssetsImportShowsAsFailed()
+        Const Table As String = "Notes - Tangible assets - DisclosureOfTangibleAssetsFY12"
+        DRALETIX.strPreviousYear = "2024-2025"
+        TestSupport.Exec("DROP TABLE IF EXISTS [" & Table & "]")
+        TestSupport.Exec("CREATE TABLE [" & Table & "] (ID bigint IDENTITY(1,1) PRIMARY KEY, CompanyID bigint, FY nvarchar(10), YearDetail nvarchar(10), ReportType bit, MemberName nvarchar(max))")
+        TestSupport.Exec("INSERT INTO [" & Table & "] (CompanyID, FY, YearDetail, ReportType, MemberName) VALUES (@p0, @p1, @p2, @p3, @p4)", 1, "2025-2026", "2024-2025", 0, "Kept")
+        Dim wb As New HSSFWorkbook
+        wb.CreateSheet("DisclosureOfTangibleAssets").CreateRow(78).CreateCell(1).SetCellValue("Owned assets")
+        Dim frm = MyProject.Forms.frmImportFromExcellOld
+        Dim status = frm.GetType().GetField("blnUploadStatus", BindingFlags.NonPublic Or BindingFlags.Instance)
+        status.SetValue(frm, True)
+        Assert.That(RunImport(frm, wb, "ImportPYTangibleORInTangibleAsset", Table, CShort(79), CShort(4), 76, 30, 3, 147).Count, Iz.EqualTo(1))
+        Assert.That(status.GetValue(frm), Iz.False)
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM [" & Table & "] WHERE MemberName = @p0", "Kept"), Iz.EqualTo(1))
+    End Sub
+
     ' The program's own CREATE TABLE of table, from the database script.
     Private Sub CreateTable(table As String)
         TestSupport.Exec("DROP TABLE IF EXISTS [" & table & "]")

@@ -225,10 +225,12 @@ Partial Public Class frmImportFromExcellOld
 
 Err_Exit:
         Exit Sub
-' Any error is logged and the method returns; the delete is rolled back, so stored rows are kept.
+' Any error is logged and the method returns failed; the delete is rolled back, so stored rows
+' are kept.
 Err_Click:
         If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         Call LogError(Err.Description, "frmNotesTangibleAssets-ImportTangibleAssetDetails")
+        blnUploadStatus = False
         Resume Err_Exit
 
     End Sub

@@ -19,7 +19,7 @@ Partial Public Class frmImportFromExcellXBRLCOST
                                        Optional ByVal intHeaderCol As Integer = 1) As Boolean
 
         ' The delete runs in one transaction with the later Update. A failure after it has run
-        ' rolls the delete back, and blnUploadStatus is not set.
+        ' rolls the delete back, and blnUploadStatus is set False.
         On Error GoTo ErrorHandler
         Dim adapter As SqlDataAdapter
         Dim ds As New DataSet
@@ -227,6 +227,7 @@ ErrorHandler:
         If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         MessageBox.Show("row " & lastRow & " col " & lastCol)
         LogError(Err.Description, "frmImportFromExcell _ " & "ImportPYDetailsOfShareCapital")
+        blnUploadStatus = False
         Resume ExitHandler
     End Function
     ''' <summary>

@@ -106,15 +106,17 @@ Partial Public Class frmImportFromExcellXBRLCOST
         objCommandBuilder.GetInsertCommand().Transaction = trn
         sqlAdp.Update(dtXBRL)
         trn.Commit()
-        ' Set only when the whole import succeeds. It is never reset to False here, so it keeps an
-        ' earlier True after a later failure.
+        ' Set when the whole import succeeds; the handler sets it False, so an earlier True does
+        ' not hide a later failure.
         blnUploadStatus = True
 L0:
         Exit Sub
-' When any step fails, the delete and the inserts are rolled back together. The handler logs and exits.
+' When any step fails, the delete and the inserts are rolled back together. The handler logs, marks
+' the import failed and exits.
 L1:
         Call LogError(Err.Description, "frm401000 _ btnsubmit")
         RollbackTransaction(trn)
+        blnUploadStatus = False
         Resume L0
     End Sub
     Private Sub ImportDetailsOfNotesSubsidiaryInformation()
@@ -236,6 +238,7 @@ L0:
 L1:
         Call LogError(Err.Description, "frmSubsidiaryInformation _ btnSave")
         RollbackTransaction(trn)
+        blnUploadStatus = False
         Resume L0
     End Sub
     Private Sub ImportDetailsOfNotesInvestmentInAssociates()
@@ -331,6 +334,7 @@ L0:
 L1:
         Call LogError(Err.Description, "frmNoteInvestmentsinAssociates.vb _ btnSave_Click")
         RollbackTransaction(trn)
+        blnUploadStatus = False
         Resume L0
     End Sub
 End Class

@@ -374,6 +374,7 @@ Exit_Handler:
 Err_Handler:
         Errors.LogError(Err.Description, "frmNotesTangibleAssets-ImportTangibleAssetDetails")
         If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
+        blnUploadStatus = False
         Resume Exit_Handler
 
     End Sub
