@@ -315,8 +315,8 @@ Partial Public Class frmImportFromExcellOld
                         ImportPYDetailsOfTable("Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12", 11, 7, 10, 7, 14, 1)
 
                         Sheet = excel.Sheets("DetailsOfLeasesTables")
-                        ImportCYDetailsOfTable("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", 5, 9, 4, 7, 11, 1)
-                        ImportPYDetailsOfTable("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", 10, 9, 10, 7, 11, 1)
+                        ImportCYDetailsOfTable("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", 5, 9, 4, 11, 8, 1)
+                        ImportPYDetailsOfTable("Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", 11, 9, 10, 11, 14, 1)
 
                         Sheet = excel.Sheets("DetailsOfLeasesTables")
                         ImportCYDetailsOfTable("Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12", 5, 13, 4, 13, 8, 1)
