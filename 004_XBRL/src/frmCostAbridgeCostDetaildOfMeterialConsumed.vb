@@ -168,19 +168,10 @@ L1:
         End If
 
         If blnValidateData = True Then
-            ' Column 5 of the active validation row gives a status code that sets the colour
-            ' restored to the flagged cell: 1 or 3 peach, 8 light blue, 9 light cyan, and anything
-            ' else white.
+            ' Column 5 of the active validation row holds the flagged cell's column, and the cell
+            ' takes back that column's own colour.
             Dim intDataStatus As Object = frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value
-            If intDataStatus = 1 OrElse intDataStatus = 3 Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.PeachPuff
-            ElseIf intDataStatus = 8 Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.FromArgb(195, 225, 255)
-            ElseIf intDataStatus = 9 Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.LightCyan
-            Else
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.White
-            End If
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, intDataStatus).BackColor = ActiveSheet.Columns(CInt(intDataStatus)).BackColor
         End If
 
         ' The validation form is closed and reshown so it lists only results from this run.
