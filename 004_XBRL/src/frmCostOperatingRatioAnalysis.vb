@@ -284,6 +284,7 @@ L1:
         Dim intCount As Integer
         Dim intBlankCount As Integer = 0
         For intCount = 1 To sprProductOrActivityGroup_Sheet1.NonEmptyColumnCount - 1
+            intBlankCount = 0
             For intRow = 0 To sprProductOrActivityGroup_Sheet1.NonEmptyRowCount - 1
                 ' "0.000" matches a zero shown with the three decimal places the number cells use,
                 ' so it counts as empty.
@@ -291,7 +292,7 @@ L1:
                     intBlankCount = intBlankCount + 1
                 End If
             Next
-            If intBlankCount = sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then Exit For
+            If intBlankCount <> sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then Exit For
         Next
         If intBlankCount = sprProductOrActivityGroup_Sheet1.NonEmptyRowCount Then
             MsgBox("Please Enter Data and then Validate")
