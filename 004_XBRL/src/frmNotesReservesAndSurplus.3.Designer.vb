@@ -147,7 +147,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(1, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -220,7 +220,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -292,7 +292,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -364,7 +364,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"

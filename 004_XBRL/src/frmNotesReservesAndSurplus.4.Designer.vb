@@ -163,7 +163,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(7, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -234,7 +234,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 26).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(8, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -306,7 +306,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(9, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -377,7 +377,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(10, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -448,7 +448,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 24).Value = 0.0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(11, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"

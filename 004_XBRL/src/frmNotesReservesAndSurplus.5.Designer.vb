@@ -43,7 +43,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 24).Value = 0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -306,7 +306,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 24).Value = 0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -377,7 +377,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 24).Value = 0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -448,7 +448,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 24).Value = 0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"

@@ -38,7 +38,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -110,7 +110,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(18, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -182,7 +182,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(19, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -254,7 +254,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(20, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -326,7 +326,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(21, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -398,7 +398,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(22, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -470,7 +470,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 24).Locked = True
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 24).Tag = "DividendTaxAppropriation"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 24).Value = 0R
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 25).Tag = "PreferredDividendTaxAppropriation"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 25).Tag = "OtherAppropriations"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 26).Tag = "TransferToGeneralReserve"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(23, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"

@@ -92,7 +92,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 24).Value = 0.0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -163,7 +163,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 24).Value = 0.0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
@@ -234,7 +234,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 24).Locked = True
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 24).Tag = "DividendTaxAppropriation"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 24).Value = 0.0R
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 25).Tag = "PreferredDividendTaxAppropriation"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 25).Tag = "OtherAppropriations"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 26).Tag = "TransferToGeneralReserve"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 27).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 27).Formula = "RC[-6]+RC[-3]+RC[-2]+RC[-1]"
