@@ -350,6 +350,48 @@ Public Class FinancialStatementJobTests
         End Try
     End Sub
 
+    ' Cost material consumed: a row's description left empty is listed, a double click on the
+    ' entry marks its cell yellow, and Validate again gives the cell back its column's peach.
+    <Test>
+    Public Sub CostMaterialConsumedRevalidateGivesTheMarkedCellItsColourBack()
+        Dim saved = DRALETIX.dtMandatoryCost
+        DRALETIX.dtMandatoryCost = New DataTable : DRALETIX.dtMandatoryCost.Columns.Add("ElementName")
+        Try
+            Dim f = MyProject.Forms.frmCostAbridgeCostDetaildOfMeterialConsumed
+            Assert.That(AnswerDialogs(Sub() Open(f)), Iz.Empty)
+            Dim s = f.sprAbridgedCost_Sheet1
+            s.Cells(0, 0).Text = "MaterialConsumed1Member"
+            s.Cells(0, 5).Text = "Imported"
+            s.Cells(0, 9).Value = 100
+            AnswerDialogs(Sub() Click(f.btnValidate))
+            Assert.That(Listed(4, 5), Iz.EqualTo({"0 / 4"}))
+            Dim v = MyProject.Forms.frmValidation
+            Dim e = Activator.CreateInstance(GetType(CellClickEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {0, 0, MouseButtons.Left, False, False}, Nothing)
+            GetType(frmValidation).GetMethod("sprvalidation_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, {v.sprvalidation, e})
+            Assert.That(s.Cells(0, 4).BackColor, Iz.EqualTo(Drawing.Color.Yellow))
+            AnswerDialogs(Sub() Click(f.btnValidate))
+            Assert.That(s.Cells(0, 4).BackColor, Iz.EqualTo(Drawing.Color.PeachPuff))
+            MyProject.Forms.frmValidation.Close()
+            AnswerDialogs(Sub() f.Close(), "No")
+        Finally
+            DRALETIX.dtMandatoryCost = saved
+        End Try
+    End Sub
+
+    ' Cost profitability statement: the first member column has 7 empty cells and the second 4,
+    ' 11 in all, as many as the grid's rows; Validate still runs.
+    <Test>
+    Public Sub CostProfitabilityValidateRunsWithBlanksSpreadOverColumns()
+        Dim f = Opened(Of frmCostOperatingRatioAnalysis)()
+        Dim s = f.sprProductOrActivityGroup_Sheet1
+        s.Cells(1, 1).Text = "Cement" : s.Cells(7, 1).Value = 1000 : s.Cells(8, 1).Value = 800
+        s.Cells(1, 2).Text = "Steel" : s.Cells(2, 2).Text = "7214" : s.Cells(3, 2).Text = "10"
+        s.Cells(5, 2).Text = "20" : s.Cells(7, 2).Value = 500 : s.Cells(8, 2).Value = 300
+        Assert.That(AnswerDialogs(Sub() Click(f.btnValidate)), Has.None.EqualTo("Please Enter Data and then Validate"))
+        MyProject.Forms.frmValidation.Close()
+        AnswerDialogs(Sub() f.Close(), "No")
+    End Sub
+
     ' A P&L sheet's partnership end date under a start date that is empty (current year) or no
     ' date (previous year): Validate lists those rows instead of failing.
     <Test>
