@@ -155,15 +155,7 @@ L1:     LogError(Err.Description, "frmCostAbridgeCostDetaildOfMaterialConsumed_L
         If blnValidateData = True Then
             Dim cellValue As Object = frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value
 
-            If cellValue = 1 OrElse cellValue = 3 Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = System.Drawing.Color.PeachPuff
-            ElseIf cellValue = 8 Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = System.Drawing.Color.FromArgb(195, 225, 255)
-            ElseIf cellValue = 9 Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = System.Drawing.Color.LightCyan
-            Else
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = System.Drawing.Color.White
-            End If
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, cellValue).BackColor = ActiveSheet.Columns(CInt(cellValue)).BackColor
         End If
 
         ' The validation window is closed and shown again so it reflects the current grid.

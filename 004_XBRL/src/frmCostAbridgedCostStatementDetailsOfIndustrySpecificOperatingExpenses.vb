@@ -178,16 +178,9 @@ ErrHandler:
         End If
         If DRALETIX.blnValidateData Then
             ' Before validating again, the cell picked in the validation list gets its background
-            ' back, chosen by the value in column 5 of that list. Column 4 gives the row and
-            ' column 5 the column.
+            ' back, its column's colour. Column 4 of that list gives the row and column 5 the column.
             Dim rowType As Object = frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value
-            If rowType = 1 OrElse rowType = 3 Then
-                DRALETIX.ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value)).BackColor = Color.PeachPuff
-            ElseIf rowType = 5 Then
-                DRALETIX.ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value)).BackColor = Color.LightCyan
-            Else
-                DRALETIX.ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value)).BackColor = Color.White
-            End If
+            DRALETIX.ActiveSheet.Cells(CInt(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value), rowType).BackColor = DRALETIX.ActiveSheet.Columns(CInt(rowType)).BackColor
         End If
 
         ' The validation list is closed before ValidateCostAuditReport runs, then shown again to

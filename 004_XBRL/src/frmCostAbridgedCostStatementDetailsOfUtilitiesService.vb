@@ -162,17 +162,9 @@ L1:
         End If
         If blnValidateData Then
             ' Before revalidating, the cell flagged by the validation grid's active row gets its
-            ' colour back according to its status.
+            ' column's colour back; column 5 of that grid holds the cell's column.
             strPrevActCellVal = frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value
-            If strPrevActCellVal = DRALETIX.enumValidationStatus.Valid OrElse strPrevActCellVal = DRALETIX.enumValidationStatus.NotValid Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.PeachPuff
-            ElseIf strPrevActCellVal = DRALETIX.enumValidationStatus.Information Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.FromArgb(195, 225, 255)
-            ElseIf strPrevActCellVal = DRALETIX.enumValidationStatus.NoAuditingProcedure Then
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.LightCyan
-            Else
-                ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 5).Value).BackColor = Color.White
-            End If
+            ActiveSheet.Cells(frmValidation.sprvalidation_Sheet1.Cells(frmValidation.sprvalidation_Sheet1.ActiveRowIndex, 4).Value, strPrevActCellVal).BackColor = ActiveSheet.Columns(CInt(strPrevActCellVal)).BackColor
         End If
         ' The previous validation window is closed so the results are rebuilt from the current
         ' grid.
