@@ -184,7 +184,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 11).Tag = "OtherDeductionsToReserves"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(2, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -256,7 +256,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 11).Tag = "OtherDeductionsToReserves"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(3, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -328,7 +328,7 @@ Partial Class frmNotesReservesAndSurplus
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 11).Tag = "OtherDeductionsToReserves"
         Me.sprStatemetofChangesInReserves_Sheet1.Cells.Get(4, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)

@@ -7,7 +7,7 @@ Partial Class frmNotesReservesAndSurplus
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart4()
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(12, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -270,7 +270,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(14, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -341,7 +341,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(15, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -412,7 +412,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(16, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -483,7 +483,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(17, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)

@@ -56,7 +56,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(24, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -127,7 +127,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(25, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
@@ -198,7 +198,7 @@ Partial Class frmNotesReservesAndSurplus
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 6).Tag = "SecuritiesPremiumAdjustedWritingOffPreliminaryExpenses"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 7).Tag = "SecuritiesPremiumAdjustedWritingOffDiscountExpensesIssueSharesDebentures"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 8).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
-        sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 9).Tag = "SecuritiesPremiumAdjustedPremiumPayableRedemptionPreferenceSharesDebentures"
+        sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 9).Tag = "SecuritiesPremiumAdjustedPurchaseOwnSharesOtherSecuritiesUnderSection68"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 10).Tag = "OtherUtilisationOfSecuritiesPremiumIfPermitted"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 11).Tag = "OtherDeductionsToReserves"
         sprStatemetofChangesInReserves_Sheet1.Cells.Get(26, 12).Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
