@@ -151,6 +151,28 @@ Public Class ScheduleFormTests
         Assert.That(TestSupport.Exec("SELECT CurrentInvestments FROM NotesDetailsCurrentInvestmentFY12 WHERE CompanyID = 9"), Iz.EqualTo("Stored"))
     End Sub
 
+    ' Delete Row on the last current investment detail row keeps it when answered No; answered Yes
+    ' it goes with its own partnership rows, not those of the row above.
+    <Test>
+    Public Sub CurrentInvestmentDeleteRowTakesItsOwnPartnershipRowsWhenConfirmed()
+        For r = 0 To 1
+            TestSupport.Exec("INSERT INTO NotesDetailsCurrentInvestmentInPartnershipFY12 (CompanyID, FY, YearDetail, ReportType, RelatedID) VALUES (9, @p0, @p0, 0, @p1)", DRALETIX.strFY, r.ToString)
+        Next
+        Dim f As New frmNotesCurrentInvestment
+        TestSupport.Open(f)
+        TestSupport.ClickButtonCell(f, "sprCurrentInvestment_ButtonClicked", f.sprCurrentInvestment, 4, 1)
+        f.sprDetailsOfCurrentInvestment_Sheet1.RowCount = 2
+        f.sprDetailsOfCurrentInvestment_Sheet1.SetActiveCell(1, 0)
+        f.ActiveControl = f.sprDetailsOfCurrentInvestment
+        Assert.That(TestSupport.AnswerDialogs(Sub() f.ToolStripMenuItem1.PerformClick(), "No").Count, Iz.EqualTo(1))
+        Assert.That(f.sprDetailsOfCurrentInvestment_Sheet1.RowCount, Iz.EqualTo(2), "No keeps the row")
+        TestSupport.AnswerDialogs(Sub() f.ToolStripMenuItem1.PerformClick(), "Yes")
+        Assert.That(f.sprDetailsOfCurrentInvestment_Sheet1.RowCount, Iz.EqualTo(1))
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM NotesDetailsCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9 AND RelatedID = '0'"), Iz.EqualTo(1))
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM NotesDetailsCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9 AND RelatedID = '1'"), Iz.EqualTo(0))
+        f.Close()
+    End Sub
+
     ' A stored disclosure record is appended to the other provisions disclosure grid as a new row.
     <Test>
     Public Sub OtherProvisionsDisclosureRecordLoadsIntoANewRow()

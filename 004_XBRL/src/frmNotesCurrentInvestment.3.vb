@@ -273,19 +273,18 @@ Err_Handler:
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem1.Click
         If Me.ActiveControl.Equals(sprDetailsOfCurrentInvestment) Then
-            sprDetailsOfCurrentInvestment_Sheet1.ActiveRow.Remove()
             ' DeleteTableDetailsRowWise reads lblRowID.Text as the RelatedID, so the label must be
-            ' set before that call.
+            ' set before that call. It removes the grid row only when the user confirms.
             lblRowID.Text = sprDetailsOfCurrentInvestment_Sheet1.ActiveRowIndex
-            DeleteTableDetailsRowWise(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
+            DeleteTableDetailsRowWise(sprDetailsOfCurrentInvestment_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
         ElseIf Me.ActiveControl.Equals(SprDetailsCurrentInvestmentinPartnership) Then
             SprDetailsCurrentInvestmentinPartnership_Sheet1.ActiveRow.Remove()
         End If
     End Sub
 
     ''' <summary>
-    ''' Deletes only the rows for the key that match lblRowID.Text, after asking for confirmation;
-    ''' the sheet is left unchanged.
+    ''' Deletes only the rows for the key that match lblRowID.Text, after asking for confirmation,
+    ''' and then removes the active row of Spread.
     ''' </summary>
     Private Sub DeleteTableDetailsRowWise(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)
         On Error GoTo Err_Handler
@@ -304,6 +303,7 @@ Err_Handler:
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@RelatedID", lblRowID.Text)
         cmd.ExecuteNonQuery()
+        Spread.ActiveRow.Remove()
 
 
 Exit_Err_Handler:

@@ -272,13 +272,10 @@ Err_Handler:
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         If Me.ActiveControl.Equals(Me.sprDetailsOfNonCurrentInvestment) Then
-            ' The grid row is removed before the confirmation prompt, so answering No still leaves
-            ' the row gone from the grid.
-            Me.sprDetailsOfNonCurrentInvestment_Sheet1.ActiveRow.Remove()
             ' DeleteTableDetailsRowWise reads RelatedID from lblRowId, so the label must be
-            ' updated before that call.
+            ' updated before that call. It removes the grid row only when the user confirms.
             Me.lblRowId.Text = Me.sprDetailsOfNonCurrentInvestment_Sheet1.ActiveRowIndex
-            DeleteTableDetailsRowWise(Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
+            DeleteTableDetailsRowWise(Me.sprDetailsOfNonCurrentInvestment_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
         ElseIf Me.ActiveControl.Equals(Me.SprDetailsNonCurrentInvestmentinPartnership) Then
             Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1.ActiveRow.Remove()
         End If
@@ -301,6 +298,7 @@ Err_Handler:
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@RelatedID", Me.lblRowId.Text)
         cmd.ExecuteNonQuery()
+        Spread.ActiveRow.Remove()
 Exit_Function:
         Exit Sub
 Err_Handler:
