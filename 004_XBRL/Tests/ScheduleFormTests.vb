@@ -173,6 +173,27 @@ Public Class ScheduleFormTests
         f.Close()
     End Sub
 
+    ' Deleting the first non-current investment detail row moves the partnership rows of the rows
+    ' below up with them.
+    <Test>
+    Public Sub NonCurrentInvestmentDeleteRowKeepsLaterPartnershipRowsWithTheirRows()
+        For r = 0 To 2
+            TestSupport.Exec("INSERT INTO NotesDetailsNonCurrentInvestmentInPartnershipFY12 (CompanyID, FY, YearDetail, ReportType, RelatedID, NameOfPartnershipFirmWhereNoncurrentInvestmentIsMade) VALUES (9, @p0, @p0, 0, @p1, @p2)", DRALETIX.strFY, r.ToString, "Firm " & r)
+        Next
+        Dim f As New frmNotesNonCurrentInvestment
+        TestSupport.Open(f)
+        TestSupport.ClickButtonCell(f, "sprNonCurrentInvestment_ButtonClicked", f.sprNonCurrentInvestment, 4, 1)
+        f.sprDetailsOfNonCurrentInvestment_Sheet1.RowCount = 3
+        f.sprDetailsOfNonCurrentInvestment_Sheet1.SetActiveCell(0, 0)
+        f.ActiveControl = f.sprDetailsOfNonCurrentInvestment
+        TestSupport.AnswerDialogs(Sub() f.ToolStripMenuItem1.PerformClick(), "Yes")
+        f.Close()
+        Dim w = " FROM NotesDetailsNonCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9 AND NameOfPartnershipFirmWhereNoncurrentInvestmentIsMade = "
+        Assert.That(TestSupport.Exec("SELECT COUNT(*)" & w & "'Firm 0'"), Iz.EqualTo(0))
+        Assert.That(TestSupport.Exec("SELECT RelatedID" & w & "'Firm 1'"), Iz.EqualTo("0"))
+        Assert.That(TestSupport.Exec("SELECT RelatedID" & w & "'Firm 2'"), Iz.EqualTo("1"))
+    End Sub
+
     ' A stored disclosure record is appended to the other provisions disclosure grid as a new row.
     <Test>
     Public Sub OtherProvisionsDisclosureRecordLoadsIntoANewRow()

@@ -284,7 +284,7 @@ Err_Handler:
 
     ''' <summary>
     ''' Deletes only the rows for the key that match lblRowID.Text, after asking for confirmation,
-    ''' and then removes the active row of Spread.
+    ''' moves those of the rows below up one, and then removes the active row of Spread.
     ''' </summary>
     Private Sub DeleteTableDetailsRowWise(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)
         On Error GoTo Err_Handler
@@ -302,6 +302,9 @@ Err_Handler:
         cmd.Parameters.AddWithValue("@FY", If(strFY, ""))
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@RelatedID", lblRowID.Text)
+        cmd.ExecuteNonQuery()
+        ' The rows below move up one, and their partnership rows with them.
+        cmd.CommandText = "Update [" & TableNameToDelete & "] Set RelatedID = CAST(RelatedID AS int) - 1 Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType And CAST(RelatedID AS int) > CAST(@RelatedID AS int)"
         cmd.ExecuteNonQuery()
         Spread.ActiveRow.Remove()
 

@@ -298,6 +298,9 @@ Err_Handler:
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@RelatedID", Me.lblRowId.Text)
         cmd.ExecuteNonQuery()
+        ' The rows below move up one, and their partnership rows with them.
+        cmd.CommandText = "Update [" & TableNameToDelete & "] Set RelatedID = CAST(RelatedID AS int) - 1 Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType And CAST(RelatedID AS int) > CAST(@RelatedID AS int)"
+        cmd.ExecuteNonQuery()
         Spread.ActiveRow.Remove()
 Exit_Function:
         Exit Sub
