@@ -194,6 +194,23 @@ Public Class ScheduleFormTests
         Assert.That(TestSupport.Exec("SELECT RelatedID" & w & "'Firm 2'"), Iz.EqualTo("1"))
     End Sub
 
+    ' The non-current investment details Delete answered No keeps the partnership rows; answered
+    ' Yes takes them with the details.
+    <Test>
+    Public Sub NonCurrentInvestmentDetailsDeleteAnsweredNoKeepsPartnershipRows()
+        TestSupport.Exec("INSERT INTO NotesDetailsNonCurrentInvestmentFY12 (CompanyID, FY, YearDetail, ReportType, NameOfBodyCorporateInWhomInvestmentHasBeenMade) VALUES (9, @p0, @p0, 0, 'Body')", DRALETIX.strFY)
+        TestSupport.Exec("INSERT INTO NotesDetailsNonCurrentInvestmentInPartnershipFY12 (CompanyID, FY, YearDetail, ReportType, RelatedID) VALUES (9, @p0, @p0, 0, '0')", DRALETIX.strFY)
+        Dim f As New frmNotesNonCurrentInvestment
+        TestSupport.Open(f)
+        TestSupport.ClickButtonCell(f, "sprNonCurrentInvestment_ButtonClicked", f.sprNonCurrentInvestment, 4, 1)
+        Dim count = "SELECT COUNT(*) FROM NotesDetailsNonCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9"
+        TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnDeleteDetailsofNonCurrentInvestments), "No")
+        Assert.That(TestSupport.Exec(count), Iz.GreaterThan(0))
+        TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnDeleteDetailsofNonCurrentInvestments), "Yes")
+        Assert.That(TestSupport.Exec(count), Iz.EqualTo(0))
+        f.Close()
+    End Sub
+
     ' A stored disclosure record is appended to the other provisions disclosure grid as a new row.
     <Test>
     Public Sub OtherProvisionsDisclosureRecordLoadsIntoANewRow()

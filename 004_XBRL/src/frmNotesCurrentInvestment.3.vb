@@ -151,9 +151,9 @@ ErrHandler:
 
     Private Sub btnDeleteDetailsOfCurrentInvestments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteDetailsOfCurrentInvestments.Click
         DeleteTableDetails(sprDetailsOfCurrentInvestment_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentFY12", 0)
-        ' Here there is no confirmation and no RelatedID filter, so every partnership row for this
-        ' company, year and report type is removed.
-        DeleteTableDetails2(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
+        ' Runs only when the details were deleted, which leaves their grid empty. There is no
+        ' RelatedID filter, so every partnership row for this company, year and report type is removed.
+        If sprDetailsOfCurrentInvestment_Sheet1.NonEmptyRowCount = 0 Then DeleteTableDetails2(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
     End Sub
 
     Private Sub DeleteTableDetails1(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)

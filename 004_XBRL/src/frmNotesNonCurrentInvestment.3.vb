@@ -161,9 +161,9 @@ Partial Public Class frmNotesNonCurrentInvestment
 
     Private Sub btnDeleteDetailsofNonCurrentInvestments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteDetailsofNonCurrentInvestments.Click
         DeleteTableDetails(Me.sprDetailsOfNonCurrentInvestment_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentFY12")
-        ' Runs with no confirmation prompt and without a RelatedID filter, so all partnership rows
-        ' for this year detail are removed along with the details.
-        DeleteTableDetails2(Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
+        ' Runs only when the details were deleted, which leaves their grid empty. It has no RelatedID
+        ' filter, so all partnership rows for this year detail are removed along with the details.
+        If Me.sprDetailsOfNonCurrentInvestment_Sheet1.NonEmptyRowCount = 0 Then DeleteTableDetails2(Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
     End Sub
 
     Private Sub DeleteTableDetails1(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)
