@@ -151,6 +151,66 @@ Public Class ScheduleFormTests
         Assert.That(TestSupport.Exec("SELECT CurrentInvestments FROM NotesDetailsCurrentInvestmentFY12 WHERE CompanyID = 9"), Iz.EqualTo("Stored"))
     End Sub
 
+    ' Delete Row on the last current investment detail row keeps it when answered No; answered Yes
+    ' it goes with its own partnership rows, not those of the row above.
+    <Test>
+    Public Sub CurrentInvestmentDeleteRowTakesItsOwnPartnershipRowsWhenConfirmed()
+        For r = 0 To 1
+            TestSupport.Exec("INSERT INTO NotesDetailsCurrentInvestmentInPartnershipFY12 (CompanyID, FY, YearDetail, ReportType, RelatedID) VALUES (9, @p0, @p0, 0, @p1)", DRALETIX.strFY, r.ToString)
+        Next
+        Dim f As New frmNotesCurrentInvestment
+        TestSupport.Open(f)
+        TestSupport.ClickButtonCell(f, "sprCurrentInvestment_ButtonClicked", f.sprCurrentInvestment, 4, 1)
+        f.sprDetailsOfCurrentInvestment_Sheet1.RowCount = 2
+        f.sprDetailsOfCurrentInvestment_Sheet1.SetActiveCell(1, 0)
+        f.ActiveControl = f.sprDetailsOfCurrentInvestment
+        Assert.That(TestSupport.AnswerDialogs(Sub() f.ToolStripMenuItem1.PerformClick(), "No").Count, Iz.EqualTo(1))
+        Assert.That(f.sprDetailsOfCurrentInvestment_Sheet1.RowCount, Iz.EqualTo(2), "No keeps the row")
+        TestSupport.AnswerDialogs(Sub() f.ToolStripMenuItem1.PerformClick(), "Yes")
+        Assert.That(f.sprDetailsOfCurrentInvestment_Sheet1.RowCount, Iz.EqualTo(1))
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM NotesDetailsCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9 AND RelatedID = '0'"), Iz.EqualTo(1))
+        Assert.That(TestSupport.Exec("SELECT COUNT(*) FROM NotesDetailsCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9 AND RelatedID = '1'"), Iz.EqualTo(0))
+        f.Close()
+    End Sub
+
+    ' Deleting the first non-current investment detail row moves the partnership rows of the rows
+    ' below up with them.
+    <Test>
+    Public Sub NonCurrentInvestmentDeleteRowKeepsLaterPartnershipRowsWithTheirRows()
+        For r = 0 To 2
+            TestSupport.Exec("INSERT INTO NotesDetailsNonCurrentInvestmentInPartnershipFY12 (CompanyID, FY, YearDetail, ReportType, RelatedID, NameOfPartnershipFirmWhereNoncurrentInvestmentIsMade) VALUES (9, @p0, @p0, 0, @p1, @p2)", DRALETIX.strFY, r.ToString, "Firm " & r)
+        Next
+        Dim f As New frmNotesNonCurrentInvestment
+        TestSupport.Open(f)
+        TestSupport.ClickButtonCell(f, "sprNonCurrentInvestment_ButtonClicked", f.sprNonCurrentInvestment, 4, 1)
+        f.sprDetailsOfNonCurrentInvestment_Sheet1.RowCount = 3
+        f.sprDetailsOfNonCurrentInvestment_Sheet1.SetActiveCell(0, 0)
+        f.ActiveControl = f.sprDetailsOfNonCurrentInvestment
+        TestSupport.AnswerDialogs(Sub() f.ToolStripMenuItem1.PerformClick(), "Yes")
+        f.Close()
+        Dim w = " FROM NotesDetailsNonCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9 AND NameOfPartnershipFirmWhereNoncurrentInvestmentIsMade = "
+        Assert.That(TestSupport.Exec("SELECT COUNT(*)" & w & "'Firm 0'"), Iz.EqualTo(0))
+        Assert.That(TestSupport.Exec("SELECT RelatedID" & w & "'Firm 1'"), Iz.EqualTo("0"))
+        Assert.That(TestSupport.Exec("SELECT RelatedID" & w & "'Firm 2'"), Iz.EqualTo("1"))
+    End Sub
+
+    ' The non-current investment details Delete answered No keeps the partnership rows; answered
+    ' Yes takes them with the details.
+    <Test>
+    Public Sub NonCurrentInvestmentDetailsDeleteAnsweredNoKeepsPartnershipRows()
+        TestSupport.Exec("INSERT INTO NotesDetailsNonCurrentInvestmentFY12 (CompanyID, FY, YearDetail, ReportType, NameOfBodyCorporateInWhomInvestmentHasBeenMade) VALUES (9, @p0, @p0, 0, 'Body')", DRALETIX.strFY)
+        TestSupport.Exec("INSERT INTO NotesDetailsNonCurrentInvestmentInPartnershipFY12 (CompanyID, FY, YearDetail, ReportType, RelatedID) VALUES (9, @p0, @p0, 0, '0')", DRALETIX.strFY)
+        Dim f As New frmNotesNonCurrentInvestment
+        TestSupport.Open(f)
+        TestSupport.ClickButtonCell(f, "sprNonCurrentInvestment_ButtonClicked", f.sprNonCurrentInvestment, 4, 1)
+        Dim count = "SELECT COUNT(*) FROM NotesDetailsNonCurrentInvestmentInPartnershipFY12 WHERE CompanyID = 9"
+        TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnDeleteDetailsofNonCurrentInvestments), "No")
+        Assert.That(TestSupport.Exec(count), Iz.GreaterThan(0))
+        TestSupport.AnswerDialogs(Sub() TestSupport.Click(f.btnDeleteDetailsofNonCurrentInvestments), "Yes")
+        Assert.That(TestSupport.Exec(count), Iz.EqualTo(0))
+        f.Close()
+    End Sub
+
     ' A stored disclosure record is appended to the other provisions disclosure grid as a new row.
     <Test>
     Public Sub OtherProvisionsDisclosureRecordLoadsIntoANewRow()

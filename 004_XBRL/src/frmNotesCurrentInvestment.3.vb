@@ -151,9 +151,9 @@ ErrHandler:
 
     Private Sub btnDeleteDetailsOfCurrentInvestments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteDetailsOfCurrentInvestments.Click
         DeleteTableDetails(sprDetailsOfCurrentInvestment_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentFY12", 0)
-        ' Here there is no confirmation and no RelatedID filter, so every partnership row for this
-        ' company, year and report type is removed.
-        DeleteTableDetails2(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
+        ' Runs only when the details were deleted, which leaves their grid empty. There is no
+        ' RelatedID filter, so every partnership row for this company, year and report type is removed.
+        If sprDetailsOfCurrentInvestment_Sheet1.NonEmptyRowCount = 0 Then DeleteTableDetails2(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
     End Sub
 
     Private Sub DeleteTableDetails1(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)
@@ -273,19 +273,18 @@ Err_Handler:
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem1.Click
         If Me.ActiveControl.Equals(sprDetailsOfCurrentInvestment) Then
-            sprDetailsOfCurrentInvestment_Sheet1.ActiveRow.Remove()
             ' DeleteTableDetailsRowWise reads lblRowID.Text as the RelatedID, so the label must be
-            ' set before that call.
+            ' set before that call. It removes the grid row only when the user confirms.
             lblRowID.Text = sprDetailsOfCurrentInvestment_Sheet1.ActiveRowIndex
-            DeleteTableDetailsRowWise(SprDetailsCurrentInvestmentinPartnership_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
+            DeleteTableDetailsRowWise(sprDetailsOfCurrentInvestment_Sheet1, DiscloserFY, "NotesDetailsCurrentInvestmentInPartnershipFY12", 0)
         ElseIf Me.ActiveControl.Equals(SprDetailsCurrentInvestmentinPartnership) Then
             SprDetailsCurrentInvestmentinPartnership_Sheet1.ActiveRow.Remove()
         End If
     End Sub
 
     ''' <summary>
-    ''' Deletes only the rows for the key that match lblRowID.Text, after asking for confirmation;
-    ''' the sheet is left unchanged.
+    ''' Deletes only the rows for the key that match lblRowID.Text, after asking for confirmation,
+    ''' moves those of the rows below up one, and then removes the active row of Spread.
     ''' </summary>
     Private Sub DeleteTableDetailsRowWise(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)
         On Error GoTo Err_Handler
@@ -304,6 +303,10 @@ Err_Handler:
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@RelatedID", lblRowID.Text)
         cmd.ExecuteNonQuery()
+        ' The rows below move up one, and their partnership rows with them.
+        cmd.CommandText = "Update [" & TableNameToDelete & "] Set RelatedID = CAST(RelatedID AS int) - 1 Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType And CAST(RelatedID AS int) > CAST(@RelatedID AS int)"
+        cmd.ExecuteNonQuery()
+        Spread.ActiveRow.Remove()
 
 
 Exit_Err_Handler:

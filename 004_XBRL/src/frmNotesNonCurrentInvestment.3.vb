@@ -161,9 +161,9 @@ Partial Public Class frmNotesNonCurrentInvestment
 
     Private Sub btnDeleteDetailsofNonCurrentInvestments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteDetailsofNonCurrentInvestments.Click
         DeleteTableDetails(Me.sprDetailsOfNonCurrentInvestment_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentFY12")
-        ' Runs with no confirmation prompt and without a RelatedID filter, so all partnership rows
-        ' for this year detail are removed along with the details.
-        DeleteTableDetails2(Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
+        ' Runs only when the details were deleted, which leaves their grid empty. It has no RelatedID
+        ' filter, so all partnership rows for this year detail are removed along with the details.
+        If Me.sprDetailsOfNonCurrentInvestment_Sheet1.NonEmptyRowCount = 0 Then DeleteTableDetails2(Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
     End Sub
 
     Private Sub DeleteTableDetails1(ByRef Spread As FarPoint.Win.Spread.SheetView, ByVal FY As String, ByVal TableNameToDelete As String, Optional ByVal StartColumn As Integer = 0)
@@ -272,13 +272,10 @@ Err_Handler:
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         If Me.ActiveControl.Equals(Me.sprDetailsOfNonCurrentInvestment) Then
-            ' The grid row is removed before the confirmation prompt, so answering No still leaves
-            ' the row gone from the grid.
-            Me.sprDetailsOfNonCurrentInvestment_Sheet1.ActiveRow.Remove()
             ' DeleteTableDetailsRowWise reads RelatedID from lblRowId, so the label must be
-            ' updated before that call.
+            ' updated before that call. It removes the grid row only when the user confirms.
             Me.lblRowId.Text = Me.sprDetailsOfNonCurrentInvestment_Sheet1.ActiveRowIndex
-            DeleteTableDetailsRowWise(Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
+            DeleteTableDetailsRowWise(Me.sprDetailsOfNonCurrentInvestment_Sheet1, Me.DiscloserFY, "NotesDetailsNonCurrentInvestmentInPartnershipFY12")
         ElseIf Me.ActiveControl.Equals(Me.SprDetailsNonCurrentInvestmentinPartnership) Then
             Me.SprDetailsNonCurrentInvestmentinPartnership_Sheet1.ActiveRow.Remove()
         End If
@@ -301,6 +298,10 @@ Err_Handler:
         cmd.Parameters.AddWithValue("@ReportType", intNatureOfReport)
         cmd.Parameters.AddWithValue("@RelatedID", Me.lblRowId.Text)
         cmd.ExecuteNonQuery()
+        ' The rows below move up one, and their partnership rows with them.
+        cmd.CommandText = "Update [" & TableNameToDelete & "] Set RelatedID = CAST(RelatedID AS int) - 1 Where CompanyID = @CompanyID And YearDetail = @YearDetail And FY = @FY And ReportType = @ReportType And CAST(RelatedID AS int) > CAST(@RelatedID AS int)"
+        cmd.ExecuteNonQuery()
+        Spread.ActiveRow.Remove()
 Exit_Function:
         Exit Sub
 Err_Handler:
