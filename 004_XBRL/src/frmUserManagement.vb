@@ -39,6 +39,7 @@ Public Class frmUserManagement
     End Sub
 
     Private Sub btnSaveUserInfo_Click(sender As Object, e As EventArgs) Handles btnSaveUserInfo.Click
+        Dim trn As SqlTransaction = Nothing
         Try
             If blnReadOnly = True And blnAdminLevel = False Then Exit Sub
             If blnUserChanged = True Then
@@ -51,14 +52,17 @@ Public Class frmUserManagement
                         sqlParams.Add(New SqlParameter("@Password" & I.ToString, CObj(sprUserinfo_Sheet1.Cells(I, 1).Text)))
                     End If
                 Next
-                sqlCmdTPForms = New SqlClient.SqlCommand(StrSql, cnDraleTix)
+                trn = cnDraleTix.BeginTransaction()
+                sqlCmdTPForms = New SqlClient.SqlCommand(StrSql, cnDraleTix, trn)
                 sqlCmdTPForms.Parameters.AddRange(sqlParams.ToArray)
                 sqlCmdTPForms.CommandTimeout = 0
                 sqlCmdTPForms.ExecuteNonQuery()
+                trn.Commit()
             End If
             blnUserChanged = False
             Me.Close()
         Catch ex As Exception
+            If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
             LogError(ex.Message, "btnSaveUser_Click")
         Finally
             StrSql = Nothing          '************************************
