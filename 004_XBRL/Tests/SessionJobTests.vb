@@ -280,4 +280,20 @@ Public Class SessionJobTests
         TestSupport.Click(um.btnCloseUserInfo)
         Assert.That(TestSupport.Exec("SELECT Permission FROM [User Permissions] WHERE UserID = @p0 AND CompanyID = @p1", user, id), Iz.True)
     End Sub
+
+    ' A user typed, then his Permission button: the user is saved and his permissions are shown on
+    ' the form, which stays open.
+    <Test>
+    Public Sub PermissionButtonAfterTypingAUserSavesAndShowsThePermissions()
+        Main.UserManagementToolStripMenuItem.PerformClick()
+        Dim um = MyProject.Forms.frmUserManagement
+        Dim row = um.sprUserinfo_Sheet1.NonEmptyRowCount
+        Type(um.sprUserinfo, row, 0, "CLERK4")
+        Type(um.sprUserinfo, row, 1, "pw4")
+        Press(um.sprUserinfo, row, 2)
+        Assert.That(um.IsDisposed, Iz.False)
+        Assert.That(um.pnlPermission.Visible)
+        TestSupport.Click(um.btnCloseUserInfo)
+        Assert.That(TestSupport.Exec("SELECT Password FROM [Login Details] WHERE UserID = @p0", "CLERK4"), Iz.EqualTo("pw4"))
+    End Sub
 End Class

@@ -60,7 +60,7 @@ Public Class frmUserManagement
                 trn.Commit()
             End If
             blnUserChanged = False
-            Me.Close()
+            If sender Is btnSaveUserInfo Then Me.Close()
         Catch ex As Exception
             If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
             LogError(ex.Message, "btnSaveUser_Click")
