@@ -122,8 +122,13 @@ Public Class TaxonomyTests
     ' generator's WriteSchedule inside a root, with its contexts taken as written already; the
     ' messages it shows go to seen.
     Private Shared Function BalanceSheetFacts(seen As List(Of String), ParamArray rows As String()()) As Xml.XmlElement
+        Return ScheduleFacts("BalanceSheetFY12", seen, rows)
+    End Function
+
+    ' The same for the rows of another schedule table.
+    Private Shared Function ScheduleFacts(table As String, seen As List(Of String), ParamArray rows As String()()) As Xml.XmlElement
         For Each r In rows
-            TestSupport.Exec("INSERT INTO BalanceSheetFY12 (CompanyID, FY, ReportType, ElementName, CYAmount, PYAmount) VALUES (9, @p0, 0, @p1, @p2, @p3)", DRALETIX.strFY, r(0), r(1), r(2))
+            TestSupport.Exec("INSERT INTO [" & table & "] (CompanyID, FY, ReportType, ElementName, CYAmount, PYAmount) VALUES (9, @p0, 0, @p1, @p2, @p3)", DRALETIX.strFY, r(0), r(1), r(2))
         Next
         DRALETIX.intCompanyID = 9
         DRALETIX.LoadMandatoryElement()
@@ -141,11 +146,11 @@ Public Class TaxonomyTests
         Dim w As New Xml.XmlTextWriter(sw)
         w.WriteStartElement("xbrli:xbrl")
         Try
-            seen.AddRange(TestSupport.AnswerDialogs(Sub() GetType(frmGenerateInstanceDocument).GetMethod("WriteSchedule", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(gen, New Object() {"BalanceSheetFY12", w, 0L, "0"})))
+            seen.AddRange(TestSupport.AnswerDialogs(Sub() GetType(frmGenerateInstanceDocument).GetMethod("WriteSchedule", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(gen, New Object() {table, w, 0L, "0"})))
             w.WriteEndElement()
         Finally
             DRALETIX.intCompanyID = 1
-            TestSupport.Exec("DELETE FROM BalanceSheetFY12 WHERE CompanyID = 9")
+            TestSupport.Exec("DELETE FROM [" & table & "] WHERE CompanyID = 9")
             gen.Dispose()
             MyProject.Forms.frmCompanyIndex = Nothing
         End Try
@@ -162,6 +167,14 @@ Public Class TaxonomyTests
         Dim ids = root.ChildNodes.Cast(Of Xml.XmlElement)().Select(Function(x) x.GetAttribute("id")).ToList()
         Assert.That(ids.Count, Iz.EqualTo(3))
         Assert.That(ids, Iz.Unique)
+    End Sub
+
+    ' The CSR note's last-year amount, which only the generator's second previous-year pass
+    ' writes, has the decimals that this year's has.
+    <Test>
+    Public Sub LastYearsMonetaryFactHasItsDecimals()
+        Dim root = ScheduleFacts("NotesCorporateSocialResponsibility", New List(Of String), {"AmountCSRSpentForFinancialYear", "500", "400"})
+        Assert.That(root.ChildNodes.Cast(Of Xml.XmlElement)().Select(Function(x) x.GetAttribute("decimals")), Iz.EqualTo({"0", "0"}))
     End Sub
 
     ' A date that cannot be read is reported; the fact after it still goes inside the root.

@@ -896,7 +896,13 @@ Partial Public Class frmGenerateInstanceDocument
                                                 Application.DoEvents()
 
                                                 textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
-                                                If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
+                                                If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryitemtype" Then
+                                                    textWriter.WriteAttributeString("decimals", strDecimals)
+                                                ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentitemtype" Then
+                                                    textWriter.WriteAttributeString("decimals", "4")
+                                                ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalitemtype" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureitemtype" Then
+                                                    textWriter.WriteAttributeString("decimals", "2")
+                                                ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
                                                     textWriter.WriteAttributeString("decimals", "INF")
                                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesitemtype" Then
                                                     textWriter.WriteAttributeString("decimals", strDecimals)
@@ -1181,7 +1187,13 @@ Partial Public Class frmGenerateInstanceDocument
                                                     Application.DoEvents()
 
                                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
-                                                    If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
+                                                    If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryitemtype" Then
+                                                        textWriter.WriteAttributeString("decimals", strDecimals)
+                                                    ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentitemtype" Then
+                                                        textWriter.WriteAttributeString("decimals", "4")
+                                                    ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalitemtype" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureitemtype" Then
+                                                        textWriter.WriteAttributeString("decimals", "2")
+                                                    ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
                                                         textWriter.WriteAttributeString("decimals", "INF")
                                                     ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesitemtype" Then
                                                         textWriter.WriteAttributeString("decimals", strDecimals)
