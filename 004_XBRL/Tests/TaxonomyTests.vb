@@ -177,6 +177,14 @@ Public Class TaxonomyTests
         Assert.That(root.ChildNodes.Cast(Of Xml.XmlElement)().Select(Function(x) x.GetAttribute("decimals")), Iz.EqualTo({"0", "0"}))
     End Sub
 
+    ' The amalgamation note's last-year amount of an instant element is dated at the end of last
+    ' year, not at the end of this year.
+    <Test>
+    Public Sub LastYearsInstantFactHasLastYearsContext()
+        Dim root = ScheduleFacts("NotesAmalgamationFY12", New List(Of String), {"PrincipalDueRemainingUnpaid", "500", "400"})
+        Assert.That(root.ChildNodes.Cast(Of Xml.XmlElement)().Select(Function(x) x.GetAttribute("contextRef")), Iz.EqualTo({"I2026", "I2025"}))
+    End Sub
+
     ' A date that cannot be read is reported; the fact after it still goes inside the root.
     <Test>
     Public Sub UnreadableDateLeavesTheNextFactInsideTheRoot()

@@ -876,12 +876,12 @@ Partial Public Class frmGenerateInstanceDocument
                                                         strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                     End If
                                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 Else
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 End If
 
                                             End If
@@ -1033,12 +1033,12 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                     strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 Else
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 End If
 
                                             End If
@@ -1320,12 +1320,12 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                         strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                     ElseIf (strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet")) Then
-                                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                        CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                        strContextRef = "I" & Strings.Right(strFY, 4)
+                                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                     Else
-                                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                                        strContextRef = "I" & Strings.Right(strFY, 4)
+                                                        CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
+                                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
 
                                                     End If
                                                 End If
