@@ -876,12 +876,12 @@ Partial Public Class frmGenerateInstanceDocument
                                                         strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                     End If
                                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 Else
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 End If
 
                                             End If
@@ -896,7 +896,13 @@ Partial Public Class frmGenerateInstanceDocument
                                                 Application.DoEvents()
 
                                                 textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
-                                                If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
+                                                If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryitemtype" Then
+                                                    textWriter.WriteAttributeString("decimals", strDecimals)
+                                                ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentitemtype" Then
+                                                    textWriter.WriteAttributeString("decimals", "4")
+                                                ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalitemtype" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureitemtype" Then
+                                                    textWriter.WriteAttributeString("decimals", "2")
+                                                ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
                                                     textWriter.WriteAttributeString("decimals", "INF")
                                                 ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesitemtype" Then
                                                     textWriter.WriteAttributeString("decimals", strDecimals)
@@ -1027,12 +1033,12 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                     strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                 ElseIf strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet") Then
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 Else
-                                                    CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                                    strContextRef = "I" & Strings.Right(strFY, 4)
+                                                    CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
+                                                    strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                 End If
 
                                             End If
@@ -1181,7 +1187,13 @@ Partial Public Class frmGenerateInstanceDocument
                                                     Application.DoEvents()
 
                                                     textWriter.WriteAttributeString("id", "TAG" & lnTAG.ToString)
-                                                    If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
+                                                    If dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:monetaryitemtype" Then
+                                                        textWriter.WriteAttributeString("decimals", strDecimals)
+                                                    ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:percentitemtype" Then
+                                                        textWriter.WriteAttributeString("decimals", "4")
+                                                    ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:decimalitemtype" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:pureitemtype" Then
+                                                        textWriter.WriteAttributeString("decimals", "2")
+                                                    ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:perShareItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "num:pershareitemtype" Then
                                                         textWriter.WriteAttributeString("decimals", "INF")
                                                     ElseIf dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesItemType" Or dtTaxonomy.Select("ElementName='" & strPrevElement & "'")(0).Item("DataType") = "xbrli:sharesitemtype" Then
                                                         textWriter.WriteAttributeString("decimals", strDecimals)
@@ -1308,12 +1320,12 @@ Partial Public Class frmGenerateInstanceDocument
 
                                                         strContextRef = "I" & CStr(Val(Strings.Right(strPreviousYear, 4) - 1))
                                                     ElseIf (strElementName.EndsWith("-Closing") Or strElementName.EndsWith("-Carried to Balance Sheet")) Then
-                                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
+                                                        CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
 
-                                                        strContextRef = "I" & Strings.Right(strFY, 4)
+                                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
                                                     Else
-                                                        CreateContextReferenceCYPY("I", Strings.Right(strFY, 4), textWriter)
-                                                        strContextRef = "I" & Strings.Right(strFY, 4)
+                                                        CreateContextReferenceCYPY("I", Strings.Right(strPreviousYear, 4), textWriter)
+                                                        strContextRef = "I" & Strings.Right(strPreviousYear, 4)
 
                                                     End If
                                                 End If
