@@ -250,33 +250,23 @@ Public Class ExcelImportTests
         For Each t In {"NotesLeases", "Notes - Leases - DetailsOfFinanceLeaseByLesseeFY12", "Notes - Leases - DetailsOfOperatingLeaseByLesseeFY12", "Notes - Leases - DetailsOfFinanceLeaseByLessorFY12", "Notes - Leases - DetailsOfFutureMinimumLeasePaymentsReceivableUnderNonCancellableOperatingLeasesByLessFY12"}
             CreateTable(t)
         Next
-        Dim wb As New HSSFWorkbook
-        For i = 1 To 102
-            wb.CreateSheet(If(i = 5, "Leases", If(i = 6, "DetailsOfLeasesTables", "Sheet" & i)))
-        Next
         Dim labels = {"Not later than one year", "Later than one year and not later than five years", "Later than five years"}
-        For Each top In {3, 9}
-            Dim head = wb.GetSheet("DetailsOfLeasesTables").CreateRow(top)
-            head.CreateCell(0).SetCellValue("Maturity")
-            head.CreateCell(8).SetCellValue("Gross investment in finance lease")
-            For i = 0 To 2
-                Dim row = wb.GetSheet("DetailsOfLeasesTables").CreateRow(top + 1 + i)
-                row.CreateCell(0).SetCellValue(labels(i))
-                row.CreateCell(8).SetCellValue(top * 100 + i)
-            Next
-        Next
-        Dim file = Path.Combine(Path.GetTempPath(), "old-" & Guid.NewGuid().ToString("N") & ".xls")
-        Using fs As New FileStream(file, FileMode.Create)
-            wb.Write(fs)
-        End Using
-        Dim frm = MyProject.Forms.frmImportFromExcellOld
-        frm.Show()
-        frm.txtPath.Text = file
-        frm.chkSelectAll.Checked = True
-        frm.chkSelectAll.Checked = False
-        Dim list = frm.sprSchedule_Sheet1
-        list.Cells(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 1).Text.Trim() = "[201400] Notes - Leases"), 0).Value = True
-        Assert.That(TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportExcel)), Iz.EqualTo({"Import Process Completed"}))
+        Dim file = TaxonomyTests.Template(102, "Leases",
+            Sub(sh)
+                sh.Workbook.SetSheetName(5, "DetailsOfLeasesTables")
+                Dim tables = sh.Workbook.GetSheet("DetailsOfLeasesTables")
+                For Each top In {3, 9}
+                    Dim head = tables.CreateRow(top)
+                    head.CreateCell(0).SetCellValue("Maturity")
+                    head.CreateCell(8).SetCellValue("Gross investment in finance lease")
+                    For i = 0 To 2
+                        Dim row = tables.CreateRow(top + 1 + i)
+                        row.CreateCell(0).SetCellValue(labels(i))
+                        row.CreateCell(8).SetCellValue(top * 100 + i)
+                    Next
+                Next
+            End Sub)
+        Assert.That(TaxonomyTests.ImportSchedule("frmImportFromExcellOld", file, "[201400] Notes - Leases"), Iz.EqualTo({"Import Process Completed"}))
         For Each fy In {"2025-2026", "2024-2025"}
             Dim dt As New DataTable
             Using da As New SqlDataAdapter("SELECT * FROM [Notes - Leases - DetailsOfFinanceLeaseByLessorFY12] WHERE YearDetail = @y ORDER BY ID", DRALETIX.cnDraleTix)

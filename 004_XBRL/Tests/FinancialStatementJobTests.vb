@@ -357,8 +357,7 @@ Public Class FinancialStatementJobTests
         Dim saved = DRALETIX.dtMandatoryCost
         DRALETIX.dtMandatoryCost = New DataTable : DRALETIX.dtMandatoryCost.Columns.Add("ElementName")
         Try
-            Dim f = MyProject.Forms.frmCostAbridgeCostDetaildOfMeterialConsumed
-            Assert.That(AnswerDialogs(Sub() Open(f)), Iz.Empty)
+            Dim f = Opened(Of frmCostAbridgeCostDetaildOfMeterialConsumed)()
             Dim s = f.sprAbridgedCost_Sheet1
             s.Cells(0, 0).Text = "MaterialConsumed1Member"
             s.Cells(0, 5).Text = "Imported"

@@ -232,7 +232,7 @@ Public Class TaxonomyTests
     End Sub
 
     ' A workbook of the template's number of sheets, the fifth named sheet and filled by fill.
-    Private Shared Function Template(sheets As Integer, sheet As String, fill As Action(Of NPOI.SS.UserModel.ISheet)) As String
+    Friend Shared Function Template(sheets As Integer, sheet As String, fill As Action(Of NPOI.SS.UserModel.ISheet)) As String
         Dim wb As New HSSFWorkbook
         For i = 1 To sheets
             wb.CreateSheet(If(i = 5, sheet, "Sheet" & i))
@@ -247,7 +247,7 @@ Public Class TaxonomyTests
 
     ' The import form as the Forms menu opens it; only the schedule titled title ticked, then
     ' Import. Gives the messages shown.
-    Private Shared Function ImportSchedule(form As String, file As String, title As String) As List(Of String)
+    Friend Shared Function ImportSchedule(form As String, file As String, title As String) As List(Of String)
         Dim frm = CType(MyProject.Forms.GetType().GetProperty(form).GetValue(MyProject.Forms), Form)
         Dim part = Function(name As String) frm.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
         frm.Show()
@@ -304,28 +304,12 @@ Public Class TaxonomyTests
     ' ends in "Abstract" is not a data row, so only the director under it is stored.
     <Test>
     Public Sub OldTemplateTableLeavesOutAbstractHeadingRows()
-        Dim wb As New HSSFWorkbook
-        For i = 1 To 102
-            wb.CreateSheet(If(i = 5, "DirectorRemunAndOtherInfo", "Sheet" & i))
-        Next
-        Dim sh = wb.GetSheet("DirectorRemunAndOtherInfo")
-        sh.CreateRow(3).CreateCell(0).SetCellValue("Details Of Directors Abstract")
-        sh.CreateRow(4).CreateCell(0).SetCellValue("Ravi Kumar")
-        Dim file = Path.GetTempFileName() & ".xls"
-        Using fs = IO.File.Create(file)
-            wb.Write(fs)
-        End Using
-
-        Dim frm = MyProject.Forms.frmImportFromExcellOld
-        frm.Show()
-        frm.txtPath.Text = file
-        frm.chkSelectAll.Checked = True
-        frm.chkSelectAll.Checked = False
-        Dim list = frm.sprSchedule_Sheet1
-        list.Cells(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 1).Text.Trim() = "[300700] Notes - Director Remuneration And Other Information"), 0).Value = True
-        Dim seen = TestSupport.AnswerDialogs(Sub() TestSupport.Click(frm.btnImportExcel))
-        frm.Close()
-        Assert.That(seen, Iz.EqualTo({"Import Process Completed"}))
+        Dim file = Template(102, "DirectorRemunAndOtherInfo",
+            Sub(sh)
+                sh.CreateRow(3).CreateCell(0).SetCellValue("Details Of Directors Abstract")
+                sh.CreateRow(4).CreateCell(0).SetCellValue("Ravi Kumar")
+            End Sub)
+        Assert.That(ImportSchedule("frmImportFromExcellOld", file, "[300700] Notes - Director Remuneration And Other Information"), Iz.EqualTo({"Import Process Completed"}))
 
         Dim dt As New DataTable
         Using da As New SqlDataAdapter("SELECT AllowancesDirector FROM [NotesDirectorsRemunerationAndOtherInformation-DetailsOfDirector] WHERE CompanyID = 1 AND FY = '2025-2026'", DRALETIX.cnDraleTix)
